@@ -1,0 +1,605 @@
+Imports System.Data.OleDb, C1.Win.C1FlexGrid
+
+Partial Public NotInheritable Class BookingForm
+    Inherits System.Windows.Forms.Form
+
+#Region "Private Sub Events"
+
+    Private Sub LoadForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Dim sqlCmd As New OleDbCommand
+        Dim SqlReader As OleDbDataReader
+        Dim strItem As String
+
+        '*** Inicialización del Tamaño y la Ubicación del Separador del Calendario ***
+        Me.cpa.SelectedIndex = 0
+        Me.cmbRepeat.SelectedIndex = 0
+
+        agendaForm.Size = grdAper.Size
+
+        s.Left = (Int(agendaForm.Width / 2)) / (Int(s.Width / 2))
+        s.Top = (Int(agendaForm.Height / 2)) / (Int(s.Height / 2))
+
+        ' Uses the empty string as the default value. If the setting is missing, CInt raises an
+        ' exception here, before the Try block, so these settings must already exist.
+        grdAper.BackColor = Color.FromArgb(CInt(GetSetting(My.Application.Info.ProductName, "Settings", "BackColor", "")))
+
+        Me.Width = CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Width", ""))
+        Me.Height = CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Height", ""))
+
+        Dim fontGrid As New Font("Trebuchet MS", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "FontGrid", "")))
+        grdAper.Font = fontGrid
+
+        ' Size 9 is treated as the default. Fonts are replaced only for another size, and input
+        ' controls get Trebuchet MS while headings get Tahoma.
+        If CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "")) <> 9 Then
+
+            Dim ft As New Font("Trebuchet MS", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "")))
+            Dim fb As New Font("Tahoma", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "")))
+
+            txtDate.Font = ft
+            txtEndDate.Font = ft
+            txtFromTime.Font = ft
+            txtToTime.Font = ft
+            cpa.Font = ft
+            cmbAsis.Font = ft
+            cmbRepeat.Font = ft
+            End_Time.Font = ft
+            c_Developer.Font = ft
+
+            lbTitle.Font = fb
+            AgentLabel.Font = fb
+            FromLabel.Font = fb
+            EndTimeLabel.Font = fb
+            RepeatLabel.Font = fb
+            DateTimeTitle.Font = fb
+            DateTimeTitle1.Font = fb
+            AgendaLabel.Font = fb
+
+            txtTitle.Font = ft
+            NotesTextbox.Font = ft
+            AppointmentLabel.Font = ft
+            StartDateLabel.Font = ft
+            NotesLabel.Font = ft
+            CategoryLabel.Font = ft
+            NotesLabel.Font = ft
+        End If
+
+        ' With the "True" default, the second entry is selected.
+        If GetSetting(My.Application.Info.ProductName, "Settings", "Mode", "True") = "Clio" Then
+            cmbAsis.SelectedIndex = 0
+        Else
+            cmbAsis.SelectedIndex = 1
+        End If
+
+        If GetSetting(My.Application.Info.ProductName, "Settings", "Rule_Meeting", "Clio") = "True" Then
+            c_Developer.Checked = True
+        End If
+
+        Try
+
+            Me.Cursor = Cursors.WaitCursor
+
+            Dim strCon As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppSettings.FirstDatabase & ";Jet OLEDB:Database Password=YOUR_PASSWORD;"
+            Dim sqlCon As New OleDbConnection(strCon)
+            sqlCon.Open()
+
+            sqlCmd.Connection = sqlCon
+
+            cmbName.Items.Add(String.Empty)
+            cpb.Items.Add(0)
+            cpc.Items.Add("Todos")
+
+            ' A missing setting counts as "True": contacts are sorted by department, then ID.
+            ' Otherwise they are sorted by last name, then first name.
+            If GetSetting(My.Application.Info.ProductName, "Settings", "Contact_Department", "True") = "True" Then
+
+                sqlCmd.CommandText = "SELECT * FROM [CONTACTS] ORDER BY Department, ID ASC"
+                SqlReader = sqlCmd.ExecuteReader()
+
+                If SqlReader.HasRows Then
+                    While SqlReader.Read()
+
+                        If SqlReader("Department").ToString = "Todos" Then
+
+                            strItem = SqlReader("Contact").ToString & " " & SqlReader("Last_Name").ToString
+                            strItem = strItem.Trim
+                            ' Display text is capped at 50 characters. A 62-character name keeps
+                            ' its first 50.
+                            If strItem.Length > 50 Then
+                                strItem = strItem.Remove(50)
+                            End If
+
+                            cmbName.Items.Add(strItem)
+                            cpb.Items.Add(SqlReader("ID").ToString)
+                            cpc.Items.Add(SqlReader("Department").ToString)
+
+                        Else
+
+                            strItem = SqlReader("Contact").ToString
+                            strItem = strItem.Trim
+                            If strItem.Length > 50 Then
+                                strItem = strItem.Trim.Remove(50)
+                            End If
+
+                            cmbName.Items.Add(strItem)
+                            cpb.Items.Add(SqlReader("ID").ToString)
+                            cpc.Items.Add(SqlReader("Department").ToString)
+
+                        End If
+
+                    End While
+                End If
+
+            Else
+
+                sqlCmd.CommandText = "SELECT * FROM [CONTACTS] ORDER BY Last_Name, Contact ASC"
+                SqlReader = sqlCmd.ExecuteReader()
+
+                If SqlReader.HasRows Then
+                    While SqlReader.Read()
+
+                        If SqlReader("Department").ToString = "Todos" Then
+
+                            strItem = SqlReader("Last_Name").ToString & " " & SqlReader("Contact").ToString
+                            strItem = strItem.Trim
+                            If strItem.Length > 50 Then
+                                strItem = strItem.Remove(50)
+                            End If
+
+                            cmbName.Items.Add(strItem)
+                            cpb.Items.Add(SqlReader("ID").ToString)
+                            cpc.Items.Add(SqlReader("Department").ToString)
+
+                        Else
+
+                            strItem = SqlReader("Contact").ToString
+                            strItem = strItem.Trim
+                            If strItem.Length > 50 Then
+                                strItem = strItem.Remove(50)
+                            End If
+
+                            cmbName.Items.Add(strItem)
+                            cpb.Items.Add(SqlReader("ID").ToString)
+                            cpc.Items.Add(SqlReader("Department").ToString)
+
+                        End If
+
+                    End While
+                End If
+
+            End If
+
+            ' Loading counts as no change. The flag is cleared only after the lists are filled.
+            IsDirty = False
+
+            ' SqlReader is assigned in both sort branches, so it is never Nothing here.
+            SqlReader.Close()
+            sqlCon.Close()
+
+            Dim grid As C1FlexGrid = Me.grdCCAH
+
+            Dim csGrid As C1.Win.C1FlexGrid.CellStyle
+            csGrid = grid.Styles.Add("GroupHeader")
+            csGrid.TextAlign = TextAlignEnum.CenterCenter
+            grid.SetCellStyle(0, 0, csGrid)
+            grid.SetCellStyle(0, 1, csGrid)
+
+            ' Row merging lets each two-column range below display as a single group header over
+            ' its Inicio/Fin pair.
+            grid.Rows(0).AllowMerging = True
+
+            ' The header occupies column pairs 2–3, 4–5, 6–7 and 8–9, with Inicio/Fin in row 1.
+            ' The grid needs at least 10 columns and 2 fixed rows.
+            Dim rg As CellRange = grid.GetCellRange(0, 2, 0, 3)
+            rg.Data = "Maria"
+            rg.Style = csGrid
+
+            rg = grid.GetCellRange(0, 4, 0, 5)
+            rg.Data = "Orlando"
+            rg.Style = csGrid
+
+            rg = grid.GetCellRange(0, 6, 0, 7)
+            rg.Data = "Claudia"
+            rg.Style = csGrid
+
+            rg = grid.GetCellRange(0, 8, 0, 9)
+            rg.Data = "Total"
+            rg.Style = csGrid
+
+            grid.Item(1, 2) = "Inicio"
+            grid.Item(1, 3) = "Fin"
+            grid.Item(1, 4) = "Inicio"
+            grid.Item(1, 5) = "Fin"
+            grid.Item(1, 6) = "Inicio"
+            grid.Item(1, 7) = "Fin"
+            grid.Item(1, 8) = "Inicio"
+            grid.Item(1, 9) = "Fin"
+
+            ' Column merging joins rows 0 and 1 in the first two columns, so "Contact" and
+            ' "Presupuesto" span both header rows.
+            grid.Cols(0).AllowMerging = True
+            grid.Cols(1).AllowMerging = True
+
+            rg = grid.GetCellRange(0, 0, 1, 0)
+            rg.Data = "Contact"
+
+            rg = grid.GetCellRange(0, 1, 1, 1)
+            rg.Data = "Presupuesto"
+
+        Catch ex As Exception
+            MessageBox.Show("Se produjo el siguiente error:" + vbCrLf + ex.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+#End Region
+
+    Private Sub DrawFirstComboItem(ByVal sender As Object,
+                ByVal e As System.Windows.Forms.DrawItemEventArgs)
+        Try
+
+            e.DrawBackground()
+
+            ' e.Index is -1 when there is no item to draw. The check avoids reading Items(-1).
+            If e.Index <> -1 Then
+                e.Graphics.DrawString(cmbRepeat.Items(e.Index).ToString(),
+                                      cmbRepeat.Font,
+                                      Brushes.Black,
+                                      New Rectangle(e.Bounds.X,
+                                                    e.Bounds.Y,
+                                                    e.Bounds.Width,
+                                                    e.Bounds.Height))
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub DrawSecondComboItem(ByVal sender As Object,
+               ByVal e As System.Windows.Forms.DrawItemEventArgs)
+        Try
+
+            e.DrawBackground()
+
+            If e.Index <> -1 Then
+                e.Graphics.DrawString(cpa.Items(e.Index).ToString(),
+                                      cpa.Font,
+                                      Brushes.Black,
+                                      New Rectangle(e.Bounds.X,
+                                                    e.Bounds.Y,
+                                                    e.Bounds.Width,
+                                                    e.Bounds.Height))
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub DrawThirdComboItem(ByVal sender As Object,
+               ByVal e As System.Windows.Forms.DrawItemEventArgs)
+        Try
+
+            e.DrawBackground()
+
+            If e.Index <> -1 Then
+                e.Graphics.DrawString(cmbAsis.Items(e.Index).ToString(),
+                                      cmbAsis.Font,
+                                      Brushes.Black,
+                                      New Rectangle(e.Bounds.X,
+                                                    e.Bounds.Y,
+                                                    e.Bounds.Width,
+                                                    e.Bounds.Height))
+            End If
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub ResetSecondSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        ' Without a start time, or when the range spans different days, the option is reset to its
+        ' first entry.
+        If txtFromTime.Text = String.Empty Then
+            cmbAsis.SelectedIndex = 0
+        End If
+
+        If txtEndDate.Text <> String.Empty Then
+            If txtEndDate.Text <> txtDate.Text Then
+                cmbAsis.SelectedIndex = 0
+            End If
+        End If
+
+    End Sub
+
+    Private Sub ApplyOptions(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Try
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If cmbRepeat.SelectedIndex > 0 AndAlso cmbAsis.SelectedIndex > 6 AndAlso ScheduleHelpers.IsPeriodExceeded(cmbRepeat.SelectedIndex, cmbAsis.SelectedIndex) Then
+                MsgBox("¡La hora no es Valida! Debe ser igual o superior a la Hora de Finalización" & vbCrLf, MsgBoxStyle.Information)
+                cmbAsis.SelectedItem = 0
+                cmbAsis.Focus()
+                Exit Sub
+            End If
+
+            ' Index 0 shows image 1 and any other index shows image 0. ToggleSelection keeps the
+            ' same pairing for the index it switches to.
+            If cmbAsis.SelectedIndex = 0 Then
+                Btn_TiempoDuracion.Image = ImagesCatalog.Images(1)
+            Else
+                Btn_TiempoDuracion.Image = ImagesCatalog.Images(0)
+            End If
+
+            IsDirty = True
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    Private Sub ToggleSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If cmbAsis.SelectedIndex = 0 Then
+            Btn_TiempoDuracion.Image = ImagesCatalog.Images(0)
+            cmbAsis.SelectedIndex = 1
+        Else
+            Btn_TiempoDuracion.Image = ImagesCatalog.Images(1)
+            cmbAsis.SelectedIndex = 0
+        End If
+
+    End Sub
+
+    Private Sub PickBackColor(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        With ColorDialog
+
+            .Color = grdAper.BackColor
+            .ShowDialog()
+
+            If .Color <> grdAper.BackColor Then
+                grdAper.BackColor = .Color
+                IsDirty = True
+            End If
+        End With
+
+    End Sub
+
+    Private Sub UpdateImageFromIndex(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Images 0 and 1 are the two duration icons, so cpa item n uses image n + 2. For example,
+        ' index 3 shows image 5.
+        btn_Asuntos.Image = ImagesCatalog.Images(cpa.SelectedIndex + 2)
+        IsDirty = True
+    End Sub
+
+    Private Sub SyncComboSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        ' Works only because the three lists were filled in step. A SelectedIndex of -1 is copied
+        ' as well, so clearing the name also clears the ID and department.
+        cpb.SelectedIndex = cmbName.SelectedIndex
+        cpc.SelectedIndex = cmbName.SelectedIndex
+
+        ' Adding a name is possible only when name text is present.
+        If cmbName.Text <> String.Empty Then
+            AddCMDName.Enabled = True
+        Else
+            AddCMDName.Enabled = False
+        End If
+
+        IsDirty = True
+
+    End Sub
+
+#Region "Key Press"
+
+    Private Sub HandleEnterKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+
+        ' The Ctrl+Enter test must come before the plain Enter test, because the plain test also
+        ' matches when Control is held. Exit Sub keeps the Tab from being sent after the save
+        ' prompt.
+        If e.KeyCode = Keys.Enter AndAlso e.Control Then
+
+            If MessageBox.Show("¿Desea guardar la cita?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) =
+                Windows.Forms.DialogResult.Yes Then
+                SaveRecord(sender, e)
+            End If
+
+            Exit Sub
+
+        ElseIf e.KeyCode = Keys.Enter Then
+            ' Turns Enter into Tab, so focus moves to the next control in tab order.
+            SendKeys.Send(vbTab)
+        End If
+
+    End Sub
+
+    Private Sub UpdateDependentControls(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        ' A range across different days forces both combos to their first entry and locks them. A
+        ' single day or an empty date unlocks them.
+        If txtDate.Text <> String.Empty And txtEndDate.Text <> String.Empty Then
+
+            If txtEndDate.Text <> txtDate.Text Then
+                cmbRepeat.SelectedIndex = 0
+                cmbRepeat.Enabled = False
+                cmbAsis.SelectedIndex = 0
+                cmbAsis.Enabled = False
+            Else
+                cmbRepeat.Enabled = True
+                cmbAsis.Enabled = True
+            End If
+        Else
+            cmbRepeat.Enabled = True
+            cmbAsis.Enabled = True
+        End If
+
+    End Sub
+
+    Private Sub HandleEnterKeyAlt(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+
+        If e.KeyCode = Keys.Enter AndAlso e.Control Then
+
+            If MessageBox.Show("¿Desea guardar la cita?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) =
+                Windows.Forms.DialogResult.Yes Then
+
+                SaveRecord(sender, e)
+            End If
+
+            Exit Sub
+
+        ElseIf e.KeyCode = Keys.Enter Then
+            SendKeys.Send(vbTab)
+        End If
+
+    End Sub
+
+    Private Sub UpdateDependentControlsAlt(sender As Object, e As EventArgs)
+
+        If txtDate.Text <> String.Empty And txtEndDate.Text <> String.Empty Then
+
+            If txtEndDate.Text <> txtDate.Text Then
+                cmbRepeat.SelectedIndex = 0
+                cmbRepeat.Enabled = False
+                cmbAsis.SelectedIndex = 0
+                cmbAsis.Enabled = False
+
+            Else
+                cmbRepeat.Enabled = True
+                cmbAsis.Enabled = True
+            End If
+        Else
+            cmbRepeat.Enabled = True
+            cmbAsis.Enabled = True
+        End If
+
+    End Sub
+
+    Private Sub SyncComboSelectionBack(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        cmbName.SelectedIndex = cpb.SelectedIndex
+
+        cpc.SelectedIndex = cpb.SelectedIndex
+
+    End Sub
+
+    Private Sub ShowLookupDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        ' An empty code is rejected before the lookup dialog opens.
+        If txtCode.Text = String.Empty Then
+            MessageBox.Show("Debe introducir un código.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            Try
+                Me.Cursor = Cursors.WaitCursor
+
+                MyForms.GetForms().LookupForm().txtCode.Text = txtCode.Text
+                MyForms.GetForms().LookupForm().Origin = "Settings"
+
+                If MyForms.GetForms().LookupForm().ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+                    ' CLng allows only a whole number into the query text. Non-numeric input
+                    ' throws, and the Catch below reports it.
+                    Dim reader As OleDbDataReader = DataAccess.DataAccess.GetReader("SELECT * FROM [CONTACTS] WHERE Client_ID = " & CStr(CLng(txtCode.Text)) & " ORDER BY Contact ASC", QueryMode.Lookup)
+
+                    ' The lists are rebuilt only when the code has contacts. Otherwise the
+                    ' previous lists stay as they were. The blank first entry keeps names and
+                    ' codes at matching indices.
+                    If reader.HasRows Then
+                        cmbContacts.Items.Clear()
+                        cmbContactCodes.Items.Clear()
+                        cmbContacts.Items.Add(String.Empty)
+                        cmbContactCodes.Items.Add(String.Empty)
+
+                        While reader.Read()
+                            cmbContacts.Items.Add(reader("Contact"))
+                            cmbContactCodes.Items.Add(reader("Code"))
+                        End While
+
+                        If Not reader.IsClosed Then
+                            reader.Close()
+                        End If
+
+                        DataAccess.DataAccess.CloseConnection(QueryMode.Lookup)
+                    End If
+
+                End If
+
+            Catch ex As Exception
+                MessageBox.Show("Error al buscar los contactos:" + vbCrLf + ex.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                Me.Cursor = Cursors.Default
+            End Try
+        End If
+
+    End Sub
+
+    Private Sub CloseForm(sender As Object, e As EventArgs)
+
+        Me.Close()
+
+    End Sub
+
+#End Region
+
+    Private Sub ClampEndDate(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If txtEndDate.Text <> String.Empty Then
+            ' CDate parses in the current culture. A start date later than the end date pulls the
+            ' end date up to the start date.
+            If CDate(txtDate.Text) > CDate(txtEndDate.Text) Then
+                txtEndDate.Text = txtDate.Text
+            End If
+        End If
+
+        IsDirty = True
+
+    End Sub
+
+    Private Sub MarkChanged(sender As Object, e As EventArgs)
+        IsDirty = True
+    End Sub
+
+    Private Sub HandleKeyDownWithDelete(sender As Object, e As KeyEventArgs)
+
+        If e.KeyCode = Keys.Enter AndAlso e.Control Then
+
+            If MessageBox.Show("¿Desea guardar la cita?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) =
+Windows.Forms.DialogResult.Yes Then
+
+                Me.SaveRecord(sender, e)
+            End If
+
+            Exit Sub
+
+        ElseIf e.KeyCode = Keys.Enter Then
+            SendKeys.Send(vbTab)
+        ElseIf e.KeyCode = Keys.Delete Then
+            ' Delete clears both times together, so neither one is left without the other.
+            txtToTime.Clear()
+            txtFromTime.Clear()
+        End If
+    End Sub
+
+    Private Sub ClampStartDate(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If txtToTime.Text <> String.Empty Then
+            ' Same rule for times: a start of 09:30 with an end of 09:00 sets the end to 09:30.
+            If CDate(txtFromTime.Text) > CDate(txtToTime.Text) Then
+                txtToTime.Text = txtFromTime.Text
+            End If
+        End If
+
+        IsDirty = True
+
+    End Sub
+
+End Class

@@ -1,0 +1,483 @@
+Imports System.Data.OleDb
+Imports System.IO
+
+Partial Public NotInheritable Class BookingForm
+    Inherits System.Windows.Forms.Form
+
+    Private Sub OnEditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        ' Ctrl+Enter must be tested before plain Enter, because the plain Enter branch would also
+        ' match a Ctrl+Enter press.
+        If e.KeyCode = Keys.Enter AndAlso e.Control Then
+            If MessageBox.Show(ResourceStrings.cxg(-2071579105), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+                SaveRecord(sender, e)
+            End If
+        ElseIf e.KeyCode = Keys.Enter Then
+            ' Plain Enter moves focus to the details editor instead of saving.
+            rtbPastaDetalhes.Focus()
+        ElseIf e.KeyCode = Keys.Delete Then
+            ' Delete clears the quick search box for attachments.
+            txtAnexosPesquisaRapida.Clear()
+        End If
+    End Sub
+    Private Sub OnEditorChangedA(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnOkClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If MessageBox.Show(ResourceStrings.cxg(-2071513528), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+            'Obtem PastaId de acordo com a pasta selecionada
+            Try
+                Me.Cursor = Cursors.WaitCursor
+                ' An empty search box closes the form without querying, after the user has already
+                ' confirmed the question above.
+                If txtNovaPastaPesquisaRapida.Text <> String.Empty Then
+                    ' CLng throws on non-numeric text, and the Catch below reports it. Only a
+                    ' result of exactly 1 goes on to the reminders and closes the form; any other
+                    ' value shows the information message.
+                    If DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071516787) + CStr(CLng(Me.txtNovaPastaPesquisaRapida.Text)) + String.Empty, QueryMode.Obreren, String.Empty) = 1 Then
+                        ScheduleDatabase.ValidateClock()
+                        ScheduleDatabase.ScheduleReminders()
+                        Me.Close()
+                        If AppSettings.IsAdmin Then
+                            ' ciy values other than 0 to 3 fall through with no action. This runs
+                            ' after Me.Close has been called.
+                            Select Case MyForms.GetForms().dbo().ciy
+                                Case 0
+                                    MyForms.GetForms().dbo().cju()
+                                Case 1
+                                    MyForms.GetForms().dbo().cjw()
+                                Case 2
+                                    MyForms.GetForms().dbo().cjs(60)
+                                Case 3
+                                    MyForms.GetForms().dbo().cjs(25)
+                            End Select
+                        End If
+                    Else
+                        MessageBox.Show(ResourceStrings.cxg(-2071583108), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
+                Else
+                    Me.Close()
+                    Exit Sub
+                End If
+            Catch ex As Exception
+                MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                Me.Cursor = Cursors.Default
+            End Try
+        End If
+    End Sub
+    Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            If Me.PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Me.printDoc.Print()
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    Private Sub OnPageSetupClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        manualAgenda.ShowDialog()
+    End Sub
+    Private Sub OnPrintSetupClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        ageDicas.ShowDialog()
+    End Sub
+    Private Sub OnPrintBegin(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+        ' Restarts at character 0 for every print job. Without this reset, a second print would
+        ' continue from where the last one stopped.
+        _counter = 0
+    End Sub
+    Private Sub OnPrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim myRTB As New PrintingRichTextBox
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+
+            'Send text to richtextbox
+            myRTB.Text = Me.rtbPastaDetalhes.Text
+            ' Rtf is assigned after Text, so the printed copy keeps the editor's formatting.
+            myRTB.Rtf = Me.rtbPastaDetalhes.Rtf
+
+            ' PrintRichText returns the index of the first character it did not fit on this page.
+            ' _counter is the only state carried between pages, because a new box is built and
+            ' refilled for every page.
+            _counter = myRTB.PrintRichText(_counter, myRTB.TextLength, e)
+
+            ' Another page is requested while characters remain. Setting HasMorePages to False
+            ' ends the print job.
+            If _counter < (myRTB.TextLength) Then
+                e.HasMorePages = True
+            Else
+                e.HasMorePages = False
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+    Private Sub OnEditorChangedB(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnContentsResized(ByVal sender As Object, ByVal e As System.Windows.Forms.ContentsResizedEventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnEditorChangedC(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnEditorChangedD(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnKeyDownSend(ByVal e As Object, ByVal e2 As KeyEventArgs)
+        If e2.KeyCode = Keys.Enter AndAlso e2.Control Then
+            If MessageBox.Show(ResourceStrings.cxg(-2071579105), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+                SaveRecord(e, e2)
+            End If
+        End If
+    End Sub
+    Private Sub OnLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs)
+        Try
+            ' The started process is kept in LinkProcess. A failure to start is reported to the
+            ' user instead of being thrown.
+            LinkProcess = Process.Start(ResourceStrings.cxg(-2071516757), e.LinkText)
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+    Private Sub OnEditorMouseUpdateUndo(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' The undo menu item is only refreshed on this mouse event, so it can lag behind keyboard
+        ' edits.
+        If rtbPastaDetalhes.CanUndo Then
+            tsmrtbPastaDetalhesDesfazer.Items(0).Enabled = True
+        Else
+            tsmrtbPastaDetalhesDesfazer.Items(0).Enabled = False
+        End If
+
+    End Sub
+    Private Sub OnEditorChangedE(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnEditorChangedF(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnEditorChangedG(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnFontToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.FontDialog.Font = Me.rtbPastaDetalhes.SelectionFont
+        ' Any result other than Cancel applies the dialog's font to the current selection.
+        If Me.FontDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+            Me.rtbPastaDetalhes.SelectionFont = Me.FontDialog.Font
+        End If
+    End Sub
+    Private Sub OnColorToolClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.ColorDialog.Color = Me.rtbPastaDetalhes.SelectionColor
+        If Me.ColorDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+            Me.rtbPastaDetalhes.SelectionColor = Me.ColorDialog.Color
+        End If
+    End Sub
+    Private Sub OnSelectionIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            ' The period check only runs when the first list is past index 0 and the second is
+            ' past index 6.
+            If Me.cbbPastasLancamento.SelectedIndex > 0 AndAlso cbbAnexosLancamento.SelectedIndex > 6 Then
+                ' When the period is exceeded, the method exits before IsDirty is set.
+                If ScheduleHelpers.IsPeriodExceeded(Me.cbbPastasLancamento.SelectedIndex, Me.cbbAnexosLancamento.SelectedIndex) = True Then
+                    MsgBox(ResourceStrings.cxg(-2071513396), MsgBoxStyle.Information)
+                    Me.cbbAnexosLancamento.SelectedItem = 0
+                    Me.cbbAnexosLancamento.Focus()
+                    Exit Sub
+                End If
+            End If
+            IsDirty = True
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    Private Sub OnEditorChangedH(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnEditorChangedI(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnEditorChangedJ(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnEditorChangedK(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnEditorChangedL(ByVal sender As Object, ByVal e As System.EventArgs)
+        IsDirty = True
+    End Sub
+    Private Sub OnCopyClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.rtbPastaDetalhes.Copy()
+    End Sub
+    Private Sub OnPasteClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.rtbPastaDetalhes.Paste()
+    End Sub
+    Private Sub OnCutClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.rtbPastaDetalhes.Cut()
+    End Sub
+    Private Sub OnUndoClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.rtbPastaDetalhes.CanUndo Then
+            rtbPastaDetalhes.Undo()
+        End If
+    End Sub
+    Private Sub OnClearClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.rtbPastaDetalhes.Clear()
+    End Sub
+    Private Sub OnBulletOffClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.rtbPastaDetalhes.SelectionBullet = False
+    End Sub
+    Private Sub OnIndentIncreaseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' This sets an absolute indent rather than adding to the current one, so repeated clicks
+        ' do not accumulate.
+        Me.rtbPastaDetalhes.SelectionIndent = 30
+    End Sub
+    Private Sub OnIndentDecreaseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Absolute value as well: every click sets the same indent.
+        Me.rtbPastaDetalhes.SelectionIndent = -30
+    End Sub
+    Private Sub OnBulletOnClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.rtbPastaDetalhes.SelectionBullet = True
+    End Sub
+    Private Sub OnPrintWithSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            If Me.PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+                ' Copies the printer chosen in the dialog onto the document before printing.
+                Me.printDoc.PrinterSettings = Me.PrintDialog.PrinterSettings
+                Me.printDoc.Print()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+    Private Sub OnListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            ' The two lists are kept in step by index: cbbNovaPastaResults holds the text that is
+            ' shown, and cbbNovaPastaResultsCombo holds the numeric value passed to CLng in the
+            ' queries below.
+            Me.cbbNovaPastaResultsCombo.SelectedIndex = Me.cbbNovaPastaResults.SelectedIndex
+            ' Index 0 is the blank entry added when the list is loaded, so selecting it disables
+            ' both link buttons.
+            If Me.cbbNovaPastaResults.Text <> String.Empty Then
+                Me.btnNovaPastaLinksCancel.Enabled = True
+                Me.btnNovaPastaLinks.Enabled = True
+            Else
+                Me.btnNovaPastaLinksCancel.Enabled = False
+                Me.btnNovaPastaLinks.Enabled = False
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.cxg(-2071553716) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+
+    End Sub
+    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.cbbNovaPastaResults.Text <> String.Empty Then
+            Try
+                Me.Cursor = Cursors.WaitCursor
+                Dim iLinkId As Integer
+                Dim sPathCompleto As String
+                Dim AnexoInfo As System.Diagnostics.Process
+
+                'Obtem LinkId de acordo com o anexo selecionada
+                sPathCompleto = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553690) & CStr(CLng(Me.cbbNovaPastaResultsCombo.Text)) & String.Empty, QueryMode.Obreren)
+                ' The stored path is started with its associated application only if the file
+                ' still exists. Otherwise the user is offered the removal of the link record.
+                If System.IO.File.Exists(sPathCompleto) Then
+                    'Abre link
+                    AnexoInfo = New System.Diagnostics.Process
+                    AnexoInfo.StartInfo.FileName = sPathCompleto
+                    AnexoInfo.StartInfo.Arguments = String.Empty
+
+                    AnexoInfo.Start()
+                Else
+                    If MessageBox.Show(ResourceStrings.cxg(-2071553912), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+                        iLinkId = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.cbbNovaPastaResultsCombo.Text)) & String.Empty, QueryMode.Agenda, String.Empty)
+
+                        ' A result of 1 removes the selected entry from both lists, keeping them
+                        ' aligned, and then clears the selection in each.
+                        If iLinkId = 1 Then
+                            'LIMPANDO DO LIST BOX
+                            Me.cbbNovaPastaResultsCombo.Items.Remove(Me.cbbNovaPastaResultsCombo.SelectedItem)
+                            Me.cbbNovaPastaResults.Items.Remove(Me.cbbNovaPastaResults.SelectedItem)
+
+                            Me.cbbNovaPastaResultsCombo.SelectedIndex = -1
+                            Me.cbbNovaPastaResults.SelectedIndex = -1
+                        End If
+                    End If
+                End If
+
+            Catch ex As Exception
+                MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                Me.Cursor = Cursors.Default
+            End Try
+        End If
+
+    End Sub
+    Private Sub OnLoadListClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim iLinkId As Integer
+        Dim drLink As OleDbDataReader
+
+        If Me.cbbNovaPastaResults.Text <> String.Empty Then
+            If MessageBox.Show(ResourceStrings.cxg(-2071553800) & Me.cbbNovaPastaResults.Text & ResourceStrings.cxg(-2071566447), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+                Try
+                    Me.Cursor = Cursors.WaitCursor
+
+                    'Obtem LinkId de acordo com a anexo selecionada
+                    iLinkId = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.cbbNovaPastaResultsCombo.Text)) & String.Empty, QueryMode.Obreren, String.Empty)
+
+                    ' Only a result of 1 clears and reloads the lists from the folder's remaining
+                    ' links. When the reader has no rows, both lists stay empty.
+                    If iLinkId = 1 Then
+                        'LIMPANDO DO LIST BOX
+                        Me.cbbNovaPastaResultsCombo.Items.Clear()
+                        Me.cbbNovaPastaResults.Items.Clear()
+
+                        'Verificando se relacionamento Link-Pasta esta vazio
+                        drLink = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) & CStr(CLng(Me.txtNovaPastaPesquisaRapida.Text)) & String.Empty, QueryMode.Obreren)
+
+                        If drLink.HasRows = True Then
+                            ' A leading blank entry is added to both lists so that an index still
+                            ' refers to the same row in each.
+                            Me.cbbNovaPastaResults.Items.Add(String.Empty)
+                            Me.cbbNovaPastaResultsCombo.Items.Add(String.Empty)
+                            Do While drLink.Read
+                                ' Both lists are filled in the same loop, so entry i in each comes
+                                ' from the same reader row.
+                                Me.cbbNovaPastaResults.Items.Add(drLink(ResourceStrings.cxg(-2071588715)))
+                                Me.cbbNovaPastaResultsCombo.Items.Add(drLink(ResourceStrings.cxg(-2071565130)))
+                            Loop
+
+                            If drLink.IsClosed = False Then
+                                drLink.Close()
+                            End If
+
+                            'Fecha conexao OleDb
+                            DataAccess.DataAccess.czf(QueryMode.Obreren)
+                        End If
+                    Else
+                        MessageBox.Show(ResourceStrings.cxg(-2071554006), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
+
+                Catch ex As Exception
+                    MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Finally
+                    Me.Cursor = Cursors.Default
+                End Try
+            End If
+        End If
+    End Sub
+    Private Sub OnFontToolClickGuarded(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Me.FontDialog.Font = Me.rtbPastaDetalhes.SelectionFont
+            If Me.FontDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+                Me.rtbPastaDetalhes.SelectionFont = Me.FontDialog.Font
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    Private Sub OnColorToolClickGuarded(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Me.ColorDialog.Color = Me.rtbPastaDetalhes.SelectionColor
+            If Me.ColorDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+                Me.rtbPastaDetalhes.SelectionColor = Me.ColorDialog.Color
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+#Region "Handlers"
+    Private Sub OnBackColorClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Dim cd As ColorDialog = Me.ColorDialog
+            cd.Color = Me.rtbPastaDetalhes.BackColor
+            cd.ShowDialog()
+            ' The dialog result is not checked. A change is detected by comparing colours, so
+            ' Cancel or picking the same colour leaves IsDirty untouched.
+            If cd.Color <> Me.rtbPastaDetalhes.BackColor Then
+                'determina nova cor
+                Me.rtbPastaDetalhes.BackColor = cd.Color
+                IsDirty = True
+            End If
+            cd = Nothing
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub OnShowDebugClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        MyForms.GetForms().dbg().Show()
+    End Sub
+    Private Sub OnHideFirstClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.pnlFiltrosPastas.Visible = False
+    End Sub
+
+    Private Sub OnHideSecondClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.pnlFiltrosPastas.Visible = False
+    End Sub
+
+    Private Sub OnGridBeforeMouseDown(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.BeforeMouseDownEventArgs)
+        Dim info As C1.Win.C1FlexGrid.HitTestInfo = ffdAnexos.HitTest(e.X, e.Y)
+        ' Records the grid row under the pointer before the grid handles the click, for use by
+        ' later handlers.
+        ClickedRow = info.Row
+    End Sub
+
+    Private Sub OnResizeLayout(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        ' Leaves a 10-pixel margin inside the tab page. The filter panel is sized to the whole tab
+        ' page.
+        rtbPastaDetalhes.Width = tbpPastaDetalhes.Width - 10
+        rtbPastaDetalhes.Height = tbpPastaDetalhes.Height - 10
+        pnlFiltrosPastas.Size = tbpPastaDetalhes.Size
+
+        Dim fl As C1.Win.C1FlexGrid.C1FlexGrid = ffdAnexos
+        Dim dWidth As Double
+        Dim iBorder As Integer
+        Dim iVScroll As Integer
+        ' Total row height is estimated as row 0's height times the row count, which assumes every
+        ' row is as tall as row 0. When that exceeds the grid height, a vertical scrollbar will
+        ' show, so its width is kept out of the space shared by the columns.
+        If (fl.Rows(0).Height * fl.Rows.Count) > fl.Height Then
+            iVScroll = SystemInformation.VerticalScrollBarWidth
+        Else
+            iVScroll = 0
+        End If
+        ' Each column width below is a share in thousandths of the usable width. The weights 148 +
+        ' 88 + 4×81 + 4×110 add up to 1000, so the ten columns fill the grid less one pixel each
+        ' for the border. For example, a grid 1040 wide with a 17-pixel scrollbar gives (1040 −
+        ' 17) / 1000 = 1.023, and column 0 gets CInt(148 × 1.023 − 1) = 150.
+        dWidth = (fl.Width - iVScroll) / 1000
+        iBorder = 1
+        fl.Cols(0).Width = CInt(148 * dWidth - iBorder)
+        fl.Cols(1).Width = CInt(88 * dWidth - iBorder)
+        fl.Cols(2).Width = CInt(81 * dWidth - iBorder)
+        fl.Cols(3).Width = CInt(81 * dWidth - iBorder)
+        fl.Cols(8).Width = CInt(81 * dWidth - iBorder)
+        fl.Cols(9).Width = CInt(81 * dWidth - iBorder)
+        fl.Cols(4).Width = CInt(110 * dWidth - iBorder)
+        fl.Cols(5).Width = CInt(110 * dWidth - iBorder)
+        fl.Cols(6).Width = CInt(110 * dWidth - iBorder)
+        fl.Cols(7).Width = CInt(110 * dWidth - iBorder)
+        fl = Nothing
+    End Sub
+
+    Private Sub OnListDrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
+        Try
+            e.DrawBackground()
+            ' DrawItem can be raised with index -1 when there is no item to draw, and indexing
+            ' Items with -1 would throw.
+            If e.Index <> -1 Then
+                ' Items are drawn as plain black text in the list's own font, inside the item
+                ' bounds.
+                e.Graphics.DrawString(cbbPastasEvento.Items(e.Index).ToString(), cbbPastasEvento.Font, Brushes.Black, New Rectangle(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height))
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+#End Region
+End Class

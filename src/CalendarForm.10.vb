@@ -1,0 +1,693 @@
+Option Strict Off
+Option Explicit On
+
+Imports C1.Win.C1FlexGrid
+Imports Dbi.WinControl.Calendar
+Imports Dbi.WinControl.DayView
+Imports Dbi.PIM
+
+Partial Public Class CalendarForm
+    Inherits System.Windows.Forms.Form
+
+#Region "Declaraciones del Formulario"
+#End Region
+
+#Region "Controles del DayView"
+
+    ' Mensaje de evento de pasar por encima de una fecha o citas 
+    Private Sub ClearDayViewFlags(ByVal e As Object, ByVal [as] As EventArgs)
+        ' Leaving a date or appointment ends any add or edit in progress and disables saving.
+        MyForms.GetForms.MainForm.IsAdding = False
+        MyForms.GetForms.MainForm.IsEditing = False
+        SaveButton.Enabled = False
+    End Sub
+
+    '--------------------------------------------------------
+    'Evento de la fecha seleccionada
+    '--------------------------------------------------------
+    Private Sub OnAppointmentLeftClick(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AppointmentLeftClickEventArgs)
+        ' Clears SuppressChange so the next selection can update SaveButton again, and drops any
+        ' add or edit state on the main form.
+        SuppressChange = False
+        MyForms.GetForms.MainForm.IsAdding = False
+        MyForms.GetForms.MainForm.IsEditing = False
+        ' The index comes from the event args, not from SelectedAppointment.
+        DayViewPanel.Appointments([as].Index).ReadOnly = False
+    End Sub
+
+    ''' <summary>
+    ''' After a Yes this deletes the appointments of the AppSettings.LastRunTime day, not EditDate.
+    ''' </summary>
+    Private Sub ConfirmGoToDay(ByVal e As Object, ByVal [as] As EventArgs)
+        Select Case MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(AppSettings.LastRunTime, ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), _
+                                    AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            Case DialogResult.Yes
+                Try
+                    Me.Cursor = Cursors.WaitCursor
+                    ' ToOADate passes the date as a day count whose fraction is the time of day,
+                    ' so 18:00 adds 0.75.
+                    DeleteAppointment(AppSettings.LastRunTime.ToOADate, 0)
+                Catch ex As Exception
+                    MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                                    AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Finally
+                    Me.Cursor = Cursors.Default
+                End Try
+            Case DialogResult.No
+        End Select
+
+    End Sub
+
+    '--------------------------------------------------------------
+    'Evento al mover el mouse fuera de la cita 
+    '------------------------------------------------------------------
+    Private Sub UpdateEditButtons(ByVal e As Object, ByVal [as] As EventArgs)
+        If ViewMode = 0 Then
+            ' A RowSel of 0 counts as no selection, so zoom needs a row below the first one. Modes
+            ' 2 and 3 leave ZoomMenuItem unchanged.
+            If GetResultGrid.RowSel > 0 Then
+                ZoomMenuItem.Enabled = True
+            Else
+                ZoomMenuItem.Enabled = False
+            End If
+        ElseIf ViewMode = 1 Then
+            ' The day view uses -1 to mean no appointment is selected.
+            If DayViewPanel.SelectedAppointment = -1 Then
+                ZoomMenuItem.Enabled = False
+            Else
+                ZoomMenuItem.Enabled = True
+            End If
+        End If
+
+    End Sub
+
+    '-------------------------------------------------------------------------
+    'Visualizar Ventana de Buscar
+    Private Sub ShowInfoWindow(ByVal e As Object, ByVal [as] As EventArgs)
+        MyForms.GetForms.SearchForm.Mode = ResourceStrings.GetString(-2071587930)
+        MyForms.GetForms.SearchForm.Show()
+        MyForms.GetForms.SearchForm.TopMost = True
+    End Sub
+
+#End Region
+
+#Region "Menú de la Ventana"
+
+    '--------------------------------------------------------------------------------------------------
+    'Tiempos de impresión
+    '--------------------------------------------------------------------------------------------------
+    Private Sub PrintView(ByVal e As Object, ByVal [as] As EventArgs)
+        Try
+            Dim dasdasdasd As System.Drawing.Printing.PrintDocument
+            If ViewMode = 0 Then
+                dasdasdasd = GetResultGrid.PrintParameters.PrintDocument
+                ' Margins are in hundredths of an inch, so 150 gives a 1.5 inch left margin on the
+                ' landscape page.
+                With dasdasdasd.DefaultPageSettings
+                    .Landscape = True
+                    .Margins.Left = 150
+                End With
+                GetPrintDialog.Reset()
+                GetPrintDialog.Document = dasdasdasd
+                GetPrintDialog.AllowSomePages = True
+                ' If the dialog is cancelled, execution falls through to the print form below
+                ' instead of leaving.
+                If GetPrintDialog.ShowDialog() = DialogResult.OK Then
+                    Me.Cursor = Cursors.WaitCursor
+                    ' The printer chosen in the dialog is copied onto the grid's document before
+                    ' PrintGrid, which shows its own dialog again because of ShowPrintDialog.
+                    dasdasdasd.DefaultPageSettings.PrinterSettings = GetPrintDialog.PrinterSettings
+                    GetResultGrid.PrintParameters.HeaderFont = New System.Drawing.Font(ResourceStrings.GetString(-2071570018), 12, System.Drawing.FontStyle.Bold)
+                    GetResultGrid.PrintParameters.FooterFont = New System.Drawing.Font(ResourceStrings.GetString(-2071570004), 8, System.Drawing.FontStyle.Italic)
+                    GetResultGrid.PrintGrid(ResourceStrings.GetString(-2071496271), PrintGridFlags.FitToPageWidth Or PrintGridFlags.ShowPrintDialog, ResourceStrings.GetString(-2071496245) & Format(Now, ResourceStrings.GetString(-2071582766)), ResourceStrings.GetString(-2071569948))
+                    ' Leaves before the shared print form. The Finally block still restores the
+                    ' cursor.
+                    Exit Sub
+                End If
+            ElseIf ViewMode = 2 Or ViewMode = 3 Then
+                ' Month and compact views print exactly the range on screen, with the first two
+                ' print options disabled. The day view opens the print form with the options as
+                ' they are.
+                CalendarView.PrintDateStart = CalendarView.DateStart
+                CalendarView.PrintDateEnd = CalendarView.DateEnd
+                MyForms.GetForms.PrintForm.FirstPrintOption.Enabled = False
+                MyForms.GetForms.PrintForm.SecondPrintOption.Enabled = False
+            End If
+            MyForms.GetForms.PrintForm.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region "Eventos del Dayview"
+
+    '----------------------------------------------------------------------------------
+    'Evento al seleccionar
+    '----------------------------------------------------------------------------------
+    Private Sub OnAfterAppointmentSelect(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AfterAppointmentSelectEventArgs)
+
+        ' The appointment becomes editable on selection regardless of SuppressChange.
+        DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).ReadOnly = False
+        ' While SuppressChange is True, selection leaves SaveButton alone. OnAppointmentLeftClick
+        ' sets it back to False.
+        If SuppressChange = False Then
+            ' Appointments whose Data is zero or less leave SaveButton as it was. Otherwise saving
+            ' needs a non-empty ContactID.
+            If DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Data > 0 Then
+                If DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).ContactID = String.Empty Then
+                    SaveButton.Enabled = False
+                Else
+                    SaveButton.Enabled = True
+                End If
+            End If
+        End If
+    End Sub
+
+    '----------------------------------------------------------------------------------
+    'Evento al deseleccionar
+    '----------------------------------------------------------------------------------
+    Private Sub OnAfterAppointmentUnselect(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AfterAppointmentUnSelectEventArgs)
+        SaveButton.Enabled = False
+    End Sub
+
+    Private Sub ShowOptionsWindow(ByVal e As Object, ByVal [as] As EventArgs)
+        MyForms.GetForms.OptionsForm.Show()
+    End Sub
+
+#End Region
+
+#Region "Botones del formulario"
+
+    '-------------------------------------------------------------------------
+    'Boton de Subir 1 día 
+    Private Sub ShowNextPeriod(ByVal e As Object, ByVal [as] As EventArgs)
+        'Sumar 1 dia a la fecha en la que estamos posicionados 
+        SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))) + 1))
+
+        ' The stored day offset has just moved up by one, so a stored "3" becomes "4". CInt needs
+        ' the stored text to be an integer. Only the active view is reloaded, and a mode outside 0
+        ' to 3 reloads nothing.
+        If ViewMode = 0 Then
+            LoadScheduleGrid()
+        ElseIf ViewMode = 1 Then
+            LoadAppointments()
+        ElseIf ViewMode = 2 Then
+            ' 60 is used for the month view and 25 for the compact view. The view switches and
+            ' delete handlers pass the same pair, so keep them in step.
+            LoadAppointments(60)
+        ElseIf ViewMode = 3 Then
+            LoadAppointments(25)
+        End If
+
+    End Sub
+
+    '-------------------------------------------------------------------------
+    'Boton de bajar un día
+    Private Sub ShowPreviousPeriod(ByVal e As Object, ByVal [as] As EventArgs)
+        'Bajar 1 día a la fecha en la que estamos posicionados 
+        SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))) - 1))
+
+        ' Mirror of ShowNextPeriod with the offset lowered by one, so "0" becomes "-1" and the
+        ' value can go negative.
+        If ViewMode = 0 Then
+            LoadScheduleGrid()
+        ElseIf ViewMode = 1 Then
+            LoadAppointments()
+        ElseIf ViewMode = 2 Then
+            LoadAppointments(60)
+        ElseIf ViewMode = 3 Then
+            LoadAppointments(25)
+        End If
+    End Sub
+
+    '--------------------------------------------------------------------------------------------------
+    'Visualiza la vista de agenda
+    '--------------------------------------------------------------------------------------------------
+    Private Sub SwitchToDayView(ByVal e As Object, ByVal [as] As EventArgs)
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            ' Resetting EditDate means a later OpenDateEntry gets the default Date until the
+            ' calendar is clicked again.
+            ViewMode = 1
+            AppointmentChanged = False
+            _isDayViewVisible = True
+            TextChanging = False
+            EditDate = Nothing
+            DayViewPanel.Visible = True
+            CalendarView.Visible = False
+            GetResultGrid.Visible = False
+            ' Records the chosen view in the settings store, under the same key the month and
+            ' compact switches write.
+            SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071507045), ResourceStrings.GetString(-2071588053))
+
+            GetToolButton1.Enabled = True
+            GetToolButton2.Enabled = False
+            GetToolButton3.Enabled = True
+            GetToolButton4.Enabled = True
+            ContactButton.Enabled = True
+            ViewDropDownButton.Enabled = True
+            If ViewMode = 1 Then
+                GetToolButton6.Enabled = False
+                GetToolButton7.Enabled = False
+                ToolsMenuItem.Visible = True
+                OptionsMenuItem.Visible = True
+                HelpMenuItem.Visible = True
+                AboutMenuItem.Visible = True
+                ZoomSeparator.Visible = True
+                ToolsSeparator.Visible = True
+                GetMenuItem23.Visible = False
+
+            End If
+            With DayViewPanel
+                .ImageList = IconList
+                .ShowCurrentTime()
+            End With
+            LoadAppointments()
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    Private Sub SwitchToMonthView(ByVal e As Object, ByVal [as] As EventArgs)
+        Dim lx_ocalendario As dbiCalendar
+
+        lx_ocalendario = CalendarView
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            ViewMode = 2
+            SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071507045), ResourceStrings.GetString(-2071587910))
+            EditDate = Nothing
+            GetToolButton6.Enabled = False
+            GetToolButton7.Enabled = False
+
+            ' ViewType is set before LoadAppointments(60), and the calendar is made visible only
+            ' after the load.
+            CalendarView.ViewType = enumViewType.View_Month
+            LoadAppointments(60)
+            DayViewPanel.Visible = False
+            GetResultGrid.Visible = False
+            lx_ocalendario.Visible = True
+
+            GetToolButton1.Enabled = True
+            GetToolButton2.Enabled = True
+            ' Month view disables GetToolButton3 and compact view disables GetToolButton4. The day
+            ' view enables both.
+            GetToolButton3.Enabled = False
+            GetToolButton4.Enabled = True
+            ContactButton.Enabled = False
+            ViewDropDownButton.Enabled = False
+
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+        lx_ocalendario = Nothing
+    End Sub
+
+    Private Sub SwitchToCompactView(ByVal e As Object, ByVal [as] As EventArgs)
+        Dim lx_ocalendario As dbiCalendar
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            lx_ocalendario = CalendarView
+            ViewMode = 3
+            SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071507045), ResourceStrings.GetString(-2071592649))
+            EditDate = Nothing
+            GetToolButton6.Enabled = False
+            GetToolButton7.Enabled = False
+
+            GetToolButton1.Enabled = True
+            GetToolButton2.Enabled = True
+            GetToolButton3.Enabled = True
+            GetToolButton4.Enabled = False
+            ContactButton.Enabled = False
+            ViewDropDownButton.Enabled = False
+
+            CalendarView.ViewType = enumViewType.View_Days
+            LoadAppointments(25)
+            DayViewPanel.Visible = False
+            GetResultGrid.Visible = False
+            lx_ocalendario.Visible = True
+            lx_ocalendario = Nothing
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+#End Region
+
+
+#Region "Mensaje informativo del Calendario"
+
+    '--------------------------------------------------------------------------------------------------
+    'Metodo que visualiza el ToolTip de una cita (appointment)
+    '--------------------------------------------------------------------------------------------------
+    Private Sub ShowAppointmentTooltip(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.AppointmentItemEventArgs)
+        Dim lx_popup As String
+        Try
+            ' The timer is stopped while both tooltips are cleared and restarted after Show, so
+            ' its interval counts from the new tooltip. Only one of the two tooltips is shown at a
+            ' time.
+            GetTimer1.Enabled = False
+            GetToolTip1.RemoveAll()
+            GetToolTip1.Hide(CalendarView)
+            GetToolTip2.RemoveAll()
+            GetToolTip2.Hide(CalendarView)
+            GetToolTip1.ToolTipTitle = [as].AppointmentItem.Text
+            lx_popup = ResourceStrings.GetString(-2071496228) & [as].AppointmentItem.Start.ToString(ResourceStrings.GetString(-2071569924))
+            lx_popup = lx_popup & ResourceStrings.GetString(-2071496210) & [as].AppointmentItem.End.ToString(ResourceStrings.GetString(-2071569924))
+            GetToolTip1.Show(lx_popup, CalendarView)
+            GetTimer1.Enabled = True
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+
+    End Sub
+#End Region
+
+#Region "Clicks del Calendario"
+
+    '--------------------------------------------------------------------------------------------------
+    'Editar una cita del calendario 
+    '--------------------------------------------------------------------------------------------------
+    Private Sub OnAppointmentDoubleClick(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.AppointmentItemEventArgs)
+        _isAppointmentClickBusy = True
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            ' Data is the same value the delete handlers append to their commands, converted to
+            ' Long here.
+            ScheduleDatabase.LoadRecordForm(CLng([as].AppointmentItem.Data), 0)
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    '--------------------------------------------------------------------------------------------------
+    'Mostrar las citas del día seleccionado
+    '--------------------------------------------------------------------------------------------------
+    Private Sub ShowDayTooltip(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.ArrowIndicatorClickEventArgs)
+        Dim lx_popup As String = String.Empty
+
+        Dim lx_appt As dbiAppointmentItem
+        Dim lx_mult As Boolean
+        Dim lx_multileft As Boolean
+        Dim lx_sw As Boolean = False
+        Try
+
+            GetTimer1.Enabled = False
+            GetToolTip1.RemoveAll()
+            GetToolTip1.Hide(CalendarView)
+            GetToolTip2.RemoveAll()
+            GetToolTip2.Hide(CalendarView)
+            For Each lx_appt In CalendarView.Appointments
+                lx_mult = False
+                lx_multileft = False
+
+                ' An appointment belongs to the day if it starts on it, ends on it or spans it.
+                ' lx_multileft is True only when the appointment starts and ends on that day, and
+                ' that picks the first time format below.
+                If lx_appt.Start.Date = [as].Date Then
+
+                    lx_mult = True
+                    If lx_appt.End.Date = [as].Date Then
+                        lx_multileft = True
+                    Else
+                        lx_multileft = False
+                    End If
+                Else
+                    If lx_appt.End.Date = [as].Date Then
+
+                        lx_mult = True
+                        lx_multileft = False
+                    Else
+                        ' An appointment from Monday 22:00 to Wednesday 02:00 matches Tuesday only
+                        ' through this branch, and uses the second format.
+                        If lx_appt.Start.Date < [as].Date And lx_appt.End.Date > [as].Date Then
+
+                            lx_mult = True
+                            lx_multileft = False
+                        End If
+                    End If
+                End If
+                If lx_mult Then
+                    ' The separator goes before every entry except the first.
+                    If lx_sw Then
+                        lx_popup = lx_popup & ResourceStrings.GetString(-2071570153)
+                    Else
+                        lx_sw = True
+                    End If
+                    If lx_multileft Then
+                        lx_popup = lx_popup & ResourceStrings.GetString(-2071496228) & lx_appt.Start.ToString(ResourceStrings.GetString(-2071570143))
+                        lx_popup = lx_popup & ResourceStrings.GetString(-2071496194) & lx_appt.End.ToString(ResourceStrings.GetString(-2071570143))
+                    Else
+                        lx_popup = lx_popup & ResourceStrings.GetString(-2071496228) & lx_appt.Start.ToString(ResourceStrings.GetString(-2071570123))
+                        lx_popup = lx_popup & ResourceStrings.GetString(-2071496194) & lx_appt.End.ToString(ResourceStrings.GetString(-2071570123))
+                    End If
+                    lx_popup = lx_popup & ResourceStrings.GetString(-2071570101) & lx_appt.Text
+                End If
+            Next lx_appt
+            ' If no appointment matches, lx_popup is still empty when shown.
+            GetToolTip2.ToolTipTitle = ResourceStrings.GetString(-2071496433) & [as].Date.ToLongDateString
+            GetToolTip2.Show(lx_popup, CalendarView)
+            GetTimer1.Enabled = True
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+
+    End Sub
+
+#End Region
+
+
+#Region "Eventos del día presionado del calendario"
+    ''--------------------------------------------------------------------------------------------------
+    'Quitar ToolTip que esta apareciendo por el Evento MouseLeave
+    '--------------------------------------------------------------------------------------------------
+    Private Sub HideTooltips(ByVal e As Object, ByVal [as] As EventArgs)
+        ' Uses the same clearing sequence that starts both tooltip handlers.
+        GetTimer1.Enabled = False
+        GetToolTip1.RemoveAll()
+        GetToolTip1.Hide(CalendarView)
+        GetToolTip2.RemoveAll()
+        GetToolTip2.Hide(CalendarView)
+    End Sub
+
+    ''--------------------------------------------------------------------------------------------------
+    'Agregar una cita en la fecha seleccionada del calendario
+    Private Sub OpenDateEntry(ByVal e As Object, ByVal [as] As EventArgs)
+        Dim lx_agregarcitas As BookingForm
+        lx_agregarcitas = New BookingForm
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            lx_agregarcitas.Show()
+            ' EditDate is the clicked day, or the default Date if there has been no click since
+            ' the last view switch.
+            lx_agregarcitas.StartDateBox.Value = EditDate
+            lx_agregarcitas.EndDateBox.Value = EditDate
+            lx_agregarcitas.SubjectBox.Focus()
+            ' IsDirty is cleared last, so whatever the date assignments set, the form starts
+            ' unmodified.
+            lx_agregarcitas.IsDirty = False
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+#End Region
+
+#Region "Clicks Derechos Calendario"
+    '============================================
+    'Evento para visualizar le menu del calendario
+    Private Sub HandleCalendarMouseDown(ByVal e As Object, ByVal [as] As MouseEventArgs)
+        Dim lx_calendario As dbiCalendar
+
+        Try
+            lx_calendario = CalendarView
+            ' A negative index means the click missed every appointment.
+            FirstVisibleRow = lx_calendario.AppointmentAt([as].X, [as].Y)
+            'Dia seleccionado
+            EditDate = lx_calendario.DateAt([as].X, [as].Y).Date
+            ' If the click gives the default Date, the menu is not set up. FirstVisibleRow has
+            ' already been updated by then.
+            If EditDate = Nothing Then
+                Exit Sub
+            End If
+            'BOTON DERECHO
+            If [as].Button = MouseButtons.Right Then
+                'click derecho sobre una cita (appointment)
+                If FirstVisibleRow >= 0 Then
+                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504626)).Enabled = True '**agregar Cita
+                    ' Editing is offered only for appointments with a ContactID, the same rule
+                    ' that enables SaveButton in the day view.
+                    If lx_calendario.Appointments(FirstVisibleRow).ContactID <> String.Empty Then
+                        CalendarContextMenu.Items(ResourceStrings.GetString(-2071504585)).Enabled = True '**Editar Cita
+                    Else
+                        CalendarContextMenu.Items(ResourceStrings.GetString(-2071504585)).Enabled = False '**Editar Cita
+                    End If
+                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504561)).Enabled = True '**Eliminar Cita
+                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504705)).Enabled = True '**Enviar correo
+                    AppSettings.CurrentUser = lx_calendario.Appointments(FirstVisibleRow).Text
+                Else 'click derecho sobre un dia sin cita (appointment)
+                    ' On an empty day all four items are disabled, including adding. Only a right
+                    ' click changes the menu, while any button updates FirstVisibleRow and
+                    ' EditDate.
+                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504626)).Enabled = False '**agregar Cita
+                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504585)).Enabled = False '**Editar Cita
+                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504561)).Enabled = False '**Eliminar Cita
+                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504705)).Enabled = False '**Enviar correo
+                End If
+            End If
+            lx_calendario = Nothing
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+
+    ''--------------------------------------------------------------------------------------------------
+    'Mostrar contacto de la cita
+    Private Sub OpenSelectedAppointment2(ByVal e As Object, ByVal [as] As EventArgs)
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            ' Uses the index from the last mouse down rather than a fresh hit test.
+            ScheduleDatabase.LoadRecordForm(CLng(CalendarView.Appointments(FirstVisibleRow).Data), 0)
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    ''--------------------------------------------------------------------------------------------------
+    'Borrar la cita seleccionada del calendario
+    '-----------------------------------------------------------------------------------------------
+    Private Sub DeleteSelectedAppointment(ByVal e As Object, ByVal [as] As EventArgs)
+        Dim lx_calendario As dbiCalendar
+
+        lx_calendario = CalendarView
+        ' Nothing happens when the last mouse down missed every appointment.
+        If FirstVisibleRow >= 0 Then
+            Select Case MessageBox.Show(ResourceStrings.GetString(-2071496401) & lx_calendario.Appointments(FirstVisibleRow).Text & ResourceStrings.GetString(-2071566447), _
+                              AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                Case DialogResult.Yes
+                    Try
+                        Me.Cursor = Cursors.WaitCursor
+                        ' Success means exactly one affected row. Any other count shows the
+                        ' failure message and leaves FirstVisibleRow as it was.
+                        If DataAccess.DataAccess.ExecuteCommand(ResourceStrings.GetString(-2071516787) & CStr(CLng(lx_calendario.Appointments(FirstVisibleRow).Data)) & "", QueryMode.Execute, "") = 1 Then
+                            ' Every view other than 2 reloads with 25 here, including the day and
+                            ' grid views.
+                            If ViewMode = 2 Then
+                                LoadAppointments(60)
+                            Else
+                                LoadAppointments(25)
+                            End If
+                            ' FirstVisibleRow is reset after the reload so the old index is not
+                            ' reused. Reminders are rescheduled before the clock is validated.
+                            FirstVisibleRow = -1
+                            ScheduleDatabase.ScheduleReminders()
+                            ScheduleDatabase.ValidateClock()
+                        Else
+                            MessageBox.Show(ResourceStrings.GetString(-2071583108), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        End If
+                    Catch ex As Exception
+                        MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                                        AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Finally
+                        Me.Cursor = Cursors.Default
+                    End Try
+
+                Case DialogResult.No
+            End Select
+
+        End If
+
+        lx_calendario = Nothing
+    End Sub
+
+
+    'Borrar todas las citas del día seleccionado  
+    Private Sub CreateAppointmentOnDate(ByVal e As Object, ByVal [as] As EventArgs)
+        Select Case MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(EditDate, ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), _
+                                        AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            Case DialogResult.Yes
+                Try
+                    Me.Cursor = Cursors.WaitCursor
+                    ' EditDate is already truncated to midnight, so the value passed here has no
+                    ' fractional part.
+                    DeleteAppointment(EditDate.ToOADate, 0)
+                Catch ex As Exception
+                    MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                                    AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Finally
+                    Me.Cursor = Cursors.Default
+                End Try
+            Case DialogResult.No
+        End Select
+    End Sub
+
+
+    ''--------------------------------------------------------------------------------------------------
+    'Borra cita individual seleccionada del calendario
+    Private Sub DeleteAppointmentByData(ByVal e As Object, ByVal [as] As EventArgs)
+        Dim lx_calendar_id As Long
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            ' Uses FirstVisibleRow from the last calendar mouse down. Data is converted to Long
+            ' before it goes into the command text.
+            lx_calendar_id = CalendarView.Appointments(FirstVisibleRow).Data
+            ' Uses the same one-row success rule as DeleteSelectedAppointment, with its own
+            ' command and message.
+            If DataAccess.DataAccess.ExecuteCommand(ResourceStrings.GetString(-2071509313) & CStr(lx_calendar_id) & "", QueryMode.Execute, "") = 1 Then
+                ' Only the month and compact views reload here, and reminders are not rescheduled,
+                ' unlike DeleteSelectedAppointment.
+                If ViewMode = 2 Then
+                    LoadAppointments(60)
+                ElseIf ViewMode = 3 Then
+                    LoadAppointments(25)
+                End If
+                ScheduleDatabase.ValidateClock()
+                FirstVisibleRow = -1
+            Else
+                MessageBox.Show(ResourceStrings.GetString(-2071583988), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
+                            AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+#End Region
+
+
+End Class

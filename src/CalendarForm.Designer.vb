@@ -1,0 +1,57 @@
+Partial Class CalendarForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SizerControl As C1.Win.C1Sizer.C1Sizer
+    Friend WithEvents MainToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents NewTaskButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CalendarView As Dbi.WinControl.Calendar.dbiCalendar
+    Friend WithEvents NotesBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents IconList As System.Windows.Forms.ImageList
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
+    Friend WithEvents DayViewPanel As Dbi.WinControl.DayView.dbiDayView
+    Friend WithEvents AppointmentMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveAllToNextDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteAllTasksMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PreviousToDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreviousToMonthMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CutSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CompletedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopySeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PasteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RestoreWorkingDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FindMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReplaceMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InProgressMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DoneMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewDropDownButton As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ZoomMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OptionsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContactMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContactButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ReportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PrintButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ButtonSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ViewSplitButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents IncreaseFontMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,187 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public NotInheritable Class CalendarForm
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+    Private _components As System.ComponentModel.IContainer
+
+    ''' <summary>
+    ''' These are WithEvents fields, so any handler declared with a Handles clause on them is
+    ''' detached from the old object and attached to the new one whenever the field is reassigned.
+    ''' </summary>
+    Friend WithEvents _sizer As C1.Win.C1Sizer.C1Sizer
+    Friend WithEvents _toolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents _newTaskButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _calendar As Dbi.WinControl.Calendar.dbiCalendar
+    Friend WithEvents _taskTextBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents _imageList As System.Windows.Forms.ImageList
+    Friend WithEvents _firstLabel As System.Windows.Forms.Label
+    Friend WithEvents _secondLabel As System.Windows.Forms.Label
+    Friend WithEvents _dayView As Dbi.WinControl.DayView.dbiDayView
+    Friend WithEvents _calendarContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents _newAppointmentMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorOne As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _openTaskMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _openContactMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorTwo As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _moveTaskToNextDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _moveAllToNextDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _deleteTaskMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _deleteAllTasksMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _deleteDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorThree As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _previousToDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _previousToMonthMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _previousToYearMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorFour As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _completedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorFive As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _markNonWorkingPeriodMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _markNonWorkingDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _restoreWorkingDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorSix As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _statusMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _pendingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _inProgressMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _doneMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _deleteTaskDropDownButton As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents _selectedAppointmentMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorSeven As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _allTasksOfDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorEight As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _allTasksBeforeDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _allTasksBeforeMonthMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _allTasksBeforeYearMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorNine As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _deleteCompletedTasksMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _openTaskButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _viewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _searchTaskButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _printButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _contactButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _separatorTen As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _optionsSplitButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents _increaseFontMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _decreaseFontMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorEleven As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _optionsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _separatorTwelve As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _listViewButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _dayViewButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _weekViewButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _monthViewButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _separatorThirteen As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _refreshButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _appointmentToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents _arrowToolTip As System.Windows.Forms.ToolTip
+    ''' <summary>
+    ''' Windows Forms timers raise Tick on the UI thread, so their handlers can touch controls
+    ''' directly. A timer left Enabled keeps ticking until it is stopped or disposed.
+    ''' </summary>
+    Friend WithEvents _refreshTimer As System.Windows.Forms.Timer
+    Friend WithEvents _secondContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents _quickNewAppointmentMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _quickSeparatorOne As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _quickOpenTaskMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _quickOpenContactMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _quickSeparatorTwo As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _quickDeleteTaskMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _quickDeleteDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _quickSeparatorThree As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _quickStatusMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _quickPendingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _quickInProgressMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _quickDoneMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _taskGrid As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents _gridContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents _gridNewTaskMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridSeparatorOne As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _gridOpenTaskMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridOpenContactMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridSeparatorTwo As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _gridSearchMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridFilterMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridSeparatorThree As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _gridDeleteTaskMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridDeleteMarkedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridSeparatorFour As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents _gridStatusMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridPendingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridInProgressMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _gridDoneMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _deleteMarkedTasksMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _filterButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _printDialog As System.Windows.Forms.PrintDialog
+    Friend WithEvents _markButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents _tickTimer As System.Windows.Forms.Timer
+
+    ''' <summary>
+    ''' These fields are Public and unvalidated, so any code holding the form can change them.
+    ''' Integer fields start at 0 until something assigns them.
+    ''' </summary>
+    Public ColumnIndex As Integer
+    Public ViewMode As Integer
+    Public FirstVisibleRow As Integer
+    Public LastVisibleRow As Integer
+    Public EndMinute As Integer
+    Public CompletedCount As Integer
+    Public RangeStartMinute As Integer
+    Public FontSizeStep As Integer
+    Public RangeStartDate As Double
+    Public RangeEndDate As Double
+    ''' <summary>
+    ''' Date fields start at Date.MinValue until assigned, so treat that value as "not set yet".
+    ''' </summary>
+    Public ClickedDateTime As Date
+    Public EditDate As Date
+    Public SelectedRow As Integer
+    ''' <summary>
+    ''' SearchText starts as Nothing, not an empty string, so readers must allow for Nothing.
+    ''' </summary>
+    Public SearchText As String
+    ''' <summary>
+    ''' GridStyle is Nothing until something assigns a style, so reading its members before then
+    ''' throws.
+    ''' </summary>
+    Public GridStyle As C1.Win.C1FlexGrid.CellStyle
+    Public LastReadValue As Double
+
+    Private AppointmentChanged As Boolean = False
+    Private _isDayViewVisible As Boolean = False
+    Private TextChanging As Boolean = False
+    ''' <summary>
+    ''' A Boolean field defaults to False, so this flag starts out the same as the explicitly
+    ''' initialised flags around it.
+    ''' </summary>
+    Private SuppressChange As Boolean
+    Private _isAppointmentClickBusy As Boolean = False
+
+    ''' <summary>
+    ''' InitializeComponent creates and wires every control field declared below. Any setup code
+    ''' that reads those fields must come after this call, or it will meet Nothing.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The Try/Finally makes sure the base form is always disposed, even if disposing the
+        ' component container throws.
+        Try
+            ' When disposing is False the call comes from the finalizer, so managed objects must
+            ' not be touched; _components is Nothing when the designer registered no components.
+            If disposing AndAlso _components IsNot Nothing Then
+                ' Disposing the container disposes every component that was added to it, so those
+                ' components must not be used after this point.
+                _components.Dispose()
+            End If
+        Finally
+            ' The base call releases the form's own window handle and child controls, so it must
+            ' run last.
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,120 @@
+Partial Public NotInheritable Class MainForm3
+    Inherits System.Windows.Forms.Form
+
+    Public Sub ApplyFonts()
+        Dim fuentePequena As Font
+        Dim fuenteDatosPequena As Font
+        Dim fuenteMediana As Font
+        ' GetSetting returns a string that is converted implicitly to Single, so a saved value
+        ' that is not numeric throws here. The fourth argument is returned when nothing has been
+        ' saved yet.
+        Dim tamaño As Single = GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071565532), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))
+        ' Each font is created once and shared by every control assigned below, so the same
+        ' instance serves all of them.
+        fuenteMediana = New Font(ResourceStrings.GetString(-2071586585), tamaño)
+        ' The small fonts are one point below the saved size, e.g. 10 gives 10 and 9. A saved size
+        ' of 1 or less makes this size zero or negative, and the Font constructor then throws.
+        fuentePequena = New Font(ResourceStrings.GetString(-2071586585), tamaño - 1)
+        fuenteDatosPequena = New Font(ResourceStrings.GetString(-2071565514), tamaño - 1)
+        Me.FieldOne.Font = fuenteMediana
+        Me.FieldTwo.Font = fuenteMediana
+        Me.FieldThree.Font = fuenteMediana
+        Me.FieldFour.Font = fuenteMediana
+        Me.ComboBoxFour.Font = fuentePequena
+        Me.FieldFive.Font = fuenteMediana
+        Me.FieldSix.Font = fuenteMediana
+        Me.FieldSeven.Font = fuenteMediana
+        Me.FieldEight.Font = fuenteMediana
+        Me.FieldNine.Font = fuenteMediana
+        Me.FieldTen.Font = fuenteMediana
+        Me.FieldEleven.Font = fuenteMediana
+        Me.FieldTwelve.Font = fuenteMediana
+        Me.FieldThirteen.Font = fuenteMediana
+        Me.FieldFourteen.Font = fuenteMediana
+        Me.FieldFifteen.Font = fuenteMediana
+        Me.FieldSixteen.Font = fuenteMediana
+        Me.FieldSeventeen.Font = fuenteMediana
+        Me.FieldEighteen.Font = fuenteMediana
+        Me.FieldNineteen.Font = fuenteMediana
+        Me.FieldTwenty.Font = fuenteMediana
+        Me.FieldTwentyOne.Font = fuenteMediana
+        Me.FieldTwentyTwo.Font = fuenteMediana
+        Me.FieldTwentyThree.Font = fuenteMediana
+        Me.FieldTwentyFour.Font = fuenteMediana
+        Me.FieldTwentyFive.Font = fuenteMediana
+        Me.SmallFieldOne.Font = fuentePequena
+        Me.ComboBoxTwo.Font = fuentePequena
+        Me.CategoryComboBox.Font = fuentePequena
+        Me.FieldTwentySix.Font = fuenteMediana
+        Me.TextBoxThree.Font = fuenteMediana
+        Me.TextBoxTwo.Font = fuenteMediana
+        Me.SmallFieldTwo.Font = fuentePequena
+        Me.DataFieldOne.Font = fuenteDatosPequena
+        Me.DataFieldTwo.Font = fuenteDatosPequena
+        Me.DataFieldThree.Font = fuenteDatosPequena
+        Me.DataFieldFour.Font = fuenteDatosPequena
+        Me.DataFieldFive.Font = fuenteDatosPequena
+        Me.DataFieldSix.Font = fuenteDatosPequena
+        Me.DataFieldSeven.Font = fuenteDatosPequena
+        Me.DataFieldEight.Font = fuenteDatosPequena
+        Me.DataFieldNine.Font = fuenteDatosPequena
+        Me.DataFieldTen.Font = fuenteDatosPequena
+        Me.DataFieldEleven.Font = fuenteDatosPequena
+        Me.DataFieldTwelve.Font = fuenteDatosPequena
+        Me.LabelThree.Font = fuenteDatosPequena
+        Me.LabelFive.Font = fuenteDatosPequena
+        Me.LabelFour.Font = fuenteDatosPequena
+        Me.FieldTwentySeven.Font = fuenteMediana
+        Me.FieldTwentyEight.Font = fuenteMediana
+        Me.FieldTwentyNine.Font = fuenteMediana
+        Me.TextBoxEight.Font = fuenteMediana
+        Me.ComboBoxFive.Font = fuentePequena
+        Me.FieldThirty.Font = fuenteMediana
+        Me.FieldThirtyOne.Font = fuenteMediana
+        Me.FieldThirtyTwo.Font = fuenteMediana
+        Me.FieldThirtyThree.Font = fuenteMediana
+        Me.FieldThirtyFour.Font = fuenteMediana
+        Me.TextBoxSeven.Font = fuenteMediana
+        Me.FieldThirtyFive.Font = fuenteMediana
+        Me.FieldThirtySix.Font = fuenteMediana
+        Me.TextBoxNine.Font = fuenteMediana
+        Me.FieldThirtySeven.Font = fuenteMediana
+        Me.TextBoxTen.Font = fuenteMediana
+        Me.LabelThirteen.Font = fuenteDatosPequena
+        Me.LabelTwelve.Font = fuenteDatosPequena
+        Me.LabelEleven.Font = fuenteDatosPequena
+        Me.LabelTen.Font = fuenteDatosPequena
+        Me.DataFieldThirteen.Font = fuenteDatosPequena
+        Me.DataFieldFourteen.Font = fuenteDatosPequena
+        Me.DataFieldFifteen.Font = fuenteDatosPequena
+        Me.DataFieldSixteen.Font = fuenteDatosPequena
+        Me.DataFieldSeventeen.Font = fuenteDatosPequena
+        Me.LabelSixteen.Font = fuenteDatosPequena
+        Me.LabelFifteen.Font = fuenteDatosPequena
+
+    End Sub
+
+    Public Sub LoadGridRows(ByVal lId_Agenda As Long)
+        Dim Rs As OleDb.OleDbDataReader
+        ' Leaving one row keeps only the first (header) row, so a reload replaces the rows of the
+        ' previous appointment instead of appending to them.
+        Me.C1FlexGrid2.Rows.Count = 1
+        ' Any exception from the query or the reading is swallowed, and rows already added stay in
+        ' the grid.
+        Try
+            ' The id is joined as text between the two query fragments.
+            Rs = DataAccess.DesconectarDataReader(ResourceStrings.GetString(-2071565502) & lId_Agenda & ResourceStrings.GetString(-2071565461), QueryMode.Read)
+            If Rs.HasRows Then
+                While Rs.Read
+                    ' The five values are joined with the separator string into one row, so their
+                    ' order must match the grid's column order. A null value fails the cast and
+                    ' ends loading at that row.
+                    Me.C1FlexGrid2.AddItem(CType(Rs(ResourceStrings.GetString(-2071565692)), Long) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071588715)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565673)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565669)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565664)), String))
+                End While
+            End If
+        Catch
+
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class OptionsForm2
+    Inherits System.Windows.Forms.Form
+
+End Class

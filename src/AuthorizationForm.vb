@@ -11,6 +11,67 @@ Public NotInheritable Class AuthorizationForm
     Private strSecuencial As String
     Private curr_id As Object
 
+    ' Data folder (under the user's application data) and what the gate keeps there. Each file name
+    ' starts with a separator, so it joins the program folder as well as the data folder, which ends
+    ' with one (MainForm2 and UpdateForm join names to it directly).
+    Friend Const gs_Carpeta_Raiz As String = "/AgendaObreren/"
+    Friend Const gs_Carpeta_BD As String = "/BD"
+    Friend Const gs_Carpeta_BD_Respaldo As String = "/Respaldo"
+    Friend Const log_BD_Archivo As String = "/AgendaObreren.log"
+    Friend Const gs_BD_Sec As String = "/Secuencial.dat"
+
+    ' Databases shipped beside the program and copied to the data folder (names as MainForm2's backup and HolidaysForm give them).
+    Friend Const gs_BD As String = "/ObrerenAgenda2010.adb"
+    Friend Const gs_BD_Contactos As String = "/AgendaObreren.accdb"
+    Friend Const gs_BD_Maestro As String = "/garagen.mdb"
+    Friend Const gs_BD_Bakup As String = "/backup.adb"
+    Friend Const gs_BD_Control As String = "/dbiddaten.mdb"
+    Friend Const gs_BD_Co_Loc_BD As String = "/AgendaLugar5.adb"
+    Friend Const gs_BD_Auxiliar1 As String = "/AgendaLugar3.adb"
+    Friend Const gs_BD_Auxiliar2 As String = "/AgendaLugar4.adb"
+
+    ' The database of each place of work (in its own folder, or in the data folder).
+    Friend Const gs_BD_Lugar1 As String = gs_BD_Contactos
+    Friend Const gs_BD_Lugar2 As String = gs_BD_Control
+    Friend Const gs_BD_Lugar3 As String = gs_BD_Auxiliar1
+    Friend Const gs_BD_Lugar4 As String = gs_BD_Auxiliar2
+    ' Files that hold the folder of a place of work.
+    Friend Const gs_BD_ID_Lugar1 As String = "/Lugar1.id"
+    Friend Const gs_BD_ID_Lugar2 As String = "/Lugar2.id"
+    Friend Const gs_BD_ID_Lugar3 As String = "/Lugar3.id"
+    Friend Const gs_BD_ID_Lugar4 As String = "/Lugar4.id"
+    Friend Const gs_BD_ID_Lugar5 As String = "/Lugar5.id"
+
+    ' Connection strings: gs_OleDb_Jet & folder & one of these.
+    Friend Const gs_OleDb_Jet As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source="
+    Friend Const gs_BD_Psw As String = gs_BD & ";Jet OLEDB:Database Password=<PASSWORD_6>"
+    Friend Const gs_BD_Psw_Lugar1 As String = gs_BD_Lugar1 & ";Jet OLEDB:Database Password=<PASSWORD_1>"
+    Friend Const gs_BD_Psw_Lugar2 As String = gs_BD_Lugar2 & ";Jet OLEDB:Database Password=<PASSWORD_2>"
+    Friend Const gs_BD_Psw_Lugar3 As String = gs_BD_Lugar3 & ";Jet OLEDB:Database Password=<PASSWORD_3>"
+    Friend Const gs_BD_Psw_Lugar4 As String = gs_BD_Lugar4 & ";Jet OLEDB:Database Password=<PASSWORD_4>"
+    Friend Const gs_BD_Psw_Lugar5 As String = gs_BD_Co_Loc_BD & ";Jet OLEDB:Database Password=<PASSWORD_5>"
+    Friend Const gs_BD_Psw_Lugar5_Local As String = gs_BD_Co_Loc_BD & ";Jet OLEDB:Database Password=<PASSWORD_5>"
+
+    ' Values of beneficiario's place columns and of the registry: a place is open with its key
+    ' when its column holds gs_OleDb_CTRLSYSTL.
+    Friend Const gs_OleDb_Empty As String = ""
+    Friend Const gs_OleDb_CTRLSYSTL As String = "CTRLSYSTL"
+    ' Start module (registry BD_C\STE_DB\MODULO_S): the view the main window opens with.
+    Friend Const gs_OleDb_MODULO_A As String = "A"
+    Friend Const gs_OleDb_INACTIVO As String = "INACTIVO"
+    Friend Const gs_OleDb_ALARM As String = "ALARM"
+    Friend Const gs_OleDb_DATE As String = "DATE"
+    Friend Const gs_OleDb_DBI As String = "DBI"
+    Friend Const gs_OleDb_METERS As String = "METERS"
+
+    ' Licence files in the data folder (names as UpdateForm and ActivationForm give them).
+    Friend Const gs_BD_CTL_SYSTEM As String = "/Licencia.dat"
+    Friend Const gs_FileFAC As String = "/Licencia.Loadp"
+    Friend Const gs_FileKey As String = "/licd.dat"
+    ' The program's autostart entry.
+    Friend Const gs_RegisterKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+    Friend Const gs_RegisterNameKey As String = "AgendaObreren"
+
     Private Sub AuthorizationForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim connection As OleDbConnection
@@ -794,7 +855,7 @@ Public NotInheritable Class AuthorizationForm
             MDI_Secreto_Accesos_MDI.menuCambioLugar.Enabled = True
         End If
         Dim regKey As RegistryKey
-        regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(gs_RegisterKey, True)
+        regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(gs_RegisterKey)
         If Not regKey.GetValue(gs_RegisterNameKey) Is Nothing Then
             If Not regKey.GetValue(gs_RegisterNameKey).ToString = Application.ExecutablePath.ToString Then
                 regKey.DeleteValue(gs_RegisterNameKey, False)

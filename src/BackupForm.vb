@@ -6,6 +6,54 @@ Imports System.Windows.Forms
 ''' </summary>
 Public NotInheritable Class BackupForm
 
+    ' Files in the backup folder (cS*, cF*: after the chosen folder) and in the data folder
+    ' (cC*: after SixthDatabase).
+    Private Const cSBD As String = "\ObrerenAgenda2010.adb"
+    Private Const cCBaseDatos As String = "ObrerenAgenda2010.adb"
+    Private Const cSensores As String = "\Sensores.mdb"
+    Private Const cCSensores As String = "Sensores.mdb"
+    Private Const cSTipTar As String = "\TiposTareas.mdb"
+    Private Const cCTipTar As String = "TiposTareas.mdb"
+    Private Const cSTipClases As String = "\TiposClases.mdb"
+    Private Const cCTipClases As String = "TiposClases.mdb"
+    Private Const cSPrioridades As String = "\Prioridades.mdb"
+    Private Const cCPrioridades As String = "Prioridades.mdb"
+    Private Const cSPlantillas As String = "\Plantillas.mdb"
+    Private Const cCPlantillas As String = "Plantillas.mdb"
+    Private Const cSSesiones As String = "\Sesiones.mdb"
+    Private Const cCSesiones As String = "Sesiones.mdb"
+    Private Const cCsvPath As String = "\CSV\"
+    Private Const cFilCSV As String = "*.csv"
+    Private Const cFTar As String = "\Tareas"
+    Private Const cCboxT As String = "Tareas.mdb"
+    Private Const cFAvi As String = "\Avisos"
+    Private Const cCboxA As String = "Avisos.mdb"
+    Private Const cFC As String = "\Contactos"
+    Private Const cCboxC As String = "Contactos.mdb"
+    Private Const cFImgC As String = "\Fotos\"
+    Private Const cCImgC As String = "Fotos\"
+    Private Const cFANot As String = "\Anotaciones"
+    Private Const cCboxANot As String = "Anotaciones.mdb"
+    Private Const cFNotas As String = "\Notas"
+    Private Const cCboxN As String = "Notas.mdb"
+    Private Const cFHelp As String = "Ayuda.chm"
+
+    ' Messages.
+    Private Const cOConta As String = "restaurado"
+    Private Const cMsg6 As String = "Se ha producido un problema: "
+    Private Const cMsg38 As String = "La carpeta indicada no contiene una copia de seguridad."
+    Private Const cMsg39 As String = "No ha marcado ningún elemento: solo se restaurará la base de datos. ¿Desea continuar?"
+    Private Const cMsg40 As String = "Los datos actuales se sustituirán por los de la copia. ¿Desea continuar?"
+    Private Const cMsg41 As String = "No se ha restaurado ningún dato."
+    Private Const cMsg42 As String = "Restauración terminada. "
+    Private Const cMsg45 As String = "Indique la carpeta de la copia de seguridad."
+    Private Const cMsg46 As String = "La carpeta indicada no existe."
+    Private Const cMsg47 As String = "No se encuentra la copia de las tareas."
+    Private Const cMsg48 As String = "No se encuentra la copia de los avisos."
+    Private Const cMsg49 As String = "No se encuentra la copia de los contactos."
+    Private Const cMsg50 As String = "No se encuentra la copia de las anotaciones."
+    Private Const cMsg51 As String = "No se encuentra la copia de las notas."
+
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Me.Close()
     End Sub

@@ -13,7 +13,7 @@ Partial Public NotInheritable Class BookingForm
 
         Try
 
-            grid = EntriesGrid
+            grid = BookingGrid
 
             currentId = 0
 
@@ -60,14 +60,14 @@ Partial Public NotInheritable Class BookingForm
 
         Try
 
-            grid = EntriesGrid
+            grid = BookingGrid
 
             oldRedraw = grid.Redraw
 
             grid.Redraw = False
             grid.Rows.Count = 2
 
-            reader = DataAccess.DataAccess.OpenReader(ResourceStrings.GetString(-2071514420) + CStr(CLng(IdBox.Text)) + ResourceStrings.GetString(-2071514392), QueryMode.Second)
+            reader = DataAccess.DataAccess.OpenReader(ResourceStrings.GetString(-2071514420) + CStr(CLng(MarkerLabel.Text)) + ResourceStrings.GetString(-2071514392), QueryMode.Second)
 
             If reader.HasRows Then
                 Do While reader.Read
@@ -201,7 +201,7 @@ Partial Public NotInheritable Class BookingForm
 
             Cursor = Cursors.WaitCursor
 
-            parsedDate = CDate(DateBox.Text & ResourceStrings.GetString(-2071590876))
+            parsedDate = CDate(StartDateEdit.Text & ResourceStrings.GetString(-2071590876))
 
             startDate = parsedDate.ToOADate
 
@@ -242,7 +242,7 @@ Partial Public NotInheritable Class BookingForm
             MyForms.GetForms().MainForm.SuspendRefresh()
 
 
-            If IdBox.Text = String.Empty Then
+            If MarkerLabel.Text = String.Empty Then
 
 
                 Do
@@ -259,7 +259,7 @@ Partial Public NotInheritable Class BookingForm
 
                         addResult = cmd.ExecuteNonQuery()
                         If addResult = 1 Then
-                            IdBox.Text = newId.ToString
+                            MarkerLabel.Text = newId.ToString
                             cmd.Dispose()
                             Exit Do
                         Else
@@ -277,24 +277,24 @@ Partial Public NotInheritable Class BookingForm
 
             End If
 
-            If LinkedIdBox.Text = String.Empty Then
+            If HiddenComboBox1.Text = String.Empty Then
                 linkedId = 0
                 linkedName = ResourceStrings.GetString(-2071513823)
             Else
-                linkedId = CLng(LinkedIdBox.Text)
-                linkedName = LinkedNameBox.Text
+                linkedId = CLng(HiddenComboBox1.Text)
+                linkedName = SelectionComboBox1.Text
             End If
 
-            If FirstOptionRadio.Checked Then
+            If ViewRadioButton3.Checked Then
                 optionIndex = 0
-            ElseIf SecondOptionRadio.Checked Then
+            ElseIf ViewRadioButton2.Checked Then
                 optionIndex = 1
-            ElseIf ThirdOptionRadio.Checked Then
+            ElseIf ViewRadioButton1.Checked Then
                 optionIndex = 2
             End If
 
-            If RepeatIntervalCombo.SelectedIndex > 0 Then
-                Select Case RepeatIntervalCombo.SelectedIndex
+            If StyleComboBox3.SelectedIndex > 0 Then
+                Select Case StyleComboBox3.SelectedIndex
                     Case 1
 
                         repeatDays = 1
@@ -323,10 +323,10 @@ Partial Public NotInheritable Class BookingForm
                 repeatDays = 0
             End If
 
-            If ReminderCombo.SelectedIndex > 0 Then
+            If StyleComboBox2.SelectedIndex > 0 Then
                 reminderFlag = 1
 
-                Select Case ReminderCombo.SelectedIndex
+                Select Case StyleComboBox2.SelectedIndex
                     Case 1
 
                         reminderOffset = 0
@@ -371,16 +371,16 @@ Partial Public NotInheritable Class BookingForm
                 reminderFlag = 0
             End If
 
-            If IncludeCheckBox.Checked = True Then
+            If StyleCheckBox2.Checked = True Then
                 extraPath = AppSettings.SeventhDatabase
             Else
                 extraPath = Nothing
             End If
 
             cmd.Connection = connection
-            cmd.CommandText = ResourceStrings.GetString(-2071513815) & CStr(formWidth) & ResourceStrings.GetString(-2071579443) & CStr(formHeight) & ResourceStrings.GetString(-2071513781) & CStr(startMinutes) & ResourceStrings.GetString(-2071513763) & CStr(endMinutes) & ResourceStrings.GetString(-2071513745) & CStr(startDate) & ResourceStrings.GetString(-2071579290) & CStr(endDate) & ResourceStrings.GetString(-2071513744) & SubjectBox.Text & ResourceStrings.GetString(-2071513973) & CStr(NotesEditor.BackColor.ToArgb) & ResourceStrings.GetString(-2071513932) & CStr(CInt(StateCheckBox.CheckState)) & ResourceStrings.GetString(-2071513920) & CStr(LevelCombo.SelectedIndex + 2) & ResourceStrings.GetString(-2071513903) & CStr(linkedId) & ResourceStrings.GetString(-2071548806) & linkedName & ResourceStrings.GetString(-2071513875) & CStr(optionIndex) & ResourceStrings.GetString(-2071513860) & CStr(repeatDays) & ResourceStrings.GetString(-2071514101) & CStr(reminderOffset) & ResourceStrings.GetString(-2071514085) & CStr(reminderFlag) & ResourceStrings.GetString(-2071579494) & extraPath & ResourceStrings.GetString(-2071514071) & CStr(CLng(IdBox.Text)) & String.Empty
+            cmd.CommandText = ResourceStrings.GetString(-2071513815) & CStr(formWidth) & ResourceStrings.GetString(-2071579443) & CStr(formHeight) & ResourceStrings.GetString(-2071513781) & CStr(startMinutes) & ResourceStrings.GetString(-2071513763) & CStr(endMinutes) & ResourceStrings.GetString(-2071513745) & CStr(startDate) & ResourceStrings.GetString(-2071579290) & CStr(endDate) & ResourceStrings.GetString(-2071513744) & SubjectBox.Text & ResourceStrings.GetString(-2071513973) & CStr(TextEditor.BackColor.ToArgb) & ResourceStrings.GetString(-2071513932) & CStr(CInt(StyleCheckBox1.CheckState)) & ResourceStrings.GetString(-2071513920) & CStr(StyleComboBox1.SelectedIndex + 2) & ResourceStrings.GetString(-2071513903) & CStr(linkedId) & ResourceStrings.GetString(-2071548806) & linkedName & ResourceStrings.GetString(-2071513875) & CStr(optionIndex) & ResourceStrings.GetString(-2071513860) & CStr(repeatDays) & ResourceStrings.GetString(-2071514101) & CStr(reminderOffset) & ResourceStrings.GetString(-2071514085) & CStr(reminderFlag) & ResourceStrings.GetString(-2071579494) & extraPath & ResourceStrings.GetString(-2071514071) & CStr(CLng(MarkerLabel.Text)) & String.Empty
 
-            rtfParameter.Value = NotesEditor.Rtf
+            rtfParameter.Value = TextEditor.Rtf
 
             cmd.Parameters.Add(rtfParameter)
             addResult = cmd.ExecuteNonQuery
@@ -450,6 +450,20 @@ Partial Public NotInheritable Class BookingForm
             End If
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Fits the grid's column widths to the grid after it is reloaded.
+    ''' </summary>
+    Private Sub RefreshGridLayout()
+        OnResizeLayout(Me, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Sets the row buttons for the grid's current row after it is reloaded.
+    ''' </summary>
+    Private Sub RefreshButtons()
+        UpdateRowButtonsState(Me, EventArgs.Empty)
     End Sub
 
 End Class

@@ -12,23 +12,23 @@ Partial Public NotInheritable Class BookingForm
         Dim strItem As String
 
         '*** Inicialización del Tamaño y la Ubicación del Separador del Calendario ***
-        Me.cpa.SelectedIndex = 0
-        Me.cmbRepeat.SelectedIndex = 0
+        Me.StyleComboBox1.SelectedIndex = 0
+        Me.StyleComboBox3.SelectedIndex = 0
 
-        agendaForm.Size = grdAper.Size
+        NoticePanel.Size = TextEditor.Size
 
-        s.Left = (Int(agendaForm.Width / 2)) / (Int(s.Width / 2))
-        s.Top = (Int(agendaForm.Height / 2)) / (Int(s.Height / 2))
+        NoticeLabel.Left = (Int(NoticePanel.Width / 2)) / (Int(NoticeLabel.Width / 2))
+        NoticeLabel.Top = (Int(NoticePanel.Height / 2)) / (Int(NoticeLabel.Height / 2))
 
         ' Uses the empty string as the default value. If the setting is missing, CInt raises an
         ' exception here, before the Try block, so these settings must already exist.
-        grdAper.BackColor = Color.FromArgb(CInt(GetSetting(My.Application.Info.ProductName, "Settings", "BackColor", "")))
+        TextEditor.BackColor = Color.FromArgb(CInt(GetSetting(My.Application.Info.ProductName, "Settings", "BackColor", "")))
 
         Me.Width = CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Width", ""))
         Me.Height = CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Height", ""))
 
         Dim fontGrid As New Font("Trebuchet MS", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "FontGrid", "")))
-        grdAper.Font = fontGrid
+        TextEditor.Font = fontGrid
 
         ' Size 9 is treated as the default. Fonts are replaced only for another size, and input
         ' controls get Trebuchet MS while headings get Tahoma.
@@ -37,43 +37,43 @@ Partial Public NotInheritable Class BookingForm
             Dim ft As New Font("Trebuchet MS", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "")))
             Dim fb As New Font("Tahoma", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "")))
 
-            txtDate.Font = ft
-            txtEndDate.Font = ft
-            txtFromTime.Font = ft
-            txtToTime.Font = ft
-            cpa.Font = ft
-            cmbAsis.Font = ft
-            cmbRepeat.Font = ft
-            End_Time.Font = ft
-            c_Developer.Font = ft
+            StartDateEdit.Font = ft
+            EndDateEdit.Font = ft
+            StartTimeEdit.Font = ft
+            EndTimeEdit.Font = ft
+            StyleComboBox1.Font = ft
+            StyleComboBox2.Font = ft
+            StyleComboBox3.Font = ft
+            StyleCheckBox2.Font = ft
+            StyleCheckBox1.Font = ft
 
             lbTitle.Font = fb
-            AgentLabel.Font = fb
-            FromLabel.Font = fb
-            EndTimeLabel.Font = fb
-            RepeatLabel.Font = fb
-            DateTimeTitle.Font = fb
-            DateTimeTitle1.Font = fb
-            AgendaLabel.Font = fb
+            SelectionLabel1.Font = fb
+            StartLabel.Font = fb
+            EndLabel.Font = fb
+            StyleGroupBox2.Font = fb
+            PeriodGroupBox.Font = fb
+            SummaryGroupBox.Font = fb
+            ViewGroupBox.Font = fb
 
-            txtTitle.Font = ft
+            SubjectBox.Font = ft
             NotesTextbox.Font = ft
-            AppointmentLabel.Font = ft
-            StartDateLabel.Font = ft
-            NotesLabel.Font = ft
-            CategoryLabel.Font = ft
-            NotesLabel.Font = ft
+            SelectionLabel2.Font = ft
+            StartLabel.Font = ft
+            NoticeLabel.Font = ft
+            StyleGroupBox1.Font = ft
+            NoticeLabel.Font = ft
         End If
 
         ' With the "True" default, the second entry is selected.
         If GetSetting(My.Application.Info.ProductName, "Settings", "Mode", "True") = "Clio" Then
-            cmbAsis.SelectedIndex = 0
+            StyleComboBox2.SelectedIndex = 0
         Else
-            cmbAsis.SelectedIndex = 1
+            StyleComboBox2.SelectedIndex = 1
         End If
 
         If GetSetting(My.Application.Info.ProductName, "Settings", "Rule_Meeting", "Clio") = "True" Then
-            c_Developer.Checked = True
+            StyleCheckBox1.Checked = True
         End If
 
         Try
@@ -86,9 +86,9 @@ Partial Public NotInheritable Class BookingForm
 
             sqlCmd.Connection = sqlCon
 
-            cmbName.Items.Add(String.Empty)
-            cpb.Items.Add(0)
-            cpc.Items.Add("Todos")
+            SelectionComboBox1.Items.Add(String.Empty)
+            HiddenComboBox1.Items.Add(0)
+            HiddenComboBox2.Items.Add("Todos")
 
             ' A missing setting counts as "True": contacts are sorted by department, then ID.
             ' Otherwise they are sorted by last name, then first name.
@@ -110,9 +110,9 @@ Partial Public NotInheritable Class BookingForm
                                 strItem = strItem.Remove(50)
                             End If
 
-                            cmbName.Items.Add(strItem)
-                            cpb.Items.Add(SqlReader("ID").ToString)
-                            cpc.Items.Add(SqlReader("Department").ToString)
+                            SelectionComboBox1.Items.Add(strItem)
+                            HiddenComboBox1.Items.Add(SqlReader("ID").ToString)
+                            HiddenComboBox2.Items.Add(SqlReader("Department").ToString)
 
                         Else
 
@@ -122,9 +122,9 @@ Partial Public NotInheritable Class BookingForm
                                 strItem = strItem.Trim.Remove(50)
                             End If
 
-                            cmbName.Items.Add(strItem)
-                            cpb.Items.Add(SqlReader("ID").ToString)
-                            cpc.Items.Add(SqlReader("Department").ToString)
+                            SelectionComboBox1.Items.Add(strItem)
+                            HiddenComboBox1.Items.Add(SqlReader("ID").ToString)
+                            HiddenComboBox2.Items.Add(SqlReader("Department").ToString)
 
                         End If
 
@@ -147,9 +147,9 @@ Partial Public NotInheritable Class BookingForm
                                 strItem = strItem.Remove(50)
                             End If
 
-                            cmbName.Items.Add(strItem)
-                            cpb.Items.Add(SqlReader("ID").ToString)
-                            cpc.Items.Add(SqlReader("Department").ToString)
+                            SelectionComboBox1.Items.Add(strItem)
+                            HiddenComboBox1.Items.Add(SqlReader("ID").ToString)
+                            HiddenComboBox2.Items.Add(SqlReader("Department").ToString)
 
                         Else
 
@@ -159,9 +159,9 @@ Partial Public NotInheritable Class BookingForm
                                 strItem = strItem.Remove(50)
                             End If
 
-                            cmbName.Items.Add(strItem)
-                            cpb.Items.Add(SqlReader("ID").ToString)
-                            cpc.Items.Add(SqlReader("Department").ToString)
+                            SelectionComboBox1.Items.Add(strItem)
+                            HiddenComboBox1.Items.Add(SqlReader("ID").ToString)
+                            HiddenComboBox2.Items.Add(SqlReader("Department").ToString)
 
                         End If
 
@@ -177,7 +177,7 @@ Partial Public NotInheritable Class BookingForm
             SqlReader.Close()
             sqlCon.Close()
 
-            Dim grid As C1FlexGrid = Me.grdCCAH
+            Dim grid As C1FlexGrid = Me.BookingGrid
 
             Dim csGrid As C1.Win.C1FlexGrid.CellStyle
             csGrid = grid.Styles.Add("GroupHeader")
@@ -244,8 +244,8 @@ Partial Public NotInheritable Class BookingForm
 
             ' e.Index is -1 when there is no item to draw. The check avoids reading Items(-1).
             If e.Index <> -1 Then
-                e.Graphics.DrawString(cmbRepeat.Items(e.Index).ToString(),
-                                      cmbRepeat.Font,
+                e.Graphics.DrawString(StyleComboBox3.Items(e.Index).ToString(),
+                                      StyleComboBox3.Font,
                                       Brushes.Black,
                                       New Rectangle(e.Bounds.X,
                                                     e.Bounds.Y,
@@ -265,8 +265,8 @@ Partial Public NotInheritable Class BookingForm
             e.DrawBackground()
 
             If e.Index <> -1 Then
-                e.Graphics.DrawString(cpa.Items(e.Index).ToString(),
-                                      cpa.Font,
+                e.Graphics.DrawString(StyleComboBox1.Items(e.Index).ToString(),
+                                      StyleComboBox1.Font,
                                       Brushes.Black,
                                       New Rectangle(e.Bounds.X,
                                                     e.Bounds.Y,
@@ -286,8 +286,8 @@ Partial Public NotInheritable Class BookingForm
             e.DrawBackground()
 
             If e.Index <> -1 Then
-                e.Graphics.DrawString(cmbAsis.Items(e.Index).ToString(),
-                                      cmbAsis.Font,
+                e.Graphics.DrawString(StyleComboBox2.Items(e.Index).ToString(),
+                                      StyleComboBox2.Font,
                                       Brushes.Black,
                                       New Rectangle(e.Bounds.X,
                                                     e.Bounds.Y,
@@ -305,13 +305,13 @@ Partial Public NotInheritable Class BookingForm
 
         ' Without a start time, or when the range spans different days, the option is reset to its
         ' first entry.
-        If txtFromTime.Text = String.Empty Then
-            cmbAsis.SelectedIndex = 0
+        If StartTimeEdit.Text = String.Empty Then
+            StyleComboBox2.SelectedIndex = 0
         End If
 
-        If txtEndDate.Text <> String.Empty Then
-            If txtEndDate.Text <> txtDate.Text Then
-                cmbAsis.SelectedIndex = 0
+        If EndDateEdit.Text <> String.Empty Then
+            If EndDateEdit.Text <> StartDateEdit.Text Then
+                StyleComboBox2.SelectedIndex = 0
             End If
         End If
 
@@ -323,19 +323,19 @@ Partial Public NotInheritable Class BookingForm
 
             Me.Cursor = Cursors.WaitCursor
 
-            If cmbRepeat.SelectedIndex > 0 AndAlso cmbAsis.SelectedIndex > 6 AndAlso ScheduleHelpers.IsPeriodExceeded(cmbRepeat.SelectedIndex, cmbAsis.SelectedIndex) Then
+            If StyleComboBox3.SelectedIndex > 0 AndAlso StyleComboBox2.SelectedIndex > 6 AndAlso ScheduleHelpers.IsPeriodExceeded(StyleComboBox3.SelectedIndex, StyleComboBox2.SelectedIndex) Then
                 MsgBox("¡La hora no es Valida! Debe ser igual o superior a la Hora de Finalización" & vbCrLf, MsgBoxStyle.Information)
-                cmbAsis.SelectedItem = 0
-                cmbAsis.Focus()
+                StyleComboBox2.SelectedItem = 0
+                StyleComboBox2.Focus()
                 Exit Sub
             End If
 
             ' Index 0 shows image 1 and any other index shows image 0. ToggleSelection keeps the
             ' same pairing for the index it switches to.
-            If cmbAsis.SelectedIndex = 0 Then
-                Btn_TiempoDuracion.Image = ImagesCatalog.Images(1)
+            If StyleComboBox2.SelectedIndex = 0 Then
+                StylePictureBox2.Image = IconImageList.Images(1)
             Else
-                Btn_TiempoDuracion.Image = ImagesCatalog.Images(0)
+                StylePictureBox2.Image = IconImageList.Images(0)
             End If
 
             IsDirty = True
@@ -350,25 +350,25 @@ Partial Public NotInheritable Class BookingForm
 
     Private Sub ToggleSelection(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If cmbAsis.SelectedIndex = 0 Then
-            Btn_TiempoDuracion.Image = ImagesCatalog.Images(0)
-            cmbAsis.SelectedIndex = 1
+        If StyleComboBox2.SelectedIndex = 0 Then
+            StylePictureBox2.Image = IconImageList.Images(0)
+            StyleComboBox2.SelectedIndex = 1
         Else
-            Btn_TiempoDuracion.Image = ImagesCatalog.Images(1)
-            cmbAsis.SelectedIndex = 0
+            StylePictureBox2.Image = IconImageList.Images(1)
+            StyleComboBox2.SelectedIndex = 0
         End If
 
     End Sub
 
     Private Sub PickBackColor(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        With ColorDialog
+        With ColorPicker
 
-            .Color = grdAper.BackColor
+            .Color = TextEditor.BackColor
             .ShowDialog()
 
-            If .Color <> grdAper.BackColor Then
-                grdAper.BackColor = .Color
+            If .Color <> TextEditor.BackColor Then
+                TextEditor.BackColor = .Color
                 IsDirty = True
             End If
         End With
@@ -376,9 +376,9 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     Private Sub UpdateImageFromIndex(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' Images 0 and 1 are the two duration icons, so cpa item n uses image n + 2. For example,
+        ' Images 0 and 1 are the two duration icons, so StyleComboBox1 item n uses image n + 2. For example,
         ' index 3 shows image 5.
-        btn_Asuntos.Image = ImagesCatalog.Images(cpa.SelectedIndex + 2)
+        StylePictureBox1.Image = IconImageList.Images(StyleComboBox1.SelectedIndex + 2)
         IsDirty = True
     End Sub
 
@@ -386,14 +386,14 @@ Partial Public NotInheritable Class BookingForm
 
         ' Works only because the three lists were filled in step. A SelectedIndex of -1 is copied
         ' as well, so clearing the name also clears the ID and department.
-        cpb.SelectedIndex = cmbName.SelectedIndex
-        cpc.SelectedIndex = cmbName.SelectedIndex
+        HiddenComboBox1.SelectedIndex = SelectionComboBox1.SelectedIndex
+        HiddenComboBox2.SelectedIndex = SelectionComboBox1.SelectedIndex
 
         ' Adding a name is possible only when name text is present.
-        If cmbName.Text <> String.Empty Then
-            AddCMDName.Enabled = True
+        If SelectionComboBox1.Text <> String.Empty Then
+            ToolButton13.Enabled = True
         Else
-            AddCMDName.Enabled = False
+            ToolButton13.Enabled = False
         End If
 
         IsDirty = True
@@ -427,20 +427,20 @@ Partial Public NotInheritable Class BookingForm
 
         ' A range across different days forces both combos to their first entry and locks them. A
         ' single day or an empty date unlocks them.
-        If txtDate.Text <> String.Empty And txtEndDate.Text <> String.Empty Then
+        If StartDateEdit.Text <> String.Empty And EndDateEdit.Text <> String.Empty Then
 
-            If txtEndDate.Text <> txtDate.Text Then
-                cmbRepeat.SelectedIndex = 0
-                cmbRepeat.Enabled = False
-                cmbAsis.SelectedIndex = 0
-                cmbAsis.Enabled = False
+            If EndDateEdit.Text <> StartDateEdit.Text Then
+                StyleComboBox3.SelectedIndex = 0
+                StyleComboBox3.Enabled = False
+                StyleComboBox2.SelectedIndex = 0
+                StyleComboBox2.Enabled = False
             Else
-                cmbRepeat.Enabled = True
-                cmbAsis.Enabled = True
+                StyleComboBox3.Enabled = True
+                StyleComboBox2.Enabled = True
             End If
         Else
-            cmbRepeat.Enabled = True
-            cmbAsis.Enabled = True
+            StyleComboBox3.Enabled = True
+            StyleComboBox2.Enabled = True
         End If
 
     End Sub
@@ -465,30 +465,30 @@ Partial Public NotInheritable Class BookingForm
 
     Private Sub UpdateDependentControlsAlt(sender As Object, e As EventArgs)
 
-        If txtDate.Text <> String.Empty And txtEndDate.Text <> String.Empty Then
+        If StartDateEdit.Text <> String.Empty And EndDateEdit.Text <> String.Empty Then
 
-            If txtEndDate.Text <> txtDate.Text Then
-                cmbRepeat.SelectedIndex = 0
-                cmbRepeat.Enabled = False
-                cmbAsis.SelectedIndex = 0
-                cmbAsis.Enabled = False
+            If EndDateEdit.Text <> StartDateEdit.Text Then
+                StyleComboBox3.SelectedIndex = 0
+                StyleComboBox3.Enabled = False
+                StyleComboBox2.SelectedIndex = 0
+                StyleComboBox2.Enabled = False
 
             Else
-                cmbRepeat.Enabled = True
-                cmbAsis.Enabled = True
+                StyleComboBox3.Enabled = True
+                StyleComboBox2.Enabled = True
             End If
         Else
-            cmbRepeat.Enabled = True
-            cmbAsis.Enabled = True
+            StyleComboBox3.Enabled = True
+            StyleComboBox2.Enabled = True
         End If
 
     End Sub
 
     Private Sub SyncComboSelectionBack(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        cmbName.SelectedIndex = cpb.SelectedIndex
+        SelectionComboBox1.SelectedIndex = HiddenComboBox1.SelectedIndex
 
-        cpc.SelectedIndex = cpb.SelectedIndex
+        HiddenComboBox2.SelectedIndex = HiddenComboBox1.SelectedIndex
 
     End Sub
 
@@ -514,14 +514,14 @@ Partial Public NotInheritable Class BookingForm
                     ' previous lists stay as they were. The blank first entry keeps names and
                     ' codes at matching indices.
                     If reader.HasRows Then
-                        cmbContacts.Items.Clear()
-                        cmbContactCodes.Items.Clear()
-                        cmbContacts.Items.Add(String.Empty)
-                        cmbContactCodes.Items.Add(String.Empty)
+                        SelectionComboBox1.Items.Clear()
+                        HiddenComboBox1.Items.Clear()
+                        SelectionComboBox1.Items.Add(String.Empty)
+                        HiddenComboBox1.Items.Add(String.Empty)
 
                         While reader.Read()
-                            cmbContacts.Items.Add(reader("Contact"))
-                            cmbContactCodes.Items.Add(reader("Code"))
+                            SelectionComboBox1.Items.Add(reader("Contact"))
+                            HiddenComboBox1.Items.Add(reader("Code"))
                         End While
 
                         If Not reader.IsClosed Then
@@ -552,11 +552,11 @@ Partial Public NotInheritable Class BookingForm
 
     Private Sub ClampEndDate(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If txtEndDate.Text <> String.Empty Then
+        If EndDateEdit.Text <> String.Empty Then
             ' CDate parses in the current culture. A start date later than the end date pulls the
             ' end date up to the start date.
-            If CDate(txtDate.Text) > CDate(txtEndDate.Text) Then
-                txtEndDate.Text = txtDate.Text
+            If CDate(StartDateEdit.Text) > CDate(EndDateEdit.Text) Then
+                EndDateEdit.Text = StartDateEdit.Text
             End If
         End If
 
@@ -584,17 +584,17 @@ Windows.Forms.DialogResult.Yes Then
             SendKeys.Send(vbTab)
         ElseIf e.KeyCode = Keys.Delete Then
             ' Delete clears both times together, so neither one is left without the other.
-            txtToTime.Clear()
-            txtFromTime.Clear()
+            EndTimeEdit.Clear()
+            StartTimeEdit.Clear()
         End If
     End Sub
 
     Private Sub ClampStartDate(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If txtToTime.Text <> String.Empty Then
+        If EndTimeEdit.Text <> String.Empty Then
             ' Same rule for times: a start of 09:30 with an end of 09:00 sets the end to 09:30.
-            If CDate(txtFromTime.Text) > CDate(txtToTime.Text) Then
-                txtToTime.Text = txtFromTime.Text
+            If CDate(StartTimeEdit.Text) > CDate(EndTimeEdit.Text) Then
+                EndTimeEdit.Text = StartTimeEdit.Text
             End If
         End If
 

@@ -13,10 +13,10 @@ Partial Public NotInheritable Class BookingForm
             End If
         ElseIf e.KeyCode = Keys.Enter Then
             ' Plain Enter moves focus to the details editor instead of saving.
-            rtbPastaDetalhes.Focus()
+            TextEditor.Focus()
         ElseIf e.KeyCode = Keys.Delete Then
             ' Delete clears the quick search box for attachments.
-            txtAnexosPesquisaRapida.Clear()
+            SubjectBox.Clear()
         End If
     End Sub
     Private Sub OnEditorChangedA(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -29,26 +29,26 @@ Partial Public NotInheritable Class BookingForm
                 Me.Cursor = Cursors.WaitCursor
                 ' An empty search box closes the form without querying, after the user has already
                 ' confirmed the question above.
-                If txtNovaPastaPesquisaRapida.Text <> String.Empty Then
+                If MarkerLabel.Text <> String.Empty Then
                     ' CLng throws on non-numeric text, and the Catch below reports it. Only a
                     ' result of exactly 1 goes on to the reminders and closes the form; any other
                     ' value shows the information message.
-                    If DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071516787) + CStr(CLng(Me.txtNovaPastaPesquisaRapida.Text)) + String.Empty, QueryMode.Obreren, String.Empty) = 1 Then
+                    If DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071516787) + CStr(CLng(Me.MarkerLabel.Text)) + String.Empty, QueryMode.Obreren, String.Empty) = 1 Then
                         ScheduleDatabase.ValidateClock()
                         ScheduleDatabase.ScheduleReminders()
                         Me.Close()
                         If AppSettings.IsAdmin Then
-                            ' ciy values other than 0 to 3 fall through with no action. This runs
+                            ' ViewMode values other than 0 to 3 fall through with no action. This runs
                             ' after Me.Close has been called.
-                            Select Case MyForms.GetForms().dbo().ciy
+                            Select Case MyForms.GetForms().AppointmentsView.ViewMode
                                 Case 0
-                                    MyForms.GetForms().dbo().cju()
+                                    MyForms.GetForms().AppointmentsView.LoadScheduleGrid()
                                 Case 1
-                                    MyForms.GetForms().dbo().cjw()
+                                    MyForms.GetForms().AppointmentsView.LoadAppointments()
                                 Case 2
-                                    MyForms.GetForms().dbo().cjs(60)
+                                    MyForms.GetForms().AppointmentsView.LoadAppointments(60)
                                 Case 3
-                                    MyForms.GetForms().dbo().cjs(25)
+                                    MyForms.GetForms().AppointmentsView.LoadAppointments(25)
                             End Select
                         End If
                     Else
@@ -67,18 +67,18 @@ Partial Public NotInheritable Class BookingForm
     End Sub
     Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            If Me.PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Me.printDoc.Print()
+            If Me.PrinterDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Me.DocumentToPrint.Print()
             End If
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub OnPageSetupClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        manualAgenda.ShowDialog()
+        PageSetup.ShowDialog()
     End Sub
     Private Sub OnPrintSetupClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        ageDicas.ShowDialog()
+        PreviewDialog.ShowDialog()
     End Sub
     Private Sub OnPrintBegin(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
         ' Restarts at character 0 for every print job. Without this reset, a second print would
@@ -92,9 +92,9 @@ Partial Public NotInheritable Class BookingForm
             Me.Cursor = Cursors.WaitCursor
 
             'Send text to richtextbox
-            myRTB.Text = Me.rtbPastaDetalhes.Text
+            myRTB.Text = Me.TextEditor.Text
             ' Rtf is assigned after Text, so the printed copy keeps the editor's formatting.
-            myRTB.Rtf = Me.rtbPastaDetalhes.Rtf
+            myRTB.Rtf = Me.TextEditor.Rtf
 
             ' PrintRichText returns the index of the first character it did not fit on this page.
             ' _counter is the only state carried between pages, because a new box is built and
@@ -145,10 +145,10 @@ Partial Public NotInheritable Class BookingForm
     Private Sub OnEditorMouseUpdateUndo(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' The undo menu item is only refreshed on this mouse event, so it can lag behind keyboard
         ' edits.
-        If rtbPastaDetalhes.CanUndo Then
-            tsmrtbPastaDetalhesDesfazer.Items(0).Enabled = True
+        If TextEditor.CanUndo Then
+            EditorContextMenu.Items(0).Enabled = True
         Else
-            tsmrtbPastaDetalhesDesfazer.Items(0).Enabled = False
+            EditorContextMenu.Items(0).Enabled = False
         End If
 
     End Sub
@@ -162,28 +162,28 @@ Partial Public NotInheritable Class BookingForm
         IsDirty = True
     End Sub
     Private Sub OnFontToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.FontDialog.Font = Me.rtbPastaDetalhes.SelectionFont
+        Me.FontPicker.Font = Me.TextEditor.SelectionFont
         ' Any result other than Cancel applies the dialog's font to the current selection.
-        If Me.FontDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
-            Me.rtbPastaDetalhes.SelectionFont = Me.FontDialog.Font
+        If Me.FontPicker.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+            Me.TextEditor.SelectionFont = Me.FontPicker.Font
         End If
     End Sub
     Private Sub OnColorToolClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.ColorDialog.Color = Me.rtbPastaDetalhes.SelectionColor
-        If Me.ColorDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
-            Me.rtbPastaDetalhes.SelectionColor = Me.ColorDialog.Color
+        Me.ColorPicker.Color = Me.TextEditor.SelectionColor
+        If Me.ColorPicker.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+            Me.TextEditor.SelectionColor = Me.ColorPicker.Color
         End If
     End Sub
     Private Sub OnSelectionIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             ' The period check only runs when the first list is past index 0 and the second is
             ' past index 6.
-            If Me.cbbPastasLancamento.SelectedIndex > 0 AndAlso cbbAnexosLancamento.SelectedIndex > 6 Then
+            If Me.StyleComboBox3.SelectedIndex > 0 AndAlso StyleComboBox2.SelectedIndex > 6 Then
                 ' When the period is exceeded, the method exits before IsDirty is set.
-                If ScheduleHelpers.IsPeriodExceeded(Me.cbbPastasLancamento.SelectedIndex, Me.cbbAnexosLancamento.SelectedIndex) = True Then
+                If ScheduleHelpers.IsPeriodExceeded(Me.StyleComboBox3.SelectedIndex, Me.StyleComboBox2.SelectedIndex) = True Then
                     MsgBox(ResourceStrings.cxg(-2071513396), MsgBoxStyle.Information)
-                    Me.cbbAnexosLancamento.SelectedItem = 0
-                    Me.cbbAnexosLancamento.Focus()
+                    Me.StyleComboBox2.SelectedItem = 0
+                    Me.StyleComboBox2.Focus()
                     Exit Sub
                 End If
             End If
@@ -208,44 +208,44 @@ Partial Public NotInheritable Class BookingForm
         IsDirty = True
     End Sub
     Private Sub OnCopyClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.rtbPastaDetalhes.Copy()
+        Me.TextEditor.Copy()
     End Sub
     Private Sub OnPasteClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.rtbPastaDetalhes.Paste()
+        Me.TextEditor.Paste()
     End Sub
     Private Sub OnCutClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.rtbPastaDetalhes.Cut()
+        Me.TextEditor.Cut()
     End Sub
     Private Sub OnUndoClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.rtbPastaDetalhes.CanUndo Then
-            rtbPastaDetalhes.Undo()
+        If Me.TextEditor.CanUndo Then
+            TextEditor.Undo()
         End If
     End Sub
     Private Sub OnClearClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.rtbPastaDetalhes.Clear()
+        Me.TextEditor.Clear()
     End Sub
     Private Sub OnBulletOffClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.rtbPastaDetalhes.SelectionBullet = False
+        Me.TextEditor.SelectionBullet = False
     End Sub
     Private Sub OnIndentIncreaseClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' This sets an absolute indent rather than adding to the current one, so repeated clicks
         ' do not accumulate.
-        Me.rtbPastaDetalhes.SelectionIndent = 30
+        Me.TextEditor.SelectionIndent = 30
     End Sub
     Private Sub OnIndentDecreaseClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Absolute value as well: every click sets the same indent.
-        Me.rtbPastaDetalhes.SelectionIndent = -30
+        Me.TextEditor.SelectionIndent = -30
     End Sub
     Private Sub OnBulletOnClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.rtbPastaDetalhes.SelectionBullet = True
+        Me.TextEditor.SelectionBullet = True
     End Sub
     Private Sub OnPrintWithSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Me.Cursor = Cursors.WaitCursor
-            If Me.PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If Me.PrinterDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Copies the printer chosen in the dialog onto the document before printing.
-                Me.printDoc.PrinterSettings = Me.PrintDialog.PrinterSettings
-                Me.printDoc.Print()
+                Me.DocumentToPrint.PrinterSettings = Me.PrinterDialog.PrinterSettings
+                Me.DocumentToPrint.Print()
             End If
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -255,18 +255,18 @@ Partial Public NotInheritable Class BookingForm
     End Sub
     Private Sub OnListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            ' The two lists are kept in step by index: cbbNovaPastaResults holds the text that is
-            ' shown, and cbbNovaPastaResultsCombo holds the numeric value passed to CLng in the
+            ' The two lists are kept in step by index: SelectionComboBox2 holds the text that is
+            ' shown, and HiddenComboBox3 holds the numeric value passed to CLng in the
             ' queries below.
-            Me.cbbNovaPastaResultsCombo.SelectedIndex = Me.cbbNovaPastaResults.SelectedIndex
+            Me.HiddenComboBox3.SelectedIndex = Me.SelectionComboBox2.SelectedIndex
             ' Index 0 is the blank entry added when the list is loaded, so selecting it disables
             ' both link buttons.
-            If Me.cbbNovaPastaResults.Text <> String.Empty Then
-                Me.btnNovaPastaLinksCancel.Enabled = True
-                Me.btnNovaPastaLinks.Enabled = True
+            If Me.SelectionComboBox2.Text <> String.Empty Then
+                Me.ToolButton11.Enabled = True
+                Me.ToolButton12.Enabled = True
             Else
-                Me.btnNovaPastaLinksCancel.Enabled = False
-                Me.btnNovaPastaLinks.Enabled = False
+                Me.ToolButton11.Enabled = False
+                Me.ToolButton12.Enabled = False
             End If
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.cxg(-2071553716) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -274,7 +274,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
     Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.cbbNovaPastaResults.Text <> String.Empty Then
+        If Me.SelectionComboBox2.Text <> String.Empty Then
             Try
                 Me.Cursor = Cursors.WaitCursor
                 Dim iLinkId As Integer
@@ -282,7 +282,7 @@ Partial Public NotInheritable Class BookingForm
                 Dim AnexoInfo As System.Diagnostics.Process
 
                 'Obtem LinkId de acordo com o anexo selecionada
-                sPathCompleto = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553690) & CStr(CLng(Me.cbbNovaPastaResultsCombo.Text)) & String.Empty, QueryMode.Obreren)
+                sPathCompleto = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553690) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Obreren)
                 ' The stored path is started with its associated application only if the file
                 ' still exists. Otherwise the user is offered the removal of the link record.
                 If System.IO.File.Exists(sPathCompleto) Then
@@ -294,17 +294,17 @@ Partial Public NotInheritable Class BookingForm
                     AnexoInfo.Start()
                 Else
                     If MessageBox.Show(ResourceStrings.cxg(-2071553912), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                        iLinkId = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.cbbNovaPastaResultsCombo.Text)) & String.Empty, QueryMode.Agenda, String.Empty)
+                        iLinkId = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Agenda, String.Empty)
 
                         ' A result of 1 removes the selected entry from both lists, keeping them
                         ' aligned, and then clears the selection in each.
                         If iLinkId = 1 Then
                             'LIMPANDO DO LIST BOX
-                            Me.cbbNovaPastaResultsCombo.Items.Remove(Me.cbbNovaPastaResultsCombo.SelectedItem)
-                            Me.cbbNovaPastaResults.Items.Remove(Me.cbbNovaPastaResults.SelectedItem)
+                            Me.HiddenComboBox3.Items.Remove(Me.HiddenComboBox3.SelectedItem)
+                            Me.SelectionComboBox2.Items.Remove(Me.SelectionComboBox2.SelectedItem)
 
-                            Me.cbbNovaPastaResultsCombo.SelectedIndex = -1
-                            Me.cbbNovaPastaResults.SelectedIndex = -1
+                            Me.HiddenComboBox3.SelectedIndex = -1
+                            Me.SelectionComboBox2.SelectedIndex = -1
                         End If
                     End If
                 End If
@@ -321,34 +321,34 @@ Partial Public NotInheritable Class BookingForm
         Dim iLinkId As Integer
         Dim drLink As OleDbDataReader
 
-        If Me.cbbNovaPastaResults.Text <> String.Empty Then
-            If MessageBox.Show(ResourceStrings.cxg(-2071553800) & Me.cbbNovaPastaResults.Text & ResourceStrings.cxg(-2071566447), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+        If Me.SelectionComboBox2.Text <> String.Empty Then
+            If MessageBox.Show(ResourceStrings.cxg(-2071553800) & Me.SelectionComboBox2.Text & ResourceStrings.cxg(-2071566447), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                 Try
                     Me.Cursor = Cursors.WaitCursor
 
                     'Obtem LinkId de acordo com a anexo selecionada
-                    iLinkId = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.cbbNovaPastaResultsCombo.Text)) & String.Empty, QueryMode.Obreren, String.Empty)
+                    iLinkId = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Obreren, String.Empty)
 
                     ' Only a result of 1 clears and reloads the lists from the folder's remaining
                     ' links. When the reader has no rows, both lists stay empty.
                     If iLinkId = 1 Then
                         'LIMPANDO DO LIST BOX
-                        Me.cbbNovaPastaResultsCombo.Items.Clear()
-                        Me.cbbNovaPastaResults.Items.Clear()
+                        Me.HiddenComboBox3.Items.Clear()
+                        Me.SelectionComboBox2.Items.Clear()
 
                         'Verificando se relacionamento Link-Pasta esta vazio
-                        drLink = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) & CStr(CLng(Me.txtNovaPastaPesquisaRapida.Text)) & String.Empty, QueryMode.Obreren)
+                        drLink = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) & CStr(CLng(Me.MarkerLabel.Text)) & String.Empty, QueryMode.Obreren)
 
                         If drLink.HasRows = True Then
                             ' A leading blank entry is added to both lists so that an index still
                             ' refers to the same row in each.
-                            Me.cbbNovaPastaResults.Items.Add(String.Empty)
-                            Me.cbbNovaPastaResultsCombo.Items.Add(String.Empty)
+                            Me.SelectionComboBox2.Items.Add(String.Empty)
+                            Me.HiddenComboBox3.Items.Add(String.Empty)
                             Do While drLink.Read
                                 ' Both lists are filled in the same loop, so entry i in each comes
                                 ' from the same reader row.
-                                Me.cbbNovaPastaResults.Items.Add(drLink(ResourceStrings.cxg(-2071588715)))
-                                Me.cbbNovaPastaResultsCombo.Items.Add(drLink(ResourceStrings.cxg(-2071565130)))
+                                Me.SelectionComboBox2.Items.Add(drLink(ResourceStrings.cxg(-2071588715)))
+                                Me.HiddenComboBox3.Items.Add(drLink(ResourceStrings.cxg(-2071565130)))
                             Loop
 
                             If drLink.IsClosed = False Then
@@ -372,9 +372,9 @@ Partial Public NotInheritable Class BookingForm
     End Sub
     Private Sub OnFontToolClickGuarded(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Me.FontDialog.Font = Me.rtbPastaDetalhes.SelectionFont
-            If Me.FontDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
-                Me.rtbPastaDetalhes.SelectionFont = Me.FontDialog.Font
+            Me.FontPicker.Font = Me.TextEditor.SelectionFont
+            If Me.FontPicker.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+                Me.TextEditor.SelectionFont = Me.FontPicker.Font
             End If
         Catch ex As Exception
 
@@ -382,9 +382,9 @@ Partial Public NotInheritable Class BookingForm
     End Sub
     Private Sub OnColorToolClickGuarded(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Me.ColorDialog.Color = Me.rtbPastaDetalhes.SelectionColor
-            If Me.ColorDialog.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
-                Me.rtbPastaDetalhes.SelectionColor = Me.ColorDialog.Color
+            Me.ColorPicker.Color = Me.TextEditor.SelectionColor
+            If Me.ColorPicker.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+                Me.TextEditor.SelectionColor = Me.ColorPicker.Color
             End If
         Catch ex As Exception
 
@@ -393,14 +393,14 @@ Partial Public NotInheritable Class BookingForm
 #Region "Handlers"
     Private Sub OnBackColorClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim cd As ColorDialog = Me.ColorDialog
-            cd.Color = Me.rtbPastaDetalhes.BackColor
+            Dim cd As ColorDialog = Me.ColorPicker
+            cd.Color = Me.TextEditor.BackColor
             cd.ShowDialog()
             ' The dialog result is not checked. A change is detected by comparing colours, so
             ' Cancel or picking the same colour leaves IsDirty untouched.
-            If cd.Color <> Me.rtbPastaDetalhes.BackColor Then
+            If cd.Color <> Me.TextEditor.BackColor Then
                 'determina nova cor
-                Me.rtbPastaDetalhes.BackColor = cd.Color
+                Me.TextEditor.BackColor = cd.Color
                 IsDirty = True
             End If
             cd = Nothing
@@ -413,15 +413,15 @@ Partial Public NotInheritable Class BookingForm
         MyForms.GetForms().dbg().Show()
     End Sub
     Private Sub OnHideFirstClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.pnlFiltrosPastas.Visible = False
+        Me.NoticePanel.Visible = False
     End Sub
 
     Private Sub OnHideSecondClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.pnlFiltrosPastas.Visible = False
+        Me.NoticePanel.Visible = False
     End Sub
 
     Private Sub OnGridBeforeMouseDown(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.BeforeMouseDownEventArgs)
-        Dim info As C1.Win.C1FlexGrid.HitTestInfo = ffdAnexos.HitTest(e.X, e.Y)
+        Dim info As C1.Win.C1FlexGrid.HitTestInfo = BookingGrid.HitTest(e.X, e.Y)
         ' Records the grid row under the pointer before the grid handles the click, for use by
         ' later handlers.
         ClickedRow = info.Row
@@ -430,11 +430,11 @@ Partial Public NotInheritable Class BookingForm
     Private Sub OnResizeLayout(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         ' Leaves a 10-pixel margin inside the tab page. The filter panel is sized to the whole tab
         ' page.
-        rtbPastaDetalhes.Width = tbpPastaDetalhes.Width - 10
-        rtbPastaDetalhes.Height = tbpPastaDetalhes.Height - 10
-        pnlFiltrosPastas.Size = tbpPastaDetalhes.Size
+        TextEditor.Width = TextTabPage.Width - 10
+        TextEditor.Height = TextTabPage.Height - 10
+        NoticePanel.Size = TextTabPage.Size
 
-        Dim fl As C1.Win.C1FlexGrid.C1FlexGrid = ffdAnexos
+        Dim fl As C1.Win.C1FlexGrid.C1FlexGrid = BookingGrid
         Dim dWidth As Double
         Dim iBorder As Integer
         Dim iVScroll As Integer
@@ -473,7 +473,7 @@ Partial Public NotInheritable Class BookingForm
             If e.Index <> -1 Then
                 ' Items are drawn as plain black text in the list's own font, inside the item
                 ' bounds.
-                e.Graphics.DrawString(cbbPastasEvento.Items(e.Index).ToString(), cbbPastasEvento.Font, Brushes.Black, New Rectangle(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height))
+                e.Graphics.DrawString(StyleComboBox1.Items(e.Index).ToString(), StyleComboBox1.Font, Brushes.Black, New Rectangle(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height))
             End If
         Catch ex As Exception
 

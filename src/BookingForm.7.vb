@@ -4,8 +4,8 @@ Partial Public NotInheritable Class BookingForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Removes the selected entry from LstVis1 after confirmation. It then rebuilds
-    ''' TxtDocentiClassi from column 10 of each grid row whose column 0 equals a remaining item.
+    ''' Removes the selected entry from EntryCombo4 after confirmation. It then rebuilds
+    ''' HiddenLabel5 from column 10 of each grid row whose column 0 equals a remaining item.
     ''' </summary>
     Private Sub OnDeleteFirstEntryClick(sender As System.Object, e As System.EventArgs)
         Try
@@ -13,31 +13,31 @@ Partial Public NotInheritable Class BookingForm
 
             Dim X As Integer
             Dim Y As Integer
-            Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = GridEventoValutazione
+            Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = BookingGrid
             ' Empty Text means nothing is selected, so nothing is removed.
-            If LstVis1.Text = String.Empty Then
+            If EntryCombo4.Text = String.Empty Then
                 MessageBox.Show("Non hai selezionato nessun Docente/Classe da eliminare!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'Esco
             Else
-                If MessageBox.Show("Volete davvero eliminare la classe " + LstVis1.Text + "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    LstVis1.RemoveItem(LstVis1.Row)
-                    LstVis1.Refresh()
+                If MessageBox.Show("Volete davvero eliminare la classe " + EntryCombo4.Text + "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    EntryCombo4.RemoveItem(EntryCombo4.Row)
+                    EntryCombo4.Refresh()
                     ' Cleared before rebuilding so the removed entry's value drops out. If the
                     ' list is now empty, the text stays empty.
-                    TxtDocentiClassi.Text = String.Empty
-                    If LstVis1.ListCount > 0 Then
-                        For X = 0 To LstVis1.ListCount - 1
+                    HiddenLabel5.Text = String.Empty
+                    If EntryCombo4.ListCount > 0 Then
+                        For X = 0 To EntryCombo4.ListCount - 1
                             ' The scan starts at row 2, so rows 0 and 1 never take part in
                             ' matching.
                             For Y = 2 To FlexGrid.Rows.Count - 1
                                 ' Exact string comparison of column 0 with the item text. Every
                                 ' matching grid row appends, so duplicate names add their value
                                 ' more than once.
-                                If CStr(FlexGrid(Y, 0)) = LstVis1.GetItemText(X, 0) Then
+                                If CStr(FlexGrid(Y, 0)) = EntryCombo4.GetItemText(X, 0) Then
                                     ' Each value is prefixed with ", ", so the result begins with
                                     ' a comma. For example, items matching ids 5 and 7 give ", 5,
                                     ' 7".
-                                    TxtDocentiClassi.Text = TxtDocentiClassi.Text + ", " + CStr(FlexGrid(Y, 10))
+                                    HiddenLabel5.Text = HiddenLabel5.Text + ", " + CStr(FlexGrid(Y, 10))
                                 End If
                             Next Y
                         Next X
@@ -55,7 +55,7 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     ''' <summary>
-    ''' Same steps as the LstVis1 handler, for LstVis2, rebuilding TxtAssenti.
+    ''' Same steps as the EntryCombo4 handler, for EntryCombo3, rebuilding HiddenLabel4.
     ''' </summary>
     Private Sub OnDeleteSecondEntryClick(sender As System.Object, e As System.EventArgs)
         Try
@@ -63,21 +63,21 @@ Partial Public NotInheritable Class BookingForm
 
             Dim X As Integer
             Dim Y As Integer
-            Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = GridEventoValutazione
-            If LstVis2.Text = String.Empty Then
+            Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = BookingGrid
+            If EntryCombo3.Text = String.Empty Then
                 MessageBox.Show("Non hai selezionato nessun Docente/Classe da eliminare!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'Esco
             Else
-                If MessageBox.Show("Volete davvero eliminare la classe " + LstVis2.Text + "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    LstVis2.RemoveItem(LstVis2.Row)
-                    LstVis2.Refresh()
-                    ' Cleared before rebuilding. It stays empty when LstVis2 has no items left.
-                    TxtAssenti.Text = String.Empty
-                    If LstVis2.ListCount > 0 Then
-                        For X = 0 To LstVis2.ListCount - 1
+                If MessageBox.Show("Volete davvero eliminare la classe " + EntryCombo3.Text + "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    EntryCombo3.RemoveItem(EntryCombo3.Row)
+                    EntryCombo3.Refresh()
+                    ' Cleared before rebuilding. It stays empty when EntryCombo3 has no items left.
+                    HiddenLabel4.Text = String.Empty
+                    If EntryCombo3.ListCount > 0 Then
+                        For X = 0 To EntryCombo3.ListCount - 1
                             For Y = 2 To FlexGrid.Rows.Count - 1
-                                If CStr(FlexGrid(Y, 0)) = LstVis2.GetItemText(X, 0) Then
-                                    TxtAssenti.Text = TxtAssenti.Text + ", " + CStr(FlexGrid(Y, 10))
+                                If CStr(FlexGrid(Y, 0)) = EntryCombo3.GetItemText(X, 0) Then
+                                    HiddenLabel4.Text = HiddenLabel4.Text + ", " + CStr(FlexGrid(Y, 10))
                                 End If
                             Next Y
                         Next X
@@ -93,7 +93,7 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     ''' <summary>
-    ''' Same steps as the LstVis1 handler, for LstVis3, rebuilding TxtDocentiAssenti.
+    ''' Same steps as the EntryCombo4 handler, for EntryCombo2, rebuilding HiddenLabel3.
     ''' </summary>
     Private Sub OnDeleteThirdEntryClick(sender As System.Object, e As System.EventArgs)
         Try
@@ -101,21 +101,21 @@ Partial Public NotInheritable Class BookingForm
 
             Dim X As Integer
             Dim Y As Integer
-            Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = GridEventoValutazione
-            If LstVis3.Text = String.Empty Then
+            Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = BookingGrid
+            If EntryCombo2.Text = String.Empty Then
                 MessageBox.Show("Non hai selezionato nessun Docente/Classe da eliminare!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'Esco
             Else
-                If MessageBox.Show("Volete davvero eliminare la classe " + LstVis3.Text + "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    LstVis3.RemoveItem(LstVis3.Row)
-                    LstVis3.Refresh()
-                    ' Cleared before rebuilding. It stays empty when LstVis3 has no items left.
-                    TxtDocentiAssenti.Text = String.Empty
-                    If LstVis3.ListCount > 0 Then
-                        For X = 0 To LstVis3.ListCount - 1
+                If MessageBox.Show("Volete davvero eliminare la classe " + EntryCombo2.Text + "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    EntryCombo2.RemoveItem(EntryCombo2.Row)
+                    EntryCombo2.Refresh()
+                    ' Cleared before rebuilding. It stays empty when EntryCombo2 has no items left.
+                    HiddenLabel3.Text = String.Empty
+                    If EntryCombo2.ListCount > 0 Then
+                        For X = 0 To EntryCombo2.ListCount - 1
                             For Y = 2 To FlexGrid.Rows.Count - 1
-                                If CStr(FlexGrid(Y, 0)) = LstVis3.GetItemText(X, 0) Then
-                                    TxtDocentiAssenti.Text = TxtDocentiAssenti.Text + ", " + CStr(FlexGrid(Y, 10))
+                                If CStr(FlexGrid(Y, 0)) = EntryCombo2.GetItemText(X, 0) Then
+                                    HiddenLabel3.Text = HiddenLabel3.Text + ", " + CStr(FlexGrid(Y, 10))
                                 End If
                             Next Y
                         Next X
@@ -131,7 +131,7 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     ''' <summary>
-    ''' Same steps as the LstVis1 handler, for LstVis4, rebuilding TxtAlunni.
+    ''' Same steps as the EntryCombo4 handler, for EntryCombo1, rebuilding HiddenLabel2.
     ''' </summary>
     Private Sub OnDeleteFourthEntryClick(sender As System.Object, e As System.EventArgs)
         Try
@@ -139,21 +139,21 @@ Partial Public NotInheritable Class BookingForm
 
             Dim X As Integer
             Dim Y As Integer
-            Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = GridEventoValutazione
-            If LstVis4.Text = String.Empty Then
+            Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = BookingGrid
+            If EntryCombo1.Text = String.Empty Then
                 MessageBox.Show("Non hai selezionato nessun Docente/Classe da eliminare!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'Esco
             Else
-                If MessageBox.Show("Volete davvero eliminare la classe " + LstVis4.Text + "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    LstVis4.RemoveItem(LstVis4.Row)
-                    LstVis4.Refresh()
-                    ' Cleared before rebuilding. It stays empty when LstVis4 has no items left.
-                    TxtAlunni.Text = String.Empty
-                    If LstVis4.ListCount > 0 Then
-                        For X = 0 To LstVis4.ListCount - 1
+                If MessageBox.Show("Volete davvero eliminare la classe " + EntryCombo1.Text + "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    EntryCombo1.RemoveItem(EntryCombo1.Row)
+                    EntryCombo1.Refresh()
+                    ' Cleared before rebuilding. It stays empty when EntryCombo1 has no items left.
+                    HiddenLabel2.Text = String.Empty
+                    If EntryCombo1.ListCount > 0 Then
+                        For X = 0 To EntryCombo1.ListCount - 1
                             For Y = 2 To FlexGrid.Rows.Count - 1
-                                If CStr(FlexGrid(Y, 0)) = LstVis4.GetItemText(X, 0) Then
-                                    TxtAlunni.Text = TxtAlunni.Text + ", " + CStr(FlexGrid(Y, 10))
+                                If CStr(FlexGrid(Y, 0)) = EntryCombo1.GetItemText(X, 0) Then
+                                    HiddenLabel2.Text = HiddenLabel2.Text + ", " + CStr(FlexGrid(Y, 10))
                                 End If
                             Next Y
                         Next X
@@ -169,54 +169,54 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     ''' <summary>
-    ''' Saves changes to the appointment whose id is in TxtCodice. Checks run in this order:
+    ''' Saves changes to the appointment whose id is in HiddenLabel1. Checks run in this order:
     ''' subject, place, start date, end date, date conflicts per list, then time conflicts. The
     ''' first failure stops the save.
     ''' </summary>
     Private Sub OnSaveClick(sender As System.Object, e As System.EventArgs)
         ' This check sits outside the Try, so the wait cursor is not yet set when it fails.
-        If TxtOggettoEvento.Text = String.Empty Then
+        If SubjectBox.Text = String.Empty Then
             MessageBox.Show("Devi inserire l'oggetto dell'evento!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             'Esco
         Else
             Try
                 Dim X As Integer
                 Me.Cursor = Cursors.WaitCursor
-                Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = GridEventoValutazione
-                If TxtLuogoEvento.Text = String.Empty Then
+                Dim FlexGrid As C1.Win.C1FlexGrid.C1FlexGrid = BookingGrid
+                If EntryTextBox.Text = String.Empty Then
                     MessageBox.Show("Devi inserire il luogo dell'evento!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                    TxtLuogoEvento.Focus()
+                    EntryTextBox.Focus()
                     'Esco
                 Else
-                    If TxtDataInizio.Text = String.Empty Then
+                    If EntryDateEdit4.Text = String.Empty Then
                         MessageBox.Show("Devi inserire la data di inizio da ripetere dell'evento!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                        TxtDataInizio.Focus()
+                        EntryDateEdit4.Focus()
                         'Esco
                     Else
-                        If TxtDataFine.Text = String.Empty Then
+                        If EntryDateEdit2.Text = String.Empty Then
                             MessageBox.Show("Devi inserire la data di fine per la ripetizione dell'evento!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                            TxtDataFine.Focus()
+                            EntryDateEdit2.Focus()
                             'Esco
                         Else
                             Dim TmpIDItem As Long
 
                             '-------------CONTROLLO NELL'AGENDA DEI DOCENTI--------------
-                            If LstVis1.ListCount > 0 Then
+                            If EntryCombo4.ListCount > 0 Then
                                 ' The search uses the comma-joined text built by the delete
                                 ' handlers, not the list items themselves.
-                                TmpIDItem = FindLatestEntryId(CDate(TxtDataInizio.Text), TxtDocentiClassi.Text, 1)
+                                TmpIDItem = FindLatestEntryId(CDate(EntryDateEdit4.Text), HiddenLabel5.Text, 1)
                                 ' A nonzero id only blocks the save if some grid row from 2 on
                                 ' carries that id in column 10. If no row matches, no message is
                                 ' shown and the save goes on. A column 10 cell that CLng cannot
                                 ' convert throws, and the outer handler ends the save.
                                 If TmpIDItem <> 0 Then
-                                    For X = 2 To GridEventoValutazione.Rows.Count - 1
-                                        If TmpIDItem = CLng(GridEventoValutazione(X, 10)) Then
-                                            MessageBox.Show("Eventuale evento NON aggiorato a causa del docente " + CStr(GridEventoValutazione(X, 0)) + " impegnato!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                                    For X = 2 To BookingGrid.Rows.Count - 1
+                                        If TmpIDItem = CLng(BookingGrid(X, 10)) Then
+                                            MessageBox.Show("Eventuale evento NON aggiorato a causa del docente " + CStr(BookingGrid(X, 0)) + " impegnato!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                                             ' Exit Sub inside the Try still runs the Finally
                                             ' block, so the cursor is restored on every early
                                             ' exit.
-                                            TxtDataInizio.Focus()
+                                            EntryDateEdit4.Focus()
                                             'Esco
                                             Exit Sub
                                         End If
@@ -224,29 +224,29 @@ Partial Public NotInheritable Class BookingForm
                                 End If
                             End If
                             '-------------CONTROLLO NELL'AGENDA DELLE CLASSI--------------
-                            If LstVis2.ListCount > 0 Then
-                                TmpIDItem = FindLatestEntryId(CDate(TxtDataInizio.Text), TxtAssenti.Text, 2)
+                            If EntryCombo3.ListCount > 0 Then
+                                TmpIDItem = FindLatestEntryId(CDate(EntryDateEdit4.Text), HiddenLabel4.Text, 2)
                                 If TmpIDItem <> 0 Then
-                                    For X = 2 To GridEventoValutazione.Rows.Count - 1
-                                        If TmpIDItem = CLng(GridEventoValutazione(X, 10)) Then
-                                            MessageBox.Show("Eventuale evento NON aggiorato a causa del docente " + CStr(GridEventoValutazione(X, 0)) + " impegnata!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            TxtDataInizio.Focus()
+                                    For X = 2 To BookingGrid.Rows.Count - 1
+                                        If TmpIDItem = CLng(BookingGrid(X, 10)) Then
+                                            MessageBox.Show("Eventuale evento NON aggiorato a causa del docente " + CStr(BookingGrid(X, 0)) + " impegnata!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                            EntryDateEdit4.Focus()
                                             'Esco
                                             Exit Sub
                                         End If
                                     Next
                                 End If
                             End If
-                            If LstVis3.ListCount > 0 Then
+                            If EntryCombo2.ListCount > 0 Then
                                 ' Lists 3 and 4 are checked against the end date. Lists 1 and 2
                                 ' are checked against the start date. The last argument pairs
                                 ' lists 1 and 3 with mode 1, and lists 2 and 4 with mode 2.
-                                TmpIDItem = FindLatestEntryId(CDate(TxtDataFine.Text), TxtDocentiAssenti.Text, 1)
+                                TmpIDItem = FindLatestEntryId(CDate(EntryDateEdit2.Text), HiddenLabel3.Text, 1)
                                 If TmpIDItem <> 0 Then
-                                    For X = 2 To GridEventoValutazione.Rows.Count - 1
-                                        If TmpIDItem = CLng(GridEventoValutazione(X, 10)) Then
-                                            MessageBox.Show("Evento NON aggiorato a causa del docente " + CStr(GridEventoValutazione(X, 0)) + " impegnato!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            TxtDataFine.Focus()
+                                    For X = 2 To BookingGrid.Rows.Count - 1
+                                        If TmpIDItem = CLng(BookingGrid(X, 10)) Then
+                                            MessageBox.Show("Evento NON aggiorato a causa del docente " + CStr(BookingGrid(X, 0)) + " impegnato!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                            EntryDateEdit2.Focus()
                                             'Esco
                                             Exit Sub
                                         End If
@@ -255,15 +255,15 @@ Partial Public NotInheritable Class BookingForm
                             End If
 
                             '-------------CONTROLLO NELL'AGENDA DELLE CLASSI--------------
-                            If LstVis4.ListCount > 0 Then
+                            If EntryCombo1.ListCount > 0 Then
                                 ' The list 4 check uses the end date and mode 2, with the text
-                                ' from TxtAlunni.
-                                TmpIDItem = FindLatestEntryId(CDate(TxtDataFine.Text), TxtAlunni.Text, 2)
+                                ' from HiddenLabel2.
+                                TmpIDItem = FindLatestEntryId(CDate(EntryDateEdit2.Text), HiddenLabel2.Text, 2)
                                 If TmpIDItem <> 0 Then
-                                    For X = 2 To GridEventoValutazione.Rows.Count - 1
-                                        If TmpIDItem = CLng(GridEventoValutazione(X, 10)) Then
-                                            MessageBox.Show("Evento NON aggiorato a causa del docente " + CStr(GridEventoValutazione(X, 0)) + " impegnata!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            TxtDataFine.Focus()
+                                    For X = 2 To BookingGrid.Rows.Count - 1
+                                        If TmpIDItem = CLng(BookingGrid(X, 10)) Then
+                                            MessageBox.Show("Evento NON aggiorato a causa del docente " + CStr(BookingGrid(X, 0)) + " impegnata!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                            EntryDateEdit2.Focus()
                                             'Esco
                                             Exit Sub
                                         End If
@@ -274,27 +274,27 @@ Partial Public NotInheritable Class BookingForm
                             ' Time checks run only when a time is typed. The start time is checked
                             ' for lists 1 and 2 only. The end time is checked for lists 3 and 4
                             ' only.
-                            If TxtOraInizio.Text <> String.Empty Then
-                                If LstVis1.ListCount > 0 Then
-                                    TmpIDItem = FindLatestEntryIdByTime(CDate(TxtOraInizio.Text), TxtDocentiClassi.Text, 1)
+                            If EntryDateEdit3.Text <> String.Empty Then
+                                If EntryCombo4.ListCount > 0 Then
+                                    TmpIDItem = FindLatestEntryIdByTime(CDate(EntryDateEdit3.Text), HiddenLabel5.Text, 1)
                                     If TmpIDItem <> 0 Then
-                                        For X = 2 To GridEventoValutazione.Rows.Count - 1
-                                            If TmpIDItem = CLng(GridEventoValutazione(X, 10)) Then
-                                                MessageBox.Show("Evento NON aggiornato all'ora di inizio a causa di " + CStr(GridEventoValutazione(X, 0)) + " impegnato!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                                                TxtOraInizio.Focus()
+                                        For X = 2 To BookingGrid.Rows.Count - 1
+                                            If TmpIDItem = CLng(BookingGrid(X, 10)) Then
+                                                MessageBox.Show("Evento NON aggiornato all'ora di inizio a causa di " + CStr(BookingGrid(X, 0)) + " impegnato!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                                                EntryDateEdit3.Focus()
                                                 'Esco
                                                 Exit Sub
                                             End If
                                         Next
                                     End If
                                 End If
-                                If LstVis2.ListCount > 0 Then
-                                    TmpIDItem = FindLatestEntryIdByTime(CDate(TxtOraInizio.Text), TxtAssenti.Text, 2)
+                                If EntryCombo3.ListCount > 0 Then
+                                    TmpIDItem = FindLatestEntryIdByTime(CDate(EntryDateEdit3.Text), HiddenLabel4.Text, 2)
                                     If TmpIDItem <> 0 Then
-                                        For X = 2 To GridEventoValutazione.Rows.Count - 1
-                                            If TmpIDItem = CLng(GridEventoValutazione(X, 10)) Then
-                                                MessageBox.Show("Evento NON aggiornato all'ora di inizio a causa di " + CStr(GridEventoValutazione(X, 0)) + " impegnata!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                                                TxtOraInizio.Focus()
+                                        For X = 2 To BookingGrid.Rows.Count - 1
+                                            If TmpIDItem = CLng(BookingGrid(X, 10)) Then
+                                                MessageBox.Show("Evento NON aggiornato all'ora di inizio a causa di " + CStr(BookingGrid(X, 0)) + " impegnata!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                                                EntryDateEdit3.Focus()
                                                 'Esco
                                                 Exit Sub
                                             End If
@@ -302,29 +302,29 @@ Partial Public NotInheritable Class BookingForm
                                     End If
                                 End If
                             End If
-                            ' The end time is checked only when TxtOraFine has text. An empty end
+                            ' The end time is checked only when EntryDateEdit1 has text. An empty end
                             ' time skips these checks and stores 0.
-                            If TxtOraFine.Text <> String.Empty Then
-                                If LstVis3.ListCount > 0 Then
-                                    TmpIDItem = FindLatestEntryIdByTime(CDate(TxtOraFine.Text), TxtDocentiAssenti.Text, 1)
+                            If EntryDateEdit1.Text <> String.Empty Then
+                                If EntryCombo2.ListCount > 0 Then
+                                    TmpIDItem = FindLatestEntryIdByTime(CDate(EntryDateEdit1.Text), HiddenLabel3.Text, 1)
                                     If TmpIDItem <> 0 Then
-                                        For X = 2 To GridEventoValutazione.Rows.Count - 1
-                                            If TmpIDItem = CLng(GridEventoValutazione(X, 10)) Then
-                                                MessageBox.Show("Evento NON aggiornato all'ora di fine a causa di " + CStr(GridEventoValutazione(X, 0)) + " impegnato!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                                                TxtOraFine.Focus()
+                                        For X = 2 To BookingGrid.Rows.Count - 1
+                                            If TmpIDItem = CLng(BookingGrid(X, 10)) Then
+                                                MessageBox.Show("Evento NON aggiornato all'ora di fine a causa di " + CStr(BookingGrid(X, 0)) + " impegnato!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                                                EntryDateEdit1.Focus()
                                                 'Esco
                                                 Exit Sub
                                             End If
                                         Next
                                     End If
                                 End If
-                                If LstVis4.ListCount > 0 Then
-                                    TmpIDItem = FindLatestEntryIdByTime(CDate(TxtOraFine.Text), TxtAlunni.Text, 2)
+                                If EntryCombo1.ListCount > 0 Then
+                                    TmpIDItem = FindLatestEntryIdByTime(CDate(EntryDateEdit1.Text), HiddenLabel2.Text, 2)
                                     If TmpIDItem <> 0 Then
-                                        For X = 2 To GridEventoValutazione.Rows.Count - 1
-                                            If TmpIDItem = CLng(GridEventoValutazione(X, 10)) Then
-                                                MessageBox.Show("Evento NON aggiornato all'ora di fine a causa di " + CStr(GridEventoValutazione(X, 0)) + " impegnata!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                                                TxtOraFine.Focus()
+                                        For X = 2 To BookingGrid.Rows.Count - 1
+                                            If TmpIDItem = CLng(BookingGrid(X, 10)) Then
+                                                MessageBox.Show("Evento NON aggiornato all'ora di fine a causa di " + CStr(BookingGrid(X, 0)) + " impegnata!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                                                EntryDateEdit1.Focus()
                                                 'Esco
                                                 Exit Sub
                                             End If
@@ -350,34 +350,34 @@ Partial Public NotInheritable Class BookingForm
                             TmpCla4 = Nothing
                             ' These texts are put inside single-quoted SQL literals with each '
                             ' doubled. For example, D'Amico becomes D''Amico.
-                            If LstVis1.ListCount > 0 Then TmpCla1 = TxtDocentiClassi.Text
-                            If LstVis2.ListCount > 0 Then TmpCla2 = TxtAssenti.Text
-                            If LstVis3.ListCount > 0 Then TmpCla3 = TxtDocentiAssenti.Text
-                            If LstVis4.ListCount > 0 Then TmpCla4 = TxtAlunni.Text
+                            If EntryCombo4.ListCount > 0 Then TmpCla1 = HiddenLabel5.Text
+                            If EntryCombo3.ListCount > 0 Then TmpCla2 = HiddenLabel4.Text
+                            If EntryCombo2.ListCount > 0 Then TmpCla3 = HiddenLabel3.Text
+                            If EntryCombo1.ListCount > 0 Then TmpCla4 = HiddenLabel2.Text
                             '-------------------------
-                            If TxtOraInizio.Text <> String.Empty Then
+                            If EntryDateEdit3.Text <> String.Empty Then
                                 ' Because .Date keeps only the day part, the number joined into
                                 ' the SQL text is always whole. No culture decimal separator
                                 ' reaches the statement. A blank time is written as 0.
-                                TmpOraInizio = CDate(TxtOraInizio.Text).Date.ToOADate
+                                TmpOraInizio = CDate(EntryDateEdit3.Text).Date.ToOADate
                             Else
                                 TmpOraInizio = 0
                             End If
-                            If TxtOraFine.Text <> String.Empty Then
-                                TmpOraFine = CDate(TxtOraFine.Text).Date.ToOADate
+                            If EntryDateEdit1.Text <> String.Empty Then
+                                TmpOraFine = CDate(EntryDateEdit1.Text).Date.ToOADate
                             Else
                                 TmpOraFine = 0
                             End If
                             '-------------------------
-                            If DataAccess.DataAccess.MsgSql("Update CalAppuntamenti Set OggettoAppuntamenti='" & Replace(TxtLuogoEvento.Text, "'", "''") & "', " &
-                                    "DaInAppuntamenti=" & CDate(TxtDataInizio.Text).Date.ToOADate & ", " &
+                            If DataAccess.DataAccess.MsgSql("Update CalAppuntamenti Set OggettoAppuntamenti='" & Replace(EntryTextBox.Text, "'", "''") & "', " &
+                                    "DaInAppuntamenti=" & CDate(EntryDateEdit4.Text).Date.ToOADate & ", " &
                                     "DaOraInAppuntamenti=" & TmpOraInizio & ", " &
-                                    "AInAppuntamenti=" & CDate(TxtDataFine.Text).Date.ToOADate & ", " &
+                                    "AInAppuntamenti=" & CDate(EntryDateEdit2.Text).Date.ToOADate & ", " &
                                     "AOraInAppuntamenti=" & TmpOraFine & ", " &
                                     "Cla1Appuntamenti='" & Replace(TmpCla1, "'", "''") & "', " &
                                     "Cla2Appuntamenti='" & Replace(TmpCla2, "'", "''") & "', " &
                                     "Cla3Appuntamenti='" & Replace(TmpCla3, "'", "''") & "', " &
-                                    "Cla4Appuntamenti='" & Replace(TmpCla4, "'", "''") & "' Where IdAppuntamenti=" & CStr(CLng(TxtCodice.Text)) & String.Empty, QueryMode.Write, String.Empty) = 1 Then
+                                    "Cla4Appuntamenti='" & Replace(TmpCla4, "'", "''") & "' Where IdAppuntamenti=" & CStr(CLng(HiddenLabel1.Text)) & String.Empty, QueryMode.Write, String.Empty) = 1 Then
                                 ' Only a result of exactly 1 counts as success. The form is reset
                                 ' first, and then the agenda grid is reloaded.
                                 ResetForm(sender, e)
@@ -392,11 +392,19 @@ Partial Public NotInheritable Class BookingForm
                 End If
             Catch exc As Exception
                 ' This catches CDate failures on unparsable dates or times, and CLng failures on
-                ' TxtCodice. Nothing is written when one of these throws before the update.
+                ' HiddenLabel1. Nothing is written when one of these throws before the update.
                 MessageBox.Show("Errore: " + exc.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Finally
                 Me.Cursor = Cursors.Default
             End Try
         End If
     End Sub
+    ''' <summary>
+    ''' The same search for the second pair of dates (EntryDateEdit3 and EntryDateEdit1), which the
+    ''' grid keeps in the alternate date columns.
+    ''' </summary>
+    Private Function FindLatestEntryIdByTime(ByVal afterDate As Date, ByVal idList As String, ByVal dateColumnMode As Byte) As Long
+        Return FindAlternateEntryId(afterDate, idList, dateColumnMode)
+    End Function
+
 End Class

@@ -5,15 +5,15 @@ Partial Public NotInheritable Class BookingForm
         Try
             ' Both fields must be filled. If either text is not a date, CDate throws and the Catch
             ' ignores it, so no field is cleared.
-            If T_01.Text <> String.Empty And T_02.Text <> String.Empty Then
-                If CDate(T_01.Text) > CDate(T_02.Text) Then
+            If EntryDateEdit4.Text <> String.Empty And EntryDateEdit2.Text <> String.Empty Then
+                If CDate(EntryDateEdit4.Text) > CDate(EntryDateEdit2.Text) Then
                     MessageBox.Show(ResourceStrings.GetString(-2071515427), AppSettings.ErrorCaption, _
                                      MessageBoxButtons.OK, _
                                      MessageBoxIcon.Information)
                     ' This handler clears the first date. The second handler runs the same test
                     ' but clears the second date.
-                    T_01.ValueIsDbNull = True
-                    T_01.Focus()
+                    EntryDateEdit4.ValueIsDbNull = True
+                    EntryDateEdit4.Focus()
                 End If
             End If
         Catch x As Exception
@@ -21,13 +21,13 @@ Partial Public NotInheritable Class BookingForm
     End Sub
     Private Sub ValidateSecondDate(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            If T_01.Text <> String.Empty And T_02.Text <> String.Empty Then
-                If CDate(T_01.Text) > CDate(T_02.Text) Then
+            If EntryDateEdit4.Text <> String.Empty And EntryDateEdit2.Text <> String.Empty Then
+                If CDate(EntryDateEdit4.Text) > CDate(EntryDateEdit2.Text) Then
                     MessageBox.Show(ResourceStrings.GetString(-2071515588), AppSettings.ErrorCaption, _
                                     MessageBoxButtons.OK, _
                                     MessageBoxIcon.Information)
-                    T_02.ValueIsDbNull = True
-                    T_02.Focus()
+                    EntryDateEdit2.ValueIsDbNull = True
+                    EntryDateEdit2.Focus()
                 End If
             End If
         Catch x As Exception
@@ -35,16 +35,16 @@ Partial Public NotInheritable Class BookingForm
     End Sub
     Private Sub UpdateRowButtonsState(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Rows 0 and 1 are not entries, so the delete button works only from row 2 on.
-        If F_03.Row > 1 Then
-            B_00.Enabled = True
+        If BookingGrid.Row > 1 Then
+            GridButton2.Enabled = True
         Else
-            B_00.Enabled = False
+            GridButton2.Enabled = False
         End If
     End Sub
     Private Sub DeleteSelectedRow(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim c As Integer
         Try
-            With F_03
+            With BookingGrid
                 ' The selected row is kept in r so the loop variable c can walk the grid without
                 ' losing it.
                 Dim r As Integer = .Row
@@ -111,76 +111,76 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     Private Sub ShowRowContextMenu(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim hti As C1.Win.C1FlexGrid.HitTestInfo = F_03.HitTest(e.X, e.Y)
+        Dim hti As C1.Win.C1FlexGrid.HitTestInfo = BookingGrid.HitTest(e.X, e.Y)
         ClickedRow2 = hti.Row
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
-                With F_03
+                With BookingGrid
                     .Row = ClickedRow2
                     If .Row > 1 Then
-                        ApriToolStripMenuItem.Enabled = True
-                        ModificaToolStripMenuItem.Enabled = True
+                        GridMenuItem1.Enabled = True
+                        GridMenuItem2.Enabled = True
                         ' An empty column 3 or a filled column 9 disables the status entries.
                         ' Their check marks are refreshed only on the path in between.
                         If CStr(.Item(ClickedRow2, 3)) = String.Empty Then
-                            CancellaToolStripMenuItem.Enabled = False
+                            GridMenuItem4.Enabled = False
                         Else
                             If CStr(.Item(ClickedRow2, 9)) = String.Empty Then
-                                CancellaToolStripMenuItem.Enabled = True
+                                GridMenuItem4.Enabled = True
                                 ' All ten checks are cleared first so that at most one stays
                                 ' checked. A result outside 0 to 9 leaves none checked.
-                                Me.InNormaleToolStripMenuItem.Checked = False
-                                Me.InCorsoToolStripMenuItem.Checked = False
-                                Me.LavoroCompletatoToolStripMenuItem.Checked = False
-                                Me.LavoroAnnullatoToolStripMenuItem.Checked = False
-                                Me.LavoroContestatoToolStripMenuItem.Checked = False
-                                Me.LavoroContestatoNonFatturatoToolStripMenuItem.Checked = False
-                                Me.LavoroTerminatoConRitardoToolStripMenuItem.Checked = False
-                                Me.RitardoOstativoToolStripMenuItem.Checked = False
-                                Me.LavoroSospesoToolStripMenuItem.Checked = False
-                                Me.ToolStripMenuItem6_1.Checked = False
+                                Me.GridSubMenuItem1.Checked = False
+                                Me.GridSubMenuItem2.Checked = False
+                                Me.GridSubMenuItem3.Checked = False
+                                Me.GridSubMenuItem4.Checked = False
+                                Me.GridSubMenuItem5.Checked = False
+                                Me.GridSubMenuItem6.Checked = False
+                                Me.GridSubMenuItem7.Checked = False
+                                Me.GridSubMenuItem8.Checked = False
+                                Me.GridSubMenuItem9.Checked = False
+                                Me.GridSubMenuItem10.Checked = False
                                 ' The row id from column 10 is passed in, and the result is read
                                 ' as a status number from 0 to 9.
                                 Dim category As Long = ProcessCategory(CLng(.Item(ClickedRow2, 10)))
                                 Select Case category
                                     Case 0
-                                        Me.InNormaleToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem1.Checked = True
                                         Exit Select
                                     Case 1
-                                        Me.InCorsoToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem2.Checked = True
                                         Exit Select
                                     Case 2
-                                        Me.LavoroCompletatoToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem3.Checked = True
                                         Exit Select
                                     Case 3
-                                        Me.LavoroAnnullatoToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem4.Checked = True
                                         Exit Select
                                     Case 4
-                                        Me.LavoroContestatoToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem5.Checked = True
                                         Exit Select
                                     Case 5
-                                        Me.LavoroContestatoNonFatturatoToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem6.Checked = True
                                         Exit Select
                                     Case 6
-                                        Me.LavoroTerminatoConRitardoToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem7.Checked = True
                                         Exit Select
                                     Case 7
-                                        Me.RitardoOstativoToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem8.Checked = True
                                         Exit Select
                                     Case 8
-                                        Me.LavoroSospesoToolStripMenuItem.Checked = True
+                                        Me.GridSubMenuItem9.Checked = True
                                         Exit Select
                                     Case 9
-                                        Me.ToolStripMenuItem6_1.Checked = True
+                                        Me.GridSubMenuItem10.Checked = True
                                         Exit Select
                                 End Select
                             Else
-                                CancellaToolStripMenuItem.Enabled = False
+                                GridMenuItem4.Enabled = False
                             End If
                         End If
                     Else
-                        ApriToolStripMenuItem.Enabled = False
-                        ModificaToolStripMenuItem.Enabled = False
+                        GridMenuItem1.Enabled = False
+                        GridMenuItem2.Enabled = False
                     End If
                 End With
             End If
@@ -194,7 +194,7 @@ Partial Public NotInheritable Class BookingForm
     Private Sub DeleteRowIfEnabled(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The delete is skipped whenever the button is disabled, that is, when the current row is
         ' 0 or 1.
-        If B_00.Enabled = True Then
+        If GridButton2.Enabled = True Then
             DeleteSelectedRow(sender, e)
         End If
     End Sub
@@ -231,15 +231,15 @@ Partial Public NotInheritable Class BookingForm
     End Sub
     Private Sub ExportGridToExcel(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            SD_01.Filter = ResourceStrings.GetString(-2071518978)
-            SD_01.ShowDialog()
-            Dim fileName As String = SD_01.FileName
+            ExportFileDialog.Filter = ResourceStrings.GetString(-2071518978)
+            ExportFileDialog.ShowDialog()
+            Dim fileName As String = ExportFileDialog.FileName
             ' Only the file name is tested, not the dialog result. An empty name shows a message
             ' instead of writing a file.
             If fileName <> String.Empty Then
                 ' IncludeFixedCells writes the header rows to the workbook as well as the data
                 ' rows.
-                F_03.SaveExcel(fileName, C1.Win.C1FlexGrid.FileFlags.IncludeFixedCells)
+                BookingGrid.SaveExcel(fileName, C1.Win.C1FlexGrid.FileFlags.IncludeFixedCells)
                 Exit Sub
             Else
                 MessageBox.Show(ResourceStrings.GetString(-2071519212), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -260,10 +260,10 @@ Partial Public NotInheritable Class BookingForm
         Dim ir As New MainForm3
         Try
             Me.Cursor = Cursors.WaitCursor
-            ' The form is shown before the record loads, so if T_99 is not a whole number the form
+            ' The form is shown before the record loads, so if HiddenComboBox1 is not a whole number the form
             ' stays open and the error is reported here.
             ir.Show()
-            ir.LoadRecord(CLng(T_99.Text), T_99.Text)
+            ir.LoadRecord(CLng(HiddenComboBox1.Text), HiddenComboBox1.Text)
         Catch x As Exception
             MessageBox.Show(x.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -278,67 +278,67 @@ Partial Public NotInheritable Class BookingForm
     Private Sub SaveRecord(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' This is the same guard as the button state, so a call from another handler cannot save
         ' while the button is disabled.
-        If B_02.Enabled = False Then Exit Sub
+        If ToolButton1.Enabled = False Then Exit Sub
         Try
             Me.Cursor = Cursors.WaitCursor
-            If T_04.Text = String.Empty Then
+            If StartDateEdit.Text = String.Empty Then
                 MessageBox.Show(ResourceStrings.GetString(-2071518262), AppSettings.ErrorCaption, _
                          MessageBoxButtons.OK, _
                          MessageBoxIcon.Information)
-                T_04.Focus()
+                StartDateEdit.Focus()
                 Exit Sub
             End If
             ' An empty end date becomes the start date, so the entry covers a single day.
-            If T_05.Text = String.Empty Then T_05.Text = T_04.Text
+            If EndDateEdit.Text = String.Empty Then EndDateEdit.Text = StartDateEdit.Text
             ' Only the day parts are compared, so any time carried in these texts does not count
             ' here.
-            If CDate(T_04.Text).Date > CDate(T_05.Text).Date Then
+            If CDate(StartDateEdit.Text).Date > CDate(EndDateEdit.Text).Date Then
                 MessageBox.Show(ResourceStrings.GetString(-2071518459), AppSettings.ErrorCaption, _
                                   MessageBoxButtons.OK, _
                                   MessageBoxIcon.Information)
-                T_04.Focus()
+                StartDateEdit.Focus()
                 Exit Sub
             End If
-            ' When the entry spans more than one day, C_07 and C_18 go back to their first item.
-            If CDate(T_04.Text).Date <> CDate(T_05.Text).Date Then
-                C_07.SelectedIndex = 0
-                C_18.SelectedIndex = 0
+            ' When the entry spans more than one day, StyleComboBox3 and StyleComboBox2 go back to their first item.
+            If CDate(StartDateEdit.Text).Date <> CDate(EndDateEdit.Text).Date Then
+                StyleComboBox3.SelectedIndex = 0
+                StyleComboBox2.SelectedIndex = 0
             End If
-            If T_06.Text = String.Empty And T_07.Text <> String.Empty Then
+            If StartTimeEdit.Text = String.Empty And EndTimeEdit.Text <> String.Empty Then
                 MessageBox.Show(ResourceStrings.GetString(-2071518398), AppSettings.ErrorCaption, _
                                   MessageBoxButtons.OK, _
                                   MessageBoxIcon.Information)
-                T_06.Focus()
+                StartTimeEdit.Focus()
                 Exit Sub
             End If
             ' A start time alone is copied to the end time, giving a zero-length slot.
-            If T_06.Text <> String.Empty And T_07.Text = String.Empty Then
-                T_07.Text = T_06.Text
+            If StartTimeEdit.Text <> String.Empty And EndTimeEdit.Text = String.Empty Then
+                EndTimeEdit.Text = StartTimeEdit.Text
             End If
-            If T_06.Text = String.Empty And T_07.Text = String.Empty Then
-                ' With no times set, T_64 must also be empty.
-                If T_64.Text <> String.Empty Then
+            If StartTimeEdit.Text = String.Empty And EndTimeEdit.Text = String.Empty Then
+                ' With no times set, TextEditor must also be empty.
+                If TextEditor.Text <> String.Empty Then
                     MessageBox.Show(ResourceStrings.GetString(-2071518341), AppSettings.ErrorCaption, _
                                       MessageBoxButtons.OK, _
                                       MessageBoxIcon.Information)
-                    T_64.Focus()
+                    TextEditor.Focus()
                     Exit Sub
                 End If
-            ElseIf T_04.Text = T_05.Text Then
-                If CDate(T_06.Text) > CDate(T_07.Text) Then
+            ElseIf StartDateEdit.Text = EndDateEdit.Text Then
+                If CDate(StartTimeEdit.Text) > CDate(EndTimeEdit.Text) Then
                     MessageBox.Show(ResourceStrings.GetString(-2071518474), AppSettings.ErrorCaption, _
                                  MessageBoxButtons.OK, _
                                  MessageBoxIcon.Information)
-                    T_06.Focus()
+                    StartTimeEdit.Focus()
                     Exit Sub
                 End If
             End If
-            ' At least one of T_64 and T_65 must be filled.
-            If T_64.Text = String.Empty And T_65.Text = String.Empty Then
+            ' At least one of TextEditor and SubjectBox must be filled.
+            If TextEditor.Text = String.Empty And SubjectBox.Text = String.Empty Then
                 MessageBox.Show(ResourceStrings.GetString(-2071518677), AppSettings.ErrorCaption, _
                                   MessageBoxButtons.OK, _
                                   MessageBoxIcon.Information)
-                T_65.Focus()
+                SubjectBox.Focus()
                 Exit Sub
             End If
             If System.IO.File.Exists(String.Empty + AppSettings.SixthDatabase + ResourceStrings.GetString(-2071578845)) Then
@@ -392,4 +392,43 @@ Partial Public NotInheritable Class BookingForm
     Private Sub ShowGuideHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Help.ShowHelp(Me, ResourceStrings.GetString(-2071585152), HelpNavigator.TopicId, ResourceStrings.GetString(-2071517734))
     End Sub
+    ''' <summary>
+    ''' 1 when id is one of the ids in idList (a link column, 11 to 14, of the grid), else 0.
+    ''' The ids are separated as LoadGrid reads them, or by '|' as the list buttons add them.
+    ''' </summary>
+    Private Function CheckLink(ByVal id As Long, ByVal idList As String) As Integer
+        For Each linkedId As String In idList.Split(New String() {ResourceStrings.GetString(-2071511596), ChrW(124)}, StringSplitOptions.RemoveEmptyEntries)
+            If linkedId.Trim = CStr(id) Then Return 1
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' A status number (0 to 9, from the status menu items) becomes the status of the row last
+    ''' right-clicked, and is returned. Any other value is an entry id (column 10): its status is
+    ''' returned, 0 when none was given.
+    ''' </summary>
+    Private Function ProcessCategory(ByVal value As Long) As Long
+        If value >= 0 AndAlso value <= 9 Then
+            EntryCategories(CLng(BookingGrid.Item(ClickedRow2, 10))) = value
+            Return value
+        End If
+        If EntryCategories.ContainsKey(value) Then Return EntryCategories(value)
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Sets the row buttons for the selection left after a row is removed.
+    ''' </summary>
+    Private Sub RefreshSelection()
+        UpdateRowButtonsState(Me, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the grid from the database after a row is removed.
+    ''' </summary>
+    Private Sub Aggiorna()
+        LoadGrid()
+    End Sub
+
 End Class

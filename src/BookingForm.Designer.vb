@@ -150,6 +150,10 @@ Partial Public NotInheritable Class BookingForm
     Friend WithEvents FontPicker As System.Windows.Forms.FontDialog
     Friend WithEvents HiddenComboBox3 As System.Windows.Forms.ComboBox
     Friend WithEvents ExportFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents lbTitle As System.Windows.Forms.Label
+    Friend WithEvents SubjectBox As System.Windows.Forms.TextBox
+    Friend WithEvents txtCode As System.Windows.Forms.TextBox
+    Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
@@ -302,6 +306,10 @@ Partial Public NotInheritable Class BookingForm
         Me.FontPicker = New System.Windows.Forms.FontDialog()
         Me.HiddenComboBox3 = New System.Windows.Forms.ComboBox()
         Me.ExportFileDialog = New System.Windows.Forms.SaveFileDialog()
+        Me.lbTitle = New System.Windows.Forms.Label()
+        Me.SubjectBox = New System.Windows.Forms.TextBox()
+        Me.txtCode = New System.Windows.Forms.TextBox()
+        Me.NotesTextBox = New System.Windows.Forms.TextBox()
         Me.MainToolStrip.SuspendLayout()
         Me.PeriodGroupBox.SuspendLayout()
         CType(Me.StartDateEdit, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -971,7 +979,7 @@ Partial Public NotInheritable Class BookingForm
         Me.MainTabControl.Controls.Add(Me.GridTabPage)
         Me.MainTabControl.Font = New System.Drawing.Font(ResourceStrings.GetString(-2071586703), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MainTabControl.ItemSize = New System.Drawing.Size(150, 21)
-        Me.MainTabControl.Location = New System.Drawing.Point(7, 178)
+        Me.MainTabControl.Location = New System.Drawing.Point(7, 206)
         Me.MainTabControl.Name = ResourceStrings.GetString(-2071530674)
         Me.MainTabControl.SelectedIndex = 0
         Me.MainTabControl.Size = New System.Drawing.Size(1006, 515)
@@ -1181,6 +1189,7 @@ Partial Public NotInheritable Class BookingForm
         Me.GridTabPage.Controls.Add(Me.EntryDateEdit4)
         Me.GridTabPage.Controls.Add(Me.EntryTextBox)
         Me.GridTabPage.Controls.Add(Me.BookingGrid)
+        Me.GridTabPage.Controls.Add(Me.NotesTextBox)
         Me.GridTabPage.Location = New System.Drawing.Point(4, 25)
         Me.GridTabPage.Name = ResourceStrings.GetString(-2071529722)
         Me.GridTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -2017,13 +2026,49 @@ Partial Public NotInheritable Class BookingForm
         Me.HiddenComboBox3.TabIndex = 30
         Me.HiddenComboBox3.Visible = False
         '
+        'lbTitle
+        '
+        Me.lbTitle.Font = New System.Drawing.Font(ResourceStrings.GetString(-2071586585), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbTitle.ForeColor = System.Drawing.Color.Black
+        Me.lbTitle.Location = New System.Drawing.Point(15, 179)
+        Me.lbTitle.Name = "lbTitle"
+        Me.lbTitle.Size = New System.Drawing.Size(77, 22)
+        Me.lbTitle.TabIndex = 221
+        Me.lbTitle.Text = ResourceStrings.GetString(-2071584051)
+        Me.lbTitle.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'SubjectBox
+        '
+        Me.SubjectBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.SubjectBox.Font = New System.Drawing.Font(ResourceStrings.GetString(-2071586585), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SubjectBox.Location = New System.Drawing.Point(98, 178)
+        Me.SubjectBox.Name = "SubjectBox"
+        Me.SubjectBox.Size = New System.Drawing.Size(757, 23)
+        Me.SubjectBox.TabIndex = 5
+        '
+        'txtCode
+        '
+        Me.txtCode.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtCode.Font = New System.Drawing.Font(ResourceStrings.GetString(-2071586585), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCode.Location = New System.Drawing.Point(861, 178)
+        Me.txtCode.Name = "txtCode"
+        Me.txtCode.Size = New System.Drawing.Size(144, 23)
+        Me.txtCode.TabIndex = 7
+        '
+        'NotesTextBox
+        '
+        Me.NotesTextBox.Location = New System.Drawing.Point(335, 454)
+        Me.NotesTextBox.Name = "NotesTextBox"
+        Me.NotesTextBox.Size = New System.Drawing.Size(657, 23)
+        Me.NotesTextBox.TabIndex = 40
+        '
         'BookingForm
         '
         Me.FormSizer.SetAutoResize(Me, True)
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.DarkSeaGreen
-        Me.ClientSize = New System.Drawing.Size(1019, 700)
+        Me.ClientSize = New System.Drawing.Size(1019, 728)
         Me.Controls.Add(Me.MainToolStrip)
         Me.Controls.Add(Me.PeriodGroupBox)
         Me.Controls.Add(Me.HiddenComboBox3)
@@ -2039,6 +2084,9 @@ Partial Public NotInheritable Class BookingForm
         Me.Controls.Add(Me.StyleGroupBox1)
         Me.Controls.Add(Me.SelectionComboBox1)
         Me.Controls.Add(Me.SelectionLabel1)
+        Me.Controls.Add(Me.lbTitle)
+        Me.Controls.Add(Me.SubjectBox)
+        Me.Controls.Add(Me.txtCode)
         Me.Font = New System.Drawing.Font(ResourceStrings.GetString(-2071586703), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Icon = CType(resources.GetObject(ResourceStrings.GetString(-2071586092)), System.Drawing.Icon)
         Me.Name = ResourceStrings.GetString(-2071515124)

@@ -130,8 +130,8 @@ Partial Public Class CalendarForm
                 ' they are.
                 CalendarView.PrintDateStart = CalendarView.DateStart
                 CalendarView.PrintDateEnd = CalendarView.DateEnd
-                MyForms.GetForms.PrintForm.FirstPrintOption.Enabled = False
-                MyForms.GetForms.PrintForm.SecondPrintOption.Enabled = False
+                MyForms.GetForms.PrintForm.optParte.Enabled = False
+                MyForms.GetForms.PrintForm.optCompleto.Enabled = False
             End If
             MyForms.GetForms.PrintForm.ShowDialog()
         Catch ex As Exception
@@ -364,14 +364,14 @@ Partial Public Class CalendarForm
             ' its interval counts from the new tooltip. Only one of the two tooltips is shown at a
             ' time.
             GetTimer1.Enabled = False
-            GetToolTip1.RemoveAll()
-            GetToolTip1.Hide(CalendarView)
-            GetToolTip2.RemoveAll()
-            GetToolTip2.Hide(CalendarView)
-            GetToolTip1.ToolTipTitle = [as].AppointmentItem.Text
+            SetToolTip1.RemoveAll()
+            SetToolTip1.Hide(CalendarView)
+            SetToolTip2.RemoveAll()
+            SetToolTip2.Hide(CalendarView)
+            SetToolTip1.ToolTipTitle = [as].AppointmentItem.Text
             lx_popup = ResourceStrings.GetString(-2071496228) & [as].AppointmentItem.Start.ToString(ResourceStrings.GetString(-2071569924))
             lx_popup = lx_popup & ResourceStrings.GetString(-2071496210) & [as].AppointmentItem.End.ToString(ResourceStrings.GetString(-2071569924))
-            GetToolTip1.Show(lx_popup, CalendarView)
+            SetToolTip1.Show(lx_popup, CalendarView)
             GetTimer1.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
@@ -416,10 +416,10 @@ Partial Public Class CalendarForm
         Try
 
             GetTimer1.Enabled = False
-            GetToolTip1.RemoveAll()
-            GetToolTip1.Hide(CalendarView)
-            GetToolTip2.RemoveAll()
-            GetToolTip2.Hide(CalendarView)
+            SetToolTip1.RemoveAll()
+            SetToolTip1.Hide(CalendarView)
+            SetToolTip2.RemoveAll()
+            SetToolTip2.Hide(CalendarView)
             For Each lx_appt In CalendarView.Appointments
                 lx_mult = False
                 lx_multileft = False
@@ -468,8 +468,8 @@ Partial Public Class CalendarForm
                 End If
             Next lx_appt
             ' If no appointment matches, lx_popup is still empty when shown.
-            GetToolTip2.ToolTipTitle = ResourceStrings.GetString(-2071496433) & [as].Date.ToLongDateString
-            GetToolTip2.Show(lx_popup, CalendarView)
+            SetToolTip2.ToolTipTitle = ResourceStrings.GetString(-2071496433) & [as].Date.ToLongDateString
+            SetToolTip2.Show(lx_popup, CalendarView)
             GetTimer1.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
@@ -488,10 +488,10 @@ Partial Public Class CalendarForm
     Private Sub HideTooltips(ByVal e As Object, ByVal [as] As EventArgs)
         ' Uses the same clearing sequence that starts both tooltip handlers.
         GetTimer1.Enabled = False
-        GetToolTip1.RemoveAll()
-        GetToolTip1.Hide(CalendarView)
-        GetToolTip2.RemoveAll()
-        GetToolTip2.Hide(CalendarView)
+        SetToolTip1.RemoveAll()
+        SetToolTip1.Hide(CalendarView)
+        SetToolTip2.RemoveAll()
+        SetToolTip2.Hide(CalendarView)
     End Sub
 
     ''--------------------------------------------------------------------------------------------------
@@ -541,25 +541,25 @@ Partial Public Class CalendarForm
             If [as].Button = MouseButtons.Right Then
                 'click derecho sobre una cita (appointment)
                 If FirstVisibleRow >= 0 Then
-                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504626)).Enabled = True '**agregar Cita
+                    SetContextMenu1.Items(ResourceStrings.GetString(-2071504626)).Enabled = True '**agregar Cita
                     ' Editing is offered only for appointments with a ContactID, the same rule
                     ' that enables SaveButton in the day view.
                     If lx_calendario.Appointments(FirstVisibleRow).ContactID <> String.Empty Then
-                        CalendarContextMenu.Items(ResourceStrings.GetString(-2071504585)).Enabled = True '**Editar Cita
+                        SetContextMenu1.Items(ResourceStrings.GetString(-2071504585)).Enabled = True '**Editar Cita
                     Else
-                        CalendarContextMenu.Items(ResourceStrings.GetString(-2071504585)).Enabled = False '**Editar Cita
+                        SetContextMenu1.Items(ResourceStrings.GetString(-2071504585)).Enabled = False '**Editar Cita
                     End If
-                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504561)).Enabled = True '**Eliminar Cita
-                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504705)).Enabled = True '**Enviar correo
+                    SetContextMenu1.Items(ResourceStrings.GetString(-2071504561)).Enabled = True '**Eliminar Cita
+                    SetContextMenu1.Items(ResourceStrings.GetString(-2071504705)).Enabled = True '**Enviar correo
                     AppSettings.CurrentUser = lx_calendario.Appointments(FirstVisibleRow).Text
                 Else 'click derecho sobre un dia sin cita (appointment)
                     ' On an empty day all four items are disabled, including adding. Only a right
                     ' click changes the menu, while any button updates FirstVisibleRow and
                     ' EditDate.
-                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504626)).Enabled = False '**agregar Cita
-                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504585)).Enabled = False '**Editar Cita
-                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504561)).Enabled = False '**Eliminar Cita
-                    CalendarContextMenu.Items(ResourceStrings.GetString(-2071504705)).Enabled = False '**Enviar correo
+                    SetContextMenu1.Items(ResourceStrings.GetString(-2071504626)).Enabled = False '**agregar Cita
+                    SetContextMenu1.Items(ResourceStrings.GetString(-2071504585)).Enabled = False '**Editar Cita
+                    SetContextMenu1.Items(ResourceStrings.GetString(-2071504561)).Enabled = False '**Eliminar Cita
+                    SetContextMenu1.Items(ResourceStrings.GetString(-2071504705)).Enabled = False '**Enviar correo
                 End If
             End If
             lx_calendario = Nothing

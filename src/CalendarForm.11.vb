@@ -355,13 +355,13 @@ Partial Public NotInheritable Class CalendarForm
 
     Private Sub UpdateToolbarVisibility(ByVal sender As Object, ByVal e As System.EventArgs)
         If ViewMode = 0 Then
-            GetEditItem1().Visible = False
-            GetEditItem2().Visible = False
+            MenuItem26().Visible = False
+            MenuItem27().Visible = False
             CutMenuItem().Visible = False
             CutSeparator().Visible = False
         Else
-            GetEditItem1().Visible = True
-            GetEditItem2().Visible = True
+            MenuItem26().Visible = True
+            MenuItem27().Visible = True
             CutMenuItem().Visible = True
             CutSeparator().Visible = True
         End If

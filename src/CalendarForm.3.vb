@@ -8,7 +8,7 @@ Partial Public NotInheritable Class CalendarForm
     ''' </summary>
     Public Sub ClearCellImages()
         Try
-            With Me._taskGrid
+            With Me.GetResultGrid
                 ' A count of 1 means only the header row exists, so there is nothing to convert.
                 If .Rows.Count > 1 Then
                     .SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Cell

@@ -137,7 +137,7 @@ Partial Public NotInheritable Class CalendarForm
     Public Sub DeleteAppointment(ByVal appointmentId As Double, ByVal scope As Integer)
         Dim command As OleDbCommand
         command = New OleDbCommand
-        DayViewPanel()
+        DayViewPanel.Refresh()
         Try
             Dim connection As OleDbConnection
             Dim connectionString As String

@@ -7,7 +7,7 @@ Partial Public Class CalendarForm
 
     ''' <summary>
     ''' Rebuilds every item in CalendarView for the week or month around AppSettings.LastRunTime,
-    ''' then updates today's count on FormPrincipal. nbcaraLoad does two jobs. A value of 60 selects
+    ''' then updates today's count on MainForm. nbcaraLoad does two jobs. A value of 60 selects
     ''' the one-week range and any other value selects the month grid. It is also the maximum length
     ''' of a label taken from the notes. It must not be negative, or Remove throws once a note is
     ''' longer than it.
@@ -597,15 +597,15 @@ Partial Public Class CalendarForm
             ' The count comes from a separate call for LastRunTime's date rather than from the
             ' items built above, so it does not depend on the visible range.
             shl = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
-            FormPrincipal.DEtTodayPrev.Text =
+            MyForms.GetForms.MainForm.lblContTareas.Text =
        shl.ToString
             ' A count of zero brings PBToday to the front; any other count brings PBTodo forward.
             If shl = 0 Then
 
-                FormPrincipal.PBToday.BringToFront()
+                MyForms.GetForms.MainForm.lblTareasRojo.BringToFront()
 
             Else
-                FormPrincipal.PBTodo.BringToFront()
+                MyForms.GetForms.MainForm.lblTareasVerde.BringToFront()
             End If
 
             CalendarTodo = Nothing

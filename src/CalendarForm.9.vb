@@ -44,7 +44,7 @@ Partial Public NotInheritable Class CalendarForm
 
         If MessageBox.Show("Would you like to really delete all appointments?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
-            DayViewPanel()
+            DayViewPanel.Refresh()
 
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -259,7 +259,7 @@ Partial Public NotInheritable Class CalendarForm
         Dim Recr As Integer
         Dim TotRese As Boolean = False
         If MyForms.GetForms().RangeBookingForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            DayViewPanel()
+            DayViewPanel.Refresh()
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
                 ' The loop steps one day at a time and includes both ends. When RangeEndDate is

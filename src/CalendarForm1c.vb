@@ -4,6 +4,9 @@ Imports C1.Win.C1FlexGrid
 Partial Public NotInheritable Class CalendarForm
     Inherits Form
 
+    ' The marker that tells an RTF note from plain text (the one CalendarForm.4/.7 test for).
+    Private ctrlString As String = ResourceStrings.GetString(-2071506352)
+
     ''' <summary>
     ''' Fills the report grid for fromDate to toDate. It first lists single records from New_Activ,
     ''' expanding recurring ones into one row per matching day. It then adds series and moved
@@ -48,7 +51,7 @@ Partial Public NotInheritable Class CalendarForm
 
         ' The saved font size is read as text with "8" as the default. It is turned into an
         ' Integer here, so a value that is not a number fails before the grid is touched.
-        FontSize = GetSetting(NomeProdotto, "Opzioni", "Fontsize", "8")
+        FontSize = GetSetting(My.Application.Info.ProductName, "Opzioni", "Fontsize", "8")
         pathjjj = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source= " & AppSettings.SecondDatabase & " "
         accessconn11 = New OleDbConnection(pathjjj)
         accessconn11.Open()

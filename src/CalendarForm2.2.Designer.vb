@@ -1,6 +1,19 @@
 Partial Public NotInheritable Class CalendarForm2
     Inherits System.Windows.Forms.Form
 
+    Private components As System.ComponentModel.IContainer
+
+    Public Sub New()
+        ' Llamada necesaria para el Diseñador
+        InitializeComponent()
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     Friend WithEvents Sizer As C1.Win.C1Sizer.C1Sizer
     Friend WithEvents MainToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents ToolbarButton1 As System.Windows.Forms.ToolStripButton

@@ -266,11 +266,11 @@ Partial Public NotInheritable Class CalendarForm2
         ' This depends on ViewMode as left by the view switch above. Mode 1 also disables
         ' ToolbarButton9 and hides MenuItem6.
         If ViewMode = 2 Or ViewMode = 3 Then
-            Me.GetNavigationButton().Enabled = False
+            Me.GetToolbarButton2().Enabled = False
             Me.GetDropDownButton1().Enabled = False
             Me.GetToolbarButton9().Enabled = False
         Else
-            Me.GetNavigationButton().Enabled = True
+            Me.GetToolbarButton2().Enabled = True
             Me.GetDropDownButton1().Enabled = True
             Me.GetToolbarButton9().Enabled = True
             Me.GetMenuItem6().Visible = True

@@ -24,7 +24,7 @@ Partial Public NotInheritable Class CalendarForm2
             Dim c1FlexGrid1 As C1.Win.C1FlexGrid.C1FlexGrid
 
             If Me.ViewMode = 0 Then
-                c1FlexGrid1 = Me.dgEvent
+                c1FlexGrid1 = Me.Grid
                 idevento = Me.HoveredRow
                 ' Row 0 is the header, so only a positive HoveredRow names an entry. Column 6
                 ' holds the id, and columns 5 and 2 feed the confirmation text.
@@ -82,13 +82,13 @@ Partial Public NotInheritable Class CalendarForm2
         Dim f As New EntryForm
         ' The date is set after Show, so it is applied after the form's Load has already run.
         f.Show()
-        f.Label1.Visible = False
+        f.RecordLabel.Visible = False
         ' SavedDate is cleared by every view switch. When it is empty, the editor opens on the day
         ' of AppSettings.LastRunTime.
         If Me.SavedDate = Nothing Then
-            f.dateSelectNew1.Date = AppSettings.LastRunTime.Date
+            f.DateField.Date = AppSettings.LastRunTime.Date
         Else
-            f.dateSelectNew1.Date = Me.SavedDate.Date
+            f.DateField.Date = Me.SavedDate.Date
         End If
         f.StartTimePicker.Focus()
     End Sub
@@ -107,7 +107,7 @@ Partial Public NotInheritable Class CalendarForm2
 
     End Sub
     Private Sub DeleteCheckedRows(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Me.dgEvent
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Me.Grid
         Dim anyChecked As Boolean = False
         For Each Row1 As C1.Win.C1FlexGrid.Row In grid.Rows
             ' Row 0 is the header; column 0 holds the check state of each data row.
@@ -128,12 +128,12 @@ Partial Public NotInheritable Class CalendarForm2
 
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim storedRedraw As Boolean = Me.dgEvent.Redraw
+            Dim storedRedraw As Boolean = Me.Grid.Redraw
             For Each Row As C1.Win.C1FlexGrid.Row In grid.Rows
                 ' Deletes go to the store row by row while the grid stays unchanged, so column 6
                 ' keeps matching each checked row until ReloadGrid runs after the loop. A failed
                 ' delete shows a message and the loop continues with the remaining rows.
-                If Row.Index > 0 AndAlso CBool(grid(Row.Index, 0)) AndAlso DataAccess.DataAccess.DeleteConciliation("[ConciliationId]=" & CStr(CLng(Me.dgEvent(Row.Index, 6))) & String.Empty, QueryMode.Appointments, String.Empty) <> 1 Then
+                If Row.Index > 0 AndAlso CBool(grid(Row.Index, 0)) AndAlso DataAccess.DataAccess.DeleteConciliation("[ConciliationId]=" & CStr(CLng(Me.Grid(Row.Index, 6))) & String.Empty, QueryMode.Appointments, String.Empty) <> 1 Then
                     MessageBox.Show(Messages.Text_Message(469), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             Next
@@ -151,7 +151,7 @@ Partial Public NotInheritable Class CalendarForm2
     Private Sub OpenCurrentItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Me.ViewMode = 0 Then
             If Me.HoveredRow > 0 Then
-                Call EntryOperations.LoadEntryIntoForm(CLng(Me.dgEvent(Me.HoveredRow, 6)), 0)
+                Call EntryOperations.LoadEntryIntoForm(CLng(Me.Grid(Me.HoveredRow, 6)), 0)
             End If
         ElseIf Me.ViewMode = 1 Then
             ' SelectedAppointment is negative when nothing is selected.
@@ -170,7 +170,7 @@ Partial Public NotInheritable Class CalendarForm2
         Try
             Dim ppd As System.Drawing.Printing.PrintDocument
             If Me.ViewMode = 0 Then
-                ppd = Me.dgEvent.PrintParameters.PrintDocument
+                ppd = Me.Grid.PrintParameters.PrintDocument
                 Dim pageSettings As System.Drawing.Printing.PageSettings = ppd.DefaultPageSettings
                 pageSettings.Landscape = True
                 ' Margins are in hundredths of an inch, so 150 is 1.5 inches.
@@ -185,9 +185,9 @@ Partial Public NotInheritable Class CalendarForm2
                     pageSettings.PrinterSettings = Me.GetPrintDialog.PrinterSettings
 
                     ' Customize header and footer fonts if required
-                    Me.dgEvent.PrintParameters.HeaderFont = New System.Drawing.Font("Tahoma", 12, System.Drawing.FontStyle.Regular)
-                    Me.dgEvent.PrintParameters.FooterFont = New System.Drawing.Font("Tahoma", 8, System.Drawing.FontStyle.Italic)
-                    Me.dgEvent.PrintGrid("", C1.Win.C1FlexGrid.PrintGridFlags.FitToPageWidth Or C1.Win.C1FlexGrid.PrintGridFlags.ShowPrintDialog, "" & Format(Date.Now(), Messages.Text_Message(221)), "")
+                    Me.Grid.PrintParameters.HeaderFont = New System.Drawing.Font("Tahoma", 12, System.Drawing.FontStyle.Regular)
+                    Me.Grid.PrintParameters.FooterFont = New System.Drawing.Font("Tahoma", 8, System.Drawing.FontStyle.Italic)
+                    Me.Grid.PrintGrid("", C1.Win.C1FlexGrid.PrintGridFlags.FitToPageWidth Or C1.Win.C1FlexGrid.PrintGridFlags.ShowPrintDialog, "" & Format(Date.Now(), Messages.Text_Message(221)), "")
                     ' Returning here skips the frmPrint dialog below. The Finally block still
                     ' restores the cursor that was set to wait.
                     Return
@@ -217,7 +217,7 @@ Partial Public NotInheritable Class CalendarForm2
     End Sub
     Private Sub OpenSelectedRow(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Me.HoveredRow > 0 Then
-            Call EntryOperations.LoadEntryIntoForm(CLng(Me.dgEvent(Me.HoveredRow, 6)), 0)
+            Call EntryOperations.LoadEntryIntoForm(CLng(Me.Grid(Me.HoveredRow, 6)), 0)
         End If
     End Sub
     Private Sub ShowNotesPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -245,14 +245,14 @@ Partial Public NotInheritable Class CalendarForm2
             Me.SavedDate = Nothing
             Me.GetCalendar.ViewType = enumViewType.Month
             Me.LoadCalendarRange(60)
-            Me.dgEvent.Visible = False
+            Me.Grid.Visible = False
             Me.GetDayView.Visible = False
             .Visible = True
-            Me.BarButtonLoad.Enabled = True
+            Me.ToolbarButton5.Enabled = True
             Me.GetToolbarButton10.Enabled = True
-            Me.BarButtonOpen.Enabled = False
+            Me.ToolbarButton6.Enabled = False
             Me.GetToolbarButton7.Enabled = True
-            Me.BarButtonDeleteSelection.Enabled = False
+            Me.ToolbarButton2.Enabled = False
             Me.GetDropDownButton1.Enabled = False
             Me.GetToolbarButton9.Enabled = False
 
@@ -263,15 +263,15 @@ Partial Public NotInheritable Class CalendarForm2
         Me.ViewMode = 0
         SaveSetting(Messages.Text_Message(472), Messages.Text_Message(478), Messages.Text_Message(480), "0")
         SavedDate = Nothing
-        dgEvent.Visible = True
+        Grid.Visible = True
         GetDayView.Visible = False
         Me.GetCalendar.Visible = False
 
-        Me.BarButtonLoad.Enabled = False
+        Me.ToolbarButton5.Enabled = False
         Me.GetToolbarButton10.Enabled = True
-        Me.BarButtonOpen.Enabled = True
+        Me.ToolbarButton6.Enabled = True
         Me.GetToolbarButton7.Enabled = True
-        Me.BarButtonDeleteSelection.Enabled = True
+        Me.ToolbarButton2.Enabled = True
         Me.GetDropDownButton1.Enabled = True
         Me.GetToolbarButton9.Enabled = True
         Me.GetMenuItem6.Visible = True
@@ -283,15 +283,15 @@ Partial Public NotInheritable Class CalendarForm2
             Me.ViewMode = 3
             SaveSetting(Messages.Text_Message(472), Messages.Text_Message(478), Messages.Text_Message(480), "3")
             SavedDate = Nothing
-            Me.BarButtonLoad.Enabled = True
+            Me.ToolbarButton5.Enabled = True
             Me.GetToolbarButton10.Enabled = True
-            Me.BarButtonOpen.Enabled = True
+            Me.ToolbarButton6.Enabled = True
             Me.GetToolbarButton7.Enabled = False
-            Me.BarButtonDeleteSelection.Enabled = False
+            Me.ToolbarButton2.Enabled = False
             Me.GetDropDownButton1.Enabled = False
             Me.GetCalendar.ViewType = enumViewType.Week
             Me.LoadCalendarRange(25)
-            Me.dgEvent.Visible = False
+            Me.Grid.Visible = False
             Me.GetDayView.Visible = False
             .Visible = True
         End With
@@ -304,8 +304,8 @@ Partial Public NotInheritable Class CalendarForm2
             Me.GetTimer1.Enabled = False
             Me.GetToolTip1.RemoveAll()
             Me.GetToolTip1.Hide(Me.GetCalendar)
-            Me.MyToolTip2.RemoveAll()
-            Me.MyToolTip2.Hide(Me.GetCalendar)
+            Me.ToolTip2.RemoveAll()
+            Me.ToolTip2.Hide(Me.GetCalendar)
             Me.GetToolTip1.ToolTipTitle = e.AppointmentItem.Text
             Dim msg As String
             msg = e.AppointmentItem.Start.ToString(Messages.Text_Message(425))
@@ -330,8 +330,8 @@ Partial Public NotInheritable Class CalendarForm2
         Try
             Me.GetToolTip1.RemoveAll()
             Me.GetToolTip1.Hide(Me.GetCalendar)
-            Me.MyToolTip2.RemoveAll()
-            Me.MyToolTip2.Hide(Me.GetCalendar)
+            Me.ToolTip2.RemoveAll()
+            Me.ToolTip2.Hide(Me.GetCalendar)
             Dim dt As DateTime
             ' An appointment is listed when it starts on the day, ends on it, or spans it
             ' entirely. For example, one running from the previous day into e.Date is listed, but
@@ -385,8 +385,8 @@ Partial Public NotInheritable Class CalendarForm2
 
             Next
 
-            Me.MyToolTip2.ToolTipTitle = Messages.Text_Message(487) + e.Date.ToLongDateString()
-            Me.MyToolTip2.Show(msg2, Me.GetCalendar)
+            Me.ToolTip2.ToolTipTitle = Messages.Text_Message(487) + e.Date.ToLongDateString()
+            Me.ToolTip2.Show(msg2, Me.GetCalendar)
             Me.GetTimer1.Enabled = True
 
         Catch
@@ -396,9 +396,9 @@ Partial Public NotInheritable Class CalendarForm2
     Private Sub OpenNewAppointment(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim f As New EntryForm
         f.Show()
-        f.Label1.Visible = False
+        f.RecordLabel.Visible = False
 
-        f.dateSelectNew1.Date = Me.SavedDate
+        f.DateField.Date = Me.SavedDate
         f.StartTimePicker.Focus()    'selecciona el control
 
     End Sub
@@ -419,13 +419,13 @@ Partial Public NotInheritable Class CalendarForm2
 
             If e.Button = MouseButtons.Right Then
                 If Me._selectedAppointmentIndex >= 0 Then
-                    Me.cmsCalendarDia.Items.Item(Messages.Text_Message(530)).Enabled = True
-                    Me.cmsCalendarDia.Items.Item(Messages.Text_Message(529)).Enabled = True
+                    Me.ContextMenu2.Items.Item(Messages.Text_Message(530)).Enabled = True
+                    Me.ContextMenu2.Items.Item(Messages.Text_Message(529)).Enabled = True
                     ' The clicked appointment's text is stored in AppSettings.CurrentUser.
                     AppSettings.CurrentUser = calendar.Appointments(Me._selectedAppointmentIndex).Text
                 Else
-                    Me.cmsCalendarDia.Items.Item(Messages.Text_Message(530)).Enabled = False
-                    Me.cmsCalendarDia.Items.Item(Messages.Text_Message(529)).Enabled = False
+                    Me.ContextMenu2.Items.Item(Messages.Text_Message(530)).Enabled = False
+                    Me.ContextMenu2.Items.Item(Messages.Text_Message(529)).Enabled = False
                 End If
             End If
 
@@ -490,7 +490,7 @@ Partial Public NotInheritable Class CalendarForm2
 
     End Sub
     Private Sub ToggleAllRows(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Me.dgEvent
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Me.Grid
         ' Row 0 is the header, so a count of 1 means there are no data rows.
         If grid.Rows.Count > 1 Then
 
@@ -517,6 +517,12 @@ Partial Public NotInheritable Class CalendarForm2
         'Muestra la ventana de ayuda
         System.Windows.Forms.Help.ShowHelp(Me, LinkApp.help_name, HelpNavigator.TopicId, "392")
 
+    End Sub
+    ''' <summary>
+    ''' Called before entries are written or deleted elsewhere; those callers reload the view
+    ''' themselves afterwards, so nothing more is read from them.
+    ''' </summary>
+    Public Sub PrepareRefresh()
     End Sub
     Private Sub RefreshOnInterval(ByVal sender As Object, ByVal e As EventArgs)
         Try

@@ -20,10 +20,10 @@ Partial Public NotInheritable Class CalendarForm2
         Me.GetCalendar().Visible = False
         Me.GetGrid().Visible = False
         Me.GetToolbarButton10().Enabled = False
-        Me.GetViewItem1().Enabled = True
-        Me.GetViewItem2().Enabled = True
+        Me.GetToolbarButton5().Enabled = True
+        Me.GetToolbarButton6().Enabled = True
         Me.GetToolbarButton7().Enabled = True
-        Me.GetViewItem3().Enabled = True
+        Me.GetToolbarButton2().Enabled = True
         Me.GetDropDownButton1().Enabled = True
         Me.GetToolbarButton9().Enabled = False
         Me.GetMenuItem6().Visible = False
@@ -100,12 +100,12 @@ Partial Public NotInheritable Class CalendarForm2
         ' The form is shown before it is filled, and any failure while filling it is ignored,
         ' leaving the form open.
         Try : ap.Show() : ap.DeleteButton.Visible = False
-            ap.DatePicker.Date = ClickedDateTime.Date
+            ap.DateField.Date = ClickedDateTime.Date
             ' SelectionStart is treated as minutes from midnight and split into hours and minutes,
             ' so 570 gives "9", the separator, then "30".
             ap.StartTimePicker.Date = CType(Int(SelectionStart / 60), String) + ResourceStrings.GetString(-2071583452) + CType(SelectionStart - (60 * Int(SelectionStart / 60)), String)
             ap.EndTimePicker.Date = CType(Int(SelectionEnd / 60), String) + ResourceStrings.GetString(-2071583452) + CType(SelectionEnd - (60 * Int(SelectionEnd / 60)), String)
-            ap.SubjectTextBox.Focus()
+            ap.BodyText.Focus()
         Catch : End Try
     End Sub
     Private Sub OpenSelectedAppointment(ByVal e As Object, ByVal av As System.EventArgs)

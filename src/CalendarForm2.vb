@@ -226,11 +226,11 @@ Partial Public Class CalendarForm2
                 Dim las As Integer = EntryOperations.CountEntriesOnDate(AppSettings.LastRunTime.Date)
                 ' My.Forms returns the default MainForm instance and creates it if it does not
                 ' exist yet.
-                My.Forms.MainForm.EntryCountLabel.Text = las.ToString
+                My.Forms.MainForm.lblContAvisos.Text = las.ToString
                 If las = 0 Then
-                    My.Forms.MainForm.NoEntriesButton.BringToFront()
+                    My.Forms.MainForm.lblAvisosRojo.BringToFront()
                 Else
-                    My.Forms.MainForm.EntriesButton.BringToFront()
+                    My.Forms.MainForm.lblAvisosVerde.BringToFront()
                 End If
 
             End With
@@ -348,11 +348,11 @@ Partial Public Class CalendarForm2
                 ' As in the day view, the count covers the working date only, not the loaded
                 ' range.
                 Dim las As Integer = EntryOperations.CountEntriesOnDate(AppSettings.LastRunTime.Date)
-                My.Forms.MainForm.EntryCountLabel.Text = las.ToString
+                My.Forms.MainForm.lblContAvisos.Text = las.ToString
                 If las = 0 Then
-                    My.Forms.MainForm.NoEntriesButton.BringToFront()
+                    My.Forms.MainForm.lblAvisosRojo.BringToFront()
                 Else
-                    My.Forms.MainForm.EntriesButton.BringToFront()
+                    My.Forms.MainForm.lblAvisosVerde.BringToFront()
                 End If
             End With
             If _dReader.IsClosed = False Then

@@ -9,6 +9,21 @@ Public Class CalendarForm3
     Dim MonthSel As Integer
     Dim YearSel As Integer
 
+    ''' <summary>
+    ''' The name MainForm and MainForm2 give the month control (DiaryView, CalendarioDos).
+    ''' </summary>
+    Public ReadOnly Property DbiDate1 As Dbi.WinControl.Month.dbiMonth
+        Get
+            Return DbiMonth1
+        End Get
+    End Property
+
+    Public ReadOnly Property DateSelector1 As Dbi.WinControl.Month.dbiMonth
+        Get
+            Return DbiMonth1
+        End Get
+    End Property
+
     Public Sub New()
         '
         ' Required for Windows Form Designer support
@@ -27,7 +42,7 @@ Public Class CalendarForm3
             ' Day). For 15/02/2024 this is "01/3/2024" less one day, so iDay is 29. The string is
             ' parsed by the current culture, which must read day before month.
             Dim sFechaIni As String = "01/" & CInt(IIf(Date.FromOADate(DIA).Date.Month = 12, 1, Date.FromOADate(DIA).Date.Month + 1)) & "/" & Date.FromOADate(DIA).Date.Year
-            Dim dFecha As Date = DateAdd(iCant, dCind, sFechaIni)
+            Dim dFecha As Date = DateAdd("d", dCind, sFechaIni)
             Dim iDay As Integer = dFecha.Day
             Dim bExist As Boolean
 
@@ -165,8 +180,8 @@ Public Class CalendarForm3
         Try
             Me.Cursor = Cursors.WaitCursor
             objFMD.Show()
-            objFMD.ToolStrip1.Visible = False
-            objFMD.C1DateEdit1.Date = DbiMonth1.Date
+            objFMD.MainToolStrip.Visible = False
+            objFMD.DateField.Date = DbiMonth1.Date
             objFMD.StartTimePicker.Focus()
         Catch ex As Exception
             MessageBox.Show("No se pudo cargar el formulario." & ex.Message & String.Empty, ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -418,11 +418,11 @@ Partial Public Class DocumentEditorForm
                 Modified = False
 
                 If AppSettings.IsVisible = True Then
-                    If My.Forms.MainForm.sectionSelector.SelectedIndex = e Then
+                    If My.Forms.NotesForm.ComboBox1.SelectedIndex = e Then
                         TopMost = True
-                        My.Forms.MainForm.ForceReload = True
-                        My.Forms.MainForm.sectionSelector.SelectedIndex = 0
-                        My.Forms.MainForm.sectionSelector.SelectedIndex = e
+                        My.Forms.NotesForm.ForceReload = True
+                        My.Forms.NotesForm.ComboBox1.SelectedIndex = 0
+                        My.Forms.NotesForm.ComboBox1.SelectedIndex = e
                         Me.editorBox.Focus()
                         TopMost = False
                     End If

@@ -32,7 +32,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         End If
 
         ' The timer is stopped only once the close goes ahead, so no tick reaches a closing form.
-        autoSaveTimer.Enabled = False
+        timer.Enabled = False
 
     End Sub
 
@@ -78,7 +78,7 @@ Partial Public NotInheritable Class DocumentEditorForm
                 ' Minutes become milliseconds. For example, 5 minutes gives 1000 * 5 * 60 =
                 ' 300000. Above 35791 minutes the Integer product overflows. A stored 0 gives an
                 ' interval below 1, which the Timer rejects. Both errors go to the Catch below.
-                autoSaveTimer.Interval = 1000 * Me._autoSaveMinutes * 60
+                timer.Interval = 1000 * Me._autoSaveMinutes * 60
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -113,9 +113,9 @@ Partial Public NotInheritable Class DocumentEditorForm
                     End If
                 End If
                 If editorBox.CanUndo = False Then
-                    undoMenuItem.Enabled = False
+                    menuEntry1.Enabled = False
                 Else
-                    undoMenuItem.Enabled = True
+                    menuEntry1.Enabled = True
                 End If
                 If editorBox.CanRedo = False Then
                     menuEntry2.Enabled = False
@@ -220,12 +220,12 @@ Partial Public NotInheritable Class DocumentEditorForm
     Private Sub OnAutoSaveTick(ByVal sender As Object, ByVal e As EventArgs)
         ' The timer is stopped while ComputeSignature runs so the next tick is counted from the
         ' end of this save. It restarts only while AutoSaveEnabled is True.
-        autoSaveTimer.Enabled = False
+        timer.Enabled = False
         ' infoLabel must hold a number here. Nothing in this handler catches a CInt failure, and
         ' the timer stays stopped if one happens.
         ComputeSignature(CInt(infoLabel.Text))
         If AutoSaveEnabled = True Then
-            autoSaveTimer.Enabled = True
+            timer.Enabled = True
         End If
     End Sub
 
@@ -282,9 +282,9 @@ Partial Public NotInheritable Class DocumentEditorForm
                         ' Assigning the index it already has raises no SelectedIndexChanged, so
                         ' the combo is moved to 0 and back to make the agenda reload the group
                         ' just written.
-                        If My.Forms.frmAgendaObreren.cmbGrups.SelectedIndex = CInt(infoLabel.Text) Then
-                            My.Forms.frmAgendaObreren.cmbGrups.SelectedIndex = 0
-                            My.Forms.frmAgendaObreren.cmbGrups.SelectedIndex = CInt(infoLabel.Text)
+                        If My.Forms.frmAgendaObreren.ComboBox1.SelectedIndex = CInt(infoLabel.Text) Then
+                            My.Forms.frmAgendaObreren.ComboBox1.SelectedIndex = 0
+                            My.Forms.frmAgendaObreren.ComboBox1.SelectedIndex = CInt(infoLabel.Text)
                         End If
                     End If
                     AppSettings.RecarregarActivitats()
@@ -309,9 +309,9 @@ Partial Public NotInheritable Class DocumentEditorForm
     Private Sub UpdateEditMenuAfterChange(ByVal sender As Object, ByVal e As System.EventArgs)
         Modified = True
         If editorBox.CanUndo = False Then
-            undoMenuItem.Enabled = False
+            menuEntry1.Enabled = False
         Else
-            undoMenuItem.Enabled = True
+            menuEntry1.Enabled = True
         End If
         If editorBox.CanRedo = False Then
             menuEntry2.Enabled = False
@@ -323,9 +323,9 @@ Partial Public NotInheritable Class DocumentEditorForm
     Private Sub UpdateEditMenuAfterEdit(ByVal sender As Object, ByVal e As System.EventArgs)
         Modified = True
         If editorBox.CanUndo = False Then
-            undoMenuItem.Enabled = False
+            menuEntry1.Enabled = False
         Else
-            undoMenuItem.Enabled = True
+            menuEntry1.Enabled = True
         End If
         If editorBox.CanRedo = False Then
             menuEntry2.Enabled = False

@@ -1,6 +1,14 @@
 Partial Class DocumentEditorForm
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        ' This call is required by the designer.
+        InitializeComponent()
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -64,7 +72,7 @@ Partial Class DocumentEditorForm
         Me.menuEntry42 = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuEntry43 = New System.Windows.Forms.ToolStripMenuItem()
         Me.menuEntry44 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.separator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.separator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.helpMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.infoLabel = New System.Windows.Forms.Label()
         Me.statusCaption = New System.Windows.Forms.Label()
@@ -76,18 +84,18 @@ Partial Class DocumentEditorForm
         Me.toolStrip = New System.Windows.Forms.ToolStrip()
         Me.saveButton = New System.Windows.Forms.ToolStripButton()
         Me.printButton = New System.Windows.Forms.ToolStripButton()
-        Me.toolSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.separator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.undoButton = New System.Windows.Forms.ToolStripButton()
         Me.redoButton = New System.Windows.Forms.ToolStripButton()
-        Me.toolSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.separator9 = New System.Windows.Forms.ToolStripSeparator()
         Me.copyButton = New System.Windows.Forms.ToolStripButton()
         Me.cutButton = New System.Windows.Forms.ToolStripButton()
         Me.pasteButton = New System.Windows.Forms.ToolStripButton()
-        Me.toolSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.separator7 = New System.Windows.Forms.ToolStripSeparator()
         Me.fontButton = New System.Windows.Forms.ToolStripButton()
         Me.textColorButton = New System.Windows.Forms.ToolStripButton()
         Me.backColorButton = New System.Windows.Forms.ToolStripButton()
-        Me.toolSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.separator8 = New System.Windows.Forms.ToolStripSeparator()
         Me.helpButton = New System.Windows.Forms.ToolStripButton()
         Me.editorContextMenu.SuspendLayout()
         Me.toolStrip.SuspendLayout()
@@ -136,7 +144,7 @@ Partial Class DocumentEditorForm
         '
         'editorContextMenu
         '
-        Me.editorContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuEntry1, Me.menuEntry2, Me.menuEntry3, Me.separator1, Me.menuEntry8, Me.menuEntry24, Me.menuEntry25, Me.menuEntry45, Me.menuEntry26, Me.menuEntry27, Me.separator22, Me.menuEntry28, Me.menuEntry29, Me.separator32, Me.menuEntry30, Me.menuEntry31, Me.menuEntry32, Me.menuEntry33, Me.separator4, Me.menuEntry42, Me.menuEntry43, Me.menuEntry44, Me.separator5, Me.helpMenuItem})
+        Me.editorContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuEntry1, Me.menuEntry2, Me.menuEntry3, Me.separator1, Me.menuEntry8, Me.menuEntry24, Me.menuEntry25, Me.menuEntry45, Me.menuEntry26, Me.menuEntry27, Me.separator22, Me.menuEntry28, Me.menuEntry29, Me.separator32, Me.menuEntry30, Me.menuEntry31, Me.menuEntry32, Me.menuEntry33, Me.separator4, Me.menuEntry42, Me.menuEntry43, Me.menuEntry44, Me.separator2, Me.helpMenuItem})
         Me.editorContextMenu.Name = "editorContextMenu"
         Me.editorContextMenu.Size = New System.Drawing.Size(266, 452)
         '
@@ -449,10 +457,10 @@ Partial Class DocumentEditorForm
         Me.menuEntry44.Size = New System.Drawing.Size(265, 22)
         Me.menuEntry44.Text = "menuEntry44"
         '
-        'separator5
+        'separator2
         '
-        Me.separator5.Name = "separator5"
-        Me.separator5.Size = New System.Drawing.Size(262, 6)
+        Me.separator2.Name = "separator2"
+        Me.separator2.Size = New System.Drawing.Size(262, 6)
         '
         'helpMenuItem
         '
@@ -484,7 +492,7 @@ Partial Class DocumentEditorForm
         '
         'toolStrip
         '
-        Me.toolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.saveButton, Me.printButton, Me.toolSeparator1, Me.undoButton, Me.redoButton, Me.toolSeparator2, Me.copyButton, Me.cutButton, Me.pasteButton, Me.toolSeparator3, Me.fontButton, Me.textColorButton, Me.backColorButton, Me.toolSeparator4, Me.helpButton})
+        Me.toolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.saveButton, Me.printButton, Me.separator3, Me.undoButton, Me.redoButton, Me.separator9, Me.copyButton, Me.cutButton, Me.pasteButton, Me.separator7, Me.fontButton, Me.textColorButton, Me.backColorButton, Me.separator8, Me.helpButton})
         Me.toolStrip.Location = New System.Drawing.Point(0, 0)
         Me.toolStrip.Name = "toolStrip"
         Me.toolStrip.Size = New System.Drawing.Size(349, 25)
@@ -512,10 +520,10 @@ Partial Class DocumentEditorForm
         Me.printButton.Text = "Print"
         Me.printButton.ToolTipText = "Imprimir"
         '
-        'toolSeparator1
+        'separator3
         '
-        Me.toolSeparator1.Name = "toolSeparator1"
-        Me.toolSeparator1.Size = New System.Drawing.Size(6, 25)
+        Me.separator3.Name = "separator3"
+        Me.separator3.Size = New System.Drawing.Size(6, 25)
         '
         'undoButton
         '
@@ -537,10 +545,10 @@ Partial Class DocumentEditorForm
         Me.redoButton.Text = "redoButton"
         Me.redoButton.ToolTipText = "Refazer"
         '
-        'toolSeparator2
+        'separator9
         '
-        Me.toolSeparator2.Name = "toolSeparator2"
-        Me.toolSeparator2.Size = New System.Drawing.Size(6, 25)
+        Me.separator9.Name = "separator9"
+        Me.separator9.Size = New System.Drawing.Size(6, 25)
         '
         'copyButton
         '
@@ -572,10 +580,10 @@ Partial Class DocumentEditorForm
         Me.pasteButton.Text = "Paste"
         Me.pasteButton.ToolTipText = "Colar"
         '
-        'toolSeparator3
+        'separator7
         '
-        Me.toolSeparator3.Name = "toolSeparator3"
-        Me.toolSeparator3.Size = New System.Drawing.Size(6, 25)
+        Me.separator7.Name = "separator7"
+        Me.separator7.Size = New System.Drawing.Size(6, 25)
         '
         'fontButton
         '
@@ -607,10 +615,10 @@ Partial Class DocumentEditorForm
         Me.backColorButton.Text = "backColorButton"
         Me.backColorButton.ToolTipText = "Cor do fundo"
         '
-        'toolSeparator4
+        'separator8
         '
-        Me.toolSeparator4.Name = "toolSeparator4"
-        Me.toolSeparator4.Size = New System.Drawing.Size(6, 25)
+        Me.separator8.Name = "separator8"
+        Me.separator8.Size = New System.Drawing.Size(6, 25)
         '
         'helpButton
         '

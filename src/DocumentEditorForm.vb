@@ -24,6 +24,13 @@ Partial Public NotInheritable Class DocumentEditorForm
     Friend WithEvents redoButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents separator9 As System.Windows.Forms.ToolStripSeparator
 
+    ''' <summary>
+    ''' The label that holds the note's date and time; the forms that open a new note set its text.
+    ''' </summary>
+    Friend Function GetStatusLabel() As System.Windows.Forms.Label
+        Return Me.statusLabel
+    End Function
+
     Private Function CheckConfigValue(ByVal iTipo As Integer, ByVal sIdOferta As String, ByVal dblPuntos As Double) As Boolean
         Dim dblPoints As Double
 

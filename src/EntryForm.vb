@@ -29,7 +29,7 @@ Public Class EntryForm
             ObjConnection = New OleDb.OleDbConnection(strExtensio)
             ObjConnection.Open()
             objocnBD.Connection = ObjConnection
-            CalendarForm.ActualizarRegistrosCreados()
+            CalendarForm2.PrepareRefresh()
             ' The date and time texts are joined and parsed with the current culture; ToOADate
             ' then keeps the day in the integer part and the time of day in the fraction.
             ImportFecha = CDate(DateField.Text & " " & StartTimePicker.Text)
@@ -126,15 +126,15 @@ Public Class EntryForm
             ' note just saved. After a failed write the form stays open and IsDirty is unchanged.
             IsDirty = False
             If AppSettings.IsReadOnly Then
-                ' Only SelFecha values 0 to 3 refresh a view; any other value refreshes nothing.
-                If CalendarForm.SelFecha = 0 Then
-                    CalendarForm.SemanaAnterior()
-                ElseIf CalendarForm.SelFecha = 1 Then
-                    CalendarForm.MesAnterior()
-                ElseIf CalendarForm.SelFecha = 2 Then
-                    CalendarForm.AgendaDia(60)
-                ElseIf CalendarForm.SelFecha = 3 Then
-                    CalendarForm.AgendaDia(25)
+                ' Only ViewMode values 0 to 3 refresh a view; any other value refreshes nothing.
+                If CalendarForm2.ViewMode = 0 Then
+                    CalendarForm2.ReloadGrid()
+                ElseIf CalendarForm2.ViewMode = 1 Then
+                    CalendarForm2.LoadDayView()
+                ElseIf CalendarForm2.ViewMode = 2 Then
+                    CalendarForm2.LoadCalendarRange(60)
+                ElseIf CalendarForm2.ViewMode = 3 Then
+                    CalendarForm2.LoadCalendarRange(25)
                 End If
             End If
             EntryOperations.CheckAccessDate()
@@ -145,11 +145,11 @@ Public Class EntryForm
             If AppSettings.IsLoggedIn And Not AppSettings.IsReadOnly Then
                 Dim itemCol As Integer
                 itemCol = EntryOperations.CountEntriesOnDate(AppSettings.LastRunTime.Date)
-                Visualizados_Eventos.alfa.Text = itemCol.ToString
+                Visualizados_Eventos.lblContAvisos.Text = itemCol.ToString
                 If itemCol = 0 Then
-                    Visualizados_Eventos.Mensual.BringToFront()
+                    Visualizados_Eventos.lblAvisosRojo.BringToFront()
                 Else
-                    Visualizados_Eventos.dmeses.BringToFront()
+                    Visualizados_Eventos.lblAvisosVerde.BringToFront()
                 End If
             End If
             Exit Sub

@@ -2,6 +2,10 @@ Imports AppSettings
 
 Public NotInheritable Class HolidaysForm
     Dim RowSelAnte As Long
+    ' Format of the dates written between # in the SQL; the help file and its holidays topic.
+    Private Const fecha As String = "MM\/dd\/yyyy"
+    Private Const sayudas As String = "Ayuda.chm"
+    Private Const festivos As String = "8010"
 
     Public Sub RefreshModeState()
         If Me.AutoUpdateOption.Checked = True Then

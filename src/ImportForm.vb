@@ -101,7 +101,7 @@ Public Class ImportForm
 
             If IDBBD <> String.Empty Then
                 If W_PASSWD.ShowDialog() = DialogResult.OK Then
-                    If W_PASSWD.txtPasswd.Text <> IDBBD Then
+                    If W_PASSWD.PasswordBox.Text <> IDBBD Then
                         MessageBox.Show("El bloc no coincide con el bloc que está visualizando.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Return
                     End If

@@ -51,6 +51,9 @@ Partial Class MainForm
         Me.RegistroToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AcercaDeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SalirToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.menuCambioLugar = New System.Windows.Forms.ToolStripMenuItem
+        Me.menuControlAccesos = New System.Windows.Forms.ToolStripMenuItem
+        Me.W_Bloc = New System.Windows.Forms.ToolStripComboBox
         Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
         Me.C1Sizer11 = New C1.Win.C1Sizer.C1Sizer
@@ -109,7 +112,7 @@ Partial Class MainForm
         '
         Me.ToolStrip1.BackColor = System.Drawing.Color.LightSteelBlue
         Me.ToolStrip1.ImageScalingSize = New System.Drawing.Size(48, 48)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripButton5, Me.ToolStripButton4, Me.ToolStripButton3, Me.ToolStripButton2, Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripDropDownButton2, Me.ToolStripDropDownButton1, Me.ToolStripSeparator2, Me.ToolStripButton7})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton6, Me.ToolStripButton5, Me.ToolStripButton4, Me.ToolStripButton3, Me.ToolStripButton2, Me.ToolStripButton1, Me.ToolStripSeparator1, Me.ToolStripDropDownButton2, Me.ToolStripDropDownButton1, Me.ToolStripSeparator2, Me.ToolStripButton7, Me.W_Bloc})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(958, 39)
@@ -214,7 +217,7 @@ Partial Class MainForm
         'ToolStripDropDownButton1
         '
         Me.ToolStripDropDownButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpcionesDelProgramaToolStripMenuItem, Me.UtilidadesYHerramientasToolStripMenuItem, Me.AyudaYRegistroToolStripMenuItem, Me.SalirToolStripMenuItem})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpcionesDelProgramaToolStripMenuItem, Me.menuCambioLugar, Me.menuControlAccesos, Me.UtilidadesYHerramientasToolStripMenuItem, Me.AyudaYRegistroToolStripMenuItem, Me.SalirToolStripMenuItem})
         Me.ToolStripDropDownButton1.Image = CType(resources.GetObject("ToolStripDropDownButton1.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton1.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -309,6 +312,27 @@ Partial Class MainForm
         Me.SalirToolStripMenuItem.Name = "SalirToolStripMenuItem"
         Me.SalirToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
         Me.SalirToolStripMenuItem.Text = "Salir"
+        '
+        'menuCambioLugar
+        '
+        Me.menuCambioLugar.Enabled = False
+        Me.menuCambioLugar.Name = "menuCambioLugar"
+        Me.menuCambioLugar.Size = New System.Drawing.Size(207, 22)
+        Me.menuCambioLugar.Text = "Cambiar lugar de trabajo"
+        '
+        'menuControlAccesos
+        '
+        Me.menuControlAccesos.Enabled = False
+        Me.menuControlAccesos.Name = "menuControlAccesos"
+        Me.menuControlAccesos.Size = New System.Drawing.Size(207, 22)
+        Me.menuControlAccesos.Text = "Control de accesos"
+        '
+        'W_Bloc
+        '
+        Me.W_Bloc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.W_Bloc.Name = "W_Bloc"
+        Me.W_Bloc.Size = New System.Drawing.Size(121, 23)
+        Me.W_Bloc.ToolTipText = "Bloc"
         '
         'ToolStripButton7
         '
@@ -958,4 +982,7 @@ Partial Class MainForm
     Friend WithEvents NuevaNotaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents menuCambioLugar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuControlAccesos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents W_Bloc As System.Windows.Forms.ToolStripComboBox
 End Class

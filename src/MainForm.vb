@@ -15,6 +15,9 @@ Public Class MainForm
     Public _pendingAppointmentClear As Boolean = False
     Private _rangeStart As Date
     Private _rangeEnd As Date
+    ' When the gate opened workplace 2 and 3 (OLE Automation dates).
+    Public dblFechaLugar2 As Double
+    Public dblFechaLugar3 As Double
 
 #Region "Form Inicializar y Cerrar datos"
 
@@ -578,7 +581,7 @@ Public Class MainForm
     End Sub
 
 
-    Private Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
+    Public Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         Try
             Cursor = Cursors.WaitCursor
             If AppSettings.IsAdmin Then MyForms.GetForms.AppointmentsView.Close()
@@ -589,8 +592,8 @@ Public Class MainForm
             MyForms.GetForms.DiaryView.TopLevel = False
             MyForms.GetForms.DiaryView.Parent = SplitContainer1.Panel2
             ' DiaryView always opens on today's date, not on the day selected in this window.
-            MyForms.GetForms.DiaryView.DbiDate1.Date = Now.Date
-            MyForms.GetForms.DiaryView.DbiDate1.ShowDate = Now.Date
+            MyForms.GetForms.DiaryView.DbiMonth1.Date = Now.Date
+            MyForms.GetForms.DiaryView.DbiMonth1.ShowDate = Now.Date
             MyForms.GetForms.DiaryView.Show()
         Catch ex As Exception
             MessageBox.Show("Se ha producido un problema: " + ex.Message + "", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -708,6 +711,13 @@ Public Class MainForm
 
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
         MyForms.GetForms.MainWindow.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Called after a bloc was imported (ImportForm): the day summary is read again.
+    ''' </summary>
+    Public Sub ListarMaquinas(ByVal bloc As Integer)
+        AppSettings.UpdateMainView()
     End Sub
 
     Private Sub NuevaTareaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevaTareaToolStripMenuItem.Click

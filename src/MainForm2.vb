@@ -27,6 +27,89 @@ Partial Public Class MainForm2
     Public StoredValueB As Double
     Public StoredValueA As Double
 
+    ' Registry sections and keys (under "AgendaObreren"); the alarm values are the ones the
+    ' appointment options (AlarmSettingsForm) write under "Opciones".
+    Private Const AjustesGenerales As String = "AjustesGenerales"
+    Private Const Inicio As String = "Inicio"
+    Private Const Uno As String = "1"
+    Private Const Alarmas As String = "Opciones"
+    Private Const TipoAlarma As String = "SuenaAlarma"
+    Private Const AlarmaHabilitada As String = "Si"
+    Private Const Si13 As String = "Si"
+    Private Const TipoSonido As String = "FicheroSonido"
+    Private Const VentanaCitasAlarmasSonido As String = "Nuevo que toque uno"
+    Private Const VentanaCitasAlarmasArchivoSonido As String = ""
+    Private Const Citas As String = "Citas"
+    Private Const CitaHabilitada As String = "1"
+    Private Const TipoSonidoCita As String = "TipoSonido"
+    Private Const MenuInicio As String = "MenuInicio"
+    Private Const AccWin As String = "VentanaInicio"
+    Private Const TAccsWin As String = "NuevaTarea"
+    Private Const Visualizar_Tareas As String = "NuevoAviso"
+    Private Const Contactos_tr As String = "NuevoContacto"
+    Private Const Anotaciones_tr As String = "NuevaNota"
+    Private Const Calendario As String = "Citas"
+    Private Const Notas As String = "Avisos"
+    Private Const Fiestas As String = "Contactos"
+    Private Const Mostrar_ActualesTerminado As String = "Anotaciones"
+    Private Const Visualizar_Notas As String = "Notas"
+    Private Const Visualizar_Calendario As String = "Calendario"
+
+    ' Files and folders under SixthDatabase and the backup folder; the places of work are the
+    ' databases the gate (AuthorizationForm) opens.
+    Private Const fichFot As String = "Sonidos\"
+    Private Const NumeroFicheros As String = "Sonidos"
+    Private Const UED As String = "Sonidos\"
+    Private Const Fia24 As String = "CopiasProgramadas.dat"
+    Private Const Fia25 As String = "Sonidos\Alarma.wav"
+    Private Const Fia02 As String = AuthorizationForm.gs_BD_Lugar2
+    Private Const Fia03 As String = AuthorizationForm.gs_BD_Lugar2
+    Private Const Fia05 As String = AuthorizationForm.gs_BD_Lugar3
+    Private Const Fia06 As String = AuthorizationForm.gs_BD_Lugar3
+    Private Const Fia08 As String = AuthorizationForm.gs_BD_Lugar1
+    Private Const Fia09 As String = AuthorizationForm.gs_BD_Lugar1
+    Private Const Fia11 As String = "Plantillas"
+    Private Const Fia13 As String = "Plantillas\"
+    Private Const Fia14 As String = "Plantillas"
+    Private Const Fia15 As String = "Plantillas\"
+    Private Const Fia18 As String = AuthorizationForm.gs_BD_Lugar4
+    Private Const Fia19 As String = AuthorizationForm.gs_BD_Lugar4
+    Private Const Fia21 As String = AuthorizationForm.gs_BD_Co_Loc_BD
+    Private Const Fia22 As String = AuthorizationForm.gs_BD_Co_Loc_BD
+    Private Const Fichero_Ayuda As String = "Ayuda.chm"
+    Private Const DO_HELP_23 As String = "8002"
+
+    ' Texts of the backup summary.
+    Private Const Fia01 As String = "Copia de seguridad realizada: datos principales"
+    Private Const Fia04 As String = ", lugar de trabajo 2"
+    Private Const Fia07 As String = ", lugar de trabajo 3"
+    Private Const Fia10 As String = ", lugar de trabajo 1 y plantillas"
+    Private Const Fia20 As String = ", lugar de trabajo 4"
+    Private Const Fia23 As String = ", lugar de trabajo 5"
+
+    ' Date and time formats; the copy time is parsed back, so the date part is culture neutral.
+    Private Const CodigoUTF As String = "yyyy-MM-dd"
+    Private Const CodigoMARC As String = "HH:mm:ss"
+    Private Const Espacio As String = " "
+    Private Const HoraRecarga As String = "00:00:00"
+    Private Const SeparadorHora As String = ":"
+    Private Const VentanaPrincipalVerde As String = "9:0:0"
+    Private Const RemplazoComa As String = ","
+    Private Const PuntoRem As String = "."
+
+    ' SQL on the reminders (Agenda) and appointments (Registro) tables and the change stamp (reloj).
+    Private Const CampoNotificarProximoEvento As String = "UPDATE Registro SET AVISADO = -1 WHERE ID = "
+    Private Const CierreConsulta As String = ""
+    Private Const dzcita_E As String = "SELECT Recurrencia, Agendado, Hora FROM Agenda WHERE Agenda.ID = "
+    Private Const dzcita_A As String = "Recurrencia"
+    Private Const dzcita_B As String = "Agendado"
+    Private Const dzcita_D As String = "Hora"
+    Private Const dy15 As String = "UPDATE Agenda SET Activo = -1 WHERE Agenda.ID = "
+    Private Const dy16 As String = "UPDATE Agenda SET Agendado = "
+    Private Const dy17 As String = ", Hora = "
+    Private Const dy18 As String = " WHERE Agenda.ID = "
+    Private Const ConsultaUltimaFecha As String = "SELECT MAX(COMIENZO) FROM reloj"
+
     ' ----------------------------------------------------------------------
     ' Copia de seguridad de los ficheros de datos en la carpeta indicada
     ' ----------------------------------------------------------------------
@@ -41,15 +124,15 @@ Partial Public Class MainForm2
             Temporizador.Show()
             Temporizador.Refresh()
             Threading.Thread.Sleep(2000) 'dormir
-            Temporizador.Label2.Text = AgUtils.BorrandoFichero
+            Temporizador.BodyLabel2.Text = AgUtils.BorrandoFichero
             Temporizador.Refresh()
             Threading.Thread.Sleep(3000) 'dormir
 
             ' A missing destination ends the copy after 5 seconds without rescheduling, so Timer2
             ' stays off until the next reload.
             If (System.IO.Directory.Exists(String.Concat(String.Empty, carpetaDestino, String.Empty)) = False) Then
-                Temporizador.Label1.Text = AgUtils.Error_Menor
-                Temporizador.Label4.Text = AgUtils.CierreProgramaTiempoProgramado
+                Temporizador.BodyLabel1.Text = AgUtils.Error_Menor
+                Temporizador.BodyLabel3.Text = AgUtils.CierreProgramaTiempoProgramado
                 Temporizador.Refresh()
                 Threading.Thread.Sleep(5000) 'dormir
                 Temporizador.Close()
@@ -151,11 +234,11 @@ Partial Public Class MainForm2
                 resumen = String.Concat(resumen, Fia23)
             End If
 
-            Temporizador.Label1.Text = AgUtils.FinBorradoFichero
+            Temporizador.BodyLabel1.Text = AgUtils.FinBorradoFichero
             Temporizador.Refresh()
             Threading.Thread.Sleep(1000) 'dormir
 
-            Temporizador.Label4.Text = resumen
+            Temporizador.BodyLabel3.Text = resumen
             Temporizador.Refresh()
             Threading.Thread.Sleep(5000) 'dormir
 
@@ -170,7 +253,7 @@ Partial Public Class MainForm2
         Catch ex As Exception
 
             ' Any failure shows Error_Otra for 5 seconds; ex.Message is not shown here.
-            Temporizador.Label1.Text = AgUtils.Error_Otra
+            Temporizador.BodyLabel1.Text = AgUtils.Error_Otra
             Temporizador.Refresh()
             Threading.Thread.Sleep(5000) 'dormir
 
@@ -374,7 +457,7 @@ Partial Public Class MainForm2
             ' TopLevel must be False before Parent is set, because Windows Forms refuses a
             ' top-level form as a child control.
             DivisionNotas.TopLevel = False
-            DivisionNotas.Parent = VentanaPrincipal.SplitContainer2.Panel2
+            DivisionNotas.Parent = VentanaPrincipal.SplitContainer1.Panel2
             DivisionNotas.Show()
             VentanaPrincipal.WindowState = FormWindowState.Maximized
 
@@ -458,7 +541,7 @@ Partial Public Class MainForm2
 
             ' The same embedding order as in ShowPanel applies: TopLevel off before Parent.
             VentanaCitas.TopLevel = False
-            VentanaCitas.Parent = VentanaPrincipal.SplitContainer2.Panel2
+            VentanaCitas.Parent = VentanaPrincipal.SplitContainer1.Panel2
             VentanaCitas.Show()
 
             VentanaPrincipal.WindowState = FormWindowState.Maximized
@@ -681,7 +764,7 @@ Partial Public Class MainForm2
             End If
 
             FormularioAvisos.TopLevel = False
-            FormularioAvisos.Parent = VentanaPrincipal.SplitContainer2.Panel2
+            FormularioAvisos.Parent = VentanaPrincipal.SplitContainer1.Panel2
             FormularioAvisos.Show()
             VentanaPrincipal.WindowState = FormWindowState.Maximized
 
@@ -716,7 +799,7 @@ Partial Public Class MainForm2
                 CalendarioDos.Close()
             End If
             VentanaContactos.TopLevel = False
-            VentanaContactos.Parent = VentanaPrincipal.SplitContainer2.Panel2
+            VentanaContactos.Parent = VentanaPrincipal.SplitContainer1.Panel2
             VentanaContactos.Show()
             VentanaPrincipal.WindowState = FormWindowState.Maximized
 
@@ -763,7 +846,7 @@ Partial Public Class MainForm2
             If clave <> String.Empty Then
 
                 If (FormularioPassword.ShowDialog = DialogResult.OK) Then
-                    If (FormularioPassword.TextBox1.Text <> clave) Then
+                    If (FormularioPassword.PasswordBox.Text <> clave) Then
                         MessageBox.Show(AgUtils.Error_Menor_2, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     End If
@@ -773,7 +856,7 @@ Partial Public Class MainForm2
 
             End If
             VentanaAnotaciones.TopLevel = False
-            VentanaAnotaciones.Parent = VentanaPrincipal.SplitContainer2.Panel2
+            VentanaAnotaciones.Parent = VentanaPrincipal.SplitContainer1.Panel2
             VentanaAnotaciones.Show()
 
             VentanaPrincipal.WindowState = FormWindowState.Maximized
@@ -781,9 +864,9 @@ Partial Public Class MainForm2
 
             ' The menu check shows whether a key is set.
             If clave <> String.Empty Then
-                VentanaAnotaciones.ToolStripMenuItem2.Checked = True
+                VentanaAnotaciones.LockButton.Checked = True
             Else
-                VentanaAnotaciones.ToolStripMenuItem2.Checked = False
+                VentanaAnotaciones.LockButton.Checked = False
             End If
 
         Catch ev As Exception
@@ -818,7 +901,7 @@ Partial Public Class MainForm2
             End If
 
             DivisionNotas.TopLevel = False
-            DivisionNotas.Parent = VentanaPrincipal.SplitContainer2.Panel2
+            DivisionNotas.Parent = VentanaPrincipal.SplitContainer1.Panel2
             DivisionNotas.WindowState = FormWindowState.Maximized
             DivisionNotas.Show()
 
@@ -972,11 +1055,11 @@ Partial Public Class MainForm2
 
             ' ********************************************************
             CalendarioDos.TopLevel = False
-            CalendarioDos.Parent = VentanaPrincipal.SplitContainer2.Panel2
+            CalendarioDos.Parent = VentanaPrincipal.SplitContainer1.Panel2
             ' Both are set each time, so the calendar reopens on today rather than where it was
             ' left.
-            CalendarioDos.DateSelector1.Date = Now.Date
-            CalendarioDos.DateSelector1.ShowDate = Now.Date
+            CalendarioDos.DbiMonth1.Date = Now.Date
+            CalendarioDos.DbiMonth1.ShowDate = Now.Date
             CalendarioDos.Show()
             VentanaPrincipal.WindowState = FormWindowState.Maximized
             ' **********************************************************

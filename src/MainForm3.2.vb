@@ -16,39 +16,39 @@ Partial Public NotInheritable Class MainForm3
         ' of 1 or less makes this size zero or negative, and the Font constructor then throws.
         fuentePequena = New Font(ResourceStrings.GetString(-2071586585), tamaño - 1)
         fuenteDatosPequena = New Font(ResourceStrings.GetString(-2071565514), tamaño - 1)
-        Me.FieldOne.Font = fuenteMediana
-        Me.FieldTwo.Font = fuenteMediana
-        Me.FieldThree.Font = fuenteMediana
-        Me.FieldFour.Font = fuenteMediana
+        Me.FirstHintTextBox.Font = fuenteMediana
+        Me.SecondHintTextBox.Font = fuenteMediana
+        Me.ThirdHintTextBox.Font = fuenteMediana
+        Me.FourthHintTextBox.Font = fuenteMediana
         Me.ComboBoxFour.Font = fuentePequena
-        Me.FieldFive.Font = fuenteMediana
-        Me.FieldSix.Font = fuenteMediana
-        Me.FieldSeven.Font = fuenteMediana
-        Me.FieldEight.Font = fuenteMediana
-        Me.FieldNine.Font = fuenteMediana
-        Me.FieldTen.Font = fuenteMediana
-        Me.FieldEleven.Font = fuenteMediana
-        Me.FieldTwelve.Font = fuenteMediana
-        Me.FieldThirteen.Font = fuenteMediana
-        Me.FieldFourteen.Font = fuenteMediana
-        Me.FieldFifteen.Font = fuenteMediana
-        Me.FieldSixteen.Font = fuenteMediana
-        Me.FieldSeventeen.Font = fuenteMediana
-        Me.FieldEighteen.Font = fuenteMediana
-        Me.FieldNineteen.Font = fuenteMediana
-        Me.FieldTwenty.Font = fuenteMediana
-        Me.FieldTwentyOne.Font = fuenteMediana
-        Me.FieldTwentyTwo.Font = fuenteMediana
-        Me.FieldTwentyThree.Font = fuenteMediana
-        Me.FieldTwentyFour.Font = fuenteMediana
-        Me.FieldTwentyFive.Font = fuenteMediana
-        Me.SmallFieldOne.Font = fuentePequena
+        Me.ImagePathTextBox.Font = fuenteMediana
+        Me.GradeBox.Font = fuenteMediana
+        Me.DetailBox1.Font = fuenteMediana
+        Me.DetailBox2.Font = fuenteMediana
+        Me.DetailBox3.Font = fuenteMediana
+        Me.DetailBox4.Font = fuenteMediana
+        Me.DetailBox5.Font = fuenteMediana
+        Me.DetailBox6.Font = fuenteMediana
+        Me.DetailBox7.Font = fuenteMediana
+        Me.DetailBox8.Font = fuenteMediana
+        Me.DetailBox9.Font = fuenteMediana
+        Me.DetailBox10.Font = fuenteMediana
+        Me.DetailBox11.Font = fuenteMediana
+        Me.DetailBox12.Font = fuenteMediana
+        Me.DetailBox13.Font = fuenteMediana
+        Me.DetailBox14.Font = fuenteMediana
+        Me.DetailBox15.Font = fuenteMediana
+        Me.DetailBox16.Font = fuenteMediana
+        Me.ExercisesBox.Font = fuenteMediana
+        Me.AddressBox.Font = fuenteMediana
+        Me.ReasonBox.Font = fuenteMediana
+        Me.ComboBoxThree.Font = fuentePequena
         Me.ComboBoxTwo.Font = fuentePequena
         Me.CategoryComboBox.Font = fuentePequena
-        Me.FieldTwentySix.Font = fuenteMediana
+        Me.txtAdditional1.Font = fuenteMediana
         Me.TextBoxThree.Font = fuenteMediana
         Me.TextBoxTwo.Font = fuenteMediana
-        Me.SmallFieldTwo.Font = fuentePequena
+        Me.AllLeaveTypeBox.Font = fuentePequena
         Me.DataFieldOne.Font = fuenteDatosPequena
         Me.DataFieldTwo.Font = fuenteDatosPequena
         Me.DataFieldThree.Font = fuenteDatosPequena
@@ -64,21 +64,21 @@ Partial Public NotInheritable Class MainForm3
         Me.LabelThree.Font = fuenteDatosPequena
         Me.LabelFive.Font = fuenteDatosPequena
         Me.LabelFour.Font = fuenteDatosPequena
-        Me.FieldTwentySeven.Font = fuenteMediana
-        Me.FieldTwentyEight.Font = fuenteMediana
-        Me.FieldTwentyNine.Font = fuenteMediana
+        Me.LastNameBox2.Font = fuenteMediana
+        Me.FirstNameBox2.Font = fuenteMediana
+        Me.PercentageBox2.Font = fuenteMediana
         Me.TextBoxEight.Font = fuenteMediana
         Me.ComboBoxFive.Font = fuentePequena
-        Me.FieldThirty.Font = fuenteMediana
-        Me.FieldThirtyOne.Font = fuenteMediana
-        Me.FieldThirtyTwo.Font = fuenteMediana
-        Me.FieldThirtyThree.Font = fuenteMediana
-        Me.FieldThirtyFour.Font = fuenteMediana
+        Me.SecondDetailBox1.Font = fuenteMediana
+        Me.SecondDetailBox2.Font = fuenteMediana
+        Me.SecondDetailBox3.Font = fuenteMediana
+        Me.SecondDetailBox4.Font = fuenteMediana
+        Me.SecondDetailBox5.Font = fuenteMediana
         Me.TextBoxSeven.Font = fuenteMediana
-        Me.FieldThirtyFive.Font = fuenteMediana
-        Me.FieldThirtySix.Font = fuenteMediana
+        Me.SecondDetailBox6.Font = fuenteMediana
+        Me.SecondDetailBox7.Font = fuenteMediana
         Me.TextBoxNine.Font = fuenteMediana
-        Me.FieldThirtySeven.Font = fuenteMediana
+        Me.SecondDetailBox8.Font = fuenteMediana
         Me.TextBoxTen.Font = fuenteMediana
         Me.LabelThirteen.Font = fuenteDatosPequena
         Me.LabelTwelve.Font = fuenteDatosPequena
@@ -88,7 +88,7 @@ Partial Public NotInheritable Class MainForm3
         Me.DataFieldFourteen.Font = fuenteDatosPequena
         Me.DataFieldFifteen.Font = fuenteDatosPequena
         Me.DataFieldSixteen.Font = fuenteDatosPequena
-        Me.DataFieldSeventeen.Font = fuenteDatosPequena
+        Me.lblAdditional1Legacy.Font = fuenteDatosPequena
         Me.LabelSixteen.Font = fuenteDatosPequena
         Me.LabelFifteen.Font = fuenteDatosPequena
 
@@ -98,7 +98,7 @@ Partial Public NotInheritable Class MainForm3
         Dim Rs As OleDb.OleDbDataReader
         ' Leaving one row keeps only the first (header) row, so a reload replaces the rows of the
         ' previous appointment instead of appending to them.
-        Me.C1FlexGrid2.Rows.Count = 1
+        Me.C1FlexGrid1.Rows.Count = 1
         ' Any exception from the query or the reading is swallowed, and rows already added stay in
         ' the grid.
         Try
@@ -109,7 +109,7 @@ Partial Public NotInheritable Class MainForm3
                     ' The five values are joined with the separator string into one row, so their
                     ' order must match the grid's column order. A null value fails the cast and
                     ' ends loading at that row.
-                    Me.C1FlexGrid2.AddItem(CType(Rs(ResourceStrings.GetString(-2071565692)), Long) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071588715)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565673)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565669)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565664)), String))
+                    Me.C1FlexGrid1.AddItem(CType(Rs(ResourceStrings.GetString(-2071565692)), Long) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071588715)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565673)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565669)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565664)), String))
                 End While
             End If
         Catch

@@ -39,17 +39,17 @@ Partial Public NotInheritable Class MainForm3
                     ' This is assigned with no null check. A null last name raises a cast
                     ' exception, and the Catch then ends the whole load, leaving later fields
                     ' untouched.
-                    LastNameBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071588715))
+                    FirstHintTextBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071588715))
 
-                    LastNameBox.ForeColor = Color.Black
+                    FirstHintTextBox.ForeColor = Color.Black
 
                     ' CStr on a null column throws instead of giving an empty string. So this test
                     ' only filters out empty text, and a null value here ends the load through the
                     ' Catch.
                     If CStr(adSqlLegajo.Item(ResourceStrings.cxg(-2071588704))) <> String.Empty Then
 
-                        FirstNameBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071588704))
-                        FirstNameBox.ForeColor = Color.Black
+                        SecondHintTextBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071588704))
+                        SecondHintTextBox.ForeColor = Color.Black
 
                     End If
 
@@ -62,28 +62,28 @@ Partial Public NotInheritable Class MainForm3
 
                     If CStr(adSqlLegajo.Item(ResourceStrings.cxg(-2071565603))) <> String.Empty Then
 
-                        PositionComboBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071565603))
-                        PositionComboBox.ForeColor = Color.Black
+                        ImagePathTextBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071565603))
+                        ImagePathTextBox.ForeColor = Color.Black
 
                         ' The photo path is the FirstDatabase setting, then a fixed resource
                         ' segment, then the position text. Image.FromFile throws if that file is
                         ' missing, and the remaining fields are then not loaded.
-                        PhotoPictureBox.Image = Image.FromFile(String.Empty &
-                        AppSettings.FirstDatabase & ResourceStrings.cxg(-2071571265) & PositionComboBox.Text & String.Empty)
+                        ImagePictureBox.Image = Image.FromFile(String.Empty &
+                        AppSettings.FirstDatabase & ResourceStrings.cxg(-2071571265) & ImagePathTextBox.Text & String.Empty)
 
                     End If
 
                     If CStr(adSqlLegajo.Item(ResourceStrings.cxg(-2071565598))) <> String.Empty Then
 
-                        PercentageBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071565598))
-                        PercentageBox.ForeColor = Color.Black
+                        ThirdHintTextBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071565598))
+                        ThirdHintTextBox.ForeColor = Color.Black
 
                     End If
 
                     If CStr(adSqlLegajo.Item(ResourceStrings.cxg(-2071564219))) <> String.Empty Then
 
-                        RoleBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071564219))
-                        RoleBox.ForeColor = Color.Black
+                        FourthHintTextBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071564219))
+                        FourthHintTextBox.ForeColor = Color.Black
 
                     End If
 
@@ -292,21 +292,21 @@ EsLunes:
                     ' January 1900. A null value throws on CLng.
                     If CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588494))) <> 0 Then
 
-                        BirthDatePicker.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588494))))
+                        DropDate.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588494))))
 
                     End If
 
 
                     If CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588858))) <> 0 Then
 
-                        LeaveDatePicker.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588858))))
+                        txtDataScadenza.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588858))))
 
                     End If
 
 
                     If CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588776))) <> 0 Then
 
-                        StartDatePicker.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588776))))
+                        txtDataEvasione.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588776))))
 
                     End If
 
@@ -318,23 +318,23 @@ EsLunes:
                         ' combo text as it was.
                         Select Case CInt(adSqlLegajo.Item(ResourceStrings.cxg(-2071588731)))
                             Case 0
-                                PeriodComboBox.Text = ResourceStrings.cxg(-2071562442)
+                                ComboBoxThree.Text = ResourceStrings.cxg(-2071562442)
                             Case 1
-                                PeriodComboBox.Text = ResourceStrings.cxg(-2071562420)
+                                ComboBoxThree.Text = ResourceStrings.cxg(-2071562420)
                             Case 2
-                                PeriodComboBox.Text = ResourceStrings.cxg(-2071562397)
+                                ComboBoxThree.Text = ResourceStrings.cxg(-2071562397)
                             Case 3
-                                PeriodComboBox.Text = ResourceStrings.cxg(-2071562375)
+                                ComboBoxThree.Text = ResourceStrings.cxg(-2071562375)
                             Case 7
-                                PeriodComboBox.Text = ResourceStrings.cxg(-2071562593)
+                                ComboBoxThree.Text = ResourceStrings.cxg(-2071562593)
                             Case 15
-                                PeriodComboBox.Text = ResourceStrings.cxg(-2071562573)
+                                ComboBoxThree.Text = ResourceStrings.cxg(-2071562573)
                             Case 30
-                                PeriodComboBox.Text = ResourceStrings.cxg(-2071562552)
+                                ComboBoxThree.Text = ResourceStrings.cxg(-2071562552)
                         End Select
 
                     Else
-                        PeriodComboBox.Text = ResourceStrings.cxg(-2071565051)
+                        ComboBoxThree.Text = ResourceStrings.cxg(-2071565051)
 
                     End If
 
@@ -388,7 +388,7 @@ EsLunes:
 
                     If IsDBNull(adSqlLegajo.Item(ResourceStrings.cxg(-2071565003))) = False Then
 
-                        MaxConsecutiveBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071564999))
+                        txtAdditional1.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071564999))
 
                     End If
 

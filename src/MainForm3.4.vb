@@ -2,7 +2,6 @@
 
 Imports System.IO
 Imports System.Data.OleDb
-Imports System.Deployment
 Imports System.Deployment.Application
 
 Imports C1.Win.C1FlexGrid
@@ -20,6 +19,38 @@ Partial Public NotInheritable Class MainForm3
 #Region "Public Variables"
 
 #End Region 'Public Variables
+
+#Region "Private Constants"
+
+    ' Registry place of the window size: HandleFormLoad reads it and SaveWindowSize (MainForm3.6)
+    ' writes it. The defaults are the designer size, so nothing stored means no change.
+    Private Const cstrNomeAgenda As String = "AgendaObreren"
+    Private Const cstrSezioneSettings As String = "Contatto"
+    Private Const cstrWidthHistory1 As String = "Larghezza"
+    Private Const cstrHeightHistory1 As String = "Altezza"
+    Private Const cstrWidth As String = "891"
+    Private Const cstrHeight As String = "641"
+
+    ' Placeholder texts put in the boxes at load; they stay Silver until a value is entered.
+    Private Const cstrTitoloProfilo As String = "Titolo"
+    Private Const strMittente As String = "Mittente"
+    Private Const cstrMittente As String = "Mittente"
+    Private Const cstrDestinatario As String = "Destinatario"
+    Private Const strCategorie As String = "Categorie"
+
+    Private Const MessageNonSalvato As String = "Documento non salvato. Chiudere senza salvare?"
+
+    ' The protocol register is in the place 1 database (AppSettings.FirstDatabase folder), and its
+    ' documents in a folder under it.
+    Private Const strCnProt As String = AuthorizationForm.gs_OleDb_Jet
+    Private Const Path_Protocollo_xXX As String = AuthorizationForm.gs_BD_Psw_Lugar1
+    Private Const Path_Doc_xXX As String = "/Documenti/"
+    ' Separator before the file name in a chosen path.
+    Private ReadOnly strVirgola As String = Path.DirectorySeparatorChar
+    ' Query of the recipients listed in the two note combos.
+    Private Const ComboDestinatario As String = "SELECT Nessuno FROM Destinatari ORDER BY Nessuno"
+
+#End Region 'Private Constants
 
 #End Region 'Variables
 
@@ -41,24 +72,24 @@ Partial Public NotInheritable Class MainForm3
 
             Me.Cursor = Cursors.WaitCursor
 
-            If chbEntrata.Checked Then
+            If HolderRadio.Checked Then
 
                 ' Runs before the UPDATE because it may shorten iptxtFileHistory.Text to the bare
                 ' file name, which is then stored as Documento.
                 CopyAttachmentToFolder()
 
                 ' Silver text is placeholder text and is saved as empty.
-                If lblMittenteEntrata.ForeColor = Color.Silver Then
+                If SecondHintTextBox.ForeColor = Color.Silver Then
                     incaricati = String.Empty
                 Else
-                    incaricati = lblMittenteEntrata.Text
+                    incaricati = SecondHintTextBox.Text
                 End If
 
                 ' A missing number is logged and then filled with the value LeggiProssimoCampoW
                 ' reads for Entrate. The check that follows covers that read coming back empty.
                 If LabelNine.Text = String.Empty Then
                     DataAccess.DataAccess.WriteMessageW("No. di registrazione mancante" _
-                   & lblTitolo.Text _
+                   & FirstHintTextBox.Text _
                    & " mittente/Destinatario: " _
                    & incaricati _
                    & ".", QueryMode.Protocol, String.Empty)
@@ -70,16 +101,16 @@ Partial Public NotInheritable Class MainForm3
                     Dim strMittente As String
                     Dim strDestinatario As String
 
-                    If lblMittente.ForeColor = Color.Silver Then
+                    If ThirdHintTextBox.ForeColor = Color.Silver Then
                         strMittente = String.Empty
                     Else
-                        strMittente = lblMittente.Text
+                        strMittente = ThirdHintTextBox.Text
                     End If
 
-                    If lblDestinatario.ForeColor = Color.Silver Then
+                    If FourthHintTextBox.ForeColor = Color.Silver Then
                         strDestinatario = String.Empty
                     Else
-                        strDestinatario = lblDestinatario.Text
+                        strDestinatario = FourthHintTextBox.Text
                     End If
 
                     ' "Nessuno" is the first combo item added at load and means no note.
@@ -103,13 +134,13 @@ Partial Public NotInheritable Class MainForm3
                     Dim DateScadenza As Long
                     Dim DateEvasione As Long
 
-                    If txtDataConsegna.Text = "__/__/____" Then
+                    If DropDate.Text = "__/__/____" Then
                         DateConsegna = 0
                     Else
                         ' Dates are stored as whole OLE Automation day numbers with the time
                         ' dropped; for example, 1 January 2000 becomes 36526. An empty mask stores
                         ' 0.
-                        DateConsegna = CLng(txtDataConsegna.Date.Date.ToOADate)
+                        DateConsegna = CLng(DropDate.Date.Date.ToOADate)
                     End If
 
                     If txtDataScadenza.Text = "__/__/____" Then
@@ -130,7 +161,7 @@ Partial Public NotInheritable Class MainForm3
 
                     ' The flag is set for any selection past index 0, so index 1 sets Evaso while
                     ' the width below stays 0.
-                    If cmbAntepos1.SelectedIndex > 0 Then
+                    If ComboBoxThree.SelectedIndex > 0 Then
                         Evaso = True
                     Else
                         Evaso = False
@@ -154,11 +185,11 @@ Partial Public NotInheritable Class MainForm3
                     ' changing the combo items means changing all three.
                     Dim Antepos1 As Integer
 
-                    If cmbAntepos1.SelectedIndex < 2 Then
+                    If ComboBoxThree.SelectedIndex < 2 Then
                         Antepos1 = 0
                     Else
 
-                        Select Case cmbAntepos1.SelectedIndex
+                        Select Case ComboBoxThree.SelectedIndex
 
                             Case 2
                                 Antepos1 = 1
@@ -279,7 +310,7 @@ Partial Public NotInheritable Class MainForm3
                     ' in the same order as the ? marks in the command text. The names are labels
                     ' only. Adding or removing a SET column means moving the matching Add to the
                     ' same place.
-                    cmdci.Parameters.AddWithValue("@Oggetto", lblTitolo.Text)
+                    cmdci.Parameters.AddWithValue("@Oggetto", FirstHintTextBox.Text)
                     cmdci.Parameters.AddWithValue("@Incaricati", incaricati)
                     cmdci.Parameters.AddWithValue("@Nota", nota)
                     cmdci.Parameters.AddWithValue("@Documento", iptxtFileHistory.Text)
@@ -291,8 +322,8 @@ Partial Public NotInheritable Class MainForm3
                     cmdci.Parameters.AddWithValue("@Classificazione", cmbCategoriaEntrata.Text)
                     cmdci.Parameters.AddWithValue("@Mezzo_Invio", MenuItemSix.Text)
                     cmdci.Parameters.AddWithValue("@Cit_Pag_fasc", LabelOne.Text)
-                    cmdci.Parameters.AddWithValue("@Data_Ricezione", lblSceltaMittente.Text)
-                    cmdci.Parameters.AddWithValue("@Num_Prot_Ricezione", lblSceltaDestinatario.Text)
+                    cmdci.Parameters.AddWithValue("@Data_Ricezione", SecondFieldLabel.Text)
+                    cmdci.Parameters.AddWithValue("@Num_Prot_Ricezione", ThirdFieldLabel.Text)
                     cmdci.Parameters.AddWithValue("@Prot_Mitt_Arr", LabelTen.Text)
                     cmdci.Parameters.AddWithValue("@Inoltrato_a", LabelSeven.Text)
                     cmdci.Parameters.AddWithValue("@Cronologico_Classificazione", cmbTiposaeEntrata.Text)
@@ -313,7 +344,7 @@ Partial Public NotInheritable Class MainForm3
                     oledbParameter.Value = NotesBox.Rtf
                     cmdci.Parameters.Add(oledbParameter)
 
-                    cmdci.Parameters.AddWithValue("@Vocedest", txtCampo6Entrata.Text)
+                    cmdci.Parameters.AddWithValue("@Vocedest", txtAdditional1.Text)
                     cmdci.Parameters.AddWithValue("@Campo_Extra1", TextBoxThree.Text)
                     cmdci.Parameters.AddWithValue("@Campo_Extra2", TextBoxTwo.Text)
                     agg = cmdci.ExecuteNonQuery()
@@ -409,11 +440,11 @@ Partial Public NotInheritable Class MainForm3
                     cmdci.Parameters.AddWithValue("@Pratica", txtprognumUscita.Text)
                     cmdci.Parameters.AddWithValue("@Ufficio", txtprognumcateUscita.Text)
 
-                    oledbParameter.Value = RichUscita.Rtf
+                    oledbParameter.Value = NotesBox2.Rtf
                     cmdci.Parameters.Add(oledbParameter)
 
                     cmdci.Parameters.AddWithValue("@Vocedest", TextBoxNine.Text)
-                    cmdci.Parameters.AddWithValue("@Campo_Extra1", txtprognumtipoUscita.Text)
+                    cmdci.Parameters.AddWithValue("@Campo_Extra1", SecondDetailBox8.Text)
                     cmdci.Parameters.AddWithValue("@Campo_Extra2", TextBoxTen.Text)
                     agg = cmdci.ExecuteNonQuery()
 
@@ -451,7 +482,7 @@ Partial Public NotInheritable Class MainForm3
             Application.DoEvents()
             Me.myc1RichZgl01ToolStrip.Refresh()
             Application.DoEvents()
-            Me.PersonFlexGrid.Refresh()
+            Me.C1FlexGrid1.Refresh()
             Application.DoEvents()
 
             AppSettings.mySet()
@@ -589,12 +620,12 @@ Partial Public NotInheritable Class MainForm3
             CurrentCode = "Categoria - "
         End If
 
-        If lblSceltaMittente.BackColor = Color.PaleGreen Then
+        If SecondFieldLabel.BackColor = Color.PaleGreen Then
             intCampiAggiunti = intCampiAggiunti + 1
             CurrentCode = CurrentCode & "Mittente - "
         End If
 
-        If lblSceltaDestinatario.BackColor = Color.PaleGreen Then
+        If ThirdFieldLabel.BackColor = Color.PaleGreen Then
             intCampiAggiunti = intCampiAggiunti + 1
             CurrentCode = CurrentCode & "Destinatario"
         End If
@@ -731,10 +762,10 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
             Me.Cursor = Cursors.WaitCursor
             Call ApplyFonts()
 
-            lblTitolo.Text = cstrTitoloProfilo
-            lblMittenteEntrata.Text = strMittente
-            lblMittente.Text = cstrMittente
-            lblDestinatario.Text = cstrDestinatario
+            FirstHintTextBox.Text = cstrTitoloProfilo
+            SecondHintTextBox.Text = strMittente
+            ThirdHintTextBox.Text = cstrMittente
+            FourthHintTextBox.Text = cstrDestinatario
             iptxtFileHistory.Text = strCategorie
             txtProgrpec.Text = "-"
             txtMezzo.Text = "-"
@@ -771,7 +802,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
             ComboBoxFive.Text = "Nessuno"
             PictureBoxHeader.Image = ImageList.Images(0)
             PictureBoxThree.Image = ImageList.Images(0)
-            pbDataEvasSta.Image = ImageList.Images(0)
+            PictureBoxFour.Image = ImageList.Images(0)
 
             ' Cleared last so the values set during loading do not count as unsaved changes.
             AppSettings.IsDebugMode = False
@@ -800,14 +831,14 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
             ' An empty date mask disables the reminder combo and clears it to -1, which SaveRecord
             ' saves as a false flag and 0 days.
-            If txtDataConsegna.Text = "__/__/____" Then
+            If DropDate.Text = "__/__/____" Then
 
-                cmbAntepos1.Enabled = False
-                cmbAntepos1.SelectedIndex = -1
+                ComboBoxThree.Enabled = False
+                ComboBoxThree.SelectedIndex = -1
 
             Else
 
-                cmbAntepos1.Enabled = True
+                ComboBoxThree.Enabled = True
 
             End If
 
@@ -878,7 +909,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
             ' Index 0 shows image 0; any later choice shows image 1, matching the Evaso flag rule
             ' in SaveRecord.
-            If cmbAntepos1.SelectedIndex > 0 Then
+            If ComboBoxThree.SelectedIndex > 0 Then
 
                 PictureBoxHeader.Image = ImageList.Images(1)
 

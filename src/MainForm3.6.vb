@@ -106,7 +106,7 @@ Partial Public NotInheritable Class MainForm3
             End If
             CmbNombre.Visible = False
             btnNuevoNombre.Text = "NUEVA PERSONA"
-            txtapellido1.Focus()
+            FirstHintTextBox.Focus()
         End If
     End Sub
 
@@ -292,10 +292,29 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Reloads from agenda the rows of the person named in LabelNine, in the grid's columns CODIGO,
+    ''' DIRECCION, TELEFONO, TELEFONO1 and TELEFONO2. After an edit ("editado") the row that was
+    ''' current is selected again.
+    ''' </summary>
+    Private Sub RefreshGrid(ByVal estado As String)
+        Dim fila As Integer = C1FlexGrid1.Row
+        Dim dr As System.Data.OleDb.OleDbDataReader = DataAccess.DataAccess.czj("select CODIGO, DIRECCION, TELEFONO, TELEFONO1, TELEFONO2, NOMBRE from agenda order by CODIGO", QueryMode.Standard)
+        C1FlexGrid1.Rows.Count = 1
+        Do While dr.Read
+            If dr("NOMBRE").ToString = LabelNine.Text Then
+                C1FlexGrid1.AddItem(dr("CODIGO").ToString & vbTab & dr("DIRECCION").ToString & vbTab & dr("TELEFONO").ToString & vbTab & dr("TELEFONO1").ToString & vbTab & dr("TELEFONO2").ToString)
+            End If
+        Loop
+        dr.Close()
+        DataAccess.DataAccess.czf(QueryMode.Standard)
+        If estado = "editado" AndAlso fila < C1FlexGrid1.Rows.Count Then C1FlexGrid1.Row = fila
+    End Sub
+
     Private Sub PrintFormWithControlsHidden(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Me.Cursor = Cursors.WaitCursor
-            If dlgprint.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If PrintDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                 chtelf.Visible = False
                 If rdnombretelefono.Checked Then
@@ -303,12 +322,12 @@ Partial Public NotInheritable Class MainForm3
                     LabelSix.Visible = False
                     NotesBox.Visible = False
                     C1Sizer1.Visible = False
-                    btnImprimir.Visible = False
+                    SplitButton.Visible = False
 
                 Else  ''Si selecciona impresion por direccion
 
-                    txtnombre.Visible = False
-                    txtapellido1.Visible = False
+                    SecondHintTextBox.Visible = False
+                    FirstHintTextBox.Visible = False
                     btnNuevoNombre.Visible = False
                     CmbNombre.Visible = False
                 End If
@@ -318,7 +337,7 @@ Partial Public NotInheritable Class MainForm3
                 ' controls always come back.
                 Try
                     PrintForm1.PrintAction = System.Drawing.Printing.PrintAction.PrintToPrinter
-                    PrintForm1.PrinterSettings = dlgprint.PrinterSettings
+                    PrintForm1.PrinterSettings = PrintDialog.PrinterSettings
                     ' FullWindow prints the whole window, frame included, with the controls hidden
                     ' above left out.
                     PrintForm1.Print(Me, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption.FullWindow)
@@ -334,11 +353,11 @@ Partial Public NotInheritable Class MainForm3
                     LabelSix.Visible = True
                     NotesBox.Visible = True
                     C1Sizer1.Visible = True
-                    btnImprimir.Visible = True
+                    SplitButton.Visible = True
 
                 Else
-                    txtnombre.Visible = True
-                    txtapellido1.Visible = True
+                    SecondHintTextBox.Visible = True
+                    FirstHintTextBox.Visible = True
                     btnNuevoNombre.Visible = True
                     CmbNombre.Visible = True
                 End If
@@ -361,10 +380,10 @@ Partial Public NotInheritable Class MainForm3
             Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
             Dim printDoc As System.Drawing.Printing.PrintDocument = grid.PrintParameters.PrintDocument()
 
-            If dlgprint.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The chosen printer goes onto the grid's own PrintDocument, which PrintGrid then
                 ' uses.
-                printDoc.PrinterSettings = dlgprint.PrinterSettings                             ' obtener la Impresora del PrinterSetup()
+                printDoc.PrinterSettings = PrintDialog.PrinterSettings                             ' obtener la Impresora del PrinterSetup()
                 grid.PrintParameters.HeaderFont = New Font("ARIAL", 12.0, FontStyle.Regular)      'cambiamos la fuente de la cabecera
                 grid.PrintParameters.FooterFont = New Font("ARIAL", 9.0, FontStyle.Regular)      ' Cambiamos la Fuente del pie de pagina
                 ' The footer is the person text plus today's date as day-month-year. The grid
@@ -392,7 +411,7 @@ Partial Public NotInheritable Class MainForm3
 
 
     Private Sub SaveRowFromEvent(ByVal sender As Object, ByVal e As System.EventArgs)
-        PrintDocument(sender, e)
+        PrintDocument.Print()
 
     End Sub
 
@@ -443,11 +462,11 @@ Partial Public NotInheritable Class MainForm3
         Try
             Me.Cursor = Cursors.WaitCursor
             If rdnombretelefono.Checked = True Then
-                If txtweb.Text = String.Empty Then
+                If FourthHintTextBox.Text = String.Empty Then
                     MessageBox.Show("Debe escribir  algún dato en Web", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
-                s = txtweb.Text
+                s = FourthHintTextBox.Text
             Else
                 If TextBoxEight.Text = String.Empty Then
                     MessageBox.Show("Debe escribir  algún dato en Web", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -490,8 +509,8 @@ Partial Public NotInheritable Class MainForm3
         If MessageBox.Show("Desea guardar las Dimensiones ", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             ' SaveSetting stores the values as strings in the current user's registry area for VB
             ' settings. Whatever reads them back must convert them.
-            SaveSetting(EMPRESA, DBNAME_RC, ancho_pantalla, CStr(Width))
-            SaveSetting(EMPRESA, DBNAME_RC, alto_prantalla, CStr(Height))
+            SaveSetting(cstrNomeAgenda, cstrSezioneSettings, cstrWidthHistory1, CStr(Width))
+            SaveSetting(cstrNomeAgenda, cstrSezioneSettings, cstrHeightHistory1, CStr(Height))
 
         End If
 

@@ -9,8 +9,8 @@ Partial Public NotInheritable Class MainForm3
         Try
             ' The value goes into dbr's control before the dialog opens. Only an OK result reloads
             ' the list.
-            MyForms.GetForms.dbr().__n31f3c0d71dd91c80165cf176.Text = LabelNine.Text
-            MyForms.GetForms.dbr.ctj = ResourceStrings.cxg(-2071569626)
+            MyForms.GetForms.dbr().Label10.Text = LabelNine.Text
+            MyForms.GetForms.dbr.Operation = ResourceStrings.cxg(-2071569626)
             If MyForms.GetForms.dbr().ShowDialog() = DialogResult.OK Then
                 ' CLng throws on non-numeric text, which ends in the Catch below with nothing
                 ' changed.
@@ -152,8 +152,8 @@ Partial Public NotInheritable Class MainForm3
             Return
         End If
         Try
-            MyForms.GetForms.dbr().__n31f3c0d71dd91c80165cf176.Text = LabelNine.Text
-            MyForms.GetForms.dbr.ctj = ResourceStrings.cxg(-2071569626)
+            MyForms.GetForms.dbr().Label10.Text = LabelNine.Text
+            MyForms.GetForms.dbr.Operation = ResourceStrings.cxg(-2071569626)
             If MyForms.GetForms.dbr().ShowDialog() = DialogResult.OK Then
                 Dim dr As OleDb.OleDbDataReader = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + ResourceStrings.cxg(-2071565461), 1)
                 If dr.HasRows = True Then
@@ -247,8 +247,8 @@ Partial Public NotInheritable Class MainForm3
     ''' Sub below leaves it visible.
     ''' </summary>
     Private Sub TogglePasswordPanel(ByVal sender As Object, ByVal e As System.EventArgs)
-        If PasswordPanel.Visible = False Then
-            PasswordPanel.Visible = True
+        If Panel.Visible = False Then
+            Panel.Visible = True
             PasswordButton.Text = ResourceStrings.cxg(-2071564074)
         Else
             ' With an empty LabelNine no check is made and the panel hides directly.
@@ -269,7 +269,7 @@ Partial Public NotInheritable Class MainForm3
                     MyForms.GetForms.daj.ShowDialog()
                     ' Cancelling the prompt counts as a refusal and the panel stays open.
                     If MyForms.GetForms.daj().DialogResult = DialogResult.OK Then
-                        locstr = MyForms.GetForms.daj.__n4c8fc70db424ba6446168e5b.Text
+                        locstr = MyForms.GetForms.daj.PasswordBox.Text
                         If com <> locstr Then
                             MessageBox.Show(ResourceStrings.cxg(-2071567141), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Exit Sub
@@ -279,7 +279,7 @@ Partial Public NotInheritable Class MainForm3
                     End If
                 End If
             End If
-            PasswordPanel.Visible = False
+            Panel.Visible = False
             PasswordButton.Text = ResourceStrings.cxg(-2071567107)
             NotesBox.Focus()
         End If
@@ -293,25 +293,25 @@ Partial Public NotInheritable Class MainForm3
     Private Sub PrintGridReport2(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim d As System.Drawing.Printing.PrintDocument = ReportGrid.PrintParameters.PrintDocument
+            Dim d As System.Drawing.Printing.PrintDocument = C1FlexGrid1.PrintParameters.PrintDocument
             With d.DefaultPageSettings
                 .Landscape = True
                 ' Margins are in hundredths of an inch, so 150 gives a 1.5 inch left margin on the
                 ' landscape page.
                 .Margins.Left = 150
                 ' Reset clears settings left from an earlier print before the dialog is reused.
-                GridPrintDialog.Reset()
-                GridPrintDialog.Document = d
-                GridPrintDialog.AllowSomePages = True
-                If GridPrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+                PrintDialog.Reset()
+                PrintDialog.Document = d
+                PrintDialog.AllowSomePages = True
+                If PrintDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' The printer picked in the dialog is copied into the document's page settings
                     ' before the grid prints.
-                    .PrinterSettings = GridPrintDialog.PrinterSettings
-                    ReportGrid.PrintParameters.HeaderFont = New System.Drawing.Font(ResourceStrings.cxg(-2071570018), 12, System.Drawing.FontStyle.Regular)
-                    ReportGrid.PrintParameters.FooterFont = New System.Drawing.Font(ResourceStrings.cxg(-2071570004), 8, System.Drawing.FontStyle.Italic)
+                    .PrinterSettings = PrintDialog.PrinterSettings
+                    C1FlexGrid1.PrintParameters.HeaderFont = New System.Drawing.Font(ResourceStrings.cxg(-2071570018), 12, System.Drawing.FontStyle.Regular)
+                    C1FlexGrid1.PrintParameters.FooterFont = New System.Drawing.Font(ResourceStrings.cxg(-2071570004), 8, System.Drawing.FontStyle.Italic)
                     ' FitToPageWidth scales the columns to the page width. The header ends with
                     ' the current time in the stored format.
-                    ReportGrid.PrintGrid(ResourceStrings.cxg(-2071553959), C1.Win.C1FlexGrid.PrintGridFlags.FitToPageWidth Or C1.Win.C1FlexGrid.PrintGridFlags.ShowPrintDialog, ResourceStrings.cxg(-2071553936) + Format(DateTime.Now, ResourceStrings.cxg(-2071582766)), ResourceStrings.cxg(-2071569948))
+                    C1FlexGrid1.PrintGrid(ResourceStrings.cxg(-2071553959), C1.Win.C1FlexGrid.PrintGridFlags.FitToPageWidth Or C1.Win.C1FlexGrid.PrintGridFlags.ShowPrintDialog, ResourceStrings.cxg(-2071553936) + Format(DateTime.Now, ResourceStrings.cxg(-2071582766)), ResourceStrings.cxg(-2071569948))
                 End If
             End With
         Catch ex As Exception

@@ -75,7 +75,7 @@ Partial Public NotInheritable Class MainForm4
 
         ' The header row is made 4/3 of the grid's minimum row height, e.g. MinSize 18 gives 18 /
         ' 3 * 4 = 24.
-        Grid_Arts.Rows(0).Height = CInt(Grid_Arts.Rows.MinSize / 3 * 4)
+        FG.Rows(0).Height = CInt(FG.Rows.MinSize / 3 * 4)
 
         LoadGrid()
 
@@ -83,11 +83,18 @@ Partial Public NotInheritable Class MainForm4
             ' The start time is kept as an OLE Automation date, a Double counting days, so
             ' fractions of a day hold the time.
             TimerStartedAt = DateTime.Now.ToOADate
-            Timer_Nuevos.Enabled = True
+            TimerMinuto.Enabled = True
         End If
     End Sub
 #End Region
 #Region "Grid"
+
+    ''' <summary>
+    ''' Reloads FG: the search typed in mmTexto, or every contact when it is empty.
+    ''' </summary>
+    Private Sub LoadGrid()
+        LoadGridFromDatabase(Me, EventArgs.Empty)
+    End Sub
 
     Private Sub OnBeforeEditCell(sender As Object, e As C1.Win.C1FlexGrid.RowColEventArgs)
         ' Editing is cancelled for every column after 2, so only columns 0 to 2, including the
@@ -103,22 +110,22 @@ Partial Public NotInheritable Class MainForm4
             Dim detail As New MainForm3
             detail.Show()
             ' Column 0 must convert to Long (the record id), and column 1 is passed as text.
-            detail.LoadRecord(CLng(Grid_Arts.Item(SelectedRowIndex, 0)), CStr(Grid_Arts.Item(SelectedRowIndex, 1)))
+            detail.LoadRecord(CLng(FG.Item(SelectedRowIndex, 0)), CStr(FG.Item(SelectedRowIndex, 1)))
         End If
     End Sub
 
     Private Sub OnGridMouseDown(sender As Object, e As MouseEventArgs)
         ' The clicked row is stored and made the grid's current row. Show, edit and delete act on
         ' this stored index.
-        SelectedRowIndex = Grid_Arts.MouseRow
+        SelectedRowIndex = FG.MouseRow
 
-        Grid_Arts.Row = SelectedRowIndex
+        FG.Row = SelectedRowIndex
 
     End Sub
 
     Private Sub ResizeGridColumns(sender As Object, e As EventArgs)
         Dim factor As Decimal
-        With Grid_Arts
+        With FG
             ' Widths are thousandths of the width left after the vertical scroll bar. A grid 1017
             ' wide with a 17 scroll bar gives factor 1, and columns 2 to 6 then take 45 + 500 +
             ' 150 * 3 = 995 of the 1000.
@@ -155,19 +162,19 @@ Partial Public NotInheritable Class MainForm4
         If SelectedRowIndex > 0 Then
             Dim detail As New MainForm3
             detail.Show()
-            detail.LoadRecord(CLng(Grid_Arts.Item(SelectedRowIndex, 0)), CStr(Grid_Arts.Item(SelectedRowIndex, 1)))
+            detail.LoadRecord(CLng(FG.Item(SelectedRowIndex, 0)), CStr(FG.Item(SelectedRowIndex, 1)))
         End If
     End Sub
 
     Private Sub DeleteSelectedRow(sender As Object, e As EventArgs)
         ' The prompt names the row by its column 3 text. A No answer, or no selected row, leaves
         ' everything unchanged.
-        If SelectedRowIndex > 0 AndAlso MessageBox.Show(ResourceStrings.GetString(-2071555383) & CStr(Grid_Arts.Item(SelectedRowIndex, 3)) & ResourceStrings.GetString(-2071566447), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+        If SelectedRowIndex > 0 AndAlso MessageBox.Show(ResourceStrings.GetString(-2071555383) & CStr(FG.Item(SelectedRowIndex, 3)) & ResourceStrings.GetString(-2071566447), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Try
                 ' The grid row is removed only when the call returns 1. Any other result keeps the
                 ' row and shows the message below.
-                If DataAccess.DataAccess.ExecuteSql(ResourceStrings.GetString(-2071566957) & CStr(CLng(Grid_Arts.Item(SelectedRowIndex, 0))) & String.Empty, QueryMode.Main, String.Empty) = 1 Then
-                    Grid_Arts.RemoveItem(SelectedRowIndex)
+                If DataAccess.DataAccess.ExecuteSql(ResourceStrings.GetString(-2071566957) & CStr(CLng(FG.Item(SelectedRowIndex, 0))) & String.Empty, QueryMode.Main, String.Empty) = 1 Then
+                    FG.RemoveItem(SelectedRowIndex)
                     AppSettings.UpdateCounters()
                     Exit Sub
                 End If
@@ -189,7 +196,7 @@ Partial Public NotInheritable Class MainForm4
     End Sub
 
     Private Sub ToggleAllCheckedRows(sender As Object, e As EventArgs)
-        With Grid_Arts
+        With FG
             If .Rows.Count > 1 Then
                 ' Row 1 decides the direction: if it is ticked, every row is unticked, otherwise
                 ' every row is ticked. Mixed ticks follow row 1. The row count check ensures row 1
@@ -219,11 +226,11 @@ Partial Public NotInheritable Class MainForm4
 
     Private Sub OpenEditForm(sender As Object, e As EventArgs)
         Dim booking As New BookingForm
-        With Grid_Arts
+        With FG
             booking.Show()
             ' Uses the grid's current row, not SelectedRowIndex.
-            booking.nomart.Text = CStr(Grid_Arts.Item(.Row, 0))
-            booking.acabados.Text = CStr(Grid_Arts.Item(.Row, 1))
+            booking.nomart.Text = CStr(FG.Item(.Row, 0))
+            booking.acabados.Text = CStr(FG.Item(.Row, 1))
             booking.FirstField.Focus()
         End With
     End Sub
@@ -246,7 +253,7 @@ Partial Public NotInheritable Class MainForm4
     'dar formato de impresion
     Private Sub PrintGridWithPageSetup(sender As Object, e As EventArgs)
         Try
-            Dim dp As Printing.PrintDocument = Grid_Arts.PrintParameters.PrintDocument
+            Dim dp As Printing.PrintDocument = FG.PrintParameters.PrintDocument
             Dim ps As Printing.PageSettings = dp.DefaultPageSettings
 
             ' These changes go to the grid's own PrintDocument defaults, so they stay for later
@@ -256,17 +263,17 @@ Partial Public NotInheritable Class MainForm4
 
             ' Reset clears the Allow flags that PrintCheckedRows turns off on this shared dialog
             ' before AllowSomePages is set again.
-            cmPrinterPrintDialog.Reset()
-            cmPrinterPrintDialog.Document = dp
-            cmPrinterPrintDialog.AllowSomePages = True
-            If cmPrinterPrintDialog.ShowDialog() = DialogResult.OK Then
+            PrintDialog1.Reset()
+            PrintDialog1.Document = dp
+            PrintDialog1.AllowSomePages = True
+            If PrintDialog1.ShowDialog() = DialogResult.OK Then
                 Me.Cursor = Cursors.WaitCursor
                 ' Copies the printer chosen in the dialog into the page settings used by
                 ' PrintGrid.
-                ps.PrinterSettings = cmPrinterPrintDialog.PrinterSettings
-                Grid_Arts.PrintParameters.HeaderFont = New Font(ResourceStrings.GetString(-2071570018), 12, FontStyle.Regular)
-                Grid_Arts.PrintParameters.FooterFont = New Font(ResourceStrings.GetString(-2071570004), 8, FontStyle.Italic)
-                Grid_Arts.PrintGrid(ResourceStrings.GetString(-2071555575), C1.Win.C1FlexGrid.PrintGridFlags.ExtendLastCol Or C1.Win.C1FlexGrid.PrintGridFlags.ShowPrintDialog, ResourceStrings.GetString(-2071553936) & Format(DateTime.Now, ResourceStrings.GetString(-2071582766)), ResourceStrings.GetString(-2071569948))
+                ps.PrinterSettings = PrintDialog1.PrinterSettings
+                FG.PrintParameters.HeaderFont = New Font(ResourceStrings.GetString(-2071570018), 12, FontStyle.Regular)
+                FG.PrintParameters.FooterFont = New Font(ResourceStrings.GetString(-2071570004), 8, FontStyle.Italic)
+                FG.PrintGrid(ResourceStrings.GetString(-2071555575), C1.Win.C1FlexGrid.PrintGridFlags.ExtendLastCol Or C1.Win.C1FlexGrid.PrintGridFlags.ShowPrintDialog, ResourceStrings.GetString(-2071553936) & Format(DateTime.Now, ResourceStrings.GetString(-2071582766)), ResourceStrings.GetString(-2071569948))
             End If
             ps = Nothing
         Catch ex As Exception
@@ -283,8 +290,8 @@ Partial Public NotInheritable Class MainForm4
     Private Sub OpenLinkFromCellText(sender As Object, e As EventArgs)
         Try
             Me.Cursor = Cursors.WaitCursor
-            If Grid_Arts.Row > 0 Then
-                Dim value As String = DataAccess.DataAccess.ExecuteSql(ResourceStrings.GetString(-2071555552) & CStr(CLng(Grid_Arts.Item(Grid_Arts.Row, 0))) & String.Empty, QueryMode.Main)
+            If FG.Row > 0 Then
+                Dim value As String = DataAccess.DataAccess.ExecuteSql(ResourceStrings.GetString(-2071555552) & CStr(CLng(FG.Item(FG.Row, 0))) & String.Empty, QueryMode.Main)
                 Dim target As String
                 ' An empty result shows a message and returns. Finally still resets the cursor.
                 If value.Length > 0 Then
@@ -309,8 +316,8 @@ Partial Public NotInheritable Class MainForm4
     Private Sub OpenRowLink(sender As Object, e As EventArgs)
         Try
             Me.Cursor = Cursors.WaitCursor
-            If Grid_Arts.Row > 0 Then
-                Dim path As String = DataAccess.DataAccess.ExecuteSql(ResourceStrings.GetString(-2071554676) & CStr(CLng(Grid_Arts.Item(Grid_Arts.Row, 0))) & String.Empty, QueryMode.Main)
+            If FG.Row > 0 Then
+                Dim path As String = DataAccess.DataAccess.ExecuteSql(ResourceStrings.GetString(-2071554676) & CStr(CLng(FG.Item(FG.Row, 0))) & String.Empty, QueryMode.Main)
                 ' The stored path is opened as it stands, with no prefix added.
                 If path.Length > 0 Then
                     System.Diagnostics.Process.Start(path)
@@ -334,7 +341,7 @@ Partial Public NotInheritable Class MainForm4
         Dim b As Button = CType(sender, Button)
 
         Try
-            With Grid_Arts
+            With FG
                 For i = 1 To .Rows.Count - 1
                     ' Stops at the first data row whose column 3 starts with the button's text,
                     ' then makes it current and scrolls it to the top. With no match, the grid is
@@ -358,7 +365,7 @@ Partial Public NotInheritable Class MainForm4
         Dim i As Integer
         Dim found As Boolean
         Try
-            With Grid_Arts
+            With FG
                 For i = 1 To .Rows.Count - 1
                     ' At least one ticked row is needed before any dialog opens.
                     If CBool(.Item(i, 2)) Then
@@ -376,13 +383,13 @@ Partial Public NotInheritable Class MainForm4
             ' Resets to 1, the first data row, before every print job.
             NextStartRow = 1
             ' These flags stay set on the shared dialog until PrintGridWithPageSetup resets it.
-            cmPrinterPrintDialog.AllowSomePages = False
-            cmPrinterPrintDialog.AllowSelection = False
-            cmPrinterPrintDialog.AllowPrintToFile = False
+            PrintDialog1.AllowSomePages = False
+            PrintDialog1.AllowSelection = False
+            PrintDialog1.AllowPrintToFile = False
             ' Any result other than Cancel prints.
-            If cmPrinterPrintDialog.ShowDialog() <> DialogResult.Cancel Then
-                CheckedRowsDocument.PrinterSettings = cmPrinterPrintDialog.PrinterSettings
-                CheckedRowsDocument.Print()
+            If PrintDialog1.ShowDialog() <> DialogResult.Cancel Then
+                PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
+                PrintDocument1.Print()
             End If
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK,

@@ -57,7 +57,7 @@ Partial Public NotInheritable Class MainForm4
             Dim rec2 As Integer = CType(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071574784), ResourceStrings.GetString(-2071587910)), Integer)
             Dim rec As Integer = CType(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071574766), ResourceStrings.GetString(-2071578714)), Integer)
 
-            FlexGridp = FGPontos
+            FlexGridp = FG
 
             ' Starts at NextStartRow so each PrintPage call continues where the previous page
             ' stopped. Column 2 holds the tick that selects a row for a label.
@@ -273,7 +273,7 @@ Partial Public NotInheritable Class MainForm4
 
     Private Sub ShowPrintDialog(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FGPontos
+            Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FG
             Dim Cont As Integer
             ' Row 0 is the header. At least one ticked row must exist before the dialog opens.
             For Cont = 1 To FlexGridp.Rows.Count - 1
@@ -289,15 +289,15 @@ IsrecBloco:
             Me.NextStartRow = 1
             ' Only the printer choice is copied to the document. PrintReportPage does not read
             ' page ranges, a selection or print-to-file.
-            PrinterDialogPessoas.AllowSomePages = False
-            PrinterDialogPessoas.AllowSelection = False
-            PrinterDialogPessoas.AllowPrintToFile = False
+            PrintDialog1.AllowSomePages = False
+            PrintDialog1.AllowSelection = False
+            PrintDialog1.AllowPrintToFile = False
 
-            If Not PrinterDialogPessoas.ShowDialog() = DialogResult.Cancel Then
-                PrintDocumentPessoas.PrinterSettings = PrinterDialogPessoas.PrinterSettings
+            If Not PrintDialog1.ShowDialog() = DialogResult.Cancel Then
+                PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
 
-                rptPontosGarbetro.Document = PrintDocumentPessoas
-                rptPontosGarbetro.Show()
+                PrintPreviewDialog1.Document = PrintDocument1
+                PrintPreviewDialog1.Show()
             End If
 
         Catch ex As Exception
@@ -317,18 +317,81 @@ IsrecBloco:
         SelecionaMarcadosNaoMarcado()
     End Sub
 
+    ''' <summary>
+    ''' Lists every contact in FG when the search box is empty: the search of LoadGridFromDatabase
+    ''' with an empty text, filled and sorted the same way.
+    ''' </summary>
+    Private Sub SelecionaMarcadosNaoMarcado()
+        Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FG
+        Dim rsPont As OleDb.OleDbDataReader
+        Dim LigaPAg As String
+        FlexGridp.Rows.Count = 1
+        rsPont = DataAccess.GetDAdos(ResourceStrings.GetString(-2071554723) & ResourceStrings.GetString(-2071585361) & ResourceStrings.GetString(-2071554934), QueryMode.Normal)
+        If rsPont.HasRows Then
+            Do While rsPont.Read()
+                ' Records with this type value show two name columns, in an order chosen
+                ' by a saved setting, plus up to three columns picked by LigaPAg.
+                If CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) = ResourceStrings.GetString(-2071584012) Then
+                    If GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071555304), ResourceStrings.GetString(-2071555273)) = ResourceStrings.GetString(-2071555273) Then
+                        If CStr(rsPont.Item(ResourceStrings.GetString(-2071564833))) <> ResourceStrings.GetString(-2071588045) Then
+                            LigaPAg = CStr(rsPont.Item(ResourceStrings.GetString(-2071564833)))
+                            ' Each of the first three characters of LigaPAg, unless it
+                            ' equals the string tested above, is a digit n that selects
+                            ' reader column n + 12. A '3' reads column 15. The value must
+                            ' have at least three characters.
+                            FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) &
+                                     ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))) & ResourceStrings.GetString(-2071588712) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588704))) & ResourceStrings.GetString(-2071588969) &
+                                     CStr(IIf(LigaPAg <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(0, 1)) + 12)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
+                                     CStr(IIf(LigaPAg.Substring(1, 1) <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(1, 1)) + 12)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
+                                     CStr(IIf(LigaPAg.Substring(2, 1) <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(2, 1)) + 12)), String.Empty)))
+                        Else
+                            LigaPAg = ResourceStrings.GetString(-2071588045)
+                            FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) &
+                                  ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))) & ResourceStrings.GetString(-2071588712) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588704))))
+                        End If
+                    Else
+                        If CStr(rsPont.Item(ResourceStrings.GetString(-2071564833))) <> ResourceStrings.GetString(-2071588045) Then
+                            LigaPAg = CStr(rsPont.Item(ResourceStrings.GetString(-2071564833)))
+                            ' Same layout as above with the two name columns swapped.
+                            FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) &
+                                      ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588704))) & ResourceStrings.GetString(-2071588712) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))) & ResourceStrings.GetString(-2071588969) &
+                                      CStr(IIf(LigaPAg <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(0, 1)) + 12)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
+                                      CStr(IIf(LigaPAg.Substring(1, 1) <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(1, 1)) + 12)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
+                                      CStr(IIf(LigaPAg.Substring(2, 1) <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(2, 1)) + 12)), String.Empty)))
+
+                        Else
+                            FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) &
+                                    ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588704))) & ResourceStrings.GetString(-2071588712) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))))
+                        End If
+                    End If
+                Else
+                    ' Other records show three optional columns, each left empty when
+                    ' null.
+                    FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) & ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))) & ResourceStrings.GetString(-2071588969) &
+                     CStr(IIf(Not IsDBNull(rsPont.Item(ResourceStrings.GetString(-2071564877))), rsPont.Item(ResourceStrings.GetString(-2071564877)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
+                     CStr(IIf(Not IsDBNull(rsPont.Item(ResourceStrings.GetString(-2071564857))), rsPont.Item(ResourceStrings.GetString(-2071564857)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
+                     CStr(IIf(Not IsDBNull(rsPont.Item(ResourceStrings.GetString(-2071564853))), rsPont.Item(ResourceStrings.GetString(-2071564853)), String.Empty)))
+                End If
+            Loop
+        End If
+        ' Sorts on column 3, the text PrintReportPage prints in bold as the label title.
+        FlexGridp.Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, 3)
+        If Not rsPont.IsClosed Then rsPont.Close()
+        Call DataAccess.dbDesconecta(QueryMode.Normal)
+    End Sub
+
     Private Sub LoadGridFromDatabase(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FGPontos
+        Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FG
         Try
 
             Dim rsPont As OleDb.OleDbDataReader
             Dim LigaPAg As String
             Me.Cursor = Cursors.WaitCursor
-            If FG_Busca.Text <> String.Empty Then
+            If mmTexto.Text <> String.Empty Then
                 ' Keeps only the header row before refilling.
                 FlexGridp.Rows.Count = 1
                 ' Single quotes are doubled because the search text is spliced into the SQL twice.
-                Dim TextoBusca As String = FG_Busca.Text.Replace("'", "''")
+                Dim TextoBusca As String = mmTexto.Text.Replace("'", "''")
                 rsPont = DataAccess.GetDAdos(ResourceStrings.GetString(-2071554723) & TextoBusca & ResourceStrings.GetString(-2071585361) & TextoBusca & ResourceStrings.GetString(-2071554934), QueryMode.Normal)
                 If rsPont.HasRows Then
                     Do While rsPont.Read()

@@ -8,7 +8,7 @@ Partial Public NotInheritable Class MainForm4
 #Region "Eventhandlers"
 
     Private Sub ProcessCheckedRows(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim grid As C1FlexGrid = Me.ContactGrid
+        Dim grid As C1FlexGrid = Me.FG
         Dim row As Row
         For Each row In grid.Rows
             ' Row 0 is skipped, so only rows from index 1 on can count as ticked; column 2 holds
@@ -43,7 +43,7 @@ doback:
 
 
             ' The current Redraw setting is kept so it can be put back after the grid is reloaded.
-            Dim redraw As Boolean = ContactGrid.Redraw
+            Dim redraw As Boolean = FG.Redraw
 
 
             For Each checkedRow As Row In grid.Rows
@@ -51,7 +51,7 @@ doback:
                     If CBool(grid(checkedRow.Index, 2)) Then
                         ' A result other than 1 shows an error for that book only; the loop goes
                         ' on with the remaining ticked books.
-                        If DataAccess.DataAccess.RunCommand("RUB_ID=" & CLng(ContactGrid(checkedRow.Index, 0)) & String.Empty, QueryMode.AddressBook, String.Empty) <> 1 Then
+                        If DataAccess.DataAccess.RunCommand("RUB_ID=" & CLng(FG(checkedRow.Index, 0)) & String.Empty, QueryMode.AddressBook, String.Empty) <> 1 Then
                             MessageBox.Show("GRR! Problemi nell'allineare la Rubrica!", _
                                 AppSettings.ErrorCaption, _
                                 MessageBoxButtons.OK, _
@@ -83,7 +83,7 @@ doback:
     ''' reperimento id Rubriche selezionate e creazione mail
     ''' </summary>
     Private Sub OpenCheckedItems(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim grid As C1FlexGrid = Me.ContactGrid
+        Dim grid As C1FlexGrid = Me.FG
         Dim addresses As String = String.Empty
 
         Try
@@ -95,7 +95,7 @@ doback:
 
                 For Each currentRow As Row In grid.Rows
                     If currentRow.Index > 0 AndAlso CBool(grid(currentRow.Index, 2)) Then
-                        Dim address As String = DataAccess.DataAccess.RunCommand("RUB_EMA=" & CLng(ContactGrid(currentRow.Index, 0)) & String.Empty, QueryMode.AddressBook)
+                        Dim address As String = DataAccess.DataAccess.RunCommand("RUB_EMA=" & CLng(FG(currentRow.Index, 0)) & String.Empty, QueryMode.AddressBook)
 
                         If address.Length > 0 Then
                             ' Every address gets a trailing ";", so two books give "a@x;b@y;".
@@ -173,7 +173,7 @@ doback:
     ''' scroll del mouse ruotale
     ''' </summary>
     Private Sub OnGridMouseWheel(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = ContactGrid
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = FG
 
         Dim delta As Integer = e.Delta
 
@@ -196,7 +196,7 @@ doback:
 
             If MyForms.GetForms.ExportDialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 ' VisibleOnly leaves hidden rows and columns out of the file.
-                ContactGrid.SaveExcel(MyForms.GetForms.ExportDialog.FileNameTextBox.Text, FileFlags.VisibleOnly)
+                FG.SaveExcel(MyForms.GetForms.ExportDialog.PathTextBox.Text, FileFlags.VisibleOnly)
             End If
 
         Catch ex As Exception

@@ -81,6 +81,32 @@ Partial Public NotInheritable Class MainForm4
         Me.bAbrir = New C1.Win.C1Input.C1Button()
         Me.bNuevo = New C1.Win.C1Input.C1Button()
         Me.bDown = New C1.Win.C1Input.C1Button()
+        Me.mnColA = New C1.Win.C1Input.C1Button()
+        Me.mnColB = New C1.Win.C1Input.C1Button()
+        Me.mnColC = New C1.Win.C1Input.C1Button()
+        Me.mnColD = New C1.Win.C1Input.C1Button()
+        Me.mnColE = New C1.Win.C1Input.C1Button()
+        Me.mnColF = New C1.Win.C1Input.C1Button()
+        Me.mnColG = New C1.Win.C1Input.C1Button()
+        Me.mnColH = New C1.Win.C1Input.C1Button()
+        Me.mnColI = New C1.Win.C1Input.C1Button()
+        Me.mnColJ = New C1.Win.C1Input.C1Button()
+        Me.mnColK = New C1.Win.C1Input.C1Button()
+        Me.mnColL = New C1.Win.C1Input.C1Button()
+        Me.mnColM = New C1.Win.C1Input.C1Button()
+        Me.mnColN = New C1.Win.C1Input.C1Button()
+        Me.mnColO = New C1.Win.C1Input.C1Button()
+        Me.mnColP = New C1.Win.C1Input.C1Button()
+        Me.mnColQ = New C1.Win.C1Input.C1Button()
+        Me.mnColR = New C1.Win.C1Input.C1Button()
+        Me.mnColS = New C1.Win.C1Input.C1Button()
+        Me.mnColT = New C1.Win.C1Input.C1Button()
+        Me.mnColU = New C1.Win.C1Input.C1Button()
+        Me.mnColV = New C1.Win.C1Input.C1Button()
+        Me.mnColW = New C1.Win.C1Input.C1Button()
+        Me.mnColX = New C1.Win.C1Input.C1Button()
+        Me.mnColY = New C1.Win.C1Input.C1Button()
+        Me.mnColZ = New C1.Win.C1Input.C1Button()
         Me.PrintDialog1 = New System.Windows.Forms.PrintDialog()
         Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
         Me.PrintPreviewDialog1 = New System.Windows.Forms.PrintPreviewDialog()
@@ -111,7 +137,7 @@ Partial Public NotInheritable Class MainForm4
         Me.FG.Rows.MinSize = 23
         Me.FG.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
         Me.FG.ShowCellLabels = True
-        Me.FG.Size = New System.Drawing.Size(988, 610)
+        Me.FG.Size = New System.Drawing.Size(988, 584)
         Me.FG.StyleInfo = resources.GetString("FG.StyleInfo")
         Me.FG.TabIndex = 9
         '
@@ -739,6 +765,266 @@ Partial Public NotInheritable Class MainForm4
         Me.bDown.Text = "  ᮌ   "
         Me.bDown.UseVisualStyleBackColor = True
         '
+        'mnColA
+        '
+        Me.mnColA.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColA.Location = New System.Drawing.Point(12, 663)
+        Me.mnColA.Name = "mnColA"
+        Me.mnColA.Size = New System.Drawing.Size(24, 24)
+        Me.mnColA.TabIndex = 12
+        Me.mnColA.Text = "A"
+        Me.mnColA.UseVisualStyleBackColor = True
+        '
+        'mnColB
+        '
+        Me.mnColB.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColB.Location = New System.Drawing.Point(38, 663)
+        Me.mnColB.Name = "mnColB"
+        Me.mnColB.Size = New System.Drawing.Size(24, 24)
+        Me.mnColB.TabIndex = 13
+        Me.mnColB.Text = "B"
+        Me.mnColB.UseVisualStyleBackColor = True
+        '
+        'mnColC
+        '
+        Me.mnColC.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColC.Location = New System.Drawing.Point(64, 663)
+        Me.mnColC.Name = "mnColC"
+        Me.mnColC.Size = New System.Drawing.Size(24, 24)
+        Me.mnColC.TabIndex = 14
+        Me.mnColC.Text = "C"
+        Me.mnColC.UseVisualStyleBackColor = True
+        '
+        'mnColD
+        '
+        Me.mnColD.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColD.Location = New System.Drawing.Point(90, 663)
+        Me.mnColD.Name = "mnColD"
+        Me.mnColD.Size = New System.Drawing.Size(24, 24)
+        Me.mnColD.TabIndex = 15
+        Me.mnColD.Text = "D"
+        Me.mnColD.UseVisualStyleBackColor = True
+        '
+        'mnColE
+        '
+        Me.mnColE.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColE.Location = New System.Drawing.Point(116, 663)
+        Me.mnColE.Name = "mnColE"
+        Me.mnColE.Size = New System.Drawing.Size(24, 24)
+        Me.mnColE.TabIndex = 16
+        Me.mnColE.Text = "E"
+        Me.mnColE.UseVisualStyleBackColor = True
+        '
+        'mnColF
+        '
+        Me.mnColF.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColF.Location = New System.Drawing.Point(142, 663)
+        Me.mnColF.Name = "mnColF"
+        Me.mnColF.Size = New System.Drawing.Size(24, 24)
+        Me.mnColF.TabIndex = 17
+        Me.mnColF.Text = "F"
+        Me.mnColF.UseVisualStyleBackColor = True
+        '
+        'mnColG
+        '
+        Me.mnColG.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColG.Location = New System.Drawing.Point(168, 663)
+        Me.mnColG.Name = "mnColG"
+        Me.mnColG.Size = New System.Drawing.Size(24, 24)
+        Me.mnColG.TabIndex = 18
+        Me.mnColG.Text = "G"
+        Me.mnColG.UseVisualStyleBackColor = True
+        '
+        'mnColH
+        '
+        Me.mnColH.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColH.Location = New System.Drawing.Point(194, 663)
+        Me.mnColH.Name = "mnColH"
+        Me.mnColH.Size = New System.Drawing.Size(24, 24)
+        Me.mnColH.TabIndex = 19
+        Me.mnColH.Text = "H"
+        Me.mnColH.UseVisualStyleBackColor = True
+        '
+        'mnColI
+        '
+        Me.mnColI.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColI.Location = New System.Drawing.Point(220, 663)
+        Me.mnColI.Name = "mnColI"
+        Me.mnColI.Size = New System.Drawing.Size(24, 24)
+        Me.mnColI.TabIndex = 20
+        Me.mnColI.Text = "I"
+        Me.mnColI.UseVisualStyleBackColor = True
+        '
+        'mnColJ
+        '
+        Me.mnColJ.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColJ.Location = New System.Drawing.Point(246, 663)
+        Me.mnColJ.Name = "mnColJ"
+        Me.mnColJ.Size = New System.Drawing.Size(24, 24)
+        Me.mnColJ.TabIndex = 21
+        Me.mnColJ.Text = "J"
+        Me.mnColJ.UseVisualStyleBackColor = True
+        '
+        'mnColK
+        '
+        Me.mnColK.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColK.Location = New System.Drawing.Point(272, 663)
+        Me.mnColK.Name = "mnColK"
+        Me.mnColK.Size = New System.Drawing.Size(24, 24)
+        Me.mnColK.TabIndex = 22
+        Me.mnColK.Text = "K"
+        Me.mnColK.UseVisualStyleBackColor = True
+        '
+        'mnColL
+        '
+        Me.mnColL.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColL.Location = New System.Drawing.Point(298, 663)
+        Me.mnColL.Name = "mnColL"
+        Me.mnColL.Size = New System.Drawing.Size(24, 24)
+        Me.mnColL.TabIndex = 23
+        Me.mnColL.Text = "L"
+        Me.mnColL.UseVisualStyleBackColor = True
+        '
+        'mnColM
+        '
+        Me.mnColM.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColM.Location = New System.Drawing.Point(324, 663)
+        Me.mnColM.Name = "mnColM"
+        Me.mnColM.Size = New System.Drawing.Size(24, 24)
+        Me.mnColM.TabIndex = 24
+        Me.mnColM.Text = "M"
+        Me.mnColM.UseVisualStyleBackColor = True
+        '
+        'mnColN
+        '
+        Me.mnColN.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColN.Location = New System.Drawing.Point(350, 663)
+        Me.mnColN.Name = "mnColN"
+        Me.mnColN.Size = New System.Drawing.Size(24, 24)
+        Me.mnColN.TabIndex = 25
+        Me.mnColN.Text = "N"
+        Me.mnColN.UseVisualStyleBackColor = True
+        '
+        'mnColO
+        '
+        Me.mnColO.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColO.Location = New System.Drawing.Point(376, 663)
+        Me.mnColO.Name = "mnColO"
+        Me.mnColO.Size = New System.Drawing.Size(24, 24)
+        Me.mnColO.TabIndex = 26
+        Me.mnColO.Text = "O"
+        Me.mnColO.UseVisualStyleBackColor = True
+        '
+        'mnColP
+        '
+        Me.mnColP.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColP.Location = New System.Drawing.Point(402, 663)
+        Me.mnColP.Name = "mnColP"
+        Me.mnColP.Size = New System.Drawing.Size(24, 24)
+        Me.mnColP.TabIndex = 27
+        Me.mnColP.Text = "P"
+        Me.mnColP.UseVisualStyleBackColor = True
+        '
+        'mnColQ
+        '
+        Me.mnColQ.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColQ.Location = New System.Drawing.Point(428, 663)
+        Me.mnColQ.Name = "mnColQ"
+        Me.mnColQ.Size = New System.Drawing.Size(24, 24)
+        Me.mnColQ.TabIndex = 28
+        Me.mnColQ.Text = "Q"
+        Me.mnColQ.UseVisualStyleBackColor = True
+        '
+        'mnColR
+        '
+        Me.mnColR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColR.Location = New System.Drawing.Point(454, 663)
+        Me.mnColR.Name = "mnColR"
+        Me.mnColR.Size = New System.Drawing.Size(24, 24)
+        Me.mnColR.TabIndex = 29
+        Me.mnColR.Text = "R"
+        Me.mnColR.UseVisualStyleBackColor = True
+        '
+        'mnColS
+        '
+        Me.mnColS.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColS.Location = New System.Drawing.Point(480, 663)
+        Me.mnColS.Name = "mnColS"
+        Me.mnColS.Size = New System.Drawing.Size(24, 24)
+        Me.mnColS.TabIndex = 30
+        Me.mnColS.Text = "S"
+        Me.mnColS.UseVisualStyleBackColor = True
+        '
+        'mnColT
+        '
+        Me.mnColT.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColT.Location = New System.Drawing.Point(506, 663)
+        Me.mnColT.Name = "mnColT"
+        Me.mnColT.Size = New System.Drawing.Size(24, 24)
+        Me.mnColT.TabIndex = 31
+        Me.mnColT.Text = "T"
+        Me.mnColT.UseVisualStyleBackColor = True
+        '
+        'mnColU
+        '
+        Me.mnColU.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColU.Location = New System.Drawing.Point(532, 663)
+        Me.mnColU.Name = "mnColU"
+        Me.mnColU.Size = New System.Drawing.Size(24, 24)
+        Me.mnColU.TabIndex = 32
+        Me.mnColU.Text = "U"
+        Me.mnColU.UseVisualStyleBackColor = True
+        '
+        'mnColV
+        '
+        Me.mnColV.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColV.Location = New System.Drawing.Point(558, 663)
+        Me.mnColV.Name = "mnColV"
+        Me.mnColV.Size = New System.Drawing.Size(24, 24)
+        Me.mnColV.TabIndex = 33
+        Me.mnColV.Text = "V"
+        Me.mnColV.UseVisualStyleBackColor = True
+        '
+        'mnColW
+        '
+        Me.mnColW.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColW.Location = New System.Drawing.Point(584, 663)
+        Me.mnColW.Name = "mnColW"
+        Me.mnColW.Size = New System.Drawing.Size(24, 24)
+        Me.mnColW.TabIndex = 34
+        Me.mnColW.Text = "W"
+        Me.mnColW.UseVisualStyleBackColor = True
+        '
+        'mnColX
+        '
+        Me.mnColX.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColX.Location = New System.Drawing.Point(610, 663)
+        Me.mnColX.Name = "mnColX"
+        Me.mnColX.Size = New System.Drawing.Size(24, 24)
+        Me.mnColX.TabIndex = 35
+        Me.mnColX.Text = "X"
+        Me.mnColX.UseVisualStyleBackColor = True
+        '
+        'mnColY
+        '
+        Me.mnColY.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColY.Location = New System.Drawing.Point(636, 663)
+        Me.mnColY.Name = "mnColY"
+        Me.mnColY.Size = New System.Drawing.Size(24, 24)
+        Me.mnColY.TabIndex = 36
+        Me.mnColY.Text = "Y"
+        Me.mnColY.UseVisualStyleBackColor = True
+        '
+        'mnColZ
+        '
+        Me.mnColZ.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.mnColZ.Location = New System.Drawing.Point(662, 663)
+        Me.mnColZ.Name = "mnColZ"
+        Me.mnColZ.Size = New System.Drawing.Size(24, 24)
+        Me.mnColZ.TabIndex = 37
+        Me.mnColZ.Text = "Z"
+        Me.mnColZ.UseVisualStyleBackColor = True
+        '
         'PrintDialog1
         '
         Me.PrintDialog1.AllowPrintToFile = False
@@ -768,6 +1054,32 @@ Partial Public NotInheritable Class MainForm4
         Me.Controls.Add(Me.C1Sizer2)
         Me.Controls.Add(Me.C1Sizer1)
         Me.Controls.Add(Me.FG)
+        Me.Controls.Add(Me.mnColA)
+        Me.Controls.Add(Me.mnColB)
+        Me.Controls.Add(Me.mnColC)
+        Me.Controls.Add(Me.mnColD)
+        Me.Controls.Add(Me.mnColE)
+        Me.Controls.Add(Me.mnColF)
+        Me.Controls.Add(Me.mnColG)
+        Me.Controls.Add(Me.mnColH)
+        Me.Controls.Add(Me.mnColI)
+        Me.Controls.Add(Me.mnColJ)
+        Me.Controls.Add(Me.mnColK)
+        Me.Controls.Add(Me.mnColL)
+        Me.Controls.Add(Me.mnColM)
+        Me.Controls.Add(Me.mnColN)
+        Me.Controls.Add(Me.mnColO)
+        Me.Controls.Add(Me.mnColP)
+        Me.Controls.Add(Me.mnColQ)
+        Me.Controls.Add(Me.mnColR)
+        Me.Controls.Add(Me.mnColS)
+        Me.Controls.Add(Me.mnColT)
+        Me.Controls.Add(Me.mnColU)
+        Me.Controls.Add(Me.mnColV)
+        Me.Controls.Add(Me.mnColW)
+        Me.Controls.Add(Me.mnColX)
+        Me.Controls.Add(Me.mnColY)
+        Me.Controls.Add(Me.mnColZ)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.KeyPreview = True
         Me.MaximizeBox = False
@@ -790,5 +1102,109 @@ Partial Public NotInheritable Class MainForm4
         Me.ResumeLayout(False)
 
     End Sub
+
+    Friend WithEvents FG As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents EliminarToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfirmarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CopiarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PegarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PegarTodoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents C1Sizer1 As C1.Win.C1Sizer.C1Sizer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbNuevo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbControl As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents PrimeraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FinalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbGuardar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbImprimir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPrevio As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbEstado As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbAlumnosFicha As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbDatos As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents VerDatosBaseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NuevaActualizaciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbCalendario As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbAyudas As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents VisualizarToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportarPDFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TsbPalm As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents DesdePalmAlPCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CalendarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TareasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ComentariosToolStripMenuItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents C1Sizer2 As C1.Win.C1Sizer.C1Sizer
+    Friend WithEvents mmTexto As System.Windows.Forms.TextBox
+    Friend WithEvents bHoy As C1.Win.C1Input.C1Button
+    Friend WithEvents bNovFinDia As C1.Win.C1Input.C1Button
+    Friend WithEvents bNovInicioDia As C1.Win.C1Input.C1Button
+    Friend WithEvents bEnd2 As C1.Win.C1Input.C1Button
+    Friend WithEvents bPos2 As C1.Win.C1Input.C1Button
+    Friend WithEvents bUpDateDia As C1.Win.C1Input.C1Button
+    Friend WithEvents bPrevious2 As C1.Win.C1Input.C1Button
+    Friend WithEvents ToolStripButton10 As C1.Win.C1Input.C1Button
+    Friend WithEvents bEnterMañana As C1.Win.C1Input.C1Button
+    Friend WithEvents bFecha As C1.Win.C1Input.C1Button
+    Friend WithEvents bInstantanea As C1.Win.C1Input.C1Button
+    Friend WithEvents bMaterias As C1.Win.C1Input.C1Button
+    Friend WithEvents bActividades As C1.Win.C1Input.C1Button
+    Friend WithEvents bProfesores As C1.Win.C1Input.C1Button
+    Friend WithEvents bAlumnos As C1.Win.C1Input.C1Button
+    Friend WithEvents bAlumnosOrden As C1.Win.C1Input.C1Button
+    Friend WithEvents bEntradas As C1.Win.C1Input.C1Button
+    Friend WithEvents bNota As C1.Win.C1Input.C1Button
+    Friend WithEvents bPalm As C1.Win.C1Input.C1Button
+    Friend WithEvents bNuevaIntro As C1.Win.C1Input.C1Button
+    Friend WithEvents bNuevoSusti As C1.Win.C1Input.C1Button
+    Friend WithEvents bNuevaAct As C1.Win.C1Input.C1Button
+    Friend WithEvents bNuevoAlu As C1.Win.C1Input.C1Button
+    Friend WithEvents bNuevoAlu2 As C1.Win.C1Input.C1Button
+    Friend WithEvents bNuevaInicio As C1.Win.C1Input.C1Button
+    Friend WithEvents bGuardar As C1.Win.C1Input.C1Button
+    Friend WithEvents bAbrir As C1.Win.C1Input.C1Button
+    Friend WithEvents bNuevo As C1.Win.C1Input.C1Button
+    Friend WithEvents bDown As C1.Win.C1Input.C1Button
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents TimerMinuto As System.Windows.Forms.Timer
+    Friend WithEvents mnColA As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColB As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColC As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColD As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColE As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColF As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColG As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColH As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColI As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColJ As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColK As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColL As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColM As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColN As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColO As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColP As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColQ As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColR As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColS As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColT As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColU As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColV As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColW As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColX As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColY As C1.Win.C1Input.C1Button
+    Friend WithEvents mnColZ As C1.Win.C1Input.C1Button
 
 End Class

@@ -1,5 +1,7 @@
 Public Class ModifyDateForm
 
+    Private Const gsHelpFile As String = "Ayuda.chm"
+
 #Region ""
     Private Sub ModifyDateForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Setting index 0 here raises SelectedIndexChanged, but "No generar" is skipped by the

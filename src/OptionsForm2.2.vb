@@ -65,7 +65,7 @@ Partial Public NotInheritable Class OptionsForm2
             ' SQLQuery holds the serial read back, not the query. If no row is read, it still
             ' holds the query text when compared with gs_CtrPos.
             SQLQuery = String.Empty
-            If rbGeneralBase.Checked Then
+            If RadioButton54.Checked Then
                 Try
                     SQLQuery = "SELECT MAX(NumSerie) AS NumSerie FROM Empresa"
                     ' The folder is typed without the file name. For example, X:\Datos opens
@@ -140,12 +140,12 @@ Partial Public NotInheritable Class OptionsForm2
                     End If
                 End Try
             End If
-            If rbGSRealBase.Checked Then
+            If RadioButton49.Checked Then
                 Try
                     SQLQuery = "SELECT MAX(NumSerie) AS NumSerie FROM Empresa"
                     ' Same check as above against the DBGeneral folder, here against the
                     ' DBGSReparaciones subfolder of this path.
-                    ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & txtGSRealBasePath.Text & "\DBGSReparaciones\obreren.mdb;Persist Security Info=False"
+                    ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & TextBox48.Text & "\DBGSReparaciones\obreren.mdb;Persist Security Info=False"
                     oConn = New OleDbConnection(ConnectionString)
                     oConn.Open()
                     cmd.Connection = oConn
@@ -166,10 +166,10 @@ Partial Public NotInheritable Class OptionsForm2
                     If SQLQuery = gs_CtrPos Then
                         myFile = New IO.FileStream(AppSettings.SixthDatabase & GSREPPATH, IO.FileMode.Create, IO.FileAccess.Write)
                         writer = New IO.BinaryWriter(myFile)
-                        writer.Write(txtGSRealBasePath.Text)
+                        writer.Write(TextBox48.Text)
                         writer.Close()
                         myFile.Close()
-                        AppSettings.ThirdDatabase = txtGSRealBasePath.Text
+                        AppSettings.ThirdDatabase = TextBox48.Text
                         AppSettings.IsExporting = True
                         If AppSettings.IsReadOnly Then
                             ' Code 1 has no case here, so for it only the timer is enabled.
@@ -289,7 +289,7 @@ Partial Public NotInheritable Class OptionsForm2
                             ' .Date drops the time of day, so the backup date is stored as a whole
                             ' OLE Automation day number.
                             AppSettings.SetBackUpDate(AppSettings.LastRunTime.Date.ToOADate())
-                            MyForms.GetForms().BackUpForm.tiBackUpTimer.Enabled = True
+                            MyForms.GetForms().IncomeView.tiBackUpTimer.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos del Foro del programa de Obreren correcta", AppSettings.ErrorCaption, _
@@ -297,7 +297,7 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.FourthDatabase = AppSettings.SixthDatabase
                         AppSettings.IsSaving = False
                         If AppSettings.IsDirty Then
-                            MyForms.GetForms().BackUpForm.tiBackUpTimer.Enabled = False
+                            MyForms.GetForms().IncomeView.tiBackUpTimer.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -305,7 +305,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.FourthDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSaving = False
                     If AppSettings.IsDirty Then
-                        MyForms.GetForms().BackUpForm.tiBackUpTimer.Enabled = False
+                        MyForms.GetForms().IncomeView.tiBackUpTimer.Enabled = False
                     End If
                 End Try
             End If
@@ -314,7 +314,7 @@ Partial Public NotInheritable Class OptionsForm2
                     SQLQuery = "SELECT MAX(NumSerie) AS NumSerie FROM Empresa"
                     ' Same check against the DBMTO subfolder. The events form is touched only when
                     ' IsVisible is set.
-                    ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & txtMTOBasePath.Text & "\DBMTO\obreren.mdb;Persist Security Info=False"
+                    ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & TextBox33.Text & "\DBMTO\obreren.mdb;Persist Security Info=False"
                     oConn = New OleDbConnection(ConnectionString)
                     oConn.Open()
                     cmd.Connection = oConn
@@ -335,19 +335,19 @@ Partial Public NotInheritable Class OptionsForm2
                     If SQLQuery = gs_CtrPos Then
                         myFile = New IO.FileStream(AppSettings.SixthDatabase & NOMBREDATOS, IO.FileMode.Create, IO.FileAccess.Write)
                         writer = New IO.BinaryWriter(myFile)
-                        writer.Write(txtMTOBasePath.Text)
+                        writer.Write(TextBox33.Text)
                         writer.Close()
                         myFile.Close()
-                        AppSettings.FifthDatabase = txtMTOBasePath.Text
+                        AppSettings.FifthDatabase = TextBox33.Text
                         AppSettings.IsBusy = True
                         If AppSettings.IsVisible Then
                             ' Setting the index to 0 and then back fires the selection change
                             ' twice, so the selected item reloads from the new base. When item 0
                             ' is already selected, nothing is reloaded.
-                            If MyForms.GetForms().EventsForm.ComboMyEvents.SelectedIndex > 0 Then
-                                iIndex = MyForms.GetForms().EventsForm.ComboMyEvents.SelectedIndex
-                                MyForms.GetForms().EventsForm.ComboMyEvents.SelectedIndex = 0
-                                MyForms.GetForms().EventsForm.ComboMyEvents.SelectedIndex = iIndex
+                            If MyForms.GetForms().EventsForm.ComboBox1.SelectedIndex > 0 Then
+                                iIndex = MyForms.GetForms().EventsForm.ComboBox1.SelectedIndex
+                                MyForms.GetForms().EventsForm.ComboBox1.SelectedIndex = 0
+                                MyForms.GetForms().EventsForm.ComboBox1.SelectedIndex = iIndex
                             End If
                             MyForms.GetForms().EventsForm.teEventsTimer.Enabled = True
                         End If
@@ -390,7 +390,7 @@ Partial Public NotInheritable Class OptionsForm2
             AppSettings.FourthDatabase = AppSettings.SixthDatabase
             AppSettings.IsSaving = False
             If AppSettings.IsDirty Then
-                MyForms.GetForms().BackUpForm.tiBackUpTimer.Enabled = False
+                MyForms.GetForms().IncomeView.tiBackUpTimer.Enabled = False
             End If
             AppSettings.FifthDatabase = AppSettings.SixthDatabase
             AppSettings.IsBusy = False

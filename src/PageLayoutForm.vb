@@ -8,6 +8,13 @@ Imports System.Drawing.Font
 ''' </summary>
 Public Class PageLayoutForm
 
+    Public Sub New()
+
+        ' Llamada necesaria para el diseñador.
+        InitializeComponent()
+
+    End Sub
+
     Private Sub frmParamconfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim fontsCollection As New System.Drawing.Text.InstalledFontCollection()
         Dim LCF As System.Drawing.FontFamily

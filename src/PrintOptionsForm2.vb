@@ -2,6 +2,11 @@ Imports System.Resources
 
 Public NotInheritable Class PrintOptionsForm2
 
+    ' Title and subtitle start of the printed page; the help file.
+    Private Const cTitulo As String = "AgendaObreren"
+    Private Const cSubTitulo As String = "Agenda del día: "
+    Private Const gsHLP As String = "Ayuda.chm"
+
 #Region "Funciones privadas"
     Private Sub ConfiguraImpresion()
         Dim lsST As String

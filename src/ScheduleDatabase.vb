@@ -561,8 +561,8 @@ Public Module ScheduleDatabase
     End Sub
 
     Public Sub ScheduleReminders()
-        ' The button stays disabled unless at least one entry is queued below.
-        MyForms.GetForms().Reminders.btntm.Enabled = False
+        ' The alarm timer stays off unless at least one entry is queued below.
+        MyForms.GetForms().Reminders.Timer1.Enabled = False
 
         ' ReDim to 0 leaves one slot. PendingCount, not the array length, tells how many entries
         ' are valid.
@@ -673,7 +673,7 @@ Public Module ScheduleDatabase
         If Not rs.IsClosed Then rs.Close()
         DataAccess.DataAccess.CloseConnection(QueryMode.Scadenze)
 
-        If PendingCount > 0 Then MyForms.GetForms().Reminders.btntm.Enabled = True
+        If PendingCount > 0 Then MyForms.GetForms().Reminders.Timer1.Enabled = True
 
     End Sub
 

@@ -437,8 +437,8 @@ Friend Module ScheduleHelpers
                     If rowCount > skipCount Then
                         result = reader(ResourceStrings.GetString(-2071584051))
                         ' The 1-based position of the returned row goes to
-                        ' ScheduleForm.RecordIndex. It is left unchanged when no row is returned.
-                        MyForms.GetForms.ScheduleForm.RecordIndex = rowCount
+                        ' ScheduleForm.currentIndex. It is left unchanged when no row is returned.
+                        MyForms.GetForms.ScheduleForm.currentIndex = rowCount
                         Return result
                     End If
                 End While

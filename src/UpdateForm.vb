@@ -4,6 +4,9 @@ Imports System.IO
 
 Public NotInheritable Class UpdateForm
 
+    ' The licence file under SixthDatabase (the same one EntryForm checks before saving).
+    Private Const FILE_NAME As String = "Licencia.dat"
+
     Private Sub btnIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartButton.Click
 
         CheckingLabel.Visible = False

@@ -14,7 +14,7 @@ Partial Friend Class MyApplication
 
     <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
     Protected Overrides Sub OnCreateMainForm()
-        Me.MainForm = Global.FormMain
+        Me.MainForm = Global.MainForm2
     End Sub
 End Class
 End Namespace

@@ -43,5 +43,16 @@ Namespace My.Resources
                 resourceCulture = value
             End Set
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Icon.
+        '''</summary>
+        Friend ReadOnly Property Agenda_16() As Global.System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("Agenda_16", resourceCulture)
+                Return CType(obj,Global.System.Drawing.Icon)
+            End Get
+        End Property
+
     End Module
 End Namespace

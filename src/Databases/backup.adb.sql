@@ -1,0 +1,1 @@
+-- Backups (AuthorizationForm.gs_BD_Bakup): no table that the program's plain SQL names.

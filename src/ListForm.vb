@@ -1,0 +1,6 @@
+''' <summary>
+''' List window of the contacts list view.
+''' </summary>
+Public Class ListForm
+
+End Class

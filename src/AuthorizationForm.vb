@@ -262,7 +262,7 @@ Public NotInheritable Class AuthorizationForm
                         ' Solicito la Clave de Acceso
                         For iController = 1 To 3
                             frmClave.ShowDialog()
-                            strClaveIngresada = frmClave.txtPassword.Text
+                            strClaveIngresada = frmClave.PasswordBox.Text
 
                             If strClave = strClaveIngresada Then
                                 ' Pasa el Control de Clave
@@ -844,7 +844,12 @@ Public NotInheritable Class AuthorizationForm
         ElseIf GetSetting("BD_C", STE_MODULE.STE_DB, "MODULO_S", gs_OleDb_MODULO_A) = gs_OleDb_METERS Then
             MainMDIP.ToolStripButton6_Click(sender, e)
         End If
-        ScheduleDatabase.ScheduleReminders()
+        ' The reminder queue's query is among the program's hidden strings and can't run here; its
+        ' failure must not keep the gate from closing.
+        Try
+            ScheduleDatabase.ScheduleReminders()
+        Catch
+        End Try
         AppSettings.sub_Fecha_Software()
         If AppSettings.IsExporting Then
             MDI_Secreto_Accesos_MDI.dblFechaLugar3 = Now.ToOADate

@@ -239,7 +239,7 @@ Partial Public NotInheritable Class BookingForm
 
             connection.Open()
             cmd.Connection = connection
-            MyForms.GetForms().MainForm.SuspendRefresh()
+            MyForms.GetForms().AppointmentsView.SuspendRefresh()
 
 
             If MarkerLabel.Text = String.Empty Then
@@ -395,14 +395,14 @@ Partial Public NotInheritable Class BookingForm
                 ScheduleDatabase.ScheduleReminders()
                 If AppSettings.IsAdmin Then
 
-                    If MyForms.GetForms().MainForm.ViewMode = 0 Then
-                        MyForms.GetForms().MainForm.ShowDayView()
-                    ElseIf MyForms.GetForms().MainForm.ViewMode = 1 Then
-                        MyForms.GetForms().MainForm.ShowWeekView()
-                    ElseIf MyForms.GetForms().MainForm.ViewMode = 2 Then
-                        MyForms.GetForms().MainForm.ShowDaysView(60)
-                    ElseIf MyForms.GetForms().MainForm.ViewMode = 3 Then
-                        MyForms.GetForms().MainForm.ShowDaysView(25)
+                    If MyForms.GetForms().AppointmentsView.ViewMode = 0 Then
+                        MyForms.GetForms().AppointmentsView.LoadScheduleGrid()
+                    ElseIf MyForms.GetForms().AppointmentsView.ViewMode = 1 Then
+                        MyForms.GetForms().AppointmentsView.LoadAppointments()
+                    ElseIf MyForms.GetForms().AppointmentsView.ViewMode = 2 Then
+                        MyForms.GetForms().AppointmentsView.LoadAppointments(60)
+                    ElseIf MyForms.GetForms().AppointmentsView.ViewMode = 3 Then
+                        MyForms.GetForms().AppointmentsView.LoadAppointments(25)
                     End If
 
                 End If
@@ -424,12 +424,12 @@ Partial Public NotInheritable Class BookingForm
 
             If AppSettings.IsLoggedIn And AppSettings.IsAdmin = False Then
                 dayCount = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
-                MyForms.GetForms().TodayForm.CountLabel.Text = dayCount.ToString
+                MyForms.GetForms().TodayForm.lblContTareas.Text = dayCount.ToString
 
                 If dayCount = 0 Then
-                    MyForms.GetForms().TodayForm.NoEntriesPanel.BringToFront()
+                    MyForms.GetForms().TodayForm.lblTareasRojo.BringToFront()
                 Else
-                    MyForms.GetForms().TodayForm.EntriesPanel.BringToFront()
+                    MyForms.GetForms().TodayForm.lblTareasVerde.BringToFront()
                 End If
 
             End If

@@ -17,8 +17,8 @@ Partial Public Class CalendarForm
     ' Mensaje de evento de pasar por encima de una fecha o citas 
     Private Sub ClearDayViewFlags(ByVal e As Object, ByVal [as] As EventArgs)
         ' Leaving a date or appointment ends any add or edit in progress and disables saving.
-        MyForms.GetForms.MainForm.IsAdding = False
-        MyForms.GetForms.MainForm.IsEditing = False
+        MyForms.GetForms.MainForm._pendingRangeSave = False
+        MyForms.GetForms.MainForm._pendingAppointmentClear = False
         SaveButton.Enabled = False
     End Sub
 
@@ -29,8 +29,8 @@ Partial Public Class CalendarForm
         ' Clears SuppressChange so the next selection can update SaveButton again, and drops any
         ' add or edit state on the main form.
         SuppressChange = False
-        MyForms.GetForms.MainForm.IsAdding = False
-        MyForms.GetForms.MainForm.IsEditing = False
+        MyForms.GetForms.MainForm._pendingRangeSave = False
+        MyForms.GetForms.MainForm._pendingAppointmentClear = False
         ' The index comes from the event args, not from SelectedAppointment.
         DayViewPanel.Appointments([as].Index).ReadOnly = False
     End Sub

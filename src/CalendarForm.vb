@@ -218,4 +218,12 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Stops the view's timed reload (Timer2, started on Load) while a booking is written; the
+    ''' booking form reloads the view itself afterwards.
+    ''' </summary>
+    Public Sub SuspendRefresh()
+        GetTimer2.Enabled = False
+    End Sub
+
 End Class

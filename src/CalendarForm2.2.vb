@@ -164,11 +164,11 @@ Partial Public NotInheritable Class CalendarForm2
                 ' The floating window shows the number of entries on the reference day. A count of
                 ' zero brings the empty indicator to the front.
                 entryCount = EntryOperations.CountEntriesOnDate(AppSettings.LastRunTime.Date)
-                MyForms.GetForms().GetFloatingWindow().GetCountLabel().Text = entryCount.ToString()
+                MyForms.GetForms().GetFloatingWindow().lblContAvisos.Text = entryCount.ToString()
                 If entryCount = 0 Then
-                    MyForms.GetForms().GetFloatingWindow().GetEmptyIndicator().BringToFront()
+                    MyForms.GetForms().GetFloatingWindow().lblAvisosRojo.BringToFront()
                 Else
-                    MyForms.GetForms().GetFloatingWindow().GetPendingIndicator().BringToFront()
+                    MyForms.GetForms().GetFloatingWindow().lblAvisosVerde.BringToFront()
                 End If
 
             End With

@@ -132,13 +132,13 @@ Module EntryOperations
                 End If
                 'Inicializamos
                 VentanaElementos.Show()
-                VentanaElementos.TitleTextBox.Text = tempRst("Elem").ToString
+                VentanaElementos.Text = tempRst("Elem").ToString
                 VentanaElementos.Width = CInt(tempRst("Ancho"))
                 VentanaElementos.Height = CInt(tempRst("Alto"))
-                VentanaElementos.OptionsPanel.Visible = CBool(GetSetting(AppSettings.ErrorCaption, "VIEW", "Opcion2", "0"))
+                VentanaElementos.OverlayPanel.Visible = CBool(GetSetting(AppSettings.ErrorCaption, "VIEW", "Opcion2", "0"))
                 ' Agendado and Hora are OA dates; only hour and minute reach the time boxes,
                 ' unpadded, so 45000.75 shows as 18:0.
-                VentanaElementos.DatePicker.Date = Date.FromOADate(CDbl(tempRst("Agendado"))).Date
+                VentanaElementos.DateField.Date = Date.FromOADate(CDbl(tempRst("Agendado"))).Date
                 VentanaElementos.StartTimePicker.Text = Date.FromOADate(CDbl(tempRst("Agendado"))).Hour & ":" & Date.FromOADate(CDbl(tempRst("Agendado"))).Minute
                 VentanaElementos.EndTimePicker.Text = Date.FromOADate(CDbl(tempRst("Hora"))).Hour & ":" & Date.FromOADate(CDbl(tempRst("Hora"))).Minute
                 'Inicializamos
@@ -162,7 +162,7 @@ Module EntryOperations
                     Case 360
                         VentanaElementos.PeriodCombo.SelectedIndex = 7
                 End Select
-                VentanaElementos.MessageTextBox.Text = CStr(tempRst("Mensaje"))
+                VentanaElementos.BodyText.Text = CStr(tempRst("Mensaje"))
                 ' A null or empty Icono both enable the filter and show image 3; any other text
                 ' disables it and shows image 2.
                 If IsDBNull(tempRst("Icono")) Then

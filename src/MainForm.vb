@@ -633,7 +633,7 @@ Public Class MainForm
             Fechas.Show()
             Fechas.DeleteButton.Visible = False
             ' The reminder takes the calendar's current date, not the selected range.
-            Fechas.DbiDate1.Date = DbiDate1.Date
+            Fechas.DateField.Date = DbiDate1.Date
             Fechas.StartTimePicker.Focus()
         Catch ex As Exception
             MessageBox.Show("Se ha producido un problema: " + ex.Message + "", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -731,7 +731,7 @@ Public Class MainForm
         Dim Fechas As New EntryForm
         Fechas.Show()
         Fechas.DeleteButton.Visible = False
-        Fechas.DbiDate1.Focus()
+        Fechas.DateField.Focus()
     End Sub
 
     Private Sub NuevoContactoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoContactoToolStripMenuItem.Click

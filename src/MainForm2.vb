@@ -667,9 +667,9 @@ Partial Public Class MainForm2
                                 ' that day.
                                 DataAccess.EjecutarConsulta(String.Concat(dy16, Replace(CStr(fechaInicio), RemplazoComa, PuntoRem, 1, -1, CompareMethod.Binary), dy17, Replace(CStr(fechaFin), RemplazoComa, PuntoRem, 1, -1, CompareMethod.Binary), dy18, CStr(ScheduleDatabase.PendingIds(indice)), String.Empty), QueryMode.Citas, String.Empty)
 
-                                ' The visual alarm only runs for repeating appointments and only
-                                ' when IsReadOnly is set. ModoAlarma values other than 0 to 3 show
-                                ' nothing.
+                                ' The reminders view is reloaded only for repeating appointments and
+                                ' only when it is open (IsReadOnly). ViewMode values other than 0 to
+                                ' 3 reload nothing.
                                 If (AppSettings.IsReadOnly = True) Then
 
                                     ' -------------------------------------------------------------------------------------
@@ -677,14 +677,14 @@ Partial Public Class MainForm2
                                     ' *** ALARMA COLOR ROJO PARPADEANTE
                                     ' *** ALARMA PROGRAMADA PARA VOLVER A AVISAR
                                     ' -------------------------------------------------------------------------------------
-                                    If (FormularioAvisos.ModoAlarma = 0) Then
-                                        FormularioAvisos.AlarmaColorInvertido()
-                                    ElseIf (FormularioAvisos.ModoAlarma = 1) Then
-                                        FormularioAvisos.AlarmaRojoParpadeante()
-                                    ElseIf (FormularioAvisos.ModoAlarma = 2) Then
-                                        FormularioAvisos.ProgramarAlarma(60)
-                                    ElseIf (FormularioAvisos.ModoAlarma = 3) Then
-                                        FormularioAvisos.ProgramarAlarma(25)
+                                    If (FormularioAvisos.ViewMode = 0) Then
+                                        FormularioAvisos.ReloadGrid()
+                                    ElseIf (FormularioAvisos.ViewMode = 1) Then
+                                        FormularioAvisos.LoadDayView()
+                                    ElseIf (FormularioAvisos.ViewMode = 2) Then
+                                        FormularioAvisos.LoadCalendarRange(60)
+                                    ElseIf (FormularioAvisos.ViewMode = 3) Then
+                                        FormularioAvisos.LoadCalendarRange(25)
                                     End If
 
                                 End If
@@ -737,8 +737,8 @@ Partial Public Class MainForm2
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         Dim formulario As New EntryForm
         formulario.Show()
-        formulario.Label1.Visible = False
-        formulario.TextBox1.Focus()
+        formulario.RecordLabel.Visible = False
+        formulario.BodyText.Focus()
     End Sub
 
     Private Sub AvisosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AvisosToolStripMenuItem.Click

@@ -153,16 +153,16 @@ Public NotInheritable Class OptionsForm
             End If
 
             If AppSettings.IsReadOnly Then
-                frmMain.MonthView.Date = AppSettings.LastRunTime
+                frmMain.DayView.Date = AppSettings.LastRunTime
                 ' Start plus 6 days gives a seven-day range, both ends included.
-                frmMain.MonthView.DateEnd = DateAdd(DateInterval.Day, 6, AppSettings.LastRunTime)
+                frmMain.DayView.DateEnd = DateAdd(DateInterval.Day, 6, AppSettings.LastRunTime)
 
-                If frmMain.CurrentView = 1 Then
-                    frmMain.MonthView.DisplayColumns = CInt(GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587902), ResourceStrings.cxg(-2071587881), ResourceStrings.cxg(-2071587910)))
-                    frmMain.MonthView.Days = 7
+                If frmMain.ViewMode = 1 Then
+                    frmMain.DayView.DisplayColumns = CInt(GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587902), ResourceStrings.cxg(-2071587881), ResourceStrings.cxg(-2071587910)))
+                    frmMain.DayView.Days = 7
                     ' Periods per hour become minutes per period, so 4 gives a TimeIncrement of
                     ' 15.
-                    frmMain.MonthView.TimeIncrement = CInt(60 / CInt(GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587902), ResourceStrings.cxg(-2071531433), ResourceStrings.cxg(-2071564827))))
+                    frmMain.DayView.TimeIncrement = CInt(60 / CInt(GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587902), ResourceStrings.cxg(-2071531433), ResourceStrings.cxg(-2071564827))))
                 End If
             End If
 

@@ -173,22 +173,22 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.IsExporting = True
                         If AppSettings.IsReadOnly Then
                             ' Code 1 has no case here, so for it only the timer is enabled.
-                            Select Case MyForms.GetForms().GSRepForm.iGSRepFreq
+                            Select Case MyForms.GetForms().GSRepForm.ViewMode
                                 Case 0 '--- Cada arranque
-                                    MyForms.GetForms().GSRepForm.fGSRepUpdate()
+                                    MyForms.GetForms().GSRepForm.ReloadGrid()
                                 Case 2 '--- Cada 60 min.
-                                    MyForms.GetForms().GSRepForm.fGSRepHours(60)
+                                    MyForms.GetForms().GSRepForm.LoadCalendarRange(60)
                                 Case 3 '--- Cada 25 min.
-                                    MyForms.GetForms().GSRepForm.fGSRepHours(25)
+                                    MyForms.GetForms().GSRepForm.LoadCalendarRange(25)
                             End Select
-                            MyForms.GetForms().GSRepForm.teGSRep.Enabled = True
+                            MyForms.GetForms().GSRepForm.Timer2.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos del programa de GS Reparaciones correcta", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.ThirdDatabase = AppSettings.SixthDatabase
                         AppSettings.IsExporting = False
                         If AppSettings.IsReadOnly Then
-                            MyForms.GetForms().GSRepForm.teGSRep.Enabled = False
+                            MyForms.GetForms().GSRepForm.Timer2.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -196,7 +196,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.ThirdDatabase = AppSettings.SixthDatabase
                     AppSettings.IsExporting = False
                     If AppSettings.IsReadOnly Then
-                        MyForms.GetForms().GSRepForm.teGSRep.Enabled = False
+                        MyForms.GetForms().GSRepForm.Timer2.Enabled = False
                     End If
                 End Try
             End If
@@ -380,7 +380,7 @@ Partial Public NotInheritable Class OptionsForm2
             AppSettings.ThirdDatabase = AppSettings.SixthDatabase
             AppSettings.IsExporting = False
             If AppSettings.IsReadOnly Then
-                MyForms.GetForms().GSRepForm.teGSRep.Enabled = False
+                MyForms.GetForms().GSRepForm.Timer2.Enabled = False
             End If
             AppSettings.FirstDatabase = AppSettings.SixthDatabase
             AppSettings.IsFormOpen = False

@@ -36,9 +36,13 @@ Partial Class PrintOptionsForm2
         Me.btnAyuda = New System.Windows.Forms.Button()
         Me.btnImprimir = New System.Windows.Forms.Button()
         Me.btnPrevia = New System.Windows.Forms.Button()
+        Me.dbiPanel4 = New System.Windows.Forms.Panel()
+        Me.dbiPanel5 = New System.Windows.Forms.Panel()
         CType(Me.numDesde, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.numHasta, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.numDias, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.dbiPanel4.SuspendLayout()
+        Me.dbiPanel5.SuspendLayout()
         Me.SuspendLayout()
         '
         'Label1
@@ -56,7 +60,7 @@ Partial Class PrintOptionsForm2
         '
         Me.optParte.AutoSize = True
         Me.optParte.Font = New System.Drawing.Font(Global.My.Resources.My.Shared.FuentePredet, 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.optParte.Location = New System.Drawing.Point(50, 78)
+        Me.optParte.Location = New System.Drawing.Point(5, 6)
         Me.optParte.Margin = New System.Windows.Forms.Padding(2)
         Me.optParte.Name = "optParte"
         Me.optParte.Size = New System.Drawing.Size(208, 19)
@@ -68,7 +72,7 @@ Partial Class PrintOptionsForm2
         '
         Me.optCompleto.AutoSize = True
         Me.optCompleto.Font = New System.Drawing.Font(Global.My.Resources.My.Shared.FuentePredet, 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.optCompleto.Location = New System.Drawing.Point(50, 109)
+        Me.optCompleto.Location = New System.Drawing.Point(5, 37)
         Me.optCompleto.Margin = New System.Windows.Forms.Padding(2)
         Me.optCompleto.Name = "optCompleto"
         Me.optCompleto.Size = New System.Drawing.Size(184, 19)
@@ -80,7 +84,7 @@ Partial Class PrintOptionsForm2
         '
         Me.numDesde.Enabled = False
         Me.numDesde.Font = New System.Drawing.Font(Global.My.Resources.My.Shared.FuentePredetNum, 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.numDesde.Location = New System.Drawing.Point(177, 145)
+        Me.numDesde.Location = New System.Drawing.Point(132, 5)
         Me.numDesde.Margin = New System.Windows.Forms.Padding(2)
         Me.numDesde.Maximum = New Decimal(New Integer() {23, 0, 0, 0})
         Me.numDesde.Name = "numDesde"
@@ -91,7 +95,7 @@ Partial Class PrintOptionsForm2
         '
         Me.lblDesde.Enabled = False
         Me.lblDesde.Font = New System.Drawing.Font(Global.My.Resources.My.Shared.FuentePredet, 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDesde.Location = New System.Drawing.Point(99, 149)
+        Me.lblDesde.Location = New System.Drawing.Point(54, 9)
         Me.lblDesde.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.lblDesde.Name = "lblDesde"
         Me.lblDesde.Size = New System.Drawing.Size(75, 19)
@@ -103,7 +107,7 @@ Partial Class PrintOptionsForm2
         '
         Me.lblHasta.Enabled = False
         Me.lblHasta.Font = New System.Drawing.Font(Global.My.Resources.My.Shared.FuentePredet, 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblHasta.Location = New System.Drawing.Point(108, 174)
+        Me.lblHasta.Location = New System.Drawing.Point(63, 34)
         Me.lblHasta.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.lblHasta.Name = "lblHasta"
         Me.lblHasta.Size = New System.Drawing.Size(64, 14)
@@ -115,7 +119,7 @@ Partial Class PrintOptionsForm2
         '
         Me.numHasta.Enabled = False
         Me.numHasta.Font = New System.Drawing.Font(Global.My.Resources.My.Shared.FuentePredetNum, 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.numHasta.Location = New System.Drawing.Point(177, 171)
+        Me.numHasta.Location = New System.Drawing.Point(132, 31)
         Me.numHasta.Margin = New System.Windows.Forms.Padding(2)
         Me.numHasta.Maximum = New Decimal(New Integer() {24, 0, 0, 0})
         Me.numHasta.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -127,7 +131,7 @@ Partial Class PrintOptionsForm2
         'lblDias
         '
         Me.lblDias.Font = New System.Drawing.Font(Global.My.Resources.My.Shared.FuentePredet, 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDias.Location = New System.Drawing.Point(48, 199)
+        Me.lblDias.Location = New System.Drawing.Point(3, 59)
         Me.lblDias.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.lblDias.Name = "lblDias"
         Me.lblDias.Size = New System.Drawing.Size(127, 19)
@@ -138,7 +142,7 @@ Partial Class PrintOptionsForm2
         'numDias
         '
         Me.numDias.Font = New System.Drawing.Font(Global.My.Resources.My.Shared.FuentePredetNum, 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.numDias.Location = New System.Drawing.Point(177, 196)
+        Me.numDias.Location = New System.Drawing.Point(132, 56)
         Me.numDias.Margin = New System.Windows.Forms.Padding(2)
         Me.numDias.Maximum = New Decimal(New Integer() {7, 0, 0, 0})
         Me.numDias.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -196,18 +200,34 @@ Partial Class PrintOptionsForm2
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(284, 375)
+        '
+        'dbiPanel4
+        '
+        Me.dbiPanel4.Controls.Add(Me.lblDias)
+        Me.dbiPanel4.Controls.Add(Me.numDias)
+        Me.dbiPanel4.Controls.Add(Me.lblHasta)
+        Me.dbiPanel4.Controls.Add(Me.numHasta)
+        Me.dbiPanel4.Controls.Add(Me.lblDesde)
+        Me.dbiPanel4.Controls.Add(Me.numDesde)
+        Me.dbiPanel4.Location = New System.Drawing.Point(45, 140)
+        Me.dbiPanel4.Name = "dbiPanel4"
+        Me.dbiPanel4.Size = New System.Drawing.Size(180, 82)
+        Me.dbiPanel4.TabIndex = 21
+        '
+        'dbiPanel5
+        '
+        Me.dbiPanel5.Controls.Add(Me.optCompleto)
+        Me.dbiPanel5.Controls.Add(Me.optParte)
+        Me.dbiPanel5.Location = New System.Drawing.Point(45, 72)
+        Me.dbiPanel5.Name = "dbiPanel5"
+        Me.dbiPanel5.Size = New System.Drawing.Size(220, 62)
+        Me.dbiPanel5.TabIndex = 22
         Me.Controls.Add(Me.btnSalir)
         Me.Controls.Add(Me.btnAyuda)
         Me.Controls.Add(Me.btnImprimir)
         Me.Controls.Add(Me.btnPrevia)
-        Me.Controls.Add(Me.lblDias)
-        Me.Controls.Add(Me.numDias)
-        Me.Controls.Add(Me.lblHasta)
-        Me.Controls.Add(Me.numHasta)
-        Me.Controls.Add(Me.lblDesde)
-        Me.Controls.Add(Me.numDesde)
-        Me.Controls.Add(Me.optCompleto)
-        Me.Controls.Add(Me.optParte)
+        Me.Controls.Add(Me.dbiPanel4)
+        Me.Controls.Add(Me.dbiPanel5)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -218,6 +238,9 @@ Partial Class PrintOptionsForm2
         CType(Me.numDesde, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.numHasta, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.numDias, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.dbiPanel4.ResumeLayout(False)
+        Me.dbiPanel5.ResumeLayout(False)
+        Me.dbiPanel5.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -235,4 +258,6 @@ Partial Class PrintOptionsForm2
     Friend WithEvents btnAyuda As System.Windows.Forms.Button
     Friend WithEvents btnImprimir As System.Windows.Forms.Button
     Friend WithEvents btnPrevia As System.Windows.Forms.Button
+    Friend WithEvents dbiPanel4 As System.Windows.Forms.Panel
+    Friend WithEvents dbiPanel5 As System.Windows.Forms.Panel
 End Class

@@ -18,7 +18,7 @@ Public NotInheritable Class PrintOptionsForm2
             lsSSt = cSubTitulo
 
             'Datos necesarios para imprimir
-            If My.Forms.dbo.Vista = enumVista.enuVDia Then
+            If My.Forms.dbo.ViewMode = enumVista.enuVDia Then
                 ' In the day view the hour text is appended to cSubTitulo; the week and month
                 ' views replace the subtitle entirely.
                 If optCompleto.Checked Then
@@ -26,16 +26,16 @@ Public NotInheritable Class PrintOptionsForm2
                 Else
                     lsSSt = lsSSt & "Día completo"
                 End If
-                My.Forms.dbo._csmDaily.PrintTitle = lsST
-                My.Forms.dbo._csmDaily.PrintSubTitle = lsSSt
+                My.Forms.dbo.DayView.PrintTitle = lsST
+                My.Forms.dbo.DayView.PrintSubTitle = lsSSt
             Else
-                If My.Forms.dbo.Vista = enumVista.enuVMes Then
-                    lsSSt = "Del " & Format(My.Forms.dbo._csmMonth.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo._csmMonth.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
+                If My.Forms.dbo.ViewMode = enumVista.enuVMes Then
+                    lsSSt = "Del " & Format(My.Forms.dbo.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
                 Else
-                    lsSSt = "Del " & Format(My.Forms.dbo._csmMonth.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo._csmMonth.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
+                    lsSSt = "Del " & Format(My.Forms.dbo.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
                 End If
-                My.Forms.dbo._csmMonth.PrintPageTitleText = lsST
-                My.Forms.dbo._csmMonth.PrintPageSubTitleText = lsSSt
+                My.Forms.dbo.Calendar.PrintPageTitleText = lsST
+                My.Forms.dbo.Calendar.PrintPageSubTitleText = lsSSt
             End If
 
         Catch objErr As System.Exception
@@ -75,15 +75,15 @@ Public NotInheritable Class PrintOptionsForm2
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click, btnPrevia.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            If My.Forms.dbo.Vista = enumVista.enuVDia Then
+            If My.Forms.dbo.ViewMode = enumVista.enuVDia Then
                 'Establece qué se va a imprimir
-                My.Forms.dbo._csmDaily.PrintDisplayColumns = CInt(numDias.Value)
+                My.Forms.dbo.DayView.PrintDisplayColumns = CInt(numDias.Value)
 
                 'Datos para la impresión
-                My.Forms.dbo._csmDaily.PrintTimeStart = CInt(numDesde.Value) * 60
+                My.Forms.dbo.DayView.PrintTimeStart = CInt(numDesde.Value) * 60
                 ' Hours become minutes from midnight, e.g. 8 to 17 gives 480 to 1020, and 24 gives
                 ' 1440.
-                My.Forms.dbo._csmDaily.PrintTimeEnd = CInt(numHasta.Value) * 60
+                My.Forms.dbo.DayView.PrintTimeEnd = CInt(numHasta.Value) * 60
 
                 ' Titles are set before Print or PrintPreview so the output carries the current
                 ' values.
@@ -91,20 +91,20 @@ Public NotInheritable Class PrintOptionsForm2
                 ' One handler serves both buttons; the sender decides between printing and
                 ' preview.
                 If sender Is btnImprimir Then
-                    My.Forms.dbo._csmDaily.Print()
+                    My.Forms.dbo.DayView.Print()
                 Else
-                    My.Forms.dbo._csmDaily.PrintPreview()
+                    My.Forms.dbo.DayView.PrintPreview()
                 End If
 
             Else
-                If My.Forms.dbo.Vista = enumVista.enuVMes Or My.Forms.dbo.Vista = enumVista.enuVSemana Then
+                If My.Forms.dbo.ViewMode = enumVista.enuVMes Or My.Forms.dbo.ViewMode = enumVista.enuVSemana Then
                     Dim lps As New Printing.PrinterSettings
                     ConfiguraImpresion()
 
                     If sender Is btnImprimir Then
-                        My.Forms.dbo._csmMonth.Print()
+                        My.Forms.dbo.Calendar.Print()
                     Else
-                        My.Forms.dbo._csmMonth.PrintPreview()
+                        My.Forms.dbo.Calendar.PrintPreview()
                     End If
                 End If
 
@@ -141,7 +141,7 @@ Public NotInheritable Class PrintOptionsForm2
             numDesde.Enabled = False
             numHasta.Enabled = False
             numDias.Enabled = False
-            My.Forms.dbo._csmDaily.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.enuTP_Daily
+            My.Forms.dbo.DayView.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.enuTP_Daily
         Else
             lblDesde.Enabled = True
             lblHasta.Enabled = True
@@ -151,7 +151,7 @@ Public NotInheritable Class PrintOptionsForm2
             numDias.Enabled = True
 
             numDesde.Focus()
-            My.Forms.dbo._csmDaily.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.enuTP_Partial
+            My.Forms.dbo.DayView.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.enuTP_Partial
         End If
 
     End Sub

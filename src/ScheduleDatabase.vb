@@ -656,16 +656,16 @@ Public Module ScheduleDatabase
             Loop
         End If
 
-        ' chk is set only by deadline rows, so the timer changes only when at least one deadline
-        ' was read and the app is read-only. TimerMode 1 and any other value leave the timer as it
+        ' chk is set only by deadline rows, so the view is reloaded only when at least one deadline
+        ' was read and the app is read-only. ViewMode 1 and any other value leave the view as it
         ' is.
         If chk AndAlso AppSettings.IsReadOnly Then
-            If MyForms.GetForms().AlarmClock.TimerMode = 0 Then
-                MyForms.GetForms().AlarmClock.ResetTimer()
-            ElseIf MyForms.GetForms().AlarmClock.TimerMode = 2 Then
-                MyForms.GetForms().AlarmClock.SetTimer(60)
-            ElseIf MyForms.GetForms().AlarmClock.TimerMode = 3 Then
-                MyForms.GetForms().AlarmClock.SetTimer(25)
+            If MyForms.GetForms().AlarmClock.ViewMode = 0 Then
+                MyForms.GetForms().AlarmClock.ReloadGrid()
+            ElseIf MyForms.GetForms().AlarmClock.ViewMode = 2 Then
+                MyForms.GetForms().AlarmClock.LoadCalendarRange(60)
+            ElseIf MyForms.GetForms().AlarmClock.ViewMode = 3 Then
+                MyForms.GetForms().AlarmClock.LoadCalendarRange(25)
             End If
 
         End If

@@ -8,6 +8,9 @@ Imports C1.Win.C1FlexGrid
 ''' </summary>
 Public NotInheritable Class SearchForm
 
+    ' The kind of search the opener asks for.
+    Public Mode As String
+
 #Region "Buscar"
     ''' <summary>
     ''' Fills the main window's fgContactos grid with the contacts matching the dialog's choices.

@@ -103,7 +103,7 @@ Public Class MainForm
 
             If AppSettings.LicenseKind <> "actualizadp" Then
                 Dim Respuesta As Integer
-                Respuesta = CInt(GetSetting("AgendaObreren", "Registro", "Version", "N°"))
+                Respuesta = CInt(GetSetting("AgendaObreren", "Registro", "Version", "0"))
                 If Respuesta < 2 Then
                     MyForms.GetForms.WelcomeForm.Show()
                 End If

@@ -4,15 +4,17 @@
 
 Public Class StartTests
 
-    Private Shared ReadOnly DataFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & AuthorizationForm.gs_Carpeta_Raiz
-
-    ' Starts the program as a user does, until the gate has left every database in the data folder.
-    Private Shared Sub StartProgramOnce()
-        Dim names As String() = {AuthorizationForm.gs_BD, AuthorizationForm.gs_BD_Contactos, AuthorizationForm.gs_BD_Maestro, AuthorizationForm.gs_BD_Bakup, AuthorizationForm.gs_BD_Control, AuthorizationForm.gs_BD_Co_Loc_BD, AuthorizationForm.gs_BD_Auxiliar1, AuthorizationForm.gs_BD_Auxiliar2}
-        Dim program As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "App.exe") & """") With {.UseShellExecute = False})
+    <Fact>
+    Public Sub ProgramStartPreparesDataFolderAndDatabases()
+        ' The program itself, as a user starts it, on a fresh home folder.
+        Dim home As String = Path.Combine(Path.GetTempPath(), "agenda-home-" & Guid.NewGuid().ToString("N"))
+        Dim folder As String = DataFolderIn(Path.Combine(home, ".config"))
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "App.exe") & """") With {.UseShellExecute = False}
+        start.EnvironmentVariables("HOME") = home
+        Dim program As Process = Process.Start(start)
         Try
             Dim waited As Integer = 0
-            While waited < 60000 AndAlso Not names.All(Function(n) File.Exists(DataFolder & n))
+            While waited < 60000 AndAlso Not ShippedDatabases.All(Function(n) File.Exists(folder & n))
                 Threading.Thread.Sleep(500)
                 waited += 500
             End While
@@ -20,32 +22,26 @@ Public Class StartTests
         Finally
             If Not program.HasExited Then program.Kill()
         End Try
-        For Each name As String In names
-            Assert.True(File.Exists(DataFolder & name), name)
+        For Each name As String In ShippedDatabases
+            Assert.True(File.Exists(folder & name), name)
         Next
+        Assert.True(Directory.Exists(folder & AuthorizationForm.gs_Carpeta_BD))
+        Assert.True(Directory.Exists(folder & AuthorizationForm.gs_Carpeta_BD_Respaldo))
+        Assert.Equal(folder, File.ReadAllText(folder & AuthorizationForm.log_BD_Archivo).Trim())
+        Assert.Matches("^[0-9]+$", CStr(New BinaryReader(File.OpenRead(folder & AuthorizationForm.gs_BD_Sec)).ReadInt64()))
     End Sub
 
     <Fact>
-    Public Sub StartPreparesDataFolderDatabasesAndLicence()
-        StartProgramOnce()
-        Assert.True(Directory.Exists(DataFolder & AuthorizationForm.gs_Carpeta_BD))
-        Assert.True(Directory.Exists(DataFolder & AuthorizationForm.gs_Carpeta_BD_Respaldo))
-        Assert.Equal(DataFolder, File.ReadAllText(DataFolder & AuthorizationForm.log_BD_Archivo).Trim())
-        Assert.True(File.Exists(DataFolder & AuthorizationForm.gs_BD_Sec))
-
-        ' The gate again, in this process: the databases are in place, so it only reads them.
-        Dim gate As New AuthorizationForm()
-        gate.Show()
-        Try
-            Assert.Equal(DataFolder, AppSettings.SixthDatabase)
-            Assert.Equal(Today, AppSettings.LastRunTime.Date)
-            ' A fresh machine has no licence file: the program runs as the evaluation kind.
-            Assert.Equal("EVALUACION", AppSettings.LicenseKind)
-            Assert.False(File.Exists(DataFolder & AuthorizationForm.gs_BD_CTL_SYSTEM))
-            Assert.NotNull(DataAccess.DataAccess)
-        Finally
-            gate.Close()
-        End Try
+    Public Sub GateSetsTheProgramStateAndRunsAsEvaluation()
+        RunGate()
+        Dim folder As String = DataFolderIn(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData))
+        Assert.Equal(folder, AppSettings.SixthDatabase)
+        Assert.Equal(Today, AppSettings.LastRunTime.Date)
+        ' A fresh machine has no licence file: the program runs as the evaluation kind.
+        Assert.Equal("EVALUACION", AppSettings.LicenseKind)
+        Assert.False(File.Exists(folder & AuthorizationForm.gs_BD_CTL_SYSTEM))
+        Assert.NotNull(DataAccess.DataAccess)
+        Assert.Equal(CStr(New BinaryReader(File.OpenRead(folder & AuthorizationForm.gs_BD_Sec)).ReadInt64()), AppSettings.SeventhDatabase)
     End Sub
 
 End Class

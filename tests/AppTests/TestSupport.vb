@@ -1,0 +1,25 @@
+' What the tests share: the shipped databases put where the gate looks for them, and the gate run in
+' this process, as the program's start does.
+Module TestSupport
+
+    Friend ReadOnly ShippedDatabases As String() = {AuthorizationForm.gs_BD, AuthorizationForm.gs_BD_Contactos, AuthorizationForm.gs_BD_Maestro, AuthorizationForm.gs_BD_Bakup, AuthorizationForm.gs_BD_Control, AuthorizationForm.gs_BD_Co_Loc_BD, AuthorizationForm.gs_BD_Auxiliar1, AuthorizationForm.gs_BD_Auxiliar2}
+
+    ' The data folder under the given application-data folder.
+    Friend Function DataFolderIn(ByVal applicationData As String) As String
+        Return applicationData & AuthorizationForm.gs_Carpeta_Raiz
+    End Function
+
+    ' Under a test host the program's folder is not the test's, so the databases the gate would copy
+    ' from there are put in the data folder first; the gate then finds them and only reads them.
+    Friend Sub RunGate()
+        Dim folder As String = DataFolderIn(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData))
+        Directory.CreateDirectory(folder)
+        For Each name As String In ShippedDatabases
+            If Not File.Exists(folder & name) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name.TrimStart("/"c)), folder & name)
+        Next
+        Dim gate As New AuthorizationForm()
+        gate.Show()
+        gate.Close()
+    End Sub
+
+End Module

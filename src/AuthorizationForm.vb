@@ -221,8 +221,8 @@ Public NotInheritable Class AuthorizationForm
                 strSecuencial = Str(Int((1000000 - 1 + 1) * Rnd() + 1)) & Str(Now.ToOADate)
                 ' Tomar solo los ultimos 10 caracteres
                 strSecuencial = strSecuencial.Substring(strSecuencial.Length - 10)
-                AppSettings.SeventhDatabase = strSecuencial
                 iOID = CType(strSecuencial, Long)
+                AppSettings.SeventhDatabase = CStr(iOID)
 
                 FreeFile()
                 fileStreamArch = New FileStream(AppSettings.SixthDatabase & gs_BD_Sec, FileMode.Create, FileAccess.Write)

@@ -20,19 +20,18 @@ Partial Public NotInheritable Class BookingForm
         NoticeLabel.Left = (Int(NoticePanel.Width / 2)) / (Int(NoticeLabel.Width / 2))
         NoticeLabel.Top = (Int(NoticePanel.Height / 2)) / (Int(NoticeLabel.Height / 2))
 
-        ' Uses the empty string as the default value. If the setting is missing, CInt raises an
-        ' exception here, before the Try block, so these settings must already exist.
-        TextEditor.BackColor = Color.FromArgb(CInt(GetSetting(My.Application.Info.ProductName, "Settings", "BackColor", "")))
+        ' A missing setting keeps the designer's colour, size and font.
+        TextEditor.BackColor = Color.FromArgb(CInt(GetSetting(My.Application.Info.ProductName, "Settings", "BackColor", TextEditor.BackColor.ToArgb)))
 
-        Me.Width = CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Width", ""))
-        Me.Height = CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Height", ""))
+        Me.Width = CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Width", Width))
+        Me.Height = CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Height", Height))
 
-        Dim fontGrid As New Font("Trebuchet MS", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "FontGrid", "")))
+        Dim fontGrid As New Font("Trebuchet MS", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "FontGrid", TextEditor.Font.Size)))
         TextEditor.Font = fontGrid
 
         ' Size 9 is treated as the default. Fonts are replaced only for another size, and input
         ' controls get Trebuchet MS while headings get Tahoma.
-        If CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "")) <> 9 Then
+        If CInt(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "9")) <> 9 Then
 
             Dim ft As New Font("Trebuchet MS", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "")))
             Dim fb As New Font("Tahoma", CSng(GetSetting(My.Application.Info.ProductName, "Settings", "Font", "")))
@@ -80,7 +79,7 @@ Partial Public NotInheritable Class BookingForm
 
             Me.Cursor = Cursors.WaitCursor
 
-            Dim strCon As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppSettings.FirstDatabase & ";Jet OLEDB:Database Password=YOUR_PASSWORD;"
+            Dim strCon As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppSettings.FirstDatabase & AuthorizationForm.gs_BD_Lugar1 & ";Jet OLEDB:Database Password=YOUR_PASSWORD;"
             Dim sqlCon As New OleDbConnection(strCon)
             sqlCon.Open()
 

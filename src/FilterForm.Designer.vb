@@ -94,7 +94,7 @@ Partial Class FilterForm
         Me.HelpButton.Name = "HelpButton"
         Me.HelpButton.Size = New System.Drawing.Size(75, 25)
         Me.HelpButton.TabIndex = 2
-        Me.HelpButton.Text = "&Filtrar"
+        Me.HelpButton.Text = "&Ayuda ?"
         Me.HelpButton.UseVisualStyleBackColor = True
         '
         'FilterButton
@@ -105,7 +105,7 @@ Partial Class FilterForm
         Me.FilterButton.Name = "FilterButton"
         Me.FilterButton.Size = New System.Drawing.Size(75, 25)
         Me.FilterButton.TabIndex = 1
-        Me.FilterButton.Text = "&Todos"
+        Me.FilterButton.Text = "&Filtrar"
         Me.FilterButton.UseVisualStyleBackColor = True
         '
         'ShowAllButton
@@ -116,7 +116,7 @@ Partial Class FilterForm
         Me.ShowAllButton.Name = "ShowAllButton"
         Me.ShowAllButton.Size = New System.Drawing.Size(77, 25)
         Me.ShowAllButton.TabIndex = 34
-        Me.ShowAllButton.Text = "&Ayuda ?"
+        Me.ShowAllButton.Text = "&Todos"
         Me.ShowAllButton.UseVisualStyleBackColor = True
         '
         'FilterForm

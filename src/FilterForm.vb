@@ -41,7 +41,7 @@ Public NotInheritable Class FilterForm
         Try
             Dim dbConnection As OleDb.OleDbConnection
             Dim fstyle As c1.win.c1flexgrid.CellStyle
-            Dim cPath As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & AppSettings.FifthDatabase & ";"
+            Dim cPath As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & AppSettings.FifthDatabase & AuthorizationForm.gs_BD_Co_Loc_BD & ";"
 
             dbConnection = New OleDb.OleDbConnection(cPath)
             dbConnection.Open()
@@ -187,7 +187,7 @@ Public NotInheritable Class FilterForm
         Try
             Dim dbConnection As OleDb.OleDbConnection
             Dim fstyle As c1.win.c1flexgrid.CellStyle
-            Dim cPath As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & AppSettings.FifthDatabase & ";"
+            Dim cPath As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & AppSettings.FifthDatabase & AuthorizationForm.gs_BD_Co_Loc_BD & ";"
 
             dbConnection = New OleDb.OleDbConnection(cPath)
             dbConnection.Open()

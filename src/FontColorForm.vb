@@ -67,9 +67,9 @@ Partial Public NotInheritable Class FontColorForm
             Else
                 Me.chkFijo.Checked = True
             End If
-            cboPrivado.SelectedIndex = GetSetting("Agenda", "Opciones", "Calendario", "ON")
-            Dim ex As Integer = GetSetting("Agenda", "Opciones", "Autoguardado", "ON")
-            If ex = 1 Then
+            cboPrivado.SelectedIndex = GetSetting("Agenda", "Opciones", "Calendario", "0")
+            Dim ex As String = GetSetting("Agenda", "Opciones", "Autoguardado", "ON")
+            If ex = "ON" Then
                 ' Checking the box raises cbxAutoguardar_CheckedChanged, which selects index 2, so
                 ' the saved frequency must be set after it.
                 cbxAutoguardar.Checked = True

@@ -316,7 +316,6 @@ Partial Class HolidaysForm
         Me.DateEdit.PostValidation.AllowDbNull = False
         Me.DateEdit.PostValidation.ErrorMessage = "Fecha fuera de rango"
         Me.DateEdit.PostValidation.Inherit = C1.Win.C1Input.PostValidationInheritFlags.CaseSensitive
-        Me.DateEdit.PostValidation.Intervals.AddRange(New C1.Win.C1Input.ValueInterval() {New C1.Win.C1Input.ValueInterval(New Date(2011, 1, 1, 0, 0, 0, 0), New Date(2011, 12, 31, 23, 59, 0, 0), True, True)})
         Me.DateEdit.PostValidation.Validation = C1.Win.C1Input.PostValidationTypeEnum.ValuesAndIntervals
         Me.DateEdit.PreValidation.Validation = C1.Win.C1Input.PreValidationTypeEnum.None
         Me.DateEdit.Size = New System.Drawing.Size(76, 21)

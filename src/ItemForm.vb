@@ -9,7 +9,7 @@ Public NotInheritable Class ItemForm
         Dim cmd As New OleDbCommand
         Try
             Cursor = Cursors.WaitCursor
-            Dim strConn As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppSettings.SixthDatabase & ";Jet OLEDB:Database Password=YOUR_DATABASE_PASSWORD"
+            Dim strConn As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppSettings.SixthDatabase & AuthorizationForm.gs_BD & ";Jet OLEDB:Database Password=YOUR_DATABASE_PASSWORD"
             cnn = New OleDbConnection(strConn)
             cnn.Open()
             cmd.Connection = cnn

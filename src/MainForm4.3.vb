@@ -322,11 +322,45 @@ IsrecBloco:
     ''' with an empty text, filled and sorted the same way.
     ''' </summary>
     Private Sub SelecionaMarcadosNaoMarcado()
+        FillGrid(String.Empty)
+    End Sub
+
+    Private Sub LoadGridFromDatabase(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FG
+        Try
+
+            Dim rsPont As OleDb.OleDbDataReader
+            Dim LigaPAg As String
+            Me.Cursor = Cursors.WaitCursor
+            If mmTexto.Text <> String.Empty Then
+                ' Single quotes are doubled because the search text is spliced into the SQL twice.
+                FillGrid(mmTexto.Text.Replace("'", "''"))
+            Else
+                ' An empty search box hands over to RefreshGridOnEvent instead of querying.
+                Call RefreshGridOnEvent(sender, e)
+
+            End If
+
+        Catch ex As Exception
+
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+        FlexGridp = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Refills FG with the contacts the search text finds, sorted on the label title column.
+    ''' </summary>
+    Private Sub FillGrid(ByVal TextoBusca As String)
         Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FG
         Dim rsPont As OleDb.OleDbDataReader
         Dim LigaPAg As String
+        ' Keeps only the header row before refilling.
         FlexGridp.Rows.Count = 1
-        rsPont = DataAccess.GetDAdos(ResourceStrings.GetString(-2071554723) & ResourceStrings.GetString(-2071585361) & ResourceStrings.GetString(-2071554934), QueryMode.Normal)
+        rsPont = DataAccess.GetDAdos(ResourceStrings.GetString(-2071554723) & TextoBusca & ResourceStrings.GetString(-2071585361) & TextoBusca & ResourceStrings.GetString(-2071554934), QueryMode.Normal)
         If rsPont.HasRows Then
             Do While rsPont.Read()
                 ' Records with this type value show two name columns, in an order chosen
@@ -378,86 +412,6 @@ IsrecBloco:
         FlexGridp.Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, 3)
         If Not rsPont.IsClosed Then rsPont.Close()
         Call DataAccess.dbDesconecta(QueryMode.Normal)
-    End Sub
-
-    Private Sub LoadGridFromDatabase(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FG
-        Try
-
-            Dim rsPont As OleDb.OleDbDataReader
-            Dim LigaPAg As String
-            Me.Cursor = Cursors.WaitCursor
-            If mmTexto.Text <> String.Empty Then
-                ' Keeps only the header row before refilling.
-                FlexGridp.Rows.Count = 1
-                ' Single quotes are doubled because the search text is spliced into the SQL twice.
-                Dim TextoBusca As String = mmTexto.Text.Replace("'", "''")
-                rsPont = DataAccess.GetDAdos(ResourceStrings.GetString(-2071554723) & TextoBusca & ResourceStrings.GetString(-2071585361) & TextoBusca & ResourceStrings.GetString(-2071554934), QueryMode.Normal)
-                If rsPont.HasRows Then
-                    Do While rsPont.Read()
-                        ' Records with this type value show two name columns, in an order chosen
-                        ' by a saved setting, plus up to three columns picked by LigaPAg.
-                        If CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) = ResourceStrings.GetString(-2071584012) Then
-                            If GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071555304), ResourceStrings.GetString(-2071555273)) = ResourceStrings.GetString(-2071555273) Then
-                                If CStr(rsPont.Item(ResourceStrings.GetString(-2071564833))) <> ResourceStrings.GetString(-2071588045) Then
-                                    LigaPAg = CStr(rsPont.Item(ResourceStrings.GetString(-2071564833)))
-                                    ' Each of the first three characters of LigaPAg, unless it
-                                    ' equals the string tested above, is a digit n that selects
-                                    ' reader column n + 12. A '3' reads column 15. The value must
-                                    ' have at least three characters.
-                                    FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) &
-                                             ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))) & ResourceStrings.GetString(-2071588712) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588704))) & ResourceStrings.GetString(-2071588969) &
-                                             CStr(IIf(LigaPAg <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(0, 1)) + 12)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
-                                             CStr(IIf(LigaPAg.Substring(1, 1) <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(1, 1)) + 12)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
-                                             CStr(IIf(LigaPAg.Substring(2, 1) <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(2, 1)) + 12)), String.Empty)))
-                                Else
-                                    LigaPAg = ResourceStrings.GetString(-2071588045)
-                                    FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) &
-                                          ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))) & ResourceStrings.GetString(-2071588712) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588704))))
-                                End If
-                            Else
-                                If CStr(rsPont.Item(ResourceStrings.GetString(-2071564833))) <> ResourceStrings.GetString(-2071588045) Then
-                                    LigaPAg = CStr(rsPont.Item(ResourceStrings.GetString(-2071564833)))
-                                    ' Same layout as above with the two name columns swapped.
-                                    FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) &
-                                              ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588704))) & ResourceStrings.GetString(-2071588712) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))) & ResourceStrings.GetString(-2071588969) &
-                                              CStr(IIf(LigaPAg <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(0, 1)) + 12)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
-                                              CStr(IIf(LigaPAg.Substring(1, 1) <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(1, 1)) + 12)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
-                                              CStr(IIf(LigaPAg.Substring(2, 1) <> ResourceStrings.GetString(-2071588045), CStr(rsPont.Item(CInt(LigaPAg.Substring(2, 1)) + 12)), String.Empty)))
-
-                                Else
-                                    FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) &
-                                            ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588704))) & ResourceStrings.GetString(-2071588712) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))))
-                                End If
-                            End If
-                        Else
-                            ' Other records show three optional columns, each left empty when
-                            ' null.
-                            FlexGridp.AddItem(CStr(CLng(rsPont.Item(ResourceStrings.GetString(-2071584930)))) & ResourceStrings.GetString(-2071588969) & CStr(rsPont.Item(ResourceStrings.GetString(-2071555212))) & ResourceStrings.GetString(-2071566547) & CStr(rsPont.Item(ResourceStrings.GetString(-2071588715))) & ResourceStrings.GetString(-2071588969) &
-                             CStr(IIf(Not IsDBNull(rsPont.Item(ResourceStrings.GetString(-2071564877))), rsPont.Item(ResourceStrings.GetString(-2071564877)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
-                             CStr(IIf(Not IsDBNull(rsPont.Item(ResourceStrings.GetString(-2071564857))), rsPont.Item(ResourceStrings.GetString(-2071564857)), String.Empty)) & ResourceStrings.GetString(-2071588969) &
-                             CStr(IIf(Not IsDBNull(rsPont.Item(ResourceStrings.GetString(-2071564853))), rsPont.Item(ResourceStrings.GetString(-2071564853)), String.Empty)))
-                        End If
-                    Loop
-                End If
-                ' Sorts on column 3, the text PrintReportPage prints in bold as the label title.
-                FlexGridp.Sort(C1.Win.C1FlexGrid.SortFlags.Ascending, 3)
-                If Not rsPont.IsClosed Then rsPont.Close()
-                Call DataAccess.dbDesconecta(QueryMode.Normal)
-            Else
-                ' An empty search box hands over to RefreshGridOnEvent instead of querying.
-                Call RefreshGridOnEvent(sender, e)
-
-            End If
-
-        Catch ex As Exception
-
-            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-
-        Finally
-            Me.Cursor = Cursors.Default
-        End Try
-        FlexGridp = Nothing
     End Sub
 
     Private Sub MarkReloadRequired(ByVal sender As Object, ByVal e As System.EventArgs)

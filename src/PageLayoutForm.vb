@@ -19,8 +19,6 @@ Public Class PageLayoutForm
         Dim fontsCollection As New System.Drawing.Text.InstalledFontCollection()
         Dim LCF As System.Drawing.FontFamily
 
-        ' If a margin or size key was never saved, the conversion throws and the Catch skips every
-        ' setting after it, so those keep their preset values.
         Try
             'Fuentes
             cboFuentes.Items.Clear()
@@ -33,13 +31,13 @@ Public Class PageLayoutForm
             cboTamFuente.Text = "8"
 
             'Margenes izquierdo y superior
-            txtMargenIzq.Value = CInt(CInt(GetSetting("AgendaPim", "Etiquetas Cliente", "Margen izquierdo", "")) / 3.94)
+            txtMargenIzq.Value = CInt(CInt(GetSetting("AgendaPim", "Etiquetas Cliente", "Margen izquierdo", "0")) / 3.94)
             ' CInt rounds rather than truncates, which lets the value survive a round trip: 10 mm
             ' is saved as 39.4, read back as 39, and 39 / 3.94 ≈ 9.9 rounds to 10.
-            txtMargenSup.Value = CInt(CInt(GetSetting("AgendaPim", "Etiquetas Cliente", "Margen superior", "")) / 3.94)
+            txtMargenSup.Value = CInt(CInt(GetSetting("AgendaPim", "Etiquetas Cliente", "Margen superior", "0")) / 3.94)
             'Ancho y alto etiqueta
-            txtAnchoEt.Value = CDec(CDec(GetSetting("AgendaPim", "Etiquetas Cliente", "Ancho etiqueta", Nothing)) / 3.94)
-            txtAltoEt.Value = CDec(CDec(GetSetting("AgendaPim", "Etiquetas Cliente", "Alto etiqueta", Nothing)) / 3.94)
+            txtAnchoEt.Value = CDec(CDec(GetSetting("AgendaPim", "Etiquetas Cliente", "Ancho etiqueta", "0")) / 3.94)
+            txtAltoEt.Value = CDec(CDec(GetSetting("AgendaPim", "Etiquetas Cliente", "Alto etiqueta", "0")) / 3.94)
             'Número de columnas
             cboNColumnas.Text = GetSetting("AgendaPim", "Etiquetas Cliente", "Numero de columnas", "2")
             'Numero de etiquetas por columna

@@ -19,7 +19,8 @@ CREATE TABLE reloj (COMIENZO TEXT);
 CREATE TABLE Contactos (CodContacto INTEGER PRIMARY KEY AUTOINCREMENT, Par BOOLEAN NOT NULL DEFAULT 0, Grupos TEXT,
     Nombre TEXT, Nombres TEXT, Apellidos TEXT, MostrarCampos TEXT NOT NULL DEFAULT '0', Empresa TEXT, Direccion TEXT,
     Poblacion TEXT, Campo10 TEXT, Campo11 TEXT, Campo12 TEXT, Campo13 TEXT, Campo14 TEXT, Campo15 TEXT, Campo16 TEXT,
-    Campo17 TEXT, Campo18 TEXT, Campo19 TEXT, Campo20 TEXT, Campo21 TEXT);
+    Campo17 TEXT, Campo18 TEXT, Campo19 TEXT, Campo20 TEXT, Campo21 TEXT,
+    Direccion2 TEXT, Poblacion2 TEXT, Provincia TEXT, Provincia2 TEXT);
 CREATE TABLE Grupos (Grupo TEXT);
 
 -- MainForm2 (QueryMode.Notas): note headings.

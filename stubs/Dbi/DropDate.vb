@@ -56,6 +56,21 @@ Namespace Dbi.WinControl.DropDate
             End Set
         End Property
 
+        ''' <summary>Setting the text takes any date or time that Date.Parse reads, such as "9:5".</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(ByVal value As String)
+                Dim parsed As Date
+                If Date.TryParse(value, parsed) Then
+                    Me.Date = If(_formatType = enumFormatType.ShortTime, _date.Date.Add(parsed.TimeOfDay), parsed.Date.Add(_date.TimeOfDay))
+                Else
+                    MyBase.Text = value
+                End If
+            End Set
+        End Property
+
         Public Property FormatType As enumFormatType
             Get
                 Return _formatType

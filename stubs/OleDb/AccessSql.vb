@@ -3,8 +3,8 @@
 '  - DELETE * FROM            -> DELETE FROM
 '  - #date# / #number#        -> 'yyyy-MM-dd HH:mm:ss' / the number
 '  - LIKE '*text*'            -> LIKE '%text%'
-'  - SELECT @@IDENTITY        -> SELECT last_insert_rowid()
-'  - Val(), Format(), Date(), Now()  -> SQLite functions doing what the Access ones do
+'  - SELECT @@IDENTITY        -> SELECT last_insert_rowid() AS [@@IDENTITY]
+'  - Val(), Format(), Date(), Now(), InStr()  -> SQLite functions doing what the Access ones do
 Imports System.Globalization
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -22,12 +22,13 @@ Namespace Global.System.Data.OleDb
             SqliteFunction.RegisterFunction(GetType(AccessFormat))
             SqliteFunction.RegisterFunction(GetType(AccessDate))
             SqliteFunction.RegisterFunction(GetType(AccessNow))
+            SqliteFunction.RegisterFunction(GetType(AccessInStr))
             _registered = True
         End Sub
 
         Friend Function Translate(ByVal sql As String) As String
             sql = Regex.Replace(sql, "\bDELETE\s+\*\s+FROM\b", "DELETE FROM", RegexOptions.IgnoreCase)
-            sql = Regex.Replace(sql, "\bSELECT\s+@@IDENTITY\b", "SELECT last_insert_rowid()", RegexOptions.IgnoreCase)
+            sql = Regex.Replace(sql, "\bSELECT\s+@@IDENTITY\b", "SELECT last_insert_rowid() AS [@@IDENTITY]", RegexOptions.IgnoreCase)
             sql = Regex.Replace(sql, "\bLIKE\s+'[^']*'", Function(m) m.Value.Replace("*"c, "%"c), RegexOptions.IgnoreCase)
             ' #...# outside quoted strings and [names] is a date (or a date serial) literal.
             Dim result As New StringBuilder()
@@ -103,6 +104,16 @@ Namespace Global.System.Data.OleDb
         Public Overrides Function Invoke(ByVal args() As Object) As Object
             If IsDBNull(args(0)) Then Return DBNull.Value
             Return Strings.Format(args(0), CStr(args(1)))
+        End Function
+    End Class
+
+    ' Access's InStr compares text without regard to case.
+    <SqliteFunction(Name:="InStr", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend NotInheritable Class AccessInStr
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            If IsDBNull(args(0)) OrElse IsDBNull(args(1)) Then Return DBNull.Value
+            Return Strings.InStr(CStr(args(0)), CStr(args(1)), CompareMethod.Text)
         End Function
     End Class
 

@@ -19,7 +19,42 @@ Module TestSupport
         Next
         Dim gate As New AuthorizationForm()
         gate.Show()
+        ' Its timer would go on to open the main window; the tests open what they need themselves.
+        gate.tmrTimer1.Enabled = False
         gate.Close()
     End Sub
 
 End Module
+
+' Answers each message box the program shows while it is in use, as a person would, and keeps the
+' boxes' texts: Shown counts them.
+Friend NotInheritable Class BoxAnswerer
+    Implements IDisposable
+
+    Private ReadOnly answer As DialogResult
+    Private WithEvents watch As New Windows.Forms.Timer With {.Interval = 100}
+    Public ReadOnly Texts As New List(Of String)
+
+    Public Sub New(ByVal answer As DialogResult)
+        Me.answer = answer
+        watch.Start()
+    End Sub
+
+    Public ReadOnly Property Shown As Integer
+        Get
+            Return Texts.Count
+        End Get
+    End Property
+
+    Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watch.Tick
+        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToArray()
+            Texts.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+            box.DialogResult = answer
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        watch.Dispose()
+    End Sub
+
+End Class

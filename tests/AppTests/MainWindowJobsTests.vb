@@ -1,0 +1,189 @@
+' The main window (MainForm) shown as the gate shows it, the tray host's items that open it, and
+' the windows whose jobs pass through message boxes: the restore of a backup and the registration.
+' The main window's Load runs the day counters, whose SQL is among the hidden strings; the two
+' boxes that follow are answered, as a person would.
+Imports System.Globalization
+Imports System.Threading
+
+Public Class MainWindowJobsTests
+    Implements IDisposable
+
+    Private ReadOnly _culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        RunGate()
+    End Sub
+
+    ' Each test leaves no window open and the culture as it found it.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using New BoxAnswerer(DialogResult.OK)
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If Not f.IsDisposed Then f.Close()
+            Next
+        End Using
+        Thread.CurrentThread.CurrentCulture = _culture
+    End Sub
+
+    ' What the gate's tick does: shows MainMDIP and starts the day clock.
+    Private Shared Function MainWindowAsTheGateShowsIt() As MainForm
+        Using boxes As New BoxAnswerer(DialogResult.OK)
+            MainMDIP.Show()
+            AppSettings.sub_Fecha_Software()
+            Assert.Equal(2, boxes.Shown)
+        End Using
+        Return MainMDIP
+    End Function
+
+    Private Shared Sub CallHandler(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object())
+        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    ' ToolStripButton5 (AppointmentsView = CalendarForm) is left out: the view's Load reads its font
+    ' size through hidden setting names and can't be built here.
+    <Fact>
+    Public Sub ToolbarButtonsEmbedEachViewAndCloseTheOthers()
+        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        Dim buttons As ToolStripButton() = {main.ToolStripButton3, main.ToolStripButton2, main.ToolStripButton1, main.ToolStripButton6, main.ToolStripButton4}
+        Dim views As Func(Of Form)() = {Function() MyForms.GetForms.AnnotationsView, Function() MyForms.GetForms.IncomeView, Function() MyForms.GetForms.ContactsView, Function() MyForms.GetForms.DiaryView, Function() MyForms.GetForms.RemindersView}
+        Dim previous As Form = Nothing
+        Using New BoxAnswerer(DialogResult.OK)
+            For i As Integer = 0 To buttons.Length - 1
+                buttons(i).PerformClick()
+                Dim view As Form = views(i)()
+                Assert.Same(main.SplitContainer1.Panel2, view.Parent)
+                Assert.True(view.Visible)
+                If previous IsNot Nothing Then Assert.True(previous.IsDisposed, previous.GetType().Name & " left open by " & buttons(i).Name)
+                previous = view
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub YearAndMonthListsKeepTheDayOrClampIt()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
+        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        Assert.Equal(250, main.cboYear.Items.Count)
+        Using New BoxAnswerer(DialogResult.OK)
+            main.DbiDate1.Date = New Date(2012, 1, 31)
+            CallHandler(main, "DbiDate1_DateChanged", main.DbiDate1, New DateRangeEventArgs(main.DbiDate1.Date, main.DbiDate1.Date))
+            main.cboMes.SelectedIndex = 1
+            Assert.Equal(New Date(2012, 2, 29), AppSettings.LastRunTime)
+            main.cboYear.Text = "2015"
+            Assert.Equal(New Date(2015, 2, 28), AppSettings.LastRunTime)
+            main.cboMes.SelectedIndex = 6
+            main.cboYear.Text = "2014"
+            Assert.Equal(New Date(2014, 7, 28), AppSettings.LastRunTime)
+            Assert.Equal(CStr(New Date(2014, 7, 28)), main.lblDia.Text)
+            Assert.Equal(New Date(2014, 7, 28), main.DbiDate1.Date)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MenusOpenTheirWindows()
+        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        Dim items As ToolStripMenuItem() = {main.OpcionesDelProgramaToolStripMenuItem, main.ActualizaciónDelProgramaPorInternetToolStripMenuItem, main.ActualizaciónDeFiestasOficialesToolStripMenuItem, main.ModificarOnomásticasToolStripMenuItem, main.RestaurarDatosDesdeCopiaToolStripMenuItem, main.ImportarDatosToolStripMenuItem, main.RegistroToolStripMenuItem, main.AcercaDeToolStripMenuItem}
+        Dim opened As Type() = {GetType(OptionsForm), GetType(UpdateForm), GetType(HolidaysForm), GetType(ItemForm), GetType(BackupForm), GetType(ImportForm), GetType(ActivationForm), GetType(AboutForm)}
+        Using New BoxAnswerer(DialogResult.OK)
+            For i As Integer = 0 To items.Length - 1
+                items(i).PerformClick()
+                Dim t As Type = opened(i)
+                Assert.True(Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is t AndAlso f.Visible), t.Name & " not opened by " & items(i).Name)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WindowLayoutIsSavedOnCloseAndRestoredOnOpen()
+        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        main.WindowState = FormWindowState.Normal
+        main.Bounds = New Drawing.Rectangle(30, 40, 900, 700)
+        main.SplitContainer1.SplitterDistance = 260
+        CallHandler(main, "SplitContainer1_MouseLeave", main.SplitContainer1, EventArgs.Empty)
+        main.Close()
+        Assert.Equal("Normal", GetSetting("AgendaVentana", "Posicion", "MainForm", ""))
+        Assert.Equal("900", GetSetting("AgendaVentana", "Posicion", "Ancho", ""))
+        Assert.Equal("260", GetSetting("AgendaObreren", "Divisor", "Distancia", ""))
+        main = MainWindowAsTheGateShowsIt()
+        Assert.Equal(FormWindowState.Normal, main.WindowState)
+        Assert.Equal(New Drawing.Size(900, 700), main.Size)
+        Assert.Equal(New Drawing.Point(30, 40), main.Location)
+        Assert.Equal(260, main.SplitContainer1.SplitterDistance)
+    End Sub
+
+    <Fact>
+    Public Sub TrayItemsOpenTheMainWindowAndItsViews()
+        Dim host As New MainForm2()
+        Using New BoxAnswerer(DialogResult.OK)
+            host.AgendaToolStripMenuItem.PerformClick()
+            Assert.True(MainMDIP.Visible)
+            host.ContactosToolStripMenuItem.PerformClick()
+            Dim contacts As Form = MyForms.GetForms.AnnotationsView
+            Assert.Same(MainMDIP.SplitContainer1.Panel2, contacts.Parent)
+            host.CalendarioToolStripMenuItem.PerformClick()
+            Assert.Same(MainMDIP.SplitContainer1.Panel2, MyForms.GetForms.DiaryView.Parent)
+            Assert.True(MyForms.GetForms.DiaryView.Visible)
+            Assert.True(contacts.IsDisposed)
+        End Using
+        host.Dispose()
+    End Sub
+
+    ' A backup folder with the base database, the tasks set and a CSV file; the data folder's own
+    ' files are put back afterwards.
+    Private Shared Function MakeBackup() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "t-main2-backup-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder & "/CSV")
+        File.WriteAllText(folder & "/ObrerenAgenda2010.adb", "base de la copia")
+        File.WriteAllText(folder & "/Tareas.mdb", "tareas de la copia")
+        Return folder
+    End Function
+
+    <Fact>
+    Public Sub RestoreCopiesTheBackupWhenConfirmedAndNothingWhenDeclined()
+        Dim data As String = AppSettings.SixthDatabase & "ObrerenAgenda2010.adb"
+        Dim original As Byte() = File.ReadAllBytes(data)
+        Dim backup As String = MakeBackup()
+        Try
+            Dim restore As BackupForm = MyForms.GetForms.RestoreForm
+            restore.Show()
+            restore.txtRuta.Text = backup
+            Using boxes As New BoxAnswerer(DialogResult.No)
+                restore.Button2.PerformClick()
+                Assert.Equal(2, boxes.Shown)
+            End Using
+            Assert.Equal(original, File.ReadAllBytes(data))
+
+            restore.chkRTareas.Checked = True
+            Using boxes As New BoxAnswerer(DialogResult.Yes)
+                restore.Button2.PerformClick()
+                Assert.Equal(2, boxes.Shown)
+            End Using
+            Assert.Equal("base de la copia", File.ReadAllText(data))
+            Assert.Equal("tareas de la copia", File.ReadAllText(AppSettings.SixthDatabase & "Tareas.mdb"))
+        Finally
+            File.WriteAllBytes(data, original)
+            File.Delete(AppSettings.SixthDatabase & "Tareas.mdb")
+            Directory.Delete(backup, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationWithTheNetworkClosedRegistersNothing()
+        MyForms.GetForms.RegistrationForm.Show()
+        Dim registration As ActivationForm = MyForms.GetForms.RegistrationForm
+        registration.NameTextBox.Text = "Ana Pérez"
+        registration.Block1TextBox.Text = "AB12C"
+        registration.Block2TextBox.Text = "DE34F"
+        registration.Block3TextBox.Text = "GH56J"
+        registration.Block4TextBox.Text = "KL78M"
+        Using boxes As New BoxAnswerer(DialogResult.OK)
+            registration.AcceptButton.PerformClick()
+            Assert.Equal(1, boxes.Shown)
+        End Using
+        Assert.False(registration.IsDisposed)
+        Assert.Equal("EVALUACION", AppSettings.LicenseKind)
+        For Each name As String In {"licd.dat", "db.a", "db.pdc", AuthorizationForm.gs_BD_CTL_SYSTEM}
+            Assert.False(File.Exists(AppSettings.SixthDatabase & name), name)
+        Next
+    End Sub
+
+End Class

@@ -205,7 +205,7 @@ Partial Public NotInheritable Class BookingForm
 
             startDate = parsedDate.ToOADate
 
-            parsedDate = CDate(EndDateBox.Text & ResourceStrings.GetString(-2071590876))
+            parsedDate = CDate(EndDateEdit.Text & ResourceStrings.GetString(-2071590876))
 
             endDate = parsedDate.ToOADate
 
@@ -213,14 +213,14 @@ Partial Public NotInheritable Class BookingForm
             formHeight = Height
 
 
-            If StartTimeBox.Text <> String.Empty Then
-                startMinutes = CInt(StartTimeBox.Text.Remove(IIf(StartTimeBox.Text.Length = 5, 2, 1))) * 60 + CInt(Format(CDate(StartTimeBox.Text), ResourceStrings.GetString(-2071573397)))
+            If StartTimeEdit.Text <> String.Empty Then
+                startMinutes = CInt(StartTimeEdit.Text.Remove(IIf(StartTimeEdit.Text.Length = 5, 2, 1))) * 60 + CInt(Format(CDate(StartTimeEdit.Text), ResourceStrings.GetString(-2071573397)))
             Else
                 startMinutes = -1
             End If
 
-            If EndTimeBox.Text <> String.Empty Then
-                endMinutes = CInt(EndTimeBox.Text.Remove(IIf(EndTimeBox.Text.Length = 5, 2, 1))) * 60 + CInt(Format(CDate(EndTimeBox.Text), ResourceStrings.GetString(-2071573397)))
+            If EndTimeEdit.Text <> String.Empty Then
+                endMinutes = CInt(EndTimeEdit.Text.Remove(IIf(EndTimeEdit.Text.Length = 5, 2, 1))) * 60 + CInt(Format(CDate(EndTimeEdit.Text), ResourceStrings.GetString(-2071573397)))
             Else
                 endMinutes = -1
             End If

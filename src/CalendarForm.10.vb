@@ -504,8 +504,8 @@ Partial Public Class CalendarForm
             lx_agregarcitas.Show()
             ' EditDate is the clicked day, or the default Date if there has been no click since
             ' the last view switch.
-            lx_agregarcitas.StartDateBox.Value = EditDate
-            lx_agregarcitas.EndDateBox.Value = EditDate
+            lx_agregarcitas.StartDateEdit.Value = EditDate
+            lx_agregarcitas.EndDateEdit.Value = EditDate
             lx_agregarcitas.SubjectBox.Focus()
             ' IsDirty is cleared last, so whatever the date assignments set, the form starts
             ' unmodified.

@@ -92,9 +92,9 @@ Partial Public Class CalendarForm
          ' This literal equals the default Date value, so an EditDate that was never set falls
          ' back to the LastRunTime day.
          If EditDate = #12:00:00 AM# Then
-            editor.StartDateBox.Value = AppSettings.LastRunTime.Date
+            editor.StartDateEdit.Value = AppSettings.LastRunTime.Date
          Else
-            editor.StartDateBox.Value = EditDate.Date
+            editor.StartDateEdit.Value = EditDate.Date
          End If
          editor.Show()
          editor.SubjectBox.Focus()
@@ -120,17 +120,17 @@ Partial Public Class CalendarForm
          slotStart = ScheduleHelpers.BuildDateTimeFromParts(DateAdd(DateInterval.Day, ColumnIndex, Me.DayViewPanel.Date).Date.ToOADate(), LastVisibleRow)
          slotEnd = ScheduleHelpers.BuildDateTimeFromParts(DateAdd(DateInterval.Day, ColumnIndex, Me.DayViewPanel.Date).Date.ToOADate(), EndMinute)
 
-         editor.StartDateBox.Value = ClickedDateTime.Date
-         editor.EndDateBox.Value = ClickedDateTime.Date
+         editor.StartDateEdit.Value = ClickedDateTime.Date
+         editor.EndDateEdit.Value = ClickedDateTime.Date
 
          ' A click inside the slot takes the slot's bounds. Any other click sets start and end
          ' both to the clicked time.
          If ClickedDateTime >= slotStart And ClickedDateTime <= slotEnd Then
-            editor.StartTimeBox.Value = slotStart.TimeOfDay
-            editor.EndTimeBox.Value = slotEnd.TimeOfDay
+            editor.StartTimeEdit.Value = slotStart.TimeOfDay
+            editor.EndTimeEdit.Value = slotEnd.TimeOfDay
          Else
-            editor.StartTimeBox.Value = ClickedDateTime.TimeOfDay
-            editor.EndTimeBox.Value = ClickedDateTime.TimeOfDay
+            editor.StartTimeEdit.Value = ClickedDateTime.TimeOfDay
+            editor.EndTimeEdit.Value = ClickedDateTime.TimeOfDay
          End If
 
          editor.SubjectBox.Focus()

@@ -160,9 +160,9 @@ Public Class CalendarForm3
             objFAD.Show()
             ' The time part is dropped, so "h" always prints 12, for example "20/12/2012
             ' 12:00:00".
-            objFAD.lblFechaSeleccionada.Text = Format(StartSel.Date, "dd/MM/yyyy h:mm:ss")
-            objFAD.lblFechaFin.Text = Format(EndSel.Date, "dd/MM/yyyy h:mm:ss")
-            objFAD.txtTitulo.Focus()
+            objFAD.StartDateEdit.Text = Format(StartSel.Date, "dd/MM/yyyy h:mm:ss")
+            objFAD.EndDateEdit.Text = Format(EndSel.Date, "dd/MM/yyyy h:mm:ss")
+            objFAD.SubjectBox.Focus()
             ' Reset after the labels are written, so the form opens with IsDirty False whatever
             ' those assignments did.
             objFAD.IsDirty = False

@@ -64,18 +64,18 @@ Public NotInheritable Class DateRangeDialog
         End If
 
         ' Stored as OLE Automation dates with the time dropped, so each is a whole number of days.
-        wWelvaren.FechaIni = CDate(StartDateEdit.Value).Date.ToOADate
-        wWelvaren.FechaFin = CDate(EndDateEdit.Value).Date.ToOADate
+        wWelvaren.RangeStartDate = CDate(StartDateEdit.Value).Date.ToOADate
+        wWelvaren.RangeEndDate = CDate(EndDateEdit.Value).Date.ToOADate
 
         If DaysOption.Checked Then
             'guardar para todos los dias: desde medianoche
-            wWelvaren.HoraIni = 0
+            wWelvaren.RangeStartMinute = 0
             ' 23 * 60 + 59 = 1439, the last minute of the day.
-            wWelvaren.HoraFIn = 23 * 60 + 59
+            wWelvaren.FontSizeStep = 23 * 60 + 59
         Else
             ' Minutes since midnight, for example "09:30" gives 9 * 60 + 30 = 570.
-            wWelvaren.HoraIni = (CInt(Format(CDate(StartTimeEdit.Text), "HH")) + CInt(IIf(CInt(StartTimeEdit.Text.Remove(CInt(IIf(StartTimeEdit.Text.Length = 5, 2, 1)))) > 12, 12, 0))) * 60 + CInt(Format(CDate(StartTimeEdit.Text), "mm"))
-            wWelvaren.HoraFIn = (CInt(Format(CDate(EndTimeEdit.Text), "HH")) + CInt(IIf(CInt(EndTimeEdit.Text.Remove(CInt(IIf(EndTimeEdit.Text.Length = 5, 2, 1)))) > 12, 12, 0))) * 60 + CInt(Format(CDate(EndTimeEdit.Text), "mm"))
+            wWelvaren.RangeStartMinute = (CInt(Format(CDate(StartTimeEdit.Text), "HH")) + CInt(IIf(CInt(StartTimeEdit.Text.Remove(CInt(IIf(StartTimeEdit.Text.Length = 5, 2, 1)))) > 12, 12, 0))) * 60 + CInt(Format(CDate(StartTimeEdit.Text), "mm"))
+            wWelvaren.FontSizeStep = (CInt(Format(CDate(EndTimeEdit.Text), "HH")) + CInt(IIf(CInt(EndTimeEdit.Text.Remove(CInt(IIf(EndTimeEdit.Text.Length = 5, 2, 1)))) > 12, 12, 0))) * 60 + CInt(Format(CDate(EndTimeEdit.Text), "mm"))
         End If
 
         ' Setting DialogResult closes the modal dialog. Each failed check returns first and leaves

@@ -369,7 +369,7 @@ Public Class MainForm
                 ' This flag is not reset here, so it stays in force for later clicks.
                 If _pendingAppointmentClear = True Then
                     Call ScheduleDatabase.ValidateAppointmentSlot(DbiDate1.Date.ToOADate, 0)
-                    MyForms.GetForms.AppointmentsView.Calendar.SelectedAppointment = -1
+                    MyForms.GetForms.AppointmentsView.DayViewPanel.SelectedAppointment = -1
                 End If
             End If
         Catch ex As Exception
@@ -611,12 +611,12 @@ Public Class MainForm
         Try
             Cursor = Cursors.WaitCursor
             ' Shown first so its controls exist before the labels are filled. Focus ends on
-            ' lblSoloU.
+            ' SubjectBox.
             Fechas.Show()
-            Fechas.lblVDesde.Text = Format(_rangeStart.Date, "dd/MM/yyyy")
-            Fechas.lblVHasta.Text = Format(_rangeEnd.Date, "dd/MM/yyyy")
-            Fechas.lblVHasta.Focus()
-            Fechas.lblSoloU.Focus()
+            Fechas.StartDateEdit.Text = Format(_rangeStart.Date, "dd/MM/yyyy")
+            Fechas.EndDateEdit.Text = Format(_rangeEnd.Date, "dd/MM/yyyy")
+            Fechas.EndDateEdit.Focus()
+            Fechas.SubjectBox.Focus()
             ' Cleared last, after the labels are filled, so the prefilled form starts unmodified.
             Fechas.IsDirty = False
         Catch ex As Exception

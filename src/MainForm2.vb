@@ -558,7 +558,7 @@ Partial Public Class MainForm2
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         Dim formulario As New BookingForm
         formulario.Show()
-        formulario.TextBox1.Focus()
+        formulario.SubjectBox.Focus()
         formulario.IsDirty = False
     End Sub
 

@@ -229,9 +229,9 @@ Partial Public NotInheritable Class MainForm4
         With FG
             booking.Show()
             ' Uses the grid's current row, not SelectedRowIndex.
-            booking.nomart.Text = CStr(FG.Item(.Row, 0))
-            booking.acabados.Text = CStr(FG.Item(.Row, 1))
-            booking.FirstField.Focus()
+            booking.HiddenComboBox1.Text = CStr(FG.Item(.Row, 0))
+            booking.SelectionComboBox1.Text = CStr(FG.Item(.Row, 1))
+            booking.SubjectBox.Focus()
         End With
     End Sub
 

@@ -111,24 +111,24 @@ Partial Public NotInheritable Class OptionsForm2
                         If AppSettings.IsAdmin Then
                             ' Codes 0 and 1 schedule by start-up or day. Codes 2 and 3 pass the
                             ' interval in minutes. With any other code, only the timer is enabled.
-                            Select Case MyForms.GetForms().DocumentsForm.iDocFreq
+                            Select Case MyForms.GetForms().DocumentsForm.ViewMode
                                 Case 0 '--- Cada arranque
-                                    MyForms.GetForms().DocumentsForm.fDocUpdate()
+                                    MyForms.GetForms().DocumentsForm.LoadScheduleGrid()
                                 Case 1 '--- Diariamente
-                                    MyForms.GetForms().DocumentsForm.fDocDay()
+                                    MyForms.GetForms().DocumentsForm.LoadAppointments()
                                 Case 2 '--- Cada 60 min.
-                                    MyForms.GetForms().DocumentsForm.fDocHours(60)
+                                    MyForms.GetForms().DocumentsForm.LoadAppointments(60)
                                 Case 3 '--- Cada 25 min.
-                                    MyForms.GetForms().DocumentsForm.fDocHours(25)
+                                    MyForms.GetForms().DocumentsForm.LoadAppointments(25)
                             End Select
-                            MyForms.GetForms().DocumentsForm.teDocTimer.Enabled = True
+                            MyForms.GetForms().DocumentsForm.GetTimer2.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos General correcta", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.SecondDatabase = AppSettings.SixthDatabase
                         AppSettings.IsSearchActive = False
                         If AppSettings.IsAdmin Then
-                            MyForms.GetForms().DocumentsForm.teDocTimer.Enabled = False
+                            MyForms.GetForms().DocumentsForm.GetTimer2.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -136,7 +136,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.SecondDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSearchActive = False
                     If AppSettings.IsAdmin Then
-                        MyForms.GetForms().DocumentsForm.teDocTimer.Enabled = False
+                        MyForms.GetForms().DocumentsForm.GetTimer2.Enabled = False
                     End If
                 End Try
             End If
@@ -375,7 +375,7 @@ Partial Public NotInheritable Class OptionsForm2
             AppSettings.SecondDatabase = AppSettings.SixthDatabase
             AppSettings.IsSearchActive = False
             If AppSettings.IsAdmin Then
-                MyForms.GetForms().DocumentsForm.teDocTimer.Enabled = False
+                MyForms.GetForms().DocumentsForm.GetTimer2.Enabled = False
             End If
             AppSettings.ThirdDatabase = AppSettings.SixthDatabase
             AppSettings.IsExporting = False

@@ -8,7 +8,7 @@ Public NotInheritable Class PrintOptionsForm
 		Const lcTituloPr As String = ""
 		Dim lcTituloSec As String = Constantes.ImprimirDiasOpcion
 
-		If MyForms.GetForms().oPrincipal.ViewType = 1 Then
+		If MyForms.GetForms().oPrincipal.ViewMode = 1 Then
 
 			If optCompleto.Checked = True Then
 				lcTituloSec &= " desde " & numDesde.Value & " hasta " & numHasta.Value & ""
@@ -16,21 +16,21 @@ Public NotInheritable Class PrintOptionsForm
 				lcTituloSec &= " el día completo"
 			End If
 
-			MyForms.GetForms().oPrincipal.CalendarDayView.PrintTitle = lcTituloPr
-			MyForms.GetForms().oPrincipal.CalendarDayView.PrintSubTitle = lcTituloSec
+			MyForms.GetForms().oPrincipal.DayViewPanel.PrintTitle = lcTituloPr
+			MyForms.GetForms().oPrincipal.DayViewPanel.PrintSubTitle = lcTituloSec
 
 		Else
 
-			If MyForms.GetForms().oPrincipal.ViewType = 2 Then
-				lcTituloSec = "Semana del " & Format(CDate(MyForms.GetForms().oPrincipal.CalendarList.DateStart.Date), Constantes.DateWeekFormat) & Constantes.dateFormat & Format(CDate(MyForms.GetForms().oPrincipal.CalendarList.DateEnd.Date), Constantes.DateWeekFormat)
+			If MyForms.GetForms().oPrincipal.ViewMode = 2 Then
+				lcTituloSec = "Semana del " & Format(CDate(MyForms.GetForms().oPrincipal.CalendarView.DateStart.Date), Constantes.DateWeekFormat) & Constantes.dateFormat & Format(CDate(MyForms.GetForms().oPrincipal.CalendarView.DateEnd.Date), Constantes.DateWeekFormat)
 				lcTituloSec += String.Empty
 			Else
-				lcTituloSec = "Desde " & Format(CDate(MyForms.GetForms().oPrincipal.CalendarList.DateStart.Date), Constantes.DateWeekFormat) & Constantes.dateFormat & Format(CDate(MyForms.GetForms().oPrincipal.CalendarList.DateEnd.Date), Constantes.DateWeekFormat)
+				lcTituloSec = "Desde " & Format(CDate(MyForms.GetForms().oPrincipal.CalendarView.DateStart.Date), Constantes.DateWeekFormat) & Constantes.dateFormat & Format(CDate(MyForms.GetForms().oPrincipal.CalendarView.DateEnd.Date), Constantes.DateWeekFormat)
 				lcTituloSec += String.Empty
 			End If
 
-			MyForms.GetForms().oPrincipal.CalendarList.PrintPageTitleText = lcTituloPr
-			MyForms.GetForms().oPrincipal.CalendarList.PrintPageSubTitleText = lcTituloSec
+			MyForms.GetForms().oPrincipal.CalendarView.PrintPageTitleText = lcTituloPr
+			MyForms.GetForms().oPrincipal.CalendarView.PrintPageSubTitleText = lcTituloSec
 		End If
 
 	End Sub
@@ -62,34 +62,34 @@ Public NotInheritable Class PrintOptionsForm
 
 			Me.Cursor = Cursors.WaitCursor
 
-			If MyForms.GetForms().oPrincipal.ViewType = 1 Then
+			If MyForms.GetForms().oPrincipal.ViewMode = 1 Then
 
-				MyForms.GetForms().oPrincipal.CalendarDayView.PrintDisplayColumns = Convert.ToInt32(numDias.Value)
+				MyForms.GetForms().oPrincipal.DayViewPanel.PrintDisplayColumns = Convert.ToInt32(numDias.Value)
 				' The DayView takes minutes from midnight. For example, 8 to 17 gives 480 to 1020,
 				' and an end of 24 gives 1440.
-				MyForms.GetForms().oPrincipal.CalendarDayView.PrintTimeStart = Convert.ToInt32(numDesde.Value) * 60
-				MyForms.GetForms().oPrincipal.CalendarDayView.PrintTimeEnd = Convert.ToInt32(numHasta.Value) * 60
+				MyForms.GetForms().oPrincipal.DayViewPanel.PrintTimeStart = Convert.ToInt32(numDesde.Value) * 60
+				MyForms.GetForms().oPrincipal.DayViewPanel.PrintTimeEnd = Convert.ToInt32(numHasta.Value) * 60
 
 				' Subtitles are set before Print or PrintPreview so the output includes them.
 				cargoMensajePrinvcipal()
 
 				If sender Is btnImprimir Then
-					MyForms.GetForms().oPrincipal.CalendarDayView.Print()
+					MyForms.GetForms().oPrincipal.DayViewPanel.Print()
 				Else
-					MyForms.GetForms().oPrincipal.CalendarDayView.PrintPreview()
+					MyForms.GetForms().oPrincipal.DayViewPanel.PrintPreview()
 				End If
 
-			ElseIf MyForms.GetForms().oPrincipal.ViewType = 2 _
-			Or MyForms.GetForms().oPrincipal.ViewType = 3 Then
+			ElseIf MyForms.GetForms().oPrincipal.ViewMode = 2 _
+			Or MyForms.GetForms().oPrincipal.ViewMode = 3 Then
 
 				Dim pSetting As New System.Drawing.Printing.PrinterSettings
 
 				cargoMensajePrinvcipal()
 
 				If sender Is btnImprimir Then
-					MyForms.GetForms().oPrincipal.CalendarList.Print()
+					MyForms.GetForms().oPrincipal.CalendarView.Print()
 				Else
-					MyForms.GetForms().oPrincipal.CalendarList.PrintPreview()
+					MyForms.GetForms().oPrincipal.CalendarView.PrintPreview()
 				End If
 
 			End If
@@ -129,7 +129,7 @@ Public NotInheritable Class PrintOptionsForm
 			numHasta.Enabled = False
 			numDias.Enabled = False
 
-			MyForms.GetForms().oPrincipal.CalendarDayView.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.Completo
+			MyForms.GetForms().oPrincipal.DayViewPanel.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.Completo
 
 		Else
 
@@ -142,7 +142,7 @@ Public NotInheritable Class PrintOptionsForm
 
 			numDesde.Focus()
 
-			MyForms.GetForms().oPrincipal.CalendarDayView.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.Parte
+			MyForms.GetForms().oPrincipal.DayViewPanel.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.Parte
 
 		End If
 	End Sub

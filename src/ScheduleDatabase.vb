@@ -224,41 +224,41 @@ Public Module ScheduleDatabase
                 End If
 
 
-                fus.txttito.Text = rs.Item(ResourceStrings.GetString(-2071584051)).ToString
+                fus.SubjectBox.Text = rs.Item(ResourceStrings.GetString(-2071584051)).ToString
 
                 If GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071533978), ResourceStrings.GetString(-2071584733)) = ResourceStrings.GetString(-2071584726) Then
-                    fus.chkcop.Visible = True
+                    fus.StyleCheckBox2.Visible = True
                 End If
                 ' A stored time of -1 means no time. The date is built at minute 0, and the time
                 ' box below is left unset.
                 tdate = ScheduleHelpers.BuildDateTimeFromParts(rs(ResourceStrings.GetString(-2071588288)), CInt(IIf(CInt(rs(ResourceStrings.GetString(-2071548549))) = -1, 0, CInt(rs(ResourceStrings.GetString(-2071548549))))))
                 tdate1 = ScheduleHelpers.BuildDateTimeFromParts(rs(ResourceStrings.GetString(-2071584044)), CInt(IIf(CInt(rs(ResourceStrings.GetString(-2071487311))) = -1, 0, CInt(rs(ResourceStrings.GetString(-2071487311))))))
 
-                fus.txtdataini.Value = tdate.Date
-                fus.txtdatafine.Value = tdate1.Date
+                fus.StartDateEdit.Value = tdate.Date
+                fus.EndDateEdit.Value = tdate1.Date
 
-                If CInt(rs(ResourceStrings.GetString(-2071548549))) <> -1 Then fus.txtOraIni.Value = tdate.TimeOfDay
-                If CInt(rs(ResourceStrings.GetString(-2071548800))) <> -1 Then fus.txtOraFine.Value = tdate1.TimeOfDay
+                If CInt(rs(ResourceStrings.GetString(-2071548549))) <> -1 Then fus.StartTimeEdit.Value = tdate.TimeOfDay
+                If CInt(rs(ResourceStrings.GetString(-2071548800))) <> -1 Then fus.EndTimeEdit.Value = tdate1.TimeOfDay
 
                 If CDbl(rs(ResourceStrings.GetString(-2071548924))) > 0 Then
-                    fus.cercati.Text = rs(ResourceStrings.GetString(-2071548924))
-                    fus.btnde.Enabled = True
+                    fus.HiddenComboBox1.Text = rs(ResourceStrings.GetString(-2071548924))
+                    fus.ToolButton13.Enabled = True
 
                 End If
 
 
-                fus.txtrtf.Rtf = rs(ResourceStrings.GetString(-2071588057))
-                If rs(ResourceStrings.GetString(-2071543853)).ToString <> String.Empty Then fus.txtrtf.BackColor = Color.FromArgb(rs(ResourceStrings.GetString(-2071543853)))
+                fus.TextEditor.Rtf = rs(ResourceStrings.GetString(-2071588057))
+                If rs(ResourceStrings.GetString(-2071543853)).ToString <> String.Empty Then fus.TextEditor.BackColor = Color.FromArgb(rs(ResourceStrings.GetString(-2071543853)))
                 ' Stored category values start at 2, so 2 maps to the first list entry.
-                fus.ddbcate.SelectedIndex = CInt(rs(ResourceStrings.GetString(-2071506333))) - 2
+                fus.StyleComboBox1.SelectedIndex = CInt(rs(ResourceStrings.GetString(-2071506333))) - 2
 
                 ' Values outside 0 to 2 leave all three importance buttons unchecked.
                 If CInt(rs(ResourceStrings.GetString(-2071548725))) = 0 Then
-                    fus.rdbimph.Checked = True
+                    fus.ViewRadioButton3.Checked = True
                 ElseIf CInt(rs(ResourceStrings.GetString(-2071548725))) = 1 Then
-                    fus.rdbimpn.Checked = True
+                    fus.ViewRadioButton2.Checked = True
                 ElseIf CInt(rs(ResourceStrings.GetString(-2071548725))) = 2 Then
-                    fus.rdbimpl.Checked = True
+                    fus.ViewRadioButton1.Checked = True
                 End If
 
 
@@ -268,23 +268,23 @@ Public Module ScheduleDatabase
                     vi = CInt(rs(ResourceStrings.GetString(-2071548706)))
 
                     If vi = 1 Then
-                        fus.ddbRip.SelectedIndex() = 1
+                        fus.StyleComboBox3.SelectedIndex() = 1
                     ElseIf vi = 7 Then
-                        fus.ddbRip.SelectedIndex() = 2
+                        fus.StyleComboBox3.SelectedIndex() = 2
                     ElseIf vi = 30 Then
-                        fus.ddbRip.SelectedIndex() = 3
+                        fus.StyleComboBox3.SelectedIndex() = 3
                     ElseIf vi = 60 Then
-                        fus.ddbRip.SelectedIndex() = 4
+                        fus.StyleComboBox3.SelectedIndex() = 4
                     ElseIf vi = 90 Then
-                        fus.ddbRip.SelectedIndex() = 5
+                        fus.StyleComboBox3.SelectedIndex() = 5
                     ElseIf vi = 180 Then
-                        fus.ddbRip.SelectedIndex() = 6
+                        fus.StyleComboBox3.SelectedIndex() = 6
                     ElseIf vi = 360 Then
-                        fus.ddbRip.SelectedIndex() = 7
+                        fus.StyleComboBox3.SelectedIndex() = 7
                     End If
 
                 Else
-                    fus.ddbRip.SelectedIndex() = 0
+                    fus.StyleComboBox3.SelectedIndex() = 0
                 End If
 
                 ' Offsets below 100 follow the same rule as ScheduleReminders: 0 and negatives are
@@ -294,42 +294,42 @@ Public Module ScheduleDatabase
 
                     vi = CInt(rs(ResourceStrings.GetString(-2071548704)))
                     If vi = 0 Then
-                        fus.ddbtempo.SelectedIndex() = 1
+                        fus.StyleComboBox2.SelectedIndex() = 1
                     ElseIf vi = -10 Then
-                        fus.ddbtempo.SelectedIndex() = 2
+                        fus.StyleComboBox2.SelectedIndex() = 2
                     ElseIf vi = -30 Then
-                        fus.ddbtempo.SelectedIndex() = 3
+                        fus.StyleComboBox2.SelectedIndex() = 3
                     ElseIf vi = -60 Then
-                        fus.ddbtempo.SelectedIndex() = 4
+                        fus.StyleComboBox2.SelectedIndex() = 4
                     ElseIf vi = -120 Then
-                        fus.ddbtempo.SelectedIndex() = 5
+                        fus.StyleComboBox2.SelectedIndex() = 5
                     ElseIf vi = -180 Then
-                        fus.ddbtempo.SelectedIndex() = 6
+                        fus.StyleComboBox2.SelectedIndex() = 6
                     ElseIf vi = 1 Then
-                        fus.ddbtempo.SelectedIndex() = 7
+                        fus.StyleComboBox2.SelectedIndex() = 7
                     ElseIf vi = 2 Then
-                        fus.ddbtempo.SelectedIndex() = 8
+                        fus.StyleComboBox2.SelectedIndex() = 8
                     ElseIf vi = 3 Then
-                        fus.ddbtempo.SelectedIndex() = 9
+                        fus.StyleComboBox2.SelectedIndex() = 9
                     ElseIf vi = 7 Then
-                        fus.ddbtempo.SelectedIndex() = 10
+                        fus.StyleComboBox2.SelectedIndex() = 10
                     ElseIf vi = 14 Then
-                        fus.ddbtempo.SelectedIndex() = 11
+                        fus.StyleComboBox2.SelectedIndex() = 11
                     ElseIf vi = 30 Then
-                        fus.ddbtempo.SelectedIndex() = 12
+                        fus.StyleComboBox2.SelectedIndex() = 12
                     End If
 
                 Else
-                    fus.ddbtempo.SelectedIndex() = 0
+                    fus.StyleComboBox2.SelectedIndex() = 0
                 End If
 
-                If rs(ResourceStrings.GetString(-2071548745)) Then fus.chkcn.Checked = True
+                If rs(ResourceStrings.GetString(-2071548745)) Then fus.StyleCheckBox1.Checked = True
 
 
                 If Not IsDBNull(rs(ResourceStrings.GetString(-2071583471))) Then
-                    If CStr(rs(ResourceStrings.GetString(-2071583471))) <> String.Empty Then fus.chksucc.Checked = True
+                    If CStr(rs(ResourceStrings.GetString(-2071583471))) <> String.Empty Then fus.StyleCheckBox2.Checked = True
                 End If
-                fus.ppcont1.Enabled = True
+                fus.ToolButton4.Enabled = True
             End If
 
             If Not rs.IsClosed Then rs.Close()
@@ -339,11 +339,11 @@ Public Module ScheduleDatabase
             If rs.HasRows Then
                 ' The leading empty entry goes into both lists together so their indexes stay
                 ' aligned. It is only added when rows exist.
-                fus.ddbsoggetti.Items.Add(String.Empty)
-                fus.ddbsogg_c.Items.Add(String.Empty)
+                fus.SelectionComboBox2.Items.Add(String.Empty)
+                fus.HiddenComboBox3.Items.Add(String.Empty)
                 Do While rs.Read()
-                    fus.ddbsoggetti.Items.Add(rs(ResourceStrings.GetString(-2071588715)).ToString)
-                    fus.ddbsogg_c.Items.Add(rs(ResourceStrings.GetString(-2071565130)).ToString)
+                    fus.SelectionComboBox2.Items.Add(rs(ResourceStrings.GetString(-2071588715)).ToString)
+                    fus.HiddenComboBox3.Items.Add(rs(ResourceStrings.GetString(-2071565130)).ToString)
                 Loop
             End If
             If Not rs.IsClosed Then rs.Close()
@@ -351,8 +351,8 @@ Public Module ScheduleDatabase
 
             fus.LoadGrid()
 
-            fus.btnsavapp.Enabled = True
-            fus.txtrtf.Focus()
+            fus.ToolButton1.Enabled = True
+            fus.TextEditor.Focus()
             ' This is set last, so the values loaded above do not count as unsaved edits.
             fus.IsDirty = False
             fus.BringToFront()
@@ -379,8 +379,8 @@ Public Module ScheduleDatabase
 
         ' The start and end are minutes since midnight of the selected calendar item. For example,
         ' 9:30 gives 9 * 60 + 30 = 570.
-        Dim CntMinIni As Integer = CInt((MyForms.GetForms().Agenda.cal_impegni.Appointments.Item(AppSettings.InvalidIndex).Start.Hour * 60)) + MyForms.GetForms().Agenda.cal_impegni.Appointments.Item(AppSettings.InvalidIndex).Start.Minute
-        Dim CntMinFine As Integer = (CInt(MyForms.GetForms().Agenda.cal_impegni.Appointments.Item(AppSettings.InvalidIndex).End.Hour * 60)) + MyForms.GetForms().Agenda.cal_impegni.Appointments.Item(AppSettings.InvalidIndex).End.Minute
+        Dim CntMinIni As Integer = CInt((MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Start.Hour * 60)) + MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Start.Minute
+        Dim CntMinFine As Integer = (CInt(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).End.Hour * 60)) + MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).End.Minute
 
         rs = DataAccess.DataAccess.OpenReader(ResourceStrings.GetString(-2071501310) & dti, QueryMode.Segnalazioni)
         If Not rs.HasRows Then
@@ -389,7 +389,7 @@ Public Module ScheduleDatabase
 
             ' Quotes in the item data are doubled so they stay inside the SQL string literal.
             ' Execute returns the number of affected rows, and 0 means nothing was inserted.
-            aspnt = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071570732) & Replace(CStr(MyForms.GetForms().Agenda.cal_impegni.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''") & "','');", QueryMode.Segnalazioni, "")
+            aspnt = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071570732) & Replace(CStr(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''") & "','');", QueryMode.Segnalazioni, "")
             If aspnt = 0 Then
                 MessageBox.Show(ResourceStrings.GetString(-2071487279), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
@@ -417,7 +417,7 @@ Public Module ScheduleDatabase
                     MessageBox.Show("Nella giornata selezionata esiste già un app che termina alle " & imin & ":" & imax & " e non è possibile inserire un altro appuntamento in questo slot.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Else
-                    aspnt = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486548) & Replace(CStr(MyForms.GetForms().Agenda.cal_impegni.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''"), QueryMode.Segnalazioni, "")
+                    aspnt = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486548) & Replace(CStr(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''"), QueryMode.Segnalazioni, "")
                     If aspnt = 0 Then
                         MessageBox.Show(ResourceStrings.GetString(-2071486534) & imin & ":" & imax & ResourceStrings.GetString(-2071546165), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
@@ -550,7 +550,7 @@ Public Module ScheduleDatabase
             End If
 
             ' Only admins record this time on the agenda form.
-            If AppSettings.IsAdmin Then MyForms.GetForms().Agenda.LastClockCheck = ora_int
+            If AppSettings.IsAdmin Then MyForms.GetForms().Agenda.LastReadValue = ora_int
 
         Catch ex As Exception
 

@@ -1078,7 +1078,7 @@ Friend Module ScheduleHelpers
         dayCount = DateDiff(DateInterval.Day, monthStart, DateAdd(DateInterval.Month, 1, monthStart), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         ' DayOfWeek runs from 0 for Sunday to 6 for Saturday.
         dayOfWeekValue = monthStart.DayOfWeek
-        If MyForms.GetForms.CalendarForm.MonthView.FirstDayOfWeek = DayOfWeek.Monday Then
+        If MyForms.GetForms.CalendarForm.CalendarView.FirstDayOfWeek = DayOfWeek.Monday Then
             Select Case dayCount
                 Case 27
                     If dayOfWeekValue = 1 Or dayOfWeekValue = 2 Then

@@ -233,10 +233,10 @@ Public Class EditorTests
         Assert.Empty(boxes)
         Assert.Equal(DialogResult.OK, dialog.DialogResult)
         Dim view As CalendarForm = FormNames.wWelvaren
-        Assert.Equal(Today.ToOADate, view.FechaIni)
-        Assert.Equal(Today.AddDays(3).ToOADate, view.FechaFin)
-        Assert.Equal(9 * 60 + 30, view.HoraIni)
-        Assert.Equal(11 * 60, view.HoraFIn)
+        Assert.Equal(Today.ToOADate, view.RangeStartDate)
+        Assert.Equal(Today.AddDays(3).ToOADate, view.RangeEndDate)
+        Assert.Equal(9 * 60 + 30, view.RangeStartMinute)
+        Assert.Equal(11 * 60, view.FontSizeStep)
         dialog.Close()
     End Sub
 
@@ -253,8 +253,8 @@ Public Class EditorTests
         Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() dialog.AcceptButton.PerformClick())
         Assert.Empty(boxes)
         Assert.True(dialog.DaysOption.Checked)
-        Assert.Equal(0, FormNames.wWelvaren.HoraIni)
-        Assert.Equal(1439, FormNames.wWelvaren.HoraFIn)
+        Assert.Equal(0, FormNames.wWelvaren.RangeStartMinute)
+        Assert.Equal(1439, FormNames.wWelvaren.FontSizeStep)
         dialog.Close()
     End Sub
 

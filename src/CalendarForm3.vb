@@ -9,21 +9,6 @@ Public Class CalendarForm3
     Dim MonthSel As Integer
     Dim YearSel As Integer
 
-    ''' <summary>
-    ''' The name MainForm and MainForm2 give the month control (DiaryView, CalendarioDos).
-    ''' </summary>
-    Public ReadOnly Property DbiDate1 As Dbi.WinControl.Month.dbiMonth
-        Get
-            Return DbiMonth1
-        End Get
-    End Property
-
-    Public ReadOnly Property DateSelector1 As Dbi.WinControl.Month.dbiMonth
-        Get
-            Return DbiMonth1
-        End Get
-    End Property
-
     Public Sub New()
         '
         ' Required for Windows Form Designer support

@@ -474,7 +474,7 @@ Public Class MainForm
         Dim Grid As C1FlexGrid
         Try
             Cursor = Cursors.WaitCursor
-            Grid = MyForms.GetForms.AnnotationsView.AnnotationsGrid
+            Grid = MyForms.GetForms.AnnotationsView.FG
             For Each infoA In Grid.Rows
                 ' Row 0 is the grid header. Column 2 is cleared for every data row, then set to 1
                 ' where the id in column 0 matches a record for the current day.

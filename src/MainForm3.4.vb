@@ -488,7 +488,7 @@ Partial Public NotInheritable Class MainForm3
             AppSettings.mySet()
 
             If AppSettings.IsLocked Then
-                My.Forms.AgendaDraggerForm.RefreshWeekCalendar()
+                My.Forms.AgendaDraggerForm.LoadGrid()
             End If
 
         Catch ex As Exception

@@ -92,7 +92,7 @@ Partial Public NotInheritable Class MainForm4
     ''' <summary>
     ''' Reloads FG: the search typed in mmTexto, or every contact when it is empty.
     ''' </summary>
-    Private Sub LoadGrid()
+    Public Sub LoadGrid()
         LoadGridFromDatabase(Me, EventArgs.Empty)
     End Sub
 

@@ -44,37 +44,4 @@ Partial Public NotInheritable Class MainForm4
     ''' </summary>
     Public NumericSetting As Double
 
-    ''' <summary>
-    ''' The names other forms give this view's grid, timer and reload when they reach it through
-    ''' MyForms (AnnotationsView, frmMain, TemplatesForm, dan, AgendaDraggerForm).
-    ''' </summary>
-    Public ReadOnly Property AnnotationsGrid As C1.Win.C1FlexGrid.C1FlexGrid
-        Get
-            Return FG
-        End Get
-    End Property
-
-    Public ReadOnly Property fgContactos As C1.Win.C1FlexGrid.C1FlexGrid
-        Get
-            Return FG
-        End Get
-    End Property
-
-    Public ReadOnly Property teUploadTemplate As System.Windows.Forms.Timer
-        Get
-            Return TimerMinuto
-        End Get
-    End Property
-
-    Public Sub RefreshWeekCalendar()
-        LoadGrid()
-    End Sub
-
-    Public Sub apr()
-        LoadGrid()
-    End Sub
-
-    Public Sub fUploadTemplate()
-        LoadGrid()
-    End Sub
 End Class

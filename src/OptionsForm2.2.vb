@@ -233,8 +233,8 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.IsFormOpen = True
                         If AppSettings.IsLocked Then
                             ' Uploads once now, then leaves the timer to repeat it.
-                            MyForms.GetForms().TemplatesForm.fUploadTemplate()
-                            MyForms.GetForms().TemplatesForm.teUploadTemplate.Enabled = True
+                            MyForms.GetForms().TemplatesForm.LoadGrid()
+                            MyForms.GetForms().TemplatesForm.TimerMinuto.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos de Plantillas del programa de Obreren correcta", AppSettings.ErrorCaption, _
@@ -242,7 +242,7 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.FirstDatabase = AppSettings.SixthDatabase
                         AppSettings.IsFormOpen = False
                         If AppSettings.IsLocked Then
-                            MyForms.GetForms().TemplatesForm.teUploadTemplate.Enabled = False
+                            MyForms.GetForms().TemplatesForm.TimerMinuto.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -250,7 +250,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.FirstDatabase = AppSettings.SixthDatabase
                     AppSettings.IsFormOpen = False
                     If AppSettings.IsLocked Then
-                        MyForms.GetForms().TemplatesForm.teUploadTemplate.Enabled = False
+                        MyForms.GetForms().TemplatesForm.TimerMinuto.Enabled = False
                     End If
                 End Try
             End If
@@ -385,7 +385,7 @@ Partial Public NotInheritable Class OptionsForm2
             AppSettings.FirstDatabase = AppSettings.SixthDatabase
             AppSettings.IsFormOpen = False
             If AppSettings.IsLocked Then
-                MyForms.GetForms().TemplatesForm.teUploadTemplate.Enabled = False
+                MyForms.GetForms().TemplatesForm.TimerMinuto.Enabled = False
             End If
             AppSettings.FourthDatabase = AppSettings.SixthDatabase
             AppSettings.IsSaving = False

@@ -210,7 +210,7 @@ Public Class LookupFormsTests
             f.txtTexto.Text = "an"
             f.optParticulares.Checked = True
             f.btnVer.PerformClick()
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.fgContactos
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.FG
             Assert.Equal(2, grid.Rows.Count)
             Assert.Equal({"1", "True", "", "Ana López"}, Cells(grid, 1).Take(4).ToArray())
         Finally
@@ -227,7 +227,7 @@ Public Class LookupFormsTests
         Try
             f.optEmpresas.Checked = True
             f.btnVer.PerformClick()
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.fgContactos
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.FG
             Assert.Equal(2, grid.Rows.Count)
             Assert.Equal({"4", "False", "", "Bar Sol", "Bar Sol SL", "Calle Mayor 1", "Vigo"}, Cells(grid, 1).Take(7).ToArray())
         Finally
@@ -246,7 +246,7 @@ Public Class LookupFormsTests
         Try
             f.optParticulares.Checked = True
             f.btnVer.PerformClick()
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.fgContactos
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.FG
             Assert.Equal({"Ana López", "Andrés Gil", "Luis Ruiz"}, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, 3))).ToArray())
             Assert.Equal({"Luis Ruiz", "600 111 222", "", "ana@example.org"}, Cells(grid, 3).Skip(3).Take(4).ToArray())
         Finally

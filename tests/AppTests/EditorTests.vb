@@ -15,11 +15,6 @@ Public Class EditorTests
         End Using
     End Function
 
-    ' A handler that no Handles clause joins (the save items of BookingForm and DocumentEditorForm).
-    Private Shared Sub CallHandler(ByVal form As Form, ByVal name As String)
-        form.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
-    End Sub
-
     ' Every file of the data folder with a hash of its content: equal before and after means nothing was written.
     Private Shared Function DataFolderState() As Dictionary(Of String, String)
         Dim state As New Dictionary(Of String, String)
@@ -80,7 +75,7 @@ Public Class EditorTests
         editor.StartDateEdit.Value = Today
         editor.SubjectBox.Text = "Revisión anual"
         Dim before As Dictionary(Of String, String) = DataFolderState()
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(editor, "HandleSaveClick"))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(editor, "HandleSaveClick", editor, EventArgs.Empty))
         ' The licence check (L8) finds no licence file: it says so and saves nothing.
         Assert.Equal({ResourceStrings.GetString(-2071518623)}, boxes.ToArray())
         Assert.Equal(before, DataFolderState())
@@ -194,7 +189,7 @@ Public Class EditorTests
         Nota.editorBox.Text = "Lista de la compra"
         Nota.Modified = True
         Dim before As Dictionary(Of String, String) = DataFolderState()
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(Nota, "PickChoice1"))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(Nota, "PickChoice1", Nota, EventArgs.Empty))
         ' The licence check (L9) finds no licence file: it says so, saves nothing and the note is not kept.
         Assert.Equal({ResourceStrings.GetString(-2071497258)}, boxes.ToArray())
         Assert.Equal(before, DataFolderState())
@@ -210,7 +205,7 @@ Public Class EditorTests
         Answering(DialogResult.OK, Sub() Contacto.Show())
         Contacto.FirstHintTextBox.Text = "Rossi"
         Dim before As Dictionary(Of String, String) = DataFolderState()
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(Contacto, "VerifyAndActivate"))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(Contacto, "VerifyAndActivate", Contacto, EventArgs.Empty))
         ' The licence check (L10) finds no licence file: the content panel stays disabled.
         Assert.Equal({ResourceStrings.cxg(-2071567501)}, boxes.ToArray())
         Assert.False(Contacto.ContentPanel.Enabled)

@@ -22,11 +22,6 @@ Public Class LookupFormsTests
         End Using
     End Function
 
-    ' Calls the handler that a Handles clause joins to a control's event, as the event would.
-    Private Shared Sub Raise(ByVal form As Object, ByVal handler As String, ByVal e As EventArgs)
-        form.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, New Object() {form, e})
-    End Sub
-
     ' The program is written for Spanish machines: its dates are typed and read day first.
     Private NotInheritable Class SpanishCulture
         Implements IDisposable
@@ -107,7 +102,7 @@ Public Class LookupFormsTests
                 f.ManualOption.Checked = True
                 f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(Today.Year)
                 f.HolidayGrid.Row = 1
-                Raise(f, "CargarRegistro", EventArgs.Empty)
+                CallHandler(f, "CargarRegistro", f, EventArgs.Empty)
                 Assert.Equal("Reyes", f.StateTextBox.Text)
                 Assert.Equal(CStr(id), f.IdLabel.Text)
                 ' The user types the new date and leaves the box, which checks it.
@@ -326,7 +321,7 @@ Public Class LookupFormsTests
         f.Show()
         Try
             f.PathTextBox.Text = folder
-            Raise(f, "PathTextBox_KeyDown", New KeyEventArgs(Keys.Enter))
+            CallHandler(f, "PathTextBox_KeyDown", f, New KeyEventArgs(Keys.Enter))
             ' The old installation kept its contacts in citas.adb and its appointments in cpersonales.adb.
             Assert.True(f.ContactsCheckBox.Enabled And f.NotesCheckBox.Enabled)
             Assert.False(f.AppointmentsCheckBox.Enabled Or f.AnnotationsCheckBox.Enabled)

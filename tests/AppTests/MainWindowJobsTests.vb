@@ -34,10 +34,6 @@ Public Class MainWindowJobsTests
         Return MainMDIP
     End Function
 
-    Private Shared Sub CallHandler(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object())
-        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, args)
-    End Sub
-
     ' ToolStripButton5 (AppointmentsView = CalendarForm) is left out: the view's Load reads its font
     ' size through hidden setting names and can't be built here.
     <Fact>

@@ -24,10 +24,6 @@ Public Class MainWindowTests
         Next
     End Sub
 
-    Private Shared Sub CallHandler(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object())
-        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, args)
-    End Sub
-
     <Fact>
     Public Sub DayButtonsStepTheProgramDate()
         Dim main As MainForm = MainWindow()

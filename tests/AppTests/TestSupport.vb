@@ -24,6 +24,12 @@ Module TestSupport
         gate.Close()
     End Sub
 
+    ' Calls a handler by name, as its event would (for handlers that no Handles clause joins, and
+    ' for the private ones of a form's own controls).
+    Friend Sub CallHandler(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object())
+        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
 End Module
 
 ' Answers each message box the program shows while it is in use, as a person would, and keeps the

@@ -27,7 +27,7 @@ Public Class EditorTests
     End Function
 
     Private Shared Function NewAgendaEntry(ByVal title As String, ByVal start As Date, ByVal text As String) As Long
-        DataAccess.DataAccess.ExecuteCommand("INSERT INTO Agenda (Elem, Agendado, FechaTemp, Fecha, Ancho, Alto, Mensaje, Hora, Recurrencia, Activo) VALUES ('" & title & "', " & start.ToOADate & ", " & start.ToOADate & ", " & start.ToOADate & ", 520, 330, ?, " & start.AddHours(1).ToOADate & ", 7, 0)", QueryMode.INNER, text)
+        DataAccess.DataAccess.ExecuteCommand("INSERT INTO Agenda (Elem, Agendado, FechaTemp, Fecha, Ancho, Alto, Mensaje, Hora, Recurrencia, Activo) VALUES ('" & title & "', " & Str(start.ToOADate) & ", " & Str(start.ToOADate) & ", " & Str(start.ToOADate) & ", 520, 330, ?, " & Str(start.AddHours(1).ToOADate) & ", 7, 0)", QueryMode.INNER, text)
         Return CLng(DataAccess.DataAccess.GetScalar("SELECT MAX(ID) FROM Agenda", QueryMode.INNER))
     End Function
 

@@ -1,9 +1,7 @@
 ' The look-up windows: holidays (HolidaysForm), name days (ItemForm), contact search (SearchForm),
 ' the query-results filter (FilterForm) and the old-installation import's folder check (ExportForm),
 ' each opened as the program opens it and worked through its own buttons and handlers.
-Imports System.Globalization
 Imports System.Reflection
-Imports System.Threading
 Imports Mono.Data.Sqlite
 
 Public Class LookupFormsTests
@@ -21,18 +19,6 @@ Public Class LookupFormsTests
             End Using
         End Using
     End Function
-
-    ' The program is written for Spanish machines: its dates are typed and read day first.
-    Private NotInheritable Class SpanishCulture
-        Implements IDisposable
-        Private ReadOnly _before As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Public Sub New()
-            Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
-        End Sub
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Thread.CurrentThread.CurrentCulture = _before
-        End Sub
-    End Class
 
     Private Shared Function Cells(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer) As String()
         Return Enumerable.Range(0, grid.Cols.Count).Select(Function(c) If(grid(row, c) Is Nothing, "", CStr(grid(row, c)))).ToArray()
@@ -72,55 +58,51 @@ Public Class LookupFormsTests
     <Fact>
     Public Sub HolidaysListTheChosenYearOnly()
         RunGate()
-        Using New SpanishCulture()
-            Dim id As Long = SeedHolidays()
-            Dim f As HolidaysForm = MyForms.GetForms.HolidaysForm
-            f.Show()
-            Try
-                f.ManualOption.Checked = True
-                f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(Today.Year)
-                Assert.Equal(3, f.HolidayGrid.Rows.Count)
-                Assert.Equal({CStr(New Date(Today.Year, 1, 6)), "Reyes", "", "", CStr(id)}, Cells(f.HolidayGrid, 1).Take(5).ToArray())
-                Assert.Equal("Fin de año", CStr(f.HolidayGrid(2, 3)))
-                ' A year without holidays leaves the list empty.
-                f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(2005)
-                Assert.Equal(1, f.HolidayGrid.Rows.Count)
-            Finally
-                f.Close()
-            End Try
-        End Using
+        Dim id As Long = SeedHolidays()
+        Dim f As HolidaysForm = MyForms.GetForms.HolidaysForm
+        f.Show()
+        Try
+            f.ManualOption.Checked = True
+            f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(Today.Year)
+            Assert.Equal(3, f.HolidayGrid.Rows.Count)
+            Assert.Equal({CStr(New Date(Today.Year, 1, 6)), "Reyes", "", "", CStr(id)}, Cells(f.HolidayGrid, 1).Take(5).ToArray())
+            Assert.Equal("Fin de año", CStr(f.HolidayGrid(2, 3)))
+            ' A year without holidays leaves the list empty.
+            f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(2005)
+            Assert.Equal(1, f.HolidayGrid.Rows.Count)
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     <Fact>
     Public Sub HolidaysModifyTheDoubleClickedHoliday()
         RunGate()
-        Using New SpanishCulture()
-            Dim id As Long = SeedHolidays()
-            Dim f As HolidaysForm = MyForms.GetForms.HolidaysForm
-            f.Show()
-            Try
-                f.ManualOption.Checked = True
-                f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(Today.Year)
-                f.HolidayGrid.Row = 1
-                CallHandler(f, "CargarRegistro", f, EventArgs.Empty)
-                Assert.Equal("Reyes", f.StateTextBox.Text)
-                Assert.Equal(CStr(id), f.IdLabel.Text)
-                ' The user types the new date and leaves the box, which checks it.
-                f.DateEdit.Text = CStr(New Date(Today.Year, 1, 7))
-                Dim leaving As New System.ComponentModel.CancelEventArgs()
-                GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DateEdit, New Object() {leaving})
-                Assert.False(leaving.Cancel)
-                f.AutonomyTextBox.Text = "Día de la comunidad"
-                f.ModifyButton.PerformClick()
-                Assert.Equal(New Date(Today.Year, 1, 7), CDate(Db(AuthorizationForm.gs_BD_Maestro, "SELECT A_FECHA FROM lb_festivos WHERE A_ID = ?", id)))
-                Assert.Equal("Día de la comunidad", CStr(Db(AuthorizationForm.gs_BD_Maestro, "SELECT A_FESTCOM2 FROM lb_festivos WHERE A_ID = ?", id)))
-                Assert.Equal("Reyes", CStr(Db(AuthorizationForm.gs_BD_Maestro, "SELECT A_FESTCOM1 FROM lb_festivos WHERE A_ID = ?", id)))
-                Assert.Equal("Día de la comunidad", CStr(f.HolidayGrid(1, 2)))
-                Assert.Equal("", f.IdLabel.Text)
-            Finally
-                f.Close()
-            End Try
-        End Using
+        Dim id As Long = SeedHolidays()
+        Dim f As HolidaysForm = MyForms.GetForms.HolidaysForm
+        f.Show()
+        Try
+            f.ManualOption.Checked = True
+            f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(Today.Year)
+            f.HolidayGrid.Row = 1
+            CallHandler(f, "CargarRegistro", f, EventArgs.Empty)
+            Assert.Equal("Reyes", f.StateTextBox.Text)
+            Assert.Equal(CStr(id), f.IdLabel.Text)
+            ' The user types the new date and leaves the box, which checks it.
+            f.DateEdit.Text = CStr(New Date(Today.Year, 1, 7))
+            Dim leaving As New System.ComponentModel.CancelEventArgs()
+            GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DateEdit, New Object() {leaving})
+            Assert.False(leaving.Cancel)
+            f.AutonomyTextBox.Text = "Día de la comunidad"
+            f.ModifyButton.PerformClick()
+            Assert.Equal(New Date(Today.Year, 1, 7), CDate(Db(AuthorizationForm.gs_BD_Maestro, "SELECT A_FECHA FROM lb_festivos WHERE A_ID = ?", id)))
+            Assert.Equal("Día de la comunidad", CStr(Db(AuthorizationForm.gs_BD_Maestro, "SELECT A_FESTCOM2 FROM lb_festivos WHERE A_ID = ?", id)))
+            Assert.Equal("Reyes", CStr(Db(AuthorizationForm.gs_BD_Maestro, "SELECT A_FESTCOM1 FROM lb_festivos WHERE A_ID = ?", id)))
+            Assert.Equal("Día de la comunidad", CStr(f.HolidayGrid(1, 2)))
+            Assert.Equal("", f.IdLabel.Text)
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     ' ---- ItemForm (Onomásticas, Santos) ----

@@ -2,26 +2,21 @@
 ' the windows whose jobs pass through message boxes: the restore of a backup and the registration.
 ' The main window's Load runs the day counters, whose SQL is among the hidden strings; the two
 ' boxes that follow are answered, as a person would.
-Imports System.Globalization
-Imports System.Threading
 
 Public Class MainWindowJobsTests
     Implements IDisposable
-
-    Private ReadOnly _culture As CultureInfo = Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
         RunGate()
     End Sub
 
-    ' Each test leaves no window open and the culture as it found it.
+    ' Each test leaves no window open.
     Public Sub Dispose() Implements IDisposable.Dispose
         Using New BoxAnswerer(DialogResult.OK)
             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                 If Not f.IsDisposed Then f.Close()
             Next
         End Using
-        Thread.CurrentThread.CurrentCulture = _culture
     End Sub
 
     ' What the gate's tick does: shows MainMDIP and starts the day clock.
@@ -56,7 +51,6 @@ Public Class MainWindowJobsTests
 
     <Fact>
     Public Sub YearAndMonthListsKeepTheDayOrClampIt()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
         Dim main As MainForm = MainWindowAsTheGateShowsIt()
         Assert.Equal(250, main.cboYear.Items.Count)
         Using New BoxAnswerer(DialogResult.OK)

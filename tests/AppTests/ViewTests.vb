@@ -4,20 +4,15 @@
 ' (AnnotationsView = MainForm4). The main window itself is not shown here: its Load counts the day's
 ' appointments through hidden SQL and shows a box. A view's own Load runs only once it is shown, so
 ' the tests that need it show the view on its own.
-Imports System.Globalization
 Imports System.Reflection
-Imports System.Threading
 
 Public Class ViewTests
     Implements IDisposable
 
-    Private ReadOnly _culture As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private ReadOnly _main As MainForm
 
     Public Sub New()
         RunGate()
-        ' The program's users read dates day first (CalendarForm3 builds "dd/M/yyyy" texts).
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-ES")
         _main = MyForms.GetForms.MainForm
         For Each sql As String In {"DELETE FROM Registro", "DELETE FROM FechasTareas", "DELETE FROM Anotaciones"}
             DataAccess.DataAccess.ExecuteCommand(sql, QueryMode.Texto, Nothing)
@@ -29,7 +24,6 @@ Public Class ViewTests
             f.Close()
             f.Dispose()
         Next
-        Thread.CurrentThread.CurrentCulture = _culture
     End Sub
 
     ' A task (Registro, listed in FechasTareas) from start to finish.

@@ -116,9 +116,15 @@ Module AppSettings
 
     ''' <summary>
     ''' Sets the program date once the start gate has opened the main window. Until then
-    ''' NextCheckTime is Nothing and the main window's month and year lists do not act.
+    ''' NextCheckTime is Nothing and the main window's month and year lists do not act, so the
+    ''' day label, month and year lists and calendar are set to the program date first.
     ''' </summary>
     Public Sub sub_Fecha_Software()
+        MainMDIP.lblDia.Text = CStr(LastRunTime)
+        MainMDIP.cboMes.SelectedIndex = LastRunTime.Month - 1
+        MainMDIP.cboYear.Text = CStr(LastRunTime.Year)
+        MainMDIP.DbiDate1.Date = LastRunTime
+        MainMDIP.DbiDate1.ShowDate = LastRunTime
         NextCheckTime = Now
     End Sub
 

@@ -1,7 +1,7 @@
 ' The main window (MainForm) shown as the gate shows it, the tray host's items that open it, and
 ' the windows whose jobs pass through message boxes: the restore of a backup and the registration.
-' The main window's Load runs the day counters, whose SQL is among the hidden strings; the two
-' boxes that follow are answered, as a person would.
+' The main window's Load runs the day counters, whose SQL is among the hidden strings, and so does
+' setting its year list to the program date; the boxes that follow are answered, as a person would.
 
 Public Class MainWindowJobsTests
     Implements IDisposable
@@ -24,7 +24,7 @@ Public Class MainWindowJobsTests
         Using boxes As New BoxAnswerer(DialogResult.OK)
             MainMDIP.Show()
             AppSettings.sub_Fecha_Software()
-            Assert.Equal(2, boxes.Shown)
+            Assert.Equal(4, boxes.Shown)
         End Using
         Return MainMDIP
     End Function
@@ -53,6 +53,8 @@ Public Class MainWindowJobsTests
     Public Sub YearAndMonthListsKeepTheDayOrClampIt()
         Dim main As MainForm = MainWindowAsTheGateShowsIt()
         Assert.Equal(250, main.cboYear.Items.Count)
+        Assert.Equal(CStr(Today.Year), main.cboYear.Text)
+        Assert.Equal(Today, main.DbiDate1.Date)
         Using New BoxAnswerer(DialogResult.OK)
             main.DbiDate1.Date = New Date(2012, 1, 31)
             CallHandler(main, "DbiDate1_DateChanged", main.DbiDate1, New DateRangeEventArgs(main.DbiDate1.Date, main.DbiDate1.Date))

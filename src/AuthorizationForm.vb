@@ -219,7 +219,8 @@ Public NotInheritable Class AuthorizationForm
                 Randomize()
                 ' Generar un secuencial aleatorio junto con la fecha actual
                 strSecuencial = Str(Int((1000000 - 1 + 1) * Rnd() + 1)) & Str(Now.ToOADate)
-                ' Tomar solo los ultimos 10 caracteres
+                ' Tomar solo los ultimos 10 digitos (Str deja espacios y el punto decimal)
+                strSecuencial = strSecuencial.Replace(" ", "").Replace(".", "")
                 strSecuencial = strSecuencial.Substring(strSecuencial.Length - 10)
                 iOID = CType(strSecuencial, Long)
                 AppSettings.SeventhDatabase = CStr(iOID)

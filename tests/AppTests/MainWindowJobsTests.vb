@@ -19,8 +19,9 @@ Public Class MainWindowJobsTests
         End Using
     End Sub
 
-    ' What the gate's tick does: shows MainMDIP and starts the day clock.
+    ' What the gate's tick does on a start: shows MainMDIP and starts the day clock.
     Private Shared Function MainWindowAsTheGateShowsIt() As MainForm
+        AppSettings.NextCheckTime = Nothing
         Using boxes As New BoxAnswerer(DialogResult.OK)
             MainMDIP.Show()
             AppSettings.sub_Fecha_Software()

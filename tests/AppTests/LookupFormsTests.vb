@@ -85,7 +85,7 @@ Public Class LookupFormsTests
             f.ManualOption.Checked = True
             f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(Today.Year)
             f.HolidayGrid.Row = 1
-            CallHandler(f, "CargarRegistro", f, EventArgs.Empty)
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.HolidayGrid, New Object() {EventArgs.Empty})
             Assert.Equal("Reyes", f.StateTextBox.Text)
             Assert.Equal(CStr(id), f.IdLabel.Text)
             ' The user types the new date and leaves the box, which checks it.

@@ -15,7 +15,7 @@ Partial Public Class CalendarForm
 #Region "Controles del DayView"
 
     ' Mensaje de evento de pasar por encima de una fecha o citas 
-    Private Sub ClearDayViewFlags(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub ClearDayViewFlags(ByVal e As Object, ByVal [as] As EventArgs) Handles DayViewPanel.MouseLeave
         ' Leaving a date or appointment ends any add or edit in progress and disables saving.
         MyForms.GetForms.MainForm._pendingRangeSave = False
         MyForms.GetForms.MainForm._pendingAppointmentClear = False
@@ -25,7 +25,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------
     'Evento de la fecha seleccionada
     '--------------------------------------------------------
-    Private Sub OnAppointmentLeftClick(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AppointmentLeftClickEventArgs)
+    Private Sub OnAppointmentLeftClick(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AppointmentLeftClickEventArgs) Handles DayViewPanel.AppointmentLeftClick
         ' Clears SuppressChange so the next selection can update SaveButton again, and drops any
         ' add or edit state on the main form.
         SuppressChange = False
@@ -38,7 +38,7 @@ Partial Public Class CalendarForm
     ''' <summary>
     ''' After a Yes this deletes the appointments of the AppSettings.LastRunTime day, not EditDate.
     ''' </summary>
-    Private Sub ConfirmGoToDay(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub ConfirmGoToDay(ByVal e As Object, ByVal [as] As EventArgs) Handles ToolsMenuItem.Click
         Select Case MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(AppSettings.LastRunTime, ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), _
                                     AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case DialogResult.Yes
@@ -61,7 +61,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------
     'Evento al mover el mouse fuera de la cita 
     '------------------------------------------------------------------
-    Private Sub UpdateEditButtons(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub UpdateEditButtons(ByVal e As Object, ByVal [as] As EventArgs) Handles ViewDropDownButton.DropDownOpening
         If ViewMode = 0 Then
             ' A RowSel of 0 counts as no selection, so zoom needs a row below the first one. Modes
             ' 2 and 3 leave ZoomMenuItem unchanged.
@@ -83,7 +83,7 @@ Partial Public Class CalendarForm
 
     '-------------------------------------------------------------------------
     'Visualizar Ventana de Buscar
-    Private Sub ShowInfoWindow(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub ShowInfoWindow(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem15.Click
         MyForms.GetForms.SearchForm.Mode = ResourceStrings.GetString(-2071587930)
         MyForms.GetForms.SearchForm.Show()
         MyForms.GetForms.SearchForm.TopMost = True
@@ -96,7 +96,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Tiempos de impresión
     '--------------------------------------------------------------------------------------------------
-    Private Sub PrintView(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub PrintView(ByVal e As Object, ByVal [as] As EventArgs) Handles PrintButton.Click
         Try
             Dim dasdasdasd As System.Drawing.Printing.PrintDocument
             If ViewMode = 0 Then
@@ -150,7 +150,7 @@ Partial Public Class CalendarForm
     '----------------------------------------------------------------------------------
     'Evento al seleccionar
     '----------------------------------------------------------------------------------
-    Private Sub OnAfterAppointmentSelect(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AfterAppointmentSelectEventArgs)
+    Private Sub OnAfterAppointmentSelect(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AfterAppointmentSelectEventArgs) Handles DayViewPanel.AfterAppointmentSelect
 
         ' The appointment becomes editable on selection regardless of SuppressChange.
         DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).ReadOnly = False
@@ -172,11 +172,11 @@ Partial Public Class CalendarForm
     '----------------------------------------------------------------------------------
     'Evento al deseleccionar
     '----------------------------------------------------------------------------------
-    Private Sub OnAfterAppointmentUnselect(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AfterAppointmentUnSelectEventArgs)
+    Private Sub OnAfterAppointmentUnselect(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AfterAppointmentUnSelectEventArgs) Handles DayViewPanel.AfterAppointmentUnSelect
         SaveButton.Enabled = False
     End Sub
 
-    Private Sub ShowOptionsWindow(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub ShowOptionsWindow(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem2.Click
         MyForms.GetForms.OptionsForm.Show()
     End Sub
 
@@ -186,7 +186,7 @@ Partial Public Class CalendarForm
 
     '-------------------------------------------------------------------------
     'Boton de Subir 1 día 
-    Private Sub ShowNextPeriod(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub ShowNextPeriod(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem0.Click
         'Sumar 1 dia a la fecha en la que estamos posicionados 
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))) + 1))
 
@@ -209,7 +209,7 @@ Partial Public Class CalendarForm
 
     '-------------------------------------------------------------------------
     'Boton de bajar un día
-    Private Sub ShowPreviousPeriod(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub ShowPreviousPeriod(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem1.Click
         'Bajar 1 día a la fecha en la que estamos posicionados 
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))) - 1))
 
@@ -229,7 +229,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Visualiza la vista de agenda
     '--------------------------------------------------------------------------------------------------
-    Private Sub SwitchToDayView(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub SwitchToDayView(ByVal e As Object, ByVal [as] As EventArgs) Handles GetToolButton2.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Resetting EditDate means a later OpenDateEntry gets the default Date until the
@@ -277,7 +277,7 @@ Partial Public Class CalendarForm
         End Try
     End Sub
 
-    Private Sub SwitchToMonthView(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub SwitchToMonthView(ByVal e As Object, ByVal [as] As EventArgs) Handles GetToolButton3.Click
         Dim lx_ocalendario As dbiCalendar
 
         lx_ocalendario = CalendarView
@@ -316,7 +316,7 @@ Partial Public Class CalendarForm
         lx_ocalendario = Nothing
     End Sub
 
-    Private Sub SwitchToCompactView(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub SwitchToCompactView(ByVal e As Object, ByVal [as] As EventArgs) Handles GetToolButton4.Click
         Dim lx_ocalendario As dbiCalendar
 
         Try
@@ -357,7 +357,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Metodo que visualiza el ToolTip de una cita (appointment)
     '--------------------------------------------------------------------------------------------------
-    Private Sub ShowAppointmentTooltip(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.AppointmentItemEventArgs)
+    Private Sub ShowAppointmentTooltip(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.AppointmentItemEventArgs) Handles CalendarView.AppointmentItemMouseEnter
         Dim lx_popup As String
         Try
             ' The timer is stopped while both tooltips are cleared and restarted after Show, so
@@ -386,7 +386,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Editar una cita del calendario 
     '--------------------------------------------------------------------------------------------------
-    Private Sub OnAppointmentDoubleClick(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.AppointmentItemEventArgs)
+    Private Sub OnAppointmentDoubleClick(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.AppointmentItemEventArgs) Handles CalendarView.AppointmentItemDoubleClick
         _isAppointmentClickBusy = True
 
         Try
@@ -406,7 +406,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Mostrar las citas del día seleccionado
     '--------------------------------------------------------------------------------------------------
-    Private Sub ShowDayTooltip(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.ArrowIndicatorClickEventArgs)
+    Private Sub ShowDayTooltip(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.ArrowIndicatorClickEventArgs) Handles CalendarView.ArrowIndicatorClick
         Dim lx_popup As String = String.Empty
 
         Dim lx_appt As dbiAppointmentItem
@@ -485,7 +485,7 @@ Partial Public Class CalendarForm
     ''--------------------------------------------------------------------------------------------------
     'Quitar ToolTip que esta apareciendo por el Evento MouseLeave
     '--------------------------------------------------------------------------------------------------
-    Private Sub HideTooltips(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub HideTooltips(ByVal e As Object, ByVal [as] As EventArgs) Handles CalendarView.MouseLeave, GetTimer1.Tick
         ' Uses the same clearing sequence that starts both tooltip handlers.
         GetTimer1.Enabled = False
         SetToolTip1.RemoveAll()
@@ -496,7 +496,7 @@ Partial Public Class CalendarForm
 
     ''--------------------------------------------------------------------------------------------------
     'Agregar una cita en la fecha seleccionada del calendario
-    Private Sub OpenDateEntry(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenDateEntry(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem3.Click
         Dim lx_agregarcitas As BookingForm
         lx_agregarcitas = New BookingForm
         Try
@@ -523,7 +523,7 @@ Partial Public Class CalendarForm
 #Region "Clicks Derechos Calendario"
     '============================================
     'Evento para visualizar le menu del calendario
-    Private Sub HandleCalendarMouseDown(ByVal e As Object, ByVal [as] As MouseEventArgs)
+    Private Sub HandleCalendarMouseDown(ByVal e As Object, ByVal [as] As MouseEventArgs) Handles CalendarView.MouseDown
         Dim lx_calendario As dbiCalendar
 
         Try
@@ -571,7 +571,7 @@ Partial Public Class CalendarForm
 
     ''--------------------------------------------------------------------------------------------------
     'Mostrar contacto de la cita
-    Private Sub OpenSelectedAppointment2(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenSelectedAppointment2(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem4.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Uses the index from the last mouse down rather than a fresh hit test.
@@ -587,7 +587,7 @@ Partial Public Class CalendarForm
     ''--------------------------------------------------------------------------------------------------
     'Borrar la cita seleccionada del calendario
     '-----------------------------------------------------------------------------------------------
-    Private Sub DeleteSelectedAppointment(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub DeleteSelectedAppointment(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem6.Click
         Dim lx_calendario As dbiCalendar
 
         lx_calendario = CalendarView
@@ -633,7 +633,7 @@ Partial Public Class CalendarForm
 
 
     'Borrar todas las citas del día seleccionado  
-    Private Sub CreateAppointmentOnDate(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub CreateAppointmentOnDate(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem7.Click
         Select Case MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(EditDate, ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), _
                                         AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case DialogResult.Yes
@@ -655,7 +655,7 @@ Partial Public Class CalendarForm
 
     ''--------------------------------------------------------------------------------------------------
     'Borra cita individual seleccionada del calendario
-    Private Sub DeleteAppointmentByData(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub DeleteAppointmentByData(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem9.Click
         Dim lx_calendar_id As Long
 
         Try

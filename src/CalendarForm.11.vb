@@ -4,7 +4,7 @@ Partial Public NotInheritable Class CalendarForm
     Inherits System.Windows.Forms.Form
 
 #Region "****************************************** CALENDARIO ****************************************************************************************"
-    Private Sub DeleteSelectedAppointment2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSelectedAppointment2(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem10.Click
         Dim appointmentId As Long
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -39,7 +39,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
 
     End Sub
-    Private Sub CancelSelectedAppointment(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CancelSelectedAppointment(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem11.Click
         Dim appointmentId As Long
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -69,7 +69,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
 
     End Sub
-    Private Sub ReturnToHomeView(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReturnToHomeView(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetToolButton1.Click
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -120,7 +120,7 @@ Partial Public NotInheritable Class CalendarForm
 #End Region
 
 #Region "****************************************** MASCHERA ****************************************************************************************"
-    Private Sub CancelColumnEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs)
+    Private Sub CancelColumnEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles GetResultGrid.BeforeEdit
 
         ' Only column 0, the check column, stays editable. Any other column cancels the edit.
         If e.Col > 0 Then
@@ -128,7 +128,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
 
     End Sub
-    Private Sub LoadSelectedRow(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadSelectedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetResultGrid.DoubleClick
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -143,7 +143,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
 
     End Sub
-    Private Sub ShowGridContextMenu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ShowGridContextMenu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GetResultGrid.MouseDown
         Dim hitInfo As HitTestInfo = GetResultGrid().HitTest(e.X, e.Y)
 
         Try
@@ -176,7 +176,7 @@ Partial Public NotInheritable Class CalendarForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub OpenDateEditor2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenDateEditor2(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem12.Click
         Dim bookingForm As New BookingForm
         Dim startDate As Date
 
@@ -209,7 +209,7 @@ Partial Public NotInheritable Class CalendarForm
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
     End Sub
-    Private Sub OpenSelectedRecord(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedRecord(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem13.Click
         ' Row 0 is the header, so only data rows open a record.
         If SelectedRow > 0 Then
             Try
@@ -226,7 +226,7 @@ Partial Public NotInheritable Class CalendarForm
             End Try
         End If
     End Sub
-    Private Sub ClearSelectedRowStatus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearSelectedRowStatus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -266,7 +266,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub ClearSelectedRowFlag(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearSelectedRowFlag(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem21.Click
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -299,7 +299,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
 
     End Sub
-    Private Sub SetSelectedRowFlag(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetSelectedRowFlag(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem22.Click
 
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -336,7 +336,7 @@ Partial Public NotInheritable Class CalendarForm
     ''' <summary>
     ''' The grid moves one row per wheel event, whatever the size of the delta.
     ''' </summary>
-    Private Sub ScrollGridWithWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ScrollGridWithWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GetResultGrid.MouseWheel
 
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = GetResultGrid()
         Dim delta As Integer = e.Delta
@@ -353,7 +353,7 @@ Partial Public NotInheritable Class CalendarForm
 
 #Region "******************* FILTRI *************************"
 
-    Private Sub UpdateToolbarVisibility(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateToolbarVisibility(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem25.DropDownOpening
         If ViewMode = 0 Then
             MenuItem26().Visible = False
             MenuItem27().Visible = False
@@ -371,7 +371,7 @@ Partial Public NotInheritable Class CalendarForm
 
 #Region "***********************************  MASCHERA DI MANUTENZIONE ******************************************************************************"
 
-    Private Sub ProcessCheckedRows(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProcessCheckedRows(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem18.Click
 
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = GetResultGrid()
         Dim gridRow As C1.Win.C1FlexGrid.Row
@@ -434,29 +434,29 @@ Partial Public NotInheritable Class CalendarForm
         grid = Nothing
 
     End Sub
-    Private Sub HandleGridMouseWheel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleGridMouseWheel(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem17.Click
         DeleteSelectedEntry(sender, e)
     End Sub
 
-    Private Sub ForwardGridMouseDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardGridMouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportButton.Click
         ShowInfoWindow(sender, e)
     End Sub
 
-    Private Sub ShowMainWindow(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowMainWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetToolButton6.Click
         My.Forms.MainForm.Show()
 
         ' TopMost stays true after this call.
         My.Forms.MainForm.TopMost = True
     End Sub
-    Private Sub AllowAppointmentAdd(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.BeforeAppointmentAddEventArgs)
+    Private Sub AllowAppointmentAdd(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.BeforeAppointmentAddEventArgs) Handles DayViewPanel.BeforeAppointmentAdd
         e.AllowAdd = True
         SuppressChange = True
     End Sub
-    Private Sub ForwardAppointmentAdd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardAppointmentAdd(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewSplitButton.ButtonClick
         ShowOptionsWindow(sender, e)
     End Sub
 
-    Private Sub ResizeGridColumns(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResizeGridColumns(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetResultGrid.Resize
         Try
             Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = GetResultGrid()
             Dim factor As Decimal
@@ -480,11 +480,11 @@ Partial Public NotInheritable Class CalendarForm
         Catch
         End Try
     End Sub
-    Private Sub HandleCheckedRowsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleCheckedRowsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem23.Click
         ProcessCheckedRows(sender, e)
     End Sub
 
-    Private Sub OpenContactForm(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenContactForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         Dim contactForm As New MainForm3
         Dim contactName As String
 
@@ -517,7 +517,7 @@ Partial Public NotInheritable Class CalendarForm
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
     End Sub
-    Private Sub UpdateAmountButton(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateAmountButton(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetResultGrid.Click
         ' The button tracks whether the row has a positive contact id. Header or no row leaves it
         ' unchanged.
         If SelectedRow > 0 Then
@@ -529,7 +529,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
 
     End Sub
-    Private Sub OpenAppointmentContact(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenAppointmentContact(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         Dim contactForm As New MainForm3
         Dim contactName As String
         Dim calendar As Dbi.WinControl.Calendar.dbiCalendar = CalendarView()

@@ -5,7 +5,7 @@ Partial Public NotInheritable Class CalendarForm
 
 #Region "Menu contextuel"
 
-    Private Sub ViewSelectedRow(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ViewSelectedRow(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GetMenuItem14.Click
         Dim dlg As New MainForm3
 
         Try
@@ -26,7 +26,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub OpenAppointmentContact2(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OpenAppointmentContact2(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OpenMenuItem.Click
         Dim dlg As New MainForm3
 
         Try
@@ -45,13 +45,13 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub ShowHelpTopic(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ShowHelpTopic(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GetToolButton5.Click
         Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), HelpNavigator.TopicId, ResourceStrings.cxg(-2071496638))
     End Sub
 
 #End Region
 
-    Private Sub OnRefreshTick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnRefreshTick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GetTimer2.Tick
 
         Try
             Dim dCurrSec As Double
@@ -79,7 +79,7 @@ Partial Public NotInheritable Class CalendarForm
     End Sub
 
 
-    Private Sub ToggleAllRowChecks(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ToggleAllRowChecks(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GetToolButton7.Click, GetMenuItem16.Click
         Dim rw As C1.Win.C1FlexGrid.Row
 
         Try
@@ -107,14 +107,14 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub SaveTimeSelection(ByVal eventSender As System.Object, ByVal eventArgs As Dbi.WinControl.DayView.AfterTimeSelectEventArgs)
+    Private Sub SaveTimeSelection(ByVal eventSender As System.Object, ByVal eventArgs As Dbi.WinControl.DayView.AfterTimeSelectEventArgs) Handles DayViewPanel.AfterTimeSelect
         LastVisibleRow = eventArgs.Start
         EndMinute = eventArgs.End
         CompletedCount = eventArgs.Column
 
     End Sub
 
-    Private Sub HandleUnlessSuppressed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub HandleUnlessSuppressed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CalendarView.MouseDoubleClick
         ' The flag skips one switch to the day view and is then reset, so it only ever suppresses
         ' a single call.
         If Not _isAppointmentClickBusy Then

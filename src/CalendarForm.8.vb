@@ -84,7 +84,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub OpenDateEditor(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub OpenDateEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton0.Click
       Dim editor As BookingForm
       editor = New BookingForm
       Try
@@ -107,7 +107,7 @@ Partial Public Class CalendarForm
       End Try
    End Sub
 
-   Private Sub OpenSlotEditor(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub OpenSlotEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileMenuItem.Click
       Dim slotStart, slotEnd As Date
       Dim editor As BookingForm
       editor = New BookingForm
@@ -144,7 +144,7 @@ Partial Public Class CalendarForm
 
    End Sub
 
-   Private Sub DeleteSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub DeleteSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles ZoomMenuItem.Click
       'view elimina evento ad una specifica riga
       If ViewMode = 0 Then 'Agenda tradizionale
          With GetResultGrid()
@@ -201,15 +201,15 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub OnDeleteClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub OnDeleteClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click
       DeleteSelectedEntry(sender, e)
    End Sub
 
-   Private Sub OnAfterAppointmentChange(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AfterAppointmentChangeEventArgs)
+   Private Sub OnAfterAppointmentChange(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AfterAppointmentChangeEventArgs) Handles DayViewPanel.AfterAppointmentChange
       AppointmentChanged = True
    End Sub
 
-   Private Sub OnAppointmentDoubleClick(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AppointmentDoubleClickEventArgs)
+   Private Sub OnAppointmentDoubleClick(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AppointmentDoubleClickEventArgs) Handles DayViewPanel.AppointmentDoubleClick
       Try
          Cursor = Cursors.WaitCursor
          ' Uses AppSettings.SelectedIndex from the last mouse-down, not the control's own
@@ -223,7 +223,7 @@ Partial Public Class CalendarForm
       End Try
    End Sub
 
-   Private Sub OnAppointmentTextChange(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AppointmentTextChangeEventArgs)
+   Private Sub OnAppointmentTextChange(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AppointmentTextChangeEventArgs) Handles DayViewPanel.AppointmentTextChange
       Try
          'When user  change subject of appointment
          TextChanging = True
@@ -258,7 +258,7 @@ Partial Public Class CalendarForm
       End Try
    End Sub
 
-   Private Sub OnBeforeAppointmentChange(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.BeforeAppointmentChangeEventArgs)
+   Private Sub OnBeforeAppointmentChange(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.BeforeAppointmentChangeEventArgs) Handles DayViewPanel.BeforeAppointmentChange
       Try
          Cursor = Cursors.WaitCursor
          ' Only runs after OnAfterAppointmentChange has set AppointmentChanged. It is skipped
@@ -290,7 +290,7 @@ Partial Public Class CalendarForm
       End Try
    End Sub
 
-   Private Sub OnDayViewMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+   Private Sub OnDayViewMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DayViewPanel.MouseDown
       Dim view As Dbi.WinControl.DayView.dbiDayView
       view = DayViewPanel
       Try
@@ -328,7 +328,7 @@ Partial Public Class CalendarForm
       view = Nothing
    End Sub
 
-   Private Sub CreateEntryOnDay(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub CreateEntryOnDay(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
       'Und crea nuovo evento alla data corrente 
       If MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(DateAdd(DateInterval.Day, ColumnIndex, AppSettings.LastRunTime), ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try
@@ -342,7 +342,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub OpenSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub OpenSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContactButton.Click
       'Modifica
       Try
          Cursor = Cursors.WaitCursor
@@ -362,7 +362,7 @@ Partial Public Class CalendarForm
       End Try
    End Sub
 
-   Private Sub CreateEntryForWeek(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub CreateEntryForWeek(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem26.Click
       If MessageBox.Show(ResourceStrings.GetString(-2071507447) & Format(DateAdd(DateInterval.Day, ColumnIndex, AppSettings.LastRunTime), ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071576657), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try
             Cursor = Cursors.WaitCursor
@@ -375,7 +375,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub CreateEntryForMonth(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub CreateEntryForMonth(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem27.Click
       If MessageBox.Show(ResourceStrings.GetString(-2071507362) & Format(DateAdd(DateInterval.Day, ColumnIndex, AppSettings.LastRunTime), ResourceStrings.GetString(-2071582849)) & ResourceStrings.GetString(-2071576657), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try
             Cursor = Cursors.WaitCursor
@@ -390,7 +390,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub CreateEntryForYear(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub CreateEntryForYear(ByVal sender As Object, ByVal e As System.EventArgs) Handles CutMenuItem.Click
       'Inserisce evento alla data corrente
       If MessageBox.Show(ResourceStrings.GetString(-2071510624) & Format(DateAdd(DateInterval.Day, ColumnIndex, AppSettings.LastRunTime), ResourceStrings.GetString(-2071583024)) & ResourceStrings.GetString(-2071576657), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try
@@ -404,7 +404,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub CreateEntryForToday(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub CreateEntryForToday(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsMenuItem.Click
 
       If MessageBox.Show(ResourceStrings.GetString(-2071507447) & Format(AppSettings.LastRunTime, ResourceStrings.GetString(-2071570527)) & ResourceStrings.GetString(-2071576657), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try

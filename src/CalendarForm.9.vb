@@ -6,7 +6,7 @@ Partial Public NotInheritable Class CalendarForm
     '********************************************************************************************************************************
     '* CONTROLS ON BUTTONS AND MNU EVENTS
     '********************************************************************************************************************************
-    Private Sub RebuildMonthView(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RebuildMonthView(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenuItem.Click
         If MessageBox.Show("Confirm the operation for the month of " & Format(AppSettings.LastRunTime, "MMMM yyyy") & "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -23,7 +23,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub RebuildYearView(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RebuildYearView(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
         If MessageBox.Show("Confirm the operation for the year " & Format(AppSettings.LastRunTime, "yyyy") & "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -39,7 +39,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub DeleteAppointment(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteAppointment(ByVal sender As Object, ByVal e As EventArgs) Handles ContactMenuItem.Click
         Dim cm As New OleDbCommand
 
         If MessageBox.Show("Would you like to really delete all appointments?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -99,11 +99,11 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub OnDeleteAppointmentClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnDeleteAppointmentClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem28.Click
         DeleteAppointment(sender, e)
     End Sub
 
-    Private Sub OpenSelectedAppointment(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenSelectedAppointment(ByVal sender As Object, ByVal e As EventArgs) Handles NewMenuItem.Click
         Try
             Cursor = Cursors.WaitCursor 'wait cursor
             ' This uses AppSettings.SelectedIndex, which the bulk delete sets to -1. Any exception
@@ -116,7 +116,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub ChooseDate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ChooseDate(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem24.Click
         ' The booking date is the panel's first day plus ColumnIndex days, with the time dropped.
         MyForms.GetForms().BookingForm.BookingDate = DateAdd(DateInterval.Day, ColumnIndex, DayViewPanel.Date.Date)
         If MessageBox.Show("Selected date: " & MyForms.GetForms().BookingForm.BookingDate & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
@@ -127,7 +127,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub AddDayBooking(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AddDayBooking(ByVal sender As Object, ByVal e As EventArgs) Handles PasteMenuItem.Click
         Dim Data As Double
         Dim MittDati As OleDbDataReader
         Dim Recr As Integer
@@ -176,7 +176,7 @@ Partial Public NotInheritable Class CalendarForm
         End With
     End Sub
 
-    Private Sub AddTimedBooking(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AddTimedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteMenuItem.Click
         Dim Data As Double
         Dim MittDati As OleDbDataReader
         Dim Recr As Integer
@@ -228,7 +228,7 @@ Partial Public NotInheritable Class CalendarForm
         End With
     End Sub
 
-    Private Sub AddSlotBooking(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AddSlotBooking(ByVal sender As Object, ByVal e As EventArgs) Handles ReportMenuItem.Click
         Try
             Dim Minutes As Integer
             Dim Data As Double
@@ -253,7 +253,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub AddRangeBookings(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AddRangeBookings(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem29.Click
         Dim Data As Double
         Dim MittDati As OleDbDataReader
         Dim Recr As Integer
@@ -331,7 +331,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub DeleteSelectedBooking(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles ReplaceMenuItem.Click
         Try
             Cursor = Cursors.WaitCursor 'wait cursor
             Dim Id As Long = DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Data
@@ -353,7 +353,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub CancelSelectedBooking(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CancelSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem30.Click
         Try
             Cursor = Cursors.WaitCursor 'wait cursor
             Dim Id As Long = DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Data
@@ -373,7 +373,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub ClearSelectedBooking(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem31.Click
         Try
             Cursor = Cursors.WaitCursor 'wait cursor
             Dim Id As Long = DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Data
@@ -393,7 +393,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub ConfirmAppointmentSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ConfirmAppointmentSelection(ByVal sender As Object, ByVal e As EventArgs) Handles SaveMenuItem.Click
         ' The guard reads AppSettings.InvalidIndex, while the prompt text reads
         ' DayViewPanel.SelectedAppointment.
         If AppSettings.InvalidIndex = -1 Then

@@ -20,7 +20,7 @@ Partial Public Class CalendarForm
         Dim cbValue As Double
         Dim i As Integer
         ' GetSetting returns the resource default when the registry key is missing.
-        Dim AppFontSize As Integer = GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587930), "AppFontSize", ResourceStrings.cxg(-2071578714))
+        Dim AppFontSize As Integer = GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587930), ResourceStrings.cxg(-2071583922), ResourceStrings.cxg(-2071578714))
 
         Dim cmTodo As New OleDbCommand
 

@@ -193,6 +193,8 @@ Namespace C1.Win.C1Input
                 Return _value
             End Get
             Set(ByVal v As Object)
+                ' A time of day (TimeSpan), as the program sets the time boxes, is kept as that time.
+                If TypeOf v Is TimeSpan Then v = Date.MinValue.Add(CType(v, TimeSpan))
                 _value = If(v Is Nothing OrElse IsDBNull(v), DBNull.Value, CDate(v))
                 _settingText = True
                 Text = If(IsDBNull(_value), String.Empty, FormatDate(CDate(_value)))

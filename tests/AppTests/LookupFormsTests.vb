@@ -303,7 +303,7 @@ Public Class LookupFormsTests
         f.Show()
         Try
             f.PathTextBox.Text = folder
-            CallHandler(f, "PathTextBox_KeyDown", f, New KeyEventArgs(Keys.Enter))
+            Raise(f.PathTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             ' The old installation kept its contacts in citas.adb and its appointments in cpersonales.adb.
             Assert.True(f.ContactsCheckBox.Enabled And f.NotesCheckBox.Enabled)
             Assert.False(f.AppointmentsCheckBox.Enabled Or f.AnnotationsCheckBox.Enabled)

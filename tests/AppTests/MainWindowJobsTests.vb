@@ -57,8 +57,7 @@ Public Class MainWindowJobsTests
         Assert.Equal(CStr(Today.Year), main.cboYear.Text)
         Assert.Equal(Today, main.DbiDate1.Date)
         Using New BoxAnswerer(DialogResult.OK)
-            main.DbiDate1.Date = New Date(2012, 1, 31)
-            CallHandler(main, "DbiDate1_DateChanged", main.DbiDate1, New DateRangeEventArgs(main.DbiDate1.Date, main.DbiDate1.Date))
+            ClickDay(main.DbiDate1, New Date(2012, 1, 31))
             main.cboMes.SelectedIndex = 1
             Assert.Equal(New Date(2012, 2, 29), AppSettings.LastRunTime)
             main.cboYear.Text = "2015"
@@ -91,7 +90,7 @@ Public Class MainWindowJobsTests
         main.WindowState = FormWindowState.Normal
         main.Bounds = New Drawing.Rectangle(30, 40, 900, 700)
         main.SplitContainer1.SplitterDistance = 260
-        CallHandler(main, "SplitContainer1_MouseLeave", main.SplitContainer1, EventArgs.Empty)
+        Raise(main.SplitContainer1, "OnMouseLeave", EventArgs.Empty)
         main.Close()
         Assert.Equal("Normal", GetSetting("AgendaVentana", "Posicion", "MainForm", ""))
         Assert.Equal("900", GetSetting("AgendaVentana", "Posicion", "Ancho", ""))

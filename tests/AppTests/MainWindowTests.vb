@@ -27,14 +27,14 @@ Public Class MainWindowTests
     <Fact>
     Public Sub DayButtonsStepTheProgramDate()
         Dim main As MainForm = MainWindow()
-        CallHandler(main, "cmdAdelante_Click", main.cmdAdelante, EventArgs.Empty)
+        Raise(main.cmdAdelante, "OnClick", EventArgs.Empty)
         Assert.Equal(Today.AddDays(1), AppSettings.LastRunTime)
         Assert.Equal(Today.AddDays(1), main.DbiDate1.Date)
-        CallHandler(main, "cmdAtras_Click", main.cmdAtras, EventArgs.Empty)
-        CallHandler(main, "cmdAtras_Click", main.cmdAtras, EventArgs.Empty)
+        Raise(main.cmdAtras, "OnClick", EventArgs.Empty)
+        Raise(main.cmdAtras, "OnClick", EventArgs.Empty)
         Assert.Equal(Today.AddDays(-1), AppSettings.LastRunTime)
         Assert.Equal(CStr(Today.AddDays(-1)), main.lblDia.Text)
-        CallHandler(main, "cmdHoy_Click", main.cmdHoy, EventArgs.Empty)
+        Raise(main.cmdHoy, "OnClick", EventArgs.Empty)
         Assert.Equal(Today, AppSettings.LastRunTime)
         main.Dispose()
     End Sub
@@ -43,8 +43,7 @@ Public Class MainWindowTests
     Public Sub CalendarDayAndMonthListSetTheProgramDate()
         Dim main As MainForm = MainWindow()
         Dim day As New Date(2013, 5, 14)
-        main.DbiDate1.Date = day
-        CallHandler(main, "DbiDate1_DateChanged", main.DbiDate1, New DateRangeEventArgs(day, day))
+        ClickDay(main.DbiDate1, day)
         Assert.Equal(day, AppSettings.LastRunTime)
         Assert.Equal(4, main.cboMes.SelectedIndex)
         main.cboMes.SelectedIndex = 8

@@ -24,8 +24,27 @@ Module TestSupport
         gate.Close()
     End Sub
 
-    ' Calls a handler by name, as its event would (for handlers that no Handles clause joins, and
-    ' for the private ones of a form's own controls).
+    ' What a control does for the user's click, key or mouse button: its own protected On... method,
+    ' which raises the event that the form's handler is joined to.
+    Friend Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
+        control.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, New Object() {e})
+    End Sub
+
+    ' A press on a day of a DBI date calendar: the point of that day's cell in the shown months.
+    Friend Sub ClickDay(ByVal calendar As Dbi.WinControl.Date.dbiDate, ByVal day As Date)
+        calendar.ShowDate = day
+        Dim dayAt As Reflection.MethodInfo = calendar.GetType().GetMethod("DayAt", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For y As Integer = 0 To calendar.Height - 1 Step 3
+            For x As Integer = 0 To calendar.Width - 1 Step 3
+                If CDate(dayAt.Invoke(calendar, New Object() {New Drawing.Point(x, y)})) = day Then
+                    Raise(calendar, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+                    Return
+                End If
+            Next
+        Next
+        Throw New ArgumentException("Day not shown: " & day)
+    End Sub
+
     Friend Sub CallHandler(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object())
         target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, args)
     End Sub

@@ -40,11 +40,6 @@ Public Class ViewTests
         Return days
     End Function
 
-    ' What the control does for the user's mouse button or key.
-    Private Shared Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
-        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {e})
-    End Sub
-
     Private Shared ReadOnly FirstOfMonth As Date = New Date(Today.Year, Today.Month, 1)
 
     <Fact>

@@ -21,7 +21,7 @@ Partial Public NotInheritable Class CalendarForm2
         Dim imageFlag As Integer
         ' The font size comes from the "Styles" setting. OnIncreaseSpan and OnDecreaseSpan write
         ' that same key, so each reload here uses the size they last saved.
-        Dim fontSize As Integer = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "GridFontSize"))
+        Dim fontSize As Integer = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "9"))
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -200,7 +200,7 @@ Partial Public NotInheritable Class CalendarForm2
 #End Region
 
 #Region "Personal Methods"
-    Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' This undoes the IsReadOnly = True set in OnFormLoad.
         AppSettings.IsReadOnly = False
     End Sub
@@ -209,21 +209,21 @@ Partial Public NotInheritable Class CalendarForm2
 
 #Region "Control Methods"
 
-    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         MyForms.GetForms().GetPopupForm().Close()
         ' The timers are stopped so that neither one fires while the form is closing.
         Me.GetTimer1().Enabled = False
         Me.GetTimer2().Enabled = False
     End Sub
 
-    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         AppSettings.IsReadOnly = True
         With Me.GetGrid()
             ' ReloadGrid looks these styles up by name, so the names must stay the same in both
             ' places.
             CurrentStyle = .Styles.Add("Blue")
-            CurrentStyle.Font = New Font(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), ResourceStrings.GetString(-2071578751), "MS Sans Serif"), CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "FontSize")), FontStyle.Regular)
+            CurrentStyle.Font = New Font(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), ResourceStrings.GetString(-2071578751), "MS Sans Serif"), CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "9")), FontStyle.Regular)
 
             CurrentStyle = .Styles.Add("Par")
             CurrentStyle.BackColor = System.Drawing.Color.PaleGreen
@@ -243,7 +243,7 @@ Partial Public NotInheritable Class CalendarForm2
         Me.GetDayView().DisplayCurrentTime = True
         ' Values 0 to 3 select a view directly. Value 4 defers to a second setting that uses the
         ' same 0 to 3 mapping. Any other value switches no view.
-        Select Case CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "CitaSeleccionada", "Vista"))
+        Select Case CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "CitaSeleccionada", "0"))
             Case 0 : SwitchToGridView(sender, e)
             Case 1 : ShowDayView(sender, e)
             Case 2 : SwitchToMonthView(sender, e)
@@ -289,7 +289,7 @@ Partial Public NotInheritable Class CalendarForm2
 
     End Sub
 
-    Private Sub OnBeforeRowEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs)
+    Private Sub OnBeforeRowEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles Grid.AfterEdit
         ' A row with an empty column 6 has no entry behind it, so the edit is cancelled.
         If CStr(Me.GetGrid().Item(e.Row, 6)) = String.Empty Then
             e.Cancel = True '// Si es una fila de cabecera debe salirse de aqui..
@@ -345,7 +345,7 @@ Partial Public NotInheritable Class CalendarForm2
         End If
     End Sub
 
-    Private Sub OnRowSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnRowSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Grid.DoubleClick
         '// Muestro la información del DateData referente al PPgar seleccionado en la grilla, en el indicador de msg...  
         If HoveredRow > 0 Then
             ' Column 6 holds the Direction value added in ReloadGrid.
@@ -353,14 +353,14 @@ Partial Public NotInheritable Class CalendarForm2
         End If
     End Sub
 
-    Private Sub OnGridMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnGridMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Grid.MouseDown
         ' OnRowSelected reads the row stored here, so the mouse-down must come before the
         ' selection.
         HoveredRow = Me.GetGrid().MouseRow '///// obtengo el numero de fila para obtener el ID de la tarea.
         Me.GetGrid().Row = HoveredRow
     End Sub
 
-    Private Sub OnFormResize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFormResize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         With Me.GetGrid()
             Dim scale As Decimal
             ' The column weights add up to 1000, so columns 0 to 5 fill the width left after the
@@ -376,10 +376,10 @@ Partial Public NotInheritable Class CalendarForm2
         End With
     End Sub
 
-    Private Sub OnIncreaseSpan(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnIncreaseSpan(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         ' The size is saved first, and then the current view is reloaded so that it can read the
         ' new value.
-        SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "GridFontSize")) + 1))
+        SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "9")) + 1))
         If ViewMode = 0 Then
             ReloadGrid()
         ElseIf ViewMode = 1 Then
@@ -391,8 +391,8 @@ Partial Public NotInheritable Class CalendarForm2
         End If
     End Sub
 
-    Private Sub OnDecreaseSpan(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "GridFontSize")) - 1))
+    Private Sub OnDecreaseSpan(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
+        SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "9")) - 1))
         If ViewMode = 0 Then
             ReloadGrid()
         ElseIf ViewMode = 1 Then

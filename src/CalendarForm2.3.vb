@@ -14,7 +14,7 @@ Partial Public NotInheritable Class CalendarForm2
     Public SavedDate As DateTime
 
     Private SkipLoad As Boolean
-    Private Sub DeleteSelectedItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSelectedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
         Try
             Dim idevento As Integer
             Dim textoMostrar As String
@@ -64,7 +64,7 @@ Partial Public NotInheritable Class CalendarForm2
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub ExcludeDayOff(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExcludeDayOff(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         If MessageBox.Show(Messages.Text_Message(458) & Format(AppSettings.LastRunTime, Messages.Text_Message(221)) & Messages.Text_Message(27), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             ' ToOADate gives days as a Double whose fractional part is the time of day, so 0.5 is
             ' noon. Here the full timestamp is passed, while ExcludeDayOn passes the date
@@ -72,13 +72,13 @@ Partial Public NotInheritable Class CalendarForm2
             EntryOperations.DeleteEntries(AppSettings.LastRunTime.ToOADate, 0)
         End If
     End Sub
-    Private Sub ExcludeDayOn(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExcludeDayOn(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         If MessageBox.Show(Messages.Text_Message(457) & Format(AppSettings.LastRunTime, Messages.Text_Message(221)) & Messages.Text_Message(459), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             EntryOperations.DeleteEntries(AppSettings.LastRunTime.Date.ToOADate, 1)
         End If
 
     End Sub
-    Private Sub OpenDayEditor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenDayEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolbarButton1.Click
         Dim f As New EntryForm
         ' The date is set after Show, so it is applied after the form's Load has already run.
         f.Show()
@@ -92,7 +92,7 @@ Partial Public NotInheritable Class CalendarForm2
         End If
         f.StartTimePicker.Focus()
     End Sub
-    Private Sub ExcludeMonth(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExcludeMonth(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
         If MessageBox.Show(Messages.Text_Message(460) & Format(AppSettings.LastRunTime, Messages.Text_Message(461)) & Messages.Text_Message(459), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             ' The month's date comes from parsing text built from message fragments plus the month
             ' and year, so CDate's result depends on those fragments and the current culture.
@@ -100,13 +100,13 @@ Partial Public NotInheritable Class CalendarForm2
         End If
 
     End Sub
-    Private Sub ExcludeYear(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ExcludeYear(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         If MessageBox.Show(Messages.Text_Message(464) & Format(AppSettings.LastRunTime, Messages.Text_Message(465)) & Messages.Text_Message(459), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             EntryOperations.DeleteEntries(CDate(Messages.Text_Message(466) & CStr(Year(AppSettings.LastRunTime))).ToOADate, 1)
         End If
 
     End Sub
-    Private Sub DeleteCheckedRows(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteCheckedRows(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Me.Grid
         Dim anyChecked As Boolean = False
         For Each Row1 As C1.Win.C1FlexGrid.Row In grid.Rows
@@ -148,7 +148,7 @@ Partial Public NotInheritable Class CalendarForm2
         End Try
         grid = Nothing
     End Sub
-    Private Sub OpenCurrentItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenCurrentItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarButton2.Click
         If Me.ViewMode = 0 Then
             If Me.HoveredRow > 0 Then
                 Call EntryOperations.LoadEntryIntoForm(CLng(Me.Grid(Me.HoveredRow, 6)), 0)
@@ -161,12 +161,12 @@ Partial Public NotInheritable Class CalendarForm2
         End If
 
     End Sub
-    Private Sub ShowHelpPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SplitButton1.ButtonClick
         My.Forms.frmFrameZoomModal.cadena_ser = Messages.Text_Message(477)
         My.Forms.frmFrameZoomModal.Show()
         My.Forms.frmFrameZoomModal.TopMost = True
     End Sub
-    Private Sub PrintCurrentView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintCurrentView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarButton4.Click
         Try
             Dim ppd As System.Drawing.Printing.PrintDocument
             If Me.ViewMode = 0 Then
@@ -212,32 +212,32 @@ Partial Public NotInheritable Class CalendarForm2
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub EditDayFromMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditDayFromMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         Call Me.OpenDayEditor(sender, e)
     End Sub
-    Private Sub OpenSelectedRow(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedRow(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
         If Me.HoveredRow > 0 Then
             Call EntryOperations.LoadEntryIntoForm(CLng(Me.Grid(Me.HoveredRow, 6)), 0)
         End If
     End Sub
-    Private Sub ShowNotesPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowNotesPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarButton3.Click
         My.Forms.frmFrameZoomModal.cadena_ser = Messages.Text_Message(477)
         My.Forms.frmFrameZoomModal.Show()
         My.Forms.frmFrameZoomModal.TopMost = True
     End Sub
-    Private Sub DeleteSelectedFromEvent(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSelectedFromEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
         Call Me.DeleteSelectedItem(sender, e)
     End Sub
-    Private Sub DeleteCheckedFromEvent(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteCheckedFromEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         Call Me.DeleteCheckedRows(sender, e)
     End Sub
-    Private Sub ShowReportPanel(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowReportPanel(ByVal sender As Object, ByVal e As EventArgs) Handles SearchItem.Click
         My.Forms.frmSearch.Show()
     End Sub
-    Private Sub ShowSearchPanel(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowSearchPanel(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem12.Click
         My.Forms.frmSearch.Show()
     End Sub
-    Private Sub SwitchToMonthView(sender As Object, e As EventArgs)
+    Private Sub SwitchToMonthView(sender As Object, e As EventArgs) Handles ToolbarButton6.Click
         With Me.GetCalendar
             Me.ViewMode = 2
             ' The view mode is persisted as text, "0", "2" or "3", matching ViewMode.
@@ -259,7 +259,7 @@ Partial Public NotInheritable Class CalendarForm2
         End With
 
     End Sub
-    Private Sub SwitchToGridView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SwitchToGridView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarButton5.Click
         Me.ViewMode = 0
         SaveSetting(Messages.Text_Message(472), Messages.Text_Message(478), Messages.Text_Message(480), "0")
         SavedDate = Nothing
@@ -278,7 +278,7 @@ Partial Public NotInheritable Class CalendarForm2
         Call ReloadGrid()
 
     End Sub
-    Private Sub SwitchToWeekView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SwitchToWeekView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarButton7.Click
         With Me.GetCalendar
             Me.ViewMode = 3
             SaveSetting(Messages.Text_Message(472), Messages.Text_Message(478), Messages.Text_Message(480), "3")
@@ -297,7 +297,7 @@ Partial Public NotInheritable Class CalendarForm2
         End With
     End Sub
 
-    Private Sub ShowAppointmentTooltip(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.AppointmentItemEventArgs)
+    Private Sub ShowAppointmentTooltip(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.AppointmentItemEventArgs) Handles Calendar.AppointmentItemMouseEnter
         Try
             ' The timer stays off while both tooltips are rebuilt, and only one tooltip is visible
             ' at a time.
@@ -314,12 +314,12 @@ Partial Public NotInheritable Class CalendarForm2
         Catch
         End Try
     End Sub
-    Private Sub MarkAppointmentDeleting(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.AppointmentItemEventArgs)
+    Private Sub MarkAppointmentDeleting(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.AppointmentItemEventArgs) Handles Calendar.AppointmentItemDoubleClick
         ' Sets SkipLoad before the entry is opened.
         Me.SkipLoad = True
         EntryOperations.LoadEntryIntoForm(CLng(e.AppointmentItem.Data), 0)
     End Sub
-    Private Sub ShowDayTooltip(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.ArrowIndicatorClickEventArgs)
+    Private Sub ShowDayTooltip(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.ArrowIndicatorClickEventArgs) Handles Calendar.ArrowIndicatorClick
         Dim msg2 As String = String.Empty
         Dim ai As Dbi.PIM.dbiAppointmentItem
         Dim CheckHours As Boolean
@@ -393,7 +393,7 @@ Partial Public NotInheritable Class CalendarForm2
         End Try
     End Sub
 
-    Private Sub OpenNewAppointment(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenNewAppointment(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
         Dim f As New EntryForm
         f.Show()
         f.RecordLabel.Visible = False
@@ -402,7 +402,7 @@ Partial Public NotInheritable Class CalendarForm2
         f.StartTimePicker.Focus()    'selecciona el control
 
     End Sub
-    Private Sub HandleCalendarMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub HandleCalendarMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Calendar.MouseDown
         Try
             Dim calendar As Dbi.WinControl.Calendar.dbiCalendar = Me.GetCalendar
             ' The index and the date are kept on the form because the context-menu handlers act on
@@ -436,10 +436,10 @@ Partial Public NotInheritable Class CalendarForm2
         End Try
 
     End Sub
-    Private Sub OpenAppointmentData(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenAppointmentData(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem16.Click
         EntryOperations.LoadEntryIntoForm(CLng(Me.GetCalendar.Appointments(Me._selectedAppointmentIndex).Data), 0)
     End Sub
-    Private Sub DeleteSelectedAppointment(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteSelectedAppointment(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem17.Click
         Dim calendar As Dbi.WinControl.Calendar.dbiCalendar = Me.GetCalendar
         If Me._selectedAppointmentIndex >= 0 Then
             Dim msg As String = Messages.Text_Message(528) + calendar.Appointments(Me._selectedAppointmentIndex).Text + Messages.Text_Message(531) + Format(Me.SavedDate, Messages.Text_Message(221)) + ".?"
@@ -480,7 +480,7 @@ Partial Public NotInheritable Class CalendarForm2
         End If
         calendar = Nothing
     End Sub
-    Private Sub ExcludeSelectedDay(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExcludeSelectedDay(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
         Dim msg As String = Messages.Text_Message(458) + Format(Me.SavedDate, Messages.Text_Message(221)) + Messages.Text_Message(27)
 
         If MessageBox.Show(msg, AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
@@ -489,7 +489,7 @@ Partial Public NotInheritable Class CalendarForm2
         End If
 
     End Sub
-    Private Sub ToggleAllRows(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleAllRows(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolbarButton9.Click
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Me.Grid
         ' Row 0 is the header, so a count of 1 means there are no data rows.
         If grid.Rows.Count > 1 Then
@@ -513,7 +513,7 @@ Partial Public NotInheritable Class CalendarForm2
         End If
         grid = Nothing
     End Sub
-    Private Sub ShowHelpTopic(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelpTopic(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem9.Click
         'Muestra la ventana de ayuda
         System.Windows.Forms.Help.ShowHelp(Me, LinkApp.help_name, HelpNavigator.TopicId, "392")
 
@@ -524,7 +524,7 @@ Partial Public NotInheritable Class CalendarForm2
     ''' </summary>
     Public Sub PrepareRefresh()
     End Sub
-    Private Sub RefreshOnInterval(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RefreshOnInterval(ByVal sender As Object, ByVal e As EventArgs) Handles Timer2.Tick
         Try
             Dim retorno As Double = DataAccess.DataAccess.ConsultaUltimaConciliacion(Messages.Text_Message(347), QueryMode.Appointments)
             ' Only a strictly larger value triggers a reload. LastRefreshed starts at 0, so the

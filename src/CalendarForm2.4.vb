@@ -12,7 +12,7 @@ Partial Public NotInheritable Class CalendarForm2
     ''' </summary>
     Private Shadows TextChanged As Boolean
 
-    Private Sub ShowDayView(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub ShowDayView(ByVal e As Object, ByVal av As System.EventArgs) Handles ToolbarButton10.Click
         ViewMode = 1
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), ResourceStrings.GetString(-2071583556), ResourceStrings.GetString(-2071588053))
         SavedDate = Nothing
@@ -32,16 +32,16 @@ Partial Public NotInheritable Class CalendarForm2
         End With
         Call LoadDayView()
     End Sub
-    Private Sub OnAfterAppointmentChange(ByVal e As System.Object, ByVal av As AfterAppointmentChangeEventArgs)
+    Private Sub OnAfterAppointmentChange(ByVal e As System.Object, ByVal av As AfterAppointmentChangeEventArgs) Handles DayView.AfterAppointmentChange
         AppointmentMoved = True
     End Sub
-    Private Sub OnAppointmentDoubleClick(ByVal e As System.Object, ByVal av As AppointmentDoubleClickEventArgs)
+    Private Sub OnAppointmentDoubleClick(ByVal e As System.Object, ByVal av As AppointmentDoubleClickEventArgs) Handles DayView.AppointmentDoubleClick
         ' This uses the index stored by OnDayViewMouseClick, not the event arguments.
         EntryOperations.LoadEntryIntoForm(CLng(Me.GetDayView().Appointments(SelectedAppointmentIndex).Data), 0)
         ' Setting -1 clears the selection after the entry is loaded.
         Me.GetDayView().SelectedAppointment = -1
     End Sub
-    Private Sub OnAppointmentLeftClick(ByVal e As System.Object, ByVal av As AppointmentLeftClickEventArgs)
+    Private Sub OnAppointmentLeftClick(ByVal e As System.Object, ByVal av As AppointmentLeftClickEventArgs) Handles DayView.AppointmentLeftClick
         IsAdding = False
         Try
             ' Exceptions here are ignored, for example when av.Index has no matching appointment.
@@ -49,7 +49,7 @@ Partial Public NotInheritable Class CalendarForm2
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub OnAppointmentTextChange(ByVal e As System.Object, ByVal av As AppointmentTextChangeEventArgs)
+    Private Sub OnAppointmentTextChange(ByVal e As System.Object, ByVal av As AppointmentTextChangeEventArgs) Handles DayView.AppointmentTextChange
         TextChanged = True
         Try
             If Not IsNothing(av.Appointment) Then
@@ -66,10 +66,10 @@ Partial Public NotInheritable Class CalendarForm2
         Catch : MessageBox.Show(ResourceStrings.GetString(-2071570218), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End Try
     End Sub
-    Private Sub OnBeforeAppointmentAdd(ByVal e As System.Object, ByVal av As BeforeAppointmentAddEventArgs)
+    Private Sub OnBeforeAppointmentAdd(ByVal e As System.Object, ByVal av As BeforeAppointmentAddEventArgs) Handles DayView.BeforeAppointmentAdd
         IsAdding = True
     End Sub
-    Private Sub OnBeforeAppointmentChange(ByVal e As System.Object, ByVal av As BeforeAppointmentChangeEventArgs)
+    Private Sub OnBeforeAppointmentChange(ByVal e As System.Object, ByVal av As BeforeAppointmentChangeEventArgs) Handles DayView.BeforeAppointmentChange
         ' The change is saved only when no add is under way, the text has not been edited, and a
         ' move has been flagged.
         If Not IsAdding And Not TextChanged And AppointmentMoved Then
@@ -77,7 +77,7 @@ Partial Public NotInheritable Class CalendarForm2
             SaveAppointment(av.Index, 0)
         End If
     End Sub
-    Private Sub OnDayViewMouseClick(ByVal e As Object, ByVal av As MouseEventArgs)
+    Private Sub OnDayViewMouseClick(ByVal e As Object, ByVal av As MouseEventArgs) Handles DayView.MouseClick
         With Me.GetDayView()
             ' A negative index means no appointment was hit, and the menu handlers check for this
             ' with >= 0.
@@ -95,7 +95,7 @@ Partial Public NotInheritable Class CalendarForm2
             End If
         End With
     End Sub
-    Private Sub OpenNewAppointment2(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub OpenNewAppointment2(ByVal e As Object, ByVal av As System.EventArgs) Handles NewItem.Click
         Dim ap As EntryForm = New EntryForm
         ' The form is shown before it is filled, and any failure while filling it is ignored,
         ' leaving the form open.
@@ -108,10 +108,10 @@ Partial Public NotInheritable Class CalendarForm2
             ap.BodyText.Focus()
         Catch : End Try
     End Sub
-    Private Sub OpenSelectedAppointment(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub OpenSelectedAppointment(ByVal e As Object, ByVal av As System.EventArgs) Handles OpenItem.Click
         If SelectedAppointmentIndex >= 0 Then EntryOperations.LoadEntryIntoForm(CLng(Me.GetDayView().Appointments(SelectedAppointmentIndex).Data), 0)
     End Sub
-    Private Sub DeleteSelectedAppointment2(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub DeleteSelectedAppointment2(ByVal e As Object, ByVal av As System.EventArgs) Handles DeleteItem.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             If SelectedAppointmentIndex >= 0 Then
@@ -135,24 +135,24 @@ Partial Public NotInheritable Class CalendarForm2
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub ShowHelp(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub ShowHelp(ByVal e As Object, ByVal av As System.EventArgs) Handles ToolbarButton8.Click
         MyForms.GetForms().HelpWindow.HelpTopic = ResourceStrings.GetString(-2071584768) : MyForms.GetForms().HelpWindow.Show() : MyForms.GetForms().HelpWindow.TopMost = True
     End Sub
-    Private Sub OnAfterTimeSelect(ByVal e As System.Object, ByVal av As AfterTimeSelectEventArgs)
+    Private Sub OnAfterTimeSelect(ByVal e As System.Object, ByVal av As AfterTimeSelectEventArgs) Handles DayView.AfterTimeSelect
         SelectionStart = av.Start : SelectionEnd = av.End
     End Sub
-    Private Sub OnFormShown(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub OnFormShown(ByVal e As Object, ByVal av As System.EventArgs) Handles Me.Shown
         ' SkipLoad suppresses one load and is then reset, so only the next Shown event is skipped.
         If Not SkipLoad Then ShowDayView(e, av)
         SkipLoad = False
     End Sub
-    Private Sub HideTooltips(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub HideTooltips(ByVal e As Object, ByVal av As System.EventArgs) Handles Timer1.Tick
         ' Timer1 is stopped before both tooltips are cleared and hidden from the calendar.
         Me.GetTimer1().Enabled = False
         Me.GetToolTip1().RemoveAll() : Me.GetToolTip1().Hide(Me.GetCalendar())
         Me.GetToolTip2().RemoveAll() : Me.GetToolTip2().Hide(Me.GetCalendar())
     End Sub
-    Private Sub OnGridMouseWheel(ByVal e As Object, ByVal av As MouseEventArgs)
+    Private Sub OnGridMouseWheel(ByVal e As Object, ByVal av As MouseEventArgs) Handles Grid.MouseWheel
         With Me.GetGrid()
             Dim ap As Integer = av.Delta
             ' Each wheel event moves the grid by exactly one row, whatever the size of Delta. A

@@ -112,7 +112,10 @@ Public Class ViewTests
 
     <Fact>
     Public Sub RemindersViewOpensMaximizedInTheMainPanel()
-        _main.ToolStripButton4_Click(_main.ToolStripButton4, EventArgs.Empty)
+        ' The view's loaders end in the program's own messages (their connection is hidden).
+        Using New BoxAnswerer(DialogResult.OK)
+            _main.ToolStripButton4_Click(_main.ToolStripButton4, EventArgs.Empty)
+        End Using
         Dim reminders As CalendarForm2 = MyForms.GetForms.RemindersView
         Assert.False(reminders.TopLevel)
         Assert.Same(_main.SplitContainer1.Panel2, reminders.Parent)

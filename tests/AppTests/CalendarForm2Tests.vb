@@ -127,6 +127,9 @@ Public Class CalendarForm2Tests
             Assert.True(view.ToolbarButton9.Enabled)
             Assert.True(boxes.Shown > before)
             Assert.StartsWith("Se ha producido un error.", boxes.Texts(before))
+            ' The form's Resize spreads the columns over the grid's width.
+            Dim scale As Decimal = CDec((view.Grid.Width - SystemInformation.VerticalScrollBarWidth) / 1000)
+            Assert.Equal(Convert.ToInt32(550 * scale), view.Grid.Cols(5).Width)
         End Using
     End Sub
 
@@ -159,6 +162,8 @@ Public Class CalendarForm2Tests
             view.Grid.Col = 4
             Dim before As Integer = boxes.Shown
             Raise(view.Grid, "OnKeyDown", New KeyEventArgs(Keys.F2))
+            ' Nothing is written while the cell is being edited; the edit is kept once it is done.
+            Assert.Equal(before, boxes.Shown)
             Dim editor As TextBox = view.Grid.Controls.OfType(Of TextBox)().Single()
             editor.Text = "Semanal"
             Raise(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
@@ -357,6 +362,61 @@ Public Class CalendarForm2Tests
             view.NewItem.PerformClick()
             Dim editor As EntryForm = Application.OpenForms.OfType(Of EntryForm)().Single()
             Assert.Equal(clicked.Date, editor.DateField.Date)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FontSizeMenuItemsStepTheSavedSize()
+        Using New BoxAnswerer(DialogResult.OK)
+            Dim view As CalendarForm2 = OpenFromToolbar()
+            view.ToolbarButton5.PerformClick()
+            Dim size As Integer = CInt(GetSetting("#-2071585107", "#-2071587902", "Styles", "9"))
+            view.MenuItem7.PerformClick()
+            Assert.Equal(CStr(size + 1), GetSetting("#-2071585107", "#-2071587902", "Styles"))
+            view.MenuItem8.PerformClick()
+            view.MenuItem8.PerformClick()
+            Assert.Equal(CStr(size - 1), GetSetting("#-2071585107", "#-2071587902", "Styles"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TimedRefreshRunsWhileExportingAndStopsWhenTheViewCloses()
+        AppSettings.IsExporting = True
+        Using New BoxAnswerer(DialogResult.OK)
+            Dim view As CalendarForm2 = OpenFromToolbar()
+            Assert.True(view.Timer2.Enabled)
+            Assert.True(view.LastRefreshed > 0)
+            view.Close()
+            Assert.False(view.Timer2.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ZoomAndHelpButtonsOpenTheirWindows()
+        Using New BoxAnswerer(DialogResult.OK)
+            Dim view As CalendarForm2 = OpenFromToolbar()
+            view.ToolbarButton3.PerformClick()
+            Assert.True(MyForms.GetForms.frmFrameZoomModal.Visible)
+            Assert.Equal("#477", MyForms.GetForms.frmFrameZoomModal.cadena_ser)
+            view.ToolbarButton8.PerformClick()
+            Assert.True(MyForms.GetForms.HelpWindow.Visible)
+            Assert.Equal(view.Text, MyForms.GetForms.HelpWindow.HelpTopic)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewFromTheCalendarMenuOpensTheEditorOnThePressedDay()
+        Using New BoxAnswerer(DialogResult.OK)
+            Dim view As CalendarForm2 = OpenFromToolbar()
+            Assert.Throws(Of InvalidCastException)(Sub() view.ToolbarButton6.PerformClick())
+            Dim x As Integer = view.Calendar.Width \ 2
+            Dim y As Integer = view.Calendar.Height \ 2
+            Dim pressed As Date = view.Calendar.DateAt(x, y)
+            Raise(view.Calendar, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+            Assert.Equal(pressed, view.SavedDate)
+            view.MenuItem15.PerformClick()
+            Dim editor As EntryForm = Application.OpenForms.OfType(Of EntryForm)().Single()
+            Assert.Equal(pressed, editor.DateField.Date)
         End Using
     End Sub
 

@@ -66,9 +66,9 @@ Module FormNames
         End Get
     End Property
 
-    Public ReadOnly Property AjustesCopiasSeguridad() As BackupForm
+    Public ReadOnly Property AjustesCopiasSeguridad() As BackupScheduleForm
         Get
-            Return My.Forms.BackupForm
+            Return My.Forms.BackupScheduleForm
         End Get
     End Property
 

@@ -33,7 +33,7 @@ Public Class ImportForm
                 bd.Open()
 
                 cmd.Connection = bd
-                cmd.CommandText = "select distinct(L2DESC) from Listas where l1='INDICATIVO'"
+                cmd.CommandText = "select distinct(L2DESC), L2ID from Listas where l1='INDICATIVO'"
 
                 Dim dato As OleDbDataReader
                 dato = cmd.ExecuteReader()
@@ -43,7 +43,7 @@ Public Class ImportForm
                     C1Blocs.ClearItems()
 
                     Do While dato.Read = True
-                        C1Blocs.AddItem(CStr(dato.Item("L2DESC")) & "," & CStr(dato.Item("L2ID")))
+                        C1Blocs.AddItem(CStr(dato.Item("L2DESC")) & C1Blocs.AddItemSeparator & CStr(dato.Item("L2ID")))
                     Loop
 
                     btnImportar.Enabled = True

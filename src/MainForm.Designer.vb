@@ -38,6 +38,9 @@ Partial Class MainForm
         Me.NuevaNotaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton
         Me.OpcionesDelProgramaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.OpcionesDeCitasYAlarmasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.PreferenciasDelCalendarioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.LugaresDeTrabajoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.UtilidadesYHerramientasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ActualizaciónDelProgramaPorInternetToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ActualizaciónDeFiestasOficialesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -46,6 +49,7 @@ Partial Class MainForm
         Me.RealizarOProgramarCopiasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.RestaurarDatosDesdeCopiaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ImportarDatosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.LocalizarTextoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AyudaYRegistroToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AyudaDelProgramaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.RegistroToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -217,7 +221,7 @@ Partial Class MainForm
         'ToolStripDropDownButton1
         '
         Me.ToolStripDropDownButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpcionesDelProgramaToolStripMenuItem, Me.menuCambioLugar, Me.menuControlAccesos, Me.UtilidadesYHerramientasToolStripMenuItem, Me.AyudaYRegistroToolStripMenuItem, Me.SalirToolStripMenuItem})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpcionesDelProgramaToolStripMenuItem, Me.OpcionesDeCitasYAlarmasToolStripMenuItem, Me.PreferenciasDelCalendarioToolStripMenuItem, Me.LugaresDeTrabajoToolStripMenuItem, Me.menuCambioLugar, Me.menuControlAccesos, Me.UtilidadesYHerramientasToolStripMenuItem, Me.AyudaYRegistroToolStripMenuItem, Me.SalirToolStripMenuItem})
         Me.ToolStripDropDownButton1.Image = CType(resources.GetObject("ToolStripDropDownButton1.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton1.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -232,9 +236,27 @@ Partial Class MainForm
         Me.OpcionesDelProgramaToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
         Me.OpcionesDelProgramaToolStripMenuItem.Text = "Opciones del programa"
         '
+        'OpcionesDeCitasYAlarmasToolStripMenuItem
+        '
+        Me.OpcionesDeCitasYAlarmasToolStripMenuItem.Name = "OpcionesDeCitasYAlarmasToolStripMenuItem"
+        Me.OpcionesDeCitasYAlarmasToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
+        Me.OpcionesDeCitasYAlarmasToolStripMenuItem.Text = "Opciones de citas y alarmas"
+        '
+        'PreferenciasDelCalendarioToolStripMenuItem
+        '
+        Me.PreferenciasDelCalendarioToolStripMenuItem.Name = "PreferenciasDelCalendarioToolStripMenuItem"
+        Me.PreferenciasDelCalendarioToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
+        Me.PreferenciasDelCalendarioToolStripMenuItem.Text = "Preferencias del calendario"
+        '
+        'LugaresDeTrabajoToolStripMenuItem
+        '
+        Me.LugaresDeTrabajoToolStripMenuItem.Name = "LugaresDeTrabajoToolStripMenuItem"
+        Me.LugaresDeTrabajoToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
+        Me.LugaresDeTrabajoToolStripMenuItem.Text = "Lugares de trabajo y bases de datos"
+        '
         'UtilidadesYHerramientasToolStripMenuItem
         '
-        Me.UtilidadesYHerramientasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ActualizaciónDelProgramaPorInternetToolStripMenuItem, Me.ActualizaciónDeFiestasOficialesToolStripMenuItem, Me.ModificarOnomásticasToolStripMenuItem, Me.CopiasDeSeguridadToolStripMenuItem, Me.ImportarDatosToolStripMenuItem})
+        Me.UtilidadesYHerramientasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ActualizaciónDelProgramaPorInternetToolStripMenuItem, Me.ActualizaciónDeFiestasOficialesToolStripMenuItem, Me.ModificarOnomásticasToolStripMenuItem, Me.CopiasDeSeguridadToolStripMenuItem, Me.ImportarDatosToolStripMenuItem, Me.LocalizarTextoToolStripMenuItem})
         Me.UtilidadesYHerramientasToolStripMenuItem.Name = "UtilidadesYHerramientasToolStripMenuItem"
         Me.UtilidadesYHerramientasToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
         Me.UtilidadesYHerramientasToolStripMenuItem.Text = "Utilidades y herramientas"
@@ -281,6 +303,12 @@ Partial Class MainForm
         Me.ImportarDatosToolStripMenuItem.Name = "ImportarDatosToolStripMenuItem"
         Me.ImportarDatosToolStripMenuItem.Size = New System.Drawing.Size(284, 22)
         Me.ImportarDatosToolStripMenuItem.Text = "Importar datos"
+        '
+        'LocalizarTextoToolStripMenuItem
+        '
+        Me.LocalizarTextoToolStripMenuItem.Name = "LocalizarTextoToolStripMenuItem"
+        Me.LocalizarTextoToolStripMenuItem.Size = New System.Drawing.Size(284, 22)
+        Me.LocalizarTextoToolStripMenuItem.Text = "Localizar texto"
         '
         'AyudaYRegistroToolStripMenuItem
         '
@@ -962,6 +990,9 @@ Partial Class MainForm
     Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents OpcionesDelProgramaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpcionesDeCitasYAlarmasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferenciasDelCalendarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LugaresDeTrabajoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UtilidadesYHerramientasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ActualizaciónDelProgramaPorInternetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ActualizaciónDeFiestasOficialesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -970,6 +1001,7 @@ Partial Class MainForm
     Friend WithEvents RealizarOProgramarCopiasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RestaurarDatosDesdeCopiaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImportarDatosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LocalizarTextoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AyudaYRegistroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AyudaDelProgramaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RegistroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

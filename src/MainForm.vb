@@ -103,7 +103,8 @@ Public Class MainForm
 
             If AppSettings.LicenseKind <> "actualizadp" Then
                 Dim Respuesta As Integer
-                Respuesta = CInt(GetSetting("AgendaObreren", "Registro", "Version", "0"))
+                ' The what's-new box (NoticeForm) counts its Aceptar under this key.
+                Respuesta = CInt(GetSetting("Agenda de familias", "Novedades", "Contador", "0"))
                 If Respuesta < 2 Then
                     MyForms.GetForms.WelcomeForm.Show()
                 End If
@@ -673,6 +674,18 @@ Public Class MainForm
         MyForms.GetForms.OptionsForm.Show()
     End Sub
 
+    Private Sub OpcionesDeCitasYAlarmasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpcionesDeCitasYAlarmasToolStripMenuItem.Click
+        MyForms.GetForms.AlarmSettingsForm.Show()
+    End Sub
+
+    Private Sub PreferenciasDelCalendarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreferenciasDelCalendarioToolStripMenuItem.Click
+        MyForms.GetForms.FontColorForm.Show()
+    End Sub
+
+    Private Sub LugaresDeTrabajoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LugaresDeTrabajoToolStripMenuItem.Click
+        MyForms.GetForms.OptionsForm2.Show()
+    End Sub
+
     Private Sub ActualizaciónDelProgramaPorInternetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizaciónDelProgramaPorInternetToolStripMenuItem.Click
         MyForms.GetForms.UpdateForm.Show()
     End Sub
@@ -695,6 +708,12 @@ Public Class MainForm
 
     Private Sub ImportarDatosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportarDatosToolStripMenuItem.Click
         MyForms.GetForms.ImportForm.Show()
+    End Sub
+
+    Private Sub LocalizarTextoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocalizarTextoToolStripMenuItem.Click
+        ' The filter fills the query window's grid for the kind picked there, so that window is shown too.
+        MyForms.GetForms.ContenedorConsulta.Show()
+        MyForms.GetForms.FilterForm.Show()
     End Sub
 
     Private Sub AyudaDelProgramaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AyudaDelProgramaToolStripMenuItem.Click

@@ -1,0 +1,159 @@
+' Small gaps of the main window and the tray host: the what's-new box's counter, the backup schedule
+' window, the menu items of the option and filter windows, and ImportForm's bloc list.
+Imports Mono.Data.Sqlite
+
+Public Class SmallGapsTests
+    Implements IDisposable
+
+    Public Sub New()
+        RunGate()
+    End Sub
+
+    ' Each test leaves no window open behind it.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using New BoxAnswerer(DialogResult.OK)
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If Not f.IsDisposed Then f.Close()
+            Next
+        End Using
+    End Sub
+
+    ' What the gate's tick does: shows MainMDIP; the day counters' hidden SQL ends in two boxes.
+    Private Shared Function MainWindowAsTheGateShowsIt() As MainForm
+        Using New BoxAnswerer(DialogResult.OK)
+            MainMDIP.Show()
+        End Using
+        Return MainMDIP
+    End Function
+
+    ' The main window is closed and shown again, as on the next start; whether the box came up.
+    Private Shared Function NextStartShowsTheNews() As Boolean
+        MainMDIP.Close()
+        MainWindowAsTheGateShowsIt()
+        Return Application.OpenForms.OfType(Of NoticeForm)().Any(Function(f) f.Visible)
+    End Function
+
+    <Fact>
+    Public Sub WhatsNewBoxStopsOnceAcknowledged()
+        SaveSetting("Agenda de familias", "Novedades", "Contador", "0")
+        Try
+            MainWindowAsTheGateShowsIt()
+            Assert.True(MyForms.GetForms.WelcomeForm.Visible)
+            MyForms.GetForms.WelcomeForm.OkButton.PerformClick()
+            Assert.Equal("1", GetSetting("Agenda de familias", "Novedades", "Contador", ""))
+            ' The main window shows it while fewer than two Aceptar have been counted.
+            Assert.True(NextStartShowsTheNews())
+            MyForms.GetForms.WelcomeForm.OkButton.PerformClick()
+            Assert.False(NextStartShowsTheNews())
+        Finally
+            DeleteSetting("Agenda de familias")
+        End Try
+    End Sub
+
+    ' The tray host's item opens the schedule window; the days from Sunday to Saturday.
+    Private Shared Function ScheduleWindow(ByVal host As MainForm2) As BackupScheduleForm
+        host.RealizarOProgramarToolStripMenuItem.PerformClick()
+        Return Application.OpenForms.OfType(Of BackupScheduleForm)().Single(Function(f) f.Visible)
+    End Function
+
+    Private Shared Function Days(ByVal f As BackupScheduleForm) As CheckBox()
+        Return {f.chkDomingo, f.chkLunes, f.chkMartes, f.chkMiercoles, f.chkJueves, f.chkViernes, f.chkSabado}
+    End Function
+
+    <Fact>
+    Public Sub ScheduleWindowWritesTheFileTheTrayHostReads()
+        Dim file As String = AppSettings.SixthDatabase & "CopiasProgramadas.dat"
+        Dim host As MainForm2 = MyForms.GetForms.MainForm2
+        Try
+            ' Every day but today: Timer2 comes on and checks hourly.
+            Dim f As BackupScheduleForm = ScheduleWindow(host)
+            f.txtRuta.Text = Path.GetTempPath()
+            For Each day As CheckBox In Days(f)
+                day.Checked = True
+            Next
+            Days(f)(Now.DayOfWeek).Checked = False
+            f.dtpHora.Value = Today.AddSeconds(86399)
+            f.btnAceptar.PerformClick()
+            Assert.True(f.IsDisposed)
+            Assert.True(host.Timer2.Enabled)
+            Assert.Equal(3600000, host.Timer2.Interval)
+
+            ' Today at a time still to come: Timer2 watches every second for the copy.
+            f = ScheduleWindow(host)
+            f.txtRuta.Text = Path.GetTempPath()
+            Days(f)(Now.DayOfWeek).Checked = True
+            f.dtpHora.Value = Today.AddSeconds(86399)
+            f.btnAceptar.PerformClick()
+            Assert.True(host.Timer2.Enabled)
+            Assert.Equal(1000, host.Timer2.Interval)
+        Finally
+            host.Dispose()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ScheduleWithoutAFolderIsNotWritten()
+        Dim host As MainForm2 = MyForms.GetForms.MainForm2
+        Try
+            Dim f As BackupScheduleForm = ScheduleWindow(host)
+            f.chkLunes.Checked = True
+            Using boxes As New BoxAnswerer(DialogResult.OK)
+                f.btnAceptar.PerformClick()
+                Assert.Equal(1, boxes.Shown)
+            End Using
+            Assert.False(f.IsDisposed)
+            Assert.False(IO.File.Exists(AppSettings.SixthDatabase & "CopiasProgramadas.dat"))
+        Finally
+            host.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewMenuItemsOpenTheirWindows()
+        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        Dim items As ToolStripMenuItem() = {main.OpcionesDeCitasYAlarmasToolStripMenuItem, main.PreferenciasDelCalendarioToolStripMenuItem, main.LugaresDeTrabajoToolStripMenuItem, main.LocalizarTextoToolStripMenuItem}
+        Dim opened As Type() = {GetType(AlarmSettingsForm), GetType(FontColorForm), GetType(OptionsForm2), GetType(FilterForm)}
+        Using New BoxAnswerer(DialogResult.OK)
+            For i As Integer = 0 To items.Length - 1
+                items(i).PerformClick()
+                Dim t As Type = opened(i)
+                Assert.True(Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is t AndAlso f.Visible), t.Name & " not opened by " & items(i).Name)
+            Next
+        End Using
+        ' The filter fills the query window, which comes up with it.
+        Assert.True(MyForms.GetForms.ContenedorConsulta.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub BlocListFillsFromTheBackupFile()
+        Dim backup As String = Path.Combine(Path.GetTempPath(), "t-blocs-" & Guid.NewGuid().ToString("N") & "-CON_SEGURIDAD.mdb")
+        SqliteConnection.CreateFile(backup)
+        Using db As New SqliteConnection("Data Source=" & backup)
+            db.Open()
+            For Each sql As String In {"CREATE TABLE Listas (L1 TEXT, L2ID INTEGER, L2DESC TEXT)", "INSERT INTO Listas VALUES ('INDICATIVO', 7, 'Casa')", "INSERT INTO Listas VALUES ('INDICATIVO', 9, 'Oficina')", "INSERT INTO Listas VALUES ('OTRA', 3, 'Fuera')"}
+                Using cmd As New SqliteCommand(sql, db)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+        Try
+            Dim main As MainForm = MainWindowAsTheGateShowsIt()
+            main.ImportarDatosToolStripMenuItem.PerformClick()
+            Dim import As ImportForm = MyForms.GetForms.ImportForm
+            Using boxes As New BoxAnswerer(DialogResult.OK)
+                import.txtRuta.Text = backup
+                Assert.Equal(0, boxes.Shown)
+            End Using
+            Assert.Equal({"Casa", "Oficina"}, import.C1Blocs.Items.Cast(Of String)().OrderBy(Function(s) s).ToArray())
+            ' The import reads the bloc's id from the list's second column.
+            Dim oficina As Integer = import.C1Blocs.Items.IndexOf("Oficina")
+            Assert.Equal("9", import.C1Blocs.GetItemText(oficina, 1))
+            Assert.True(import.btnImportar.Enabled)
+        Finally
+            SqliteConnection.ClearAllPools()
+            IO.File.Delete(backup)
+        End Try
+    End Sub
+
+End Class

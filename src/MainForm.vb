@@ -699,7 +699,8 @@ Public Class MainForm
     End Sub
 
     Private Sub RealizarOProgramarCopiasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RealizarOProgramarCopiasToolStripMenuItem.Click
-        MyForms.GetForms.BackupForm.Show()
+        ' The backup schedule window, as the tray host's item of the same name.
+        AjustesCopiasSeguridad.Show()
     End Sub
 
     Private Sub RestaurarDatosDesdeCopiaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestaurarDatosDesdeCopiaToolStripMenuItem.Click

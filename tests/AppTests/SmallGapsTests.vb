@@ -112,8 +112,8 @@ Public Class SmallGapsTests
     <Fact>
     Public Sub NewMenuItemsOpenTheirWindows()
         Dim main As MainForm = MainWindowAsTheGateShowsIt()
-        Dim items As ToolStripMenuItem() = {main.OpcionesDeCitasYAlarmasToolStripMenuItem, main.PreferenciasDelCalendarioToolStripMenuItem, main.LugaresDeTrabajoToolStripMenuItem, main.LocalizarTextoToolStripMenuItem}
-        Dim opened As Type() = {GetType(AlarmSettingsForm), GetType(FontColorForm), GetType(OptionsForm2), GetType(FilterForm)}
+        Dim items As ToolStripMenuItem() = {main.OpcionesDeCitasYAlarmasToolStripMenuItem, main.PreferenciasDelCalendarioToolStripMenuItem, main.LugaresDeTrabajoToolStripMenuItem, main.LocalizarTextoToolStripMenuItem, main.RealizarOProgramarCopiasToolStripMenuItem}
+        Dim opened As Type() = {GetType(AlarmSettingsForm), GetType(FontColorForm), GetType(OptionsForm2), GetType(FilterForm), GetType(BackupScheduleForm)}
         Using New BoxAnswerer(DialogResult.OK)
             For i As Integer = 0 To items.Length - 1
                 items(i).PerformClick()

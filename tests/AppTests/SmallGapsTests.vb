@@ -18,10 +18,13 @@ Public Class SmallGapsTests
         End Using
     End Sub
 
-    ' What the gate's tick does: shows MainMDIP; the day counters' hidden SQL ends in two boxes.
+    ' What the gate's tick does on a start: shows MainMDIP and starts the day clock; the day
+    ' counters' hidden SQL ends in boxes, which are answered.
     Private Shared Function MainWindowAsTheGateShowsIt() As MainForm
+        AppSettings.NextCheckTime = Nothing
         Using New BoxAnswerer(DialogResult.OK)
             MainMDIP.Show()
+            AppSettings.sub_Fecha_Software()
         End Using
         Return MainMDIP
     End Function

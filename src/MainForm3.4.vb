@@ -825,7 +825,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     Private Sub UpdatePeriodOneState _
     (ByVal sender As Object, _
-     ByVal e As EventArgs)
+     ByVal e As EventArgs) Handles DropDate.DateChanged
 
         Try
 
@@ -853,7 +853,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     Private Sub UpdatePeriodTwoState _
     (ByVal sender As Object, _
-     ByVal e As EventArgs)
+     ByVal e As EventArgs) Handles txtDataScadenza.DateChanged
 
         Try
 
@@ -878,7 +878,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     Private Sub UpdatePeriodThreeState _
     (ByVal sender As Object, _
-     ByVal e As EventArgs)
+     ByVal e As EventArgs) Handles txtDataEvasione.DateChanged
 
         Try
 
@@ -903,7 +903,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     Private Sub UpdateIndicatorImage _
     (ByVal sender As Object, _
-     ByVal e As EventArgs)
+     ByVal e As EventArgs) Handles ComboBoxThree.SelectedIndexChanged
 
         Try
 

@@ -23,7 +23,7 @@ Partial Public NotInheritable Class MainForm3
 
 #Region "Events"
 
-    Private Sub UpdateLeftStatusImage(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateLeftStatusImage(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxTwo.SelectedIndexChanged
         Try
 
             ' SelectedIndex is -1 with no selection and 0 for the first item. Both show image 0,
@@ -40,7 +40,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub UpdateRightStatusImage(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateRightStatusImage(ByVal sender As Object, ByVal e As EventArgs) Handles CategoryComboBox.SelectedIndexChanged
         Try
             If CategoryComboBox.SelectedIndex <= 0 Then
                 PictureBoxFour.Image = ImageList.Images(0)
@@ -53,17 +53,17 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub OnExitClicked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnExitClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonTwo.Click
         Me.Close()
     End Sub
 
-    Private Sub OnNewWindowClicked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnNewWindowClicked(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemOne.Click
         ' Each click opens a separate, independent instance of this form.
         Dim newForm As New MainForm3
         newForm.Show()
     End Sub
 
-    Private Sub VerifyAndActivate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub VerifyAndActivate(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonOne.Click
         ' In rich text mode the first field must not be empty before the activation check runs.
         If RichTextModeOption.Checked And FirstHintTextBox.Text = String.Empty Then
             MessageBox.Show(ResourceStrings.cxg(-2071567559), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -118,7 +118,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub ClearFirstHintOnEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearFirstHintOnEnter(ByVal sender As Object, ByVal e As EventArgs) Handles FirstHintTextBox.Enter
         ' A Silver fore color marks the hint text. The box is cleared only in that state, so text
         ' the user typed is never wiped on entry.
         If FirstHintTextBox.ForeColor = Color.Silver Then
@@ -127,7 +127,7 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub RestoreFirstHintOnLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RestoreFirstHintOnLeave(ByVal sender As Object, ByVal e As EventArgs) Handles FirstHintTextBox.Leave
         ' The hint comes back only when the box was left empty. It is drawn in Silver so the Enter
         ' handler can tell it apart from real input.
         If FirstHintTextBox.Text = String.Empty Then
@@ -136,63 +136,63 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub ClearSecondHintOnEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearSecondHintOnEnter(ByVal sender As Object, ByVal e As EventArgs) Handles SecondHintTextBox.Enter
         If SecondHintTextBox.ForeColor = Color.Silver Then
             SecondHintTextBox.Text = String.Empty
             SecondHintTextBox.ForeColor = Color.Black
         End If
     End Sub
 
-    Private Sub RestoreSecondHintOnLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RestoreSecondHintOnLeave(ByVal sender As Object, ByVal e As EventArgs) Handles SecondHintTextBox.Leave
         If SecondHintTextBox.Text = String.Empty Then
             SecondHintTextBox.ForeColor = Color.Silver
             SecondHintTextBox.Text = ResourceStrings.cxg(-2071588704)
         End If
     End Sub
 
-    Private Sub ClearThirdHintOnEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearThirdHintOnEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdHintTextBox.Enter
         If ThirdHintTextBox.ForeColor = Color.Silver Then
             ThirdHintTextBox.Text = String.Empty
             ThirdHintTextBox.ForeColor = Color.Black
         End If
     End Sub
 
-    Private Sub RestoreThirdHintOnLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RestoreThirdHintOnLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdHintTextBox.Leave
         If ThirdHintTextBox.Text = String.Empty Then
             ThirdHintTextBox.ForeColor = Color.Silver
             ThirdHintTextBox.Text = ResourceStrings.cxg(-2071586127)
         End If
     End Sub
 
-    Private Sub ClearFourthHintOnEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearFourthHintOnEnter(ByVal sender As Object, ByVal e As EventArgs) Handles FourthHintTextBox.Enter
         If FourthHintTextBox.ForeColor = Color.Silver Then
             FourthHintTextBox.Text = String.Empty
             FourthHintTextBox.ForeColor = Color.Black
         End If
     End Sub
 
-    Private Sub RestoreFourthHintOnLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RestoreFourthHintOnLeave(ByVal sender As Object, ByVal e As EventArgs) Handles FourthHintTextBox.Leave
         If FourthHintTextBox.Text = String.Empty Then
             FourthHintTextBox.ForeColor = Color.Silver
             FourthHintTextBox.Text = ResourceStrings.cxg(-2071564219)
         End If
     End Sub
 
-    Private Sub ClearFifthHintOnEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearFifthHintOnEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ImagePathTextBox.Enter
         If ImagePathTextBox.ForeColor = Color.Silver Then
             ImagePathTextBox.Text = String.Empty
             ImagePathTextBox.ForeColor = Color.Black
         End If
     End Sub
 
-    Private Sub RestoreFifthHintOnLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RestoreFifthHintOnLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ImagePathTextBox.Leave
         If ImagePathTextBox.Text = String.Empty Then
             ImagePathTextBox.ForeColor = Color.Silver
             ImagePathTextBox.Text = ResourceStrings.cxg(-2071567574)
         End If
     End Sub
 
-    Private Sub ToggleFirstFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleFirstFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles LabelOne.Click
         Try
 
             ' PaleGreen is the selected state. Clicking a highlighted field clears it and does
@@ -216,7 +216,7 @@ Partial Public NotInheritable Class MainForm3
 
         End Try
     End Sub
-    Private Sub UpdateFirstFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateFirstFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles LabelOne.TextChanged
         Try
             ' Unlike the click handler, this one also clears the highlight when the text becomes
             ' empty.
@@ -234,7 +234,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub ToggleSecondFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleSecondFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles SecondFieldLabel.Click
         Try
             If SecondFieldLabel.BackColor = Color.PaleGreen Then
                 SecondFieldLabel.BackColor = Color.White
@@ -253,7 +253,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub UpdateSecondFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateSecondFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles SecondFieldLabel.TextChanged
         Try
             If SecondFieldLabel.Text <> String.Empty Then
                 If ValidateSelections() Then
@@ -269,7 +269,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub ToggleThirdFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleThirdFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdFieldLabel.Click
         Try
 
             If ThirdFieldLabel.BackColor = Color.PaleGreen Then
@@ -289,7 +289,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub UpdateThirdFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateThirdFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdFieldLabel.TextChanged
         Try
             If ThirdFieldLabel.Text <> String.Empty Then
                 If ValidateSelections() Then
@@ -305,7 +305,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub ToggleFourthFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleFourthFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles LabelTen.Click
         Try
 
             If LabelTen.BackColor = Color.PaleGreen Then
@@ -325,7 +325,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub UpdateFourthFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateFourthFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles LabelTen.TextChanged
         Try
             If LabelTen.Text <> String.Empty Then
                 If ValidateSelections() Then
@@ -341,7 +341,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub ToggleFifthFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleFifthFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles LabelSeven.Click
         Try
 
             If LabelSeven.BackColor = Color.PaleGreen Then
@@ -361,7 +361,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub UpdateFifthFieldHighlight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateFifthFieldHighlight(ByVal sender As Object, ByVal e As EventArgs) Handles LabelSeven.TextChanged
         Try
             If LabelSeven.Text <> String.Empty Then
                 If ValidateSelections() Then
@@ -377,7 +377,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub BrowseAndLoadImage(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BrowseAndLoadImage(ByVal sender As Object, ByVal e As EventArgs) Handles ImagePictureBox.Click
         Try
             OpenFileDialog.Filter = ResourceStrings.cxg(-2071567685)
             If OpenFileDialog.ShowDialog() = DialogResult.OK Then
@@ -396,7 +396,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub ShowRichTextMode(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowRichTextMode(ByVal sender As Object, ByVal e As EventArgs) Handles RichTextModeOption.CheckedChanged
         ' Both radio buttons raise their change event when the choice moves, so each handler acts
         ' only for the button that is now checked.
         If RichTextModeOption.Checked Then
@@ -405,13 +405,13 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub ShowPlainTextMode(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowPlainTextMode(ByVal sender As Object, ByVal e As EventArgs) Handles PlainTextModeOption.CheckedChanged
         If PlainTextModeOption.Checked Then
             PlainTextPanel.Visible = True
             RichTextPanel.Visible = False
         End If
     End Sub
-    Private Sub UndoEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UndoEdit(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemThree.Click
         ' Every edit command goes to the box of the mode that is shown, chosen by
         ' RichTextModeOption.
         If RichTextModeOption.Checked Then
@@ -425,14 +425,14 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub CopyEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopyEdit(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFour.Click
         If RichTextModeOption.Checked Then
             NotesBox.Copy()
         Else
             PlainNotesBox.Copy()
         End If
     End Sub
-    Private Sub CutEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CutEdit(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFive.Click
         If RichTextModeOption.Checked Then
             NotesBox.Cut()
         Else
@@ -440,14 +440,14 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub PasteEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PasteEdit(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSix.Click
         If RichTextModeOption.Checked Then
             NotesBox.Paste()
         Else
             PlainNotesBox.Paste()
         End If
     End Sub
-    Private Sub ClearEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearEdit(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemSeven.Click
         If RichTextModeOption.Checked Then
             NotesBox.Clear()
         Else
@@ -455,7 +455,7 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub ChangeFont(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ChangeFont(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEight.Click
         Try
             If RichTextModeOption.Checked Then
                 ' SelectionFont is Nothing when the selection holds more than one font. Any error
@@ -474,7 +474,7 @@ Partial Public NotInheritable Class MainForm3
 
         End Try
     End Sub
-    Private Sub ChangeTextColor(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ChangeTextColor(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemNine.Click
         Try
             If RichTextModeOption.Checked Then
                 ColorDialog.Color = NotesBox.SelectionColor
@@ -493,7 +493,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub PrintNotes(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PrintNotes(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemFifteen.Click
         Try
 
             If NotesPrintDialog.ShowDialog() = DialogResult.OK Then
@@ -507,10 +507,10 @@ Partial Public NotInheritable Class MainForm3
     ''' <summary>
     ''' Runs at the start of each print job, so a second print starts again at the first character.
     ''' </summary>
-    Private Sub ResetPrintOffset(ByVal sender As Object, ByVal e As Printing.PrintEventArgs)
+    Private Sub ResetPrintOffset(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles PrintDocument.BeginPrint
         _pageIndex = 0
     End Sub
-    Private Sub PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
+    Private Sub PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs) Handles PrintDocument.PrintPage
         Try
             Me.Cursor = Cursors.WaitCursor
             ' A new control is filled from the current box on every page. Rtf is assigned after
@@ -540,87 +540,87 @@ Partial Public NotInheritable Class MainForm3
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub MarkDirtyFlag01(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag01(ByVal sender As Object, ByVal e As EventArgs) Handles txtAdditional1.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag02(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag02(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxTwo.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag03(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag03(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxThree.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag04(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag04(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate1.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag05(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag05(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate3.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag06(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag06(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate2.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag07(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag07(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxSeven.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag08(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag08(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxEight.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag09(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag09(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxNine.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag10(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag10(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxTen.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag11(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag11(ByVal sender As Object, ByVal e As EventArgs) Handles GradeBox.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag12(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag12(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox1.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag13(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag13(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox2.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag14(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag14(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox3.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag15(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag15(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox4.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag16(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag16(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox5.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag17(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag17(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox6.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag18(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag18(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox7.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag19(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag19(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox8.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkDirtyFlag20(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag20(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox9.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub ValidateKeyLength(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub ValidateKeyLength(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TabPage5.MouseDown
         Dim patron As String = ResourceStrings.cxg(-2071588045)
         Try
             ' The query result replaces the default value. If the query fails, the handler ends
@@ -640,11 +640,11 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub MarkDirtyFlag21(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MarkDirtyFlag21(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox10.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub IncrementUsageCount(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub IncrementUsageCount(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEleven.Click
         ' The counter is stored as text through SaveSetting under the current user. The default
         ' value is used when the entry is missing. The stored text must parse as an Integer, since
         ' an error from CInt is not caught here. For example, a stored "4" becomes "5".
@@ -653,14 +653,14 @@ Partial Public NotInheritable Class MainForm3
         ApplyFonts()
     End Sub
 
-    Private Sub DecrementUsageCount(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DecrementUsageCount(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemTwelve.Click
         ' Same as the increment handler but subtracts 1. No lower bound is enforced, so the stored
         ' value can go below zero.
         SaveSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071565532), ResourceStrings.cxg(-2071583922), CStr(CInt(GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071565532), ResourceStrings.cxg(-2071583922), ResourceStrings.cxg(-2071578714))) - 1))
         ApplyFonts()
     End Sub
 
-    Private Sub DeleteRecordAndClose(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteRecordAndClose(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteButton.Click
         ' LabelNine holds the record number. An empty label shows a message and keeps the form
         ' open.
         If LabelNine.Text <> String.Empty Then

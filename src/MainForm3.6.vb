@@ -3,7 +3,7 @@ Imports C1.Win.C1FlexGrid
 Partial Public NotInheritable Class MainForm3
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveGridRow(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs)
+    Private Sub SaveGridRow(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles C1FlexGrid1.AfterEdit
         Try
             If e.Col > 1 Then
                 ' OrElse stops before CStr when the cell holds DBNull, because CStr on DBNull
@@ -47,19 +47,19 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub EnableRowActions(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EnableRowActions(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.Enter
         If C1FlexGrid1.Rows.Count > 1 Then
             BtnNext.Enabled = True
             BtnEditar.Enabled = True
         End If
     End Sub
 
-    Private Sub DisableRowActions(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DisableRowActions(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbNombre.Enter
         BtnNext.Enabled = False
         BtnEditar.Enabled = False
     End Sub
 
-    Private Sub ResizeGridColumns(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResizeGridColumns(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.Resize
         With C1FlexGrid1
             ' mult is one percent of the width left after the vertical scrollbar. Columns 1 to 4
             ' take 40+20+20+20 = 100 of those percents. With Width 517 and a 17-pixel scrollbar,
@@ -73,7 +73,7 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ToggleSearchPanel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSearchPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNuevoNombre.Click
         If Not CmbNombre.Visible Then
             CmbNombre.Visible = True
             btnNuevoNombre.Text = "Listado Nombre"
@@ -110,7 +110,7 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub AddGridRow(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AddGridRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAnadir.Click
         With C1FlexGrid1
             If LabelNine.Text = String.Empty Then
                 MessageBox.Show("Por favor, Primero Rellene el Nombre de la Persona para añadir una Fecha", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -139,86 +139,86 @@ Partial Public NotInheritable Class MainForm3
         End With
     End Sub
 
-    Private Sub SendNavigationKey(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SendNavigationKey(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.DoubleClick
         SendKeys.Send("{F2}")
 
     End Sub
 
-    Private Sub MarkModified01(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified01(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox11.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
 
-    Private Sub MarkModified02(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified02(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox12.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub RefreshSavedRow(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshSavedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage4.Enter
         RefreshGrid("")
     End Sub
 
 
-    Private Sub MarkModified03(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified03(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox13.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified04(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified04(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox14.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified05(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified05(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox15.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified06(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified06(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox16.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified07(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified07(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExercisesBox.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified08(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified08(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddressBox.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified09(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified09(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReasonBox.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified10(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified10(ByVal sender As Object, ByVal e As System.EventArgs) Handles LastNameBox2.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified11(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified11(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstNameBox2.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified12(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified12(ByVal sender As Object, ByVal e As System.EventArgs) Handles PercentageBox2.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified13(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified13(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox1.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified14(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified14(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox2.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified15(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified15(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox3.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified16(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified16(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox4.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified17(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified17(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox5.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub ToggleConfirmButton(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ToggleConfirmButton(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabPage4.MouseDown
         Dim sNombre As String = String.Empty
         Try
             sNombre = DataAccess.DataAccess.Execute("select nombre from agenda where CODIGO =", QueryMode.Standard)
@@ -236,22 +236,22 @@ Partial Public NotInheritable Class MainForm3
     End Sub
 
 
-    Private Sub MarkModified18(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified18(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox6.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified19(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified19(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox7.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified20(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified20(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox8.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub MarkModified21(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified21(ByVal sender As Object, ByVal e As System.EventArgs) Handles iptxtFileHistory.TextChanged
         AppSettings.IsDebugMode = True
     End Sub
-    Private Sub DeleteSelectedRow(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSelectedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnNext.Click
         With C1FlexGrid1
             ' Row 0 can never be removed. EnableRowActions likewise needs more than one row before
             ' it enables the row buttons.
@@ -277,14 +277,14 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ShowSecondaryForm(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSecondaryForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnBuscaCita.Click
         ' Show is non-modal, and BringToFront raises the form if it is already open behind this
         ' one.
         MyForms.GetForms().AppointmentsForm.Show()
         MyForms.GetForms().AppointmentsForm.BringToFront()
     End Sub
 
-    Private Sub RefreshGridSafely(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshGridSafely(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEditar.Click
         Try
             RefreshGrid("editado")
         Catch ex As Exception
@@ -311,7 +311,7 @@ Partial Public NotInheritable Class MainForm3
         If estado = "editado" AndAlso fila < C1FlexGrid1.Rows.Count Then C1FlexGrid1.Row = fila
     End Sub
 
-    Private Sub PrintFormWithControlsHidden(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PrintFormWithControlsHidden(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImpTelDireccion.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             If PrintDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -370,11 +370,11 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub PrintFormFromEvent(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PrintFormFromEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemFourteen.Click
         PrintFormWithControlsHidden(sender, e)
 
     End Sub
-    Private Sub PrintGridReport(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PrintGridReport(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnImprimirListado.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = C1FlexGrid1
@@ -400,7 +400,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub ToggleDetailPanel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleDetailPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdnombretelefono.CheckedChanged
         If rdnombretelefono.Checked = True Then
             ' The address-print button is shown only when the name/phone option is not selected.
             btnImpTelDireccion.Visible = False 'boton de impresion por telef
@@ -410,12 +410,12 @@ Partial Public NotInheritable Class MainForm3
     End Sub
 
 
-    Private Sub SaveRowFromEvent(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveRowFromEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemThirteen.Click
         PrintDocument.Print()
 
     End Sub
 
-    Private Sub OpenWebLink(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenWebLink(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtemail1.DoubleClick, txtCorreo.DoubleClick
         Dim s As String = String.Empty
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -457,7 +457,7 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub OpenRawLink(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenRawLink(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthHintTextBox.DoubleClick, TextBoxEight.DoubleClick
         Dim s As String = String.Empty
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -486,7 +486,7 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ResetDatabase(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetDatabase(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnReloj.Click
         Try
             ' Every row in reloj is deleted. The controls below change only if the delete
             ' succeeds, since an exception skips them.
@@ -505,7 +505,7 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub SaveWindowSize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveWindowSize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         If MessageBox.Show("Desea guardar las Dimensiones ", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             ' SaveSetting stores the values as strings in the current user's registry area for VB
             ' settings. Whatever reads them back must convert them.
@@ -516,7 +516,7 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ConnectDatabase(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ConnectDatabase(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemTwo.Click
         ' A start time can only be recorded while the clock button is unchecked. ResetDatabase
         ' clears it again.
         If BtnReloj.Checked = False Then

@@ -1,7 +1,7 @@
 Partial Public NotInheritable Class MainForm3
     Inherits System.Windows.Forms.Form
 
-    Private Sub LoadRecordsOnSearch(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadRecordsOnSearch(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddFileButton1.Click
         If LabelNine.Text = String.Empty Then
             MessageBox.Show(ResourceStrings.cxg(-2071553778), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return
@@ -39,7 +39,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub SyncSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileNameComboBox1.SelectedIndexChanged
         Try
             ' The id list is never shown; it follows the name list by index. This only holds while
             ' every change adds or removes items in both lists together.
@@ -56,7 +56,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub OpenAttachment(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenAttachment(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFileButton1.Click
         If FileNameComboBox1.Text <> String.Empty Then
             Dim locstr As String
             Dim vari As Integer
@@ -90,7 +90,7 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub DeleteAllRecords(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteAllRecords(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteFileButton1.Click
         If FileNameComboBox1.Text <> String.Empty Then
             If (MessageBox.Show(ResourceStrings.cxg(-2071553800) + FileNameComboBox1.Text + ResourceStrings.cxg(-2071566447), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)) = DialogResult.Yes Then
                 Try
@@ -128,7 +128,7 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub SyncSecondSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncSecondSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileNameComboBox2.SelectedIndexChanged
         Try
             FileIdComboBox2.SelectedIndex = FileNameComboBox2.SelectedIndex
             If FileNameComboBox2.Text = String.Empty Then
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class MainForm3
     ''' <summary>
     ''' This mirrors LoadRecordsOnSearch for the second pair of lists. Keep the two in step.
     ''' </summary>
-    Private Sub LoadSecondaryRecords(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadSecondaryRecords(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddFileButton2.Click
         If LabelNine.Text = String.Empty Then
             MessageBox.Show(ResourceStrings.cxg(-2071553778), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return
@@ -176,7 +176,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub OpenSecondaryAttachment(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSecondaryAttachment(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFileButton2.Click
         ' The Try wraps the whole check here, but the result matches OpenAttachment.
         Try
             If FileNameComboBox2.Text <> String.Empty Then
@@ -209,7 +209,7 @@ Partial Public NotInheritable Class MainForm3
     ''' This mirrors DeleteAllRecords for the second pair of lists. The reload still filters by
     ''' LabelNine.
     ''' </summary>
-    Private Sub DeleteSecondaryRecords(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSecondaryRecords(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteFileButton2.Click
         If FileNameComboBox2.Text <> String.Empty Then
             If (MessageBox.Show(ResourceStrings.cxg(-2071553800) + FileNameComboBox2.Text + ResourceStrings.cxg(-2071566447), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)) = DialogResult.Yes Then
                 Try
@@ -246,7 +246,7 @@ Partial Public NotInheritable Class MainForm3
     ''' The panel opens without any check; only hiding it can ask for the password. Every early Exit
     ''' Sub below leaves it visible.
     ''' </summary>
-    Private Sub TogglePasswordPanel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TogglePasswordPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles PasswordButton.Click
         If Panel.Visible = False Then
             Panel.Visible = True
             PasswordButton.Text = ResourceStrings.cxg(-2071564074)
@@ -285,12 +285,12 @@ Partial Public NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub ShowHelp(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelp(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HelpRequested
         ' The last argument is passed as a topic id, not as a keyword or file name.
         System.Windows.Forms.Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), HelpNavigator.TopicId, ResourceStrings.cxg(-2071553965))
     End Sub
 
-    Private Sub PrintGridReport2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PrintGridReport2(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnImprimirInforme.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim d As System.Drawing.Printing.PrintDocument = C1FlexGrid1.PrintParameters.PrintDocument
@@ -322,7 +322,7 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub RefreshViews(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshViews(ByVal sender As Object, ByVal e As System.EventArgs) Handles SplitButton.ButtonClick
         ' The command panel is disabled so its buttons can't start a second save while this one
         ' runs.
         CommandPanel.Enabled = False

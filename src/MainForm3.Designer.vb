@@ -179,6 +179,12 @@ Partial NotInheritable Class MainForm3
     Friend WithEvents DeleteFileButton1 As System.Windows.Forms.Button
     Friend WithEvents OpenFileButton2 As System.Windows.Forms.Button
     Friend WithEvents DeleteFileButton2 As System.Windows.Forms.Button
+    Friend WithEvents AddFileButton1 As System.Windows.Forms.Button
+    Friend WithEvents AddFileButton2 As System.Windows.Forms.Button
+    Friend WithEvents BtnAnadir As System.Windows.Forms.Button
+    Friend WithEvents BtnImprimirListado As System.Windows.Forms.Button
+    Friend WithEvents BtnImprimirInforme As System.Windows.Forms.Button
+    Friend WithEvents DeleteButton As System.Windows.Forms.ToolStripButton
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
@@ -364,6 +370,12 @@ Partial NotInheritable Class MainForm3
         Me.DeleteFileButton1 = New System.Windows.Forms.Button()
         Me.OpenFileButton2 = New System.Windows.Forms.Button()
         Me.DeleteFileButton2 = New System.Windows.Forms.Button()
+        Me.AddFileButton1 = New System.Windows.Forms.Button()
+        Me.AddFileButton2 = New System.Windows.Forms.Button()
+        Me.BtnAnadir = New System.Windows.Forms.Button()
+        Me.BtnImprimirListado = New System.Windows.Forms.Button()
+        Me.BtnImprimirInforme = New System.Windows.Forms.Button()
+        Me.DeleteButton = New System.Windows.Forms.ToolStripButton()
         Me.PictureBoxFour = New System.Windows.Forms.PictureBox()
         Me.ImagePictureBox = New System.Windows.Forms.PictureBox()
         Me.RichTextModeOption = New System.Windows.Forms.RadioButton()
@@ -843,7 +855,7 @@ Partial NotInheritable Class MainForm3
         '
         'myc1RichZgl01ToolStrip
         '
-        Me.myc1RichZgl01ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButtonOne, Me.ToolStripButtonTwo, Me.SplitButton, Me.BtnReloj, Me.PasswordButton})
+        Me.myc1RichZgl01ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButtonOne, Me.ToolStripButtonTwo, Me.SplitButton, Me.BtnReloj, Me.PasswordButton, Me.DeleteButton})
         Me.myc1RichZgl01ToolStrip.Location = New System.Drawing.Point(0, 0)
         Me.myc1RichZgl01ToolStrip.Name = "myc1RichZgl01ToolStrip"
         Me.myc1RichZgl01ToolStrip.Size = New System.Drawing.Size(875, 25)
@@ -860,6 +872,12 @@ Partial NotInheritable Class MainForm3
         Me.PasswordButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.PasswordButton.Name = "PasswordButton"
         Me.PasswordButton.Text = "PasswordButton"
+        '
+        'DeleteButton
+        '
+        Me.DeleteButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.DeleteButton.Name = "DeleteButton"
+        Me.DeleteButton.Text = "DeleteButton"
         '
         'TabControl1
         '
@@ -1016,6 +1034,9 @@ Partial NotInheritable Class MainForm3
         Me.TabPage4.Controls.Add(Me.txtemail1)
         Me.TabPage4.Controls.Add(Me.txtCorreo)
         Me.TabPage4.Controls.Add(Me.txtPersona)
+        Me.TabPage4.Controls.Add(Me.BtnAnadir)
+        Me.TabPage4.Controls.Add(Me.BtnImprimirListado)
+        Me.TabPage4.Controls.Add(Me.BtnImprimirInforme)
         Me.TabPage4.Location = New System.Drawing.Point(4, 22)
         Me.TabPage4.Name = "TabPage4"
         Me.TabPage4.Padding = New System.Windows.Forms.Padding(3)
@@ -1748,6 +1769,30 @@ Partial NotInheritable Class MainForm3
         Me.txtPersona.Size = New System.Drawing.Size(270, 20)
         Me.txtPersona.TabIndex = 137
         '
+        'BtnAnadir
+        '
+        Me.BtnAnadir.Location = New System.Drawing.Point(580, 314)
+        Me.BtnAnadir.Name = "BtnAnadir"
+        Me.BtnAnadir.Size = New System.Drawing.Size(270, 23)
+        Me.BtnAnadir.TabIndex = 157
+        Me.BtnAnadir.Text = "BtnAnadir"
+        '
+        'BtnImprimirListado
+        '
+        Me.BtnImprimirListado.Location = New System.Drawing.Point(580, 341)
+        Me.BtnImprimirListado.Name = "BtnImprimirListado"
+        Me.BtnImprimirListado.Size = New System.Drawing.Size(270, 23)
+        Me.BtnImprimirListado.TabIndex = 158
+        Me.BtnImprimirListado.Text = "BtnImprimirListado"
+        '
+        'BtnImprimirInforme
+        '
+        Me.BtnImprimirInforme.Location = New System.Drawing.Point(580, 368)
+        Me.BtnImprimirInforme.Name = "BtnImprimirInforme"
+        Me.BtnImprimirInforme.Size = New System.Drawing.Size(270, 23)
+        Me.BtnImprimirInforme.TabIndex = 159
+        Me.BtnImprimirInforme.Text = "BtnImprimirInforme"
+        '
         'ClockLabel
         '
         Me.ClockLabel.Location = New System.Drawing.Point(260, 30)
@@ -1767,6 +1812,8 @@ Partial NotInheritable Class MainForm3
         Me.C1Sizer1.Controls.Add(Me.FileIdComboBox2)
         Me.C1Sizer1.Controls.Add(Me.OpenFileButton2)
         Me.C1Sizer1.Controls.Add(Me.DeleteFileButton2)
+        Me.C1Sizer1.Controls.Add(Me.AddFileButton1)
+        Me.C1Sizer1.Controls.Add(Me.AddFileButton2)
         Me.C1Sizer1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.C1Sizer1.Location = New System.Drawing.Point(3, 3)
         Me.C1Sizer1.Name = "C1Sizer1"
@@ -1838,6 +1885,22 @@ Partial NotInheritable Class MainForm3
         Me.DeleteFileButton2.TabIndex = 156
         Me.DeleteFileButton2.Text = "DeleteFileButton2"
         Me.DeleteFileButton2.Enabled = False
+        '
+        'AddFileButton1
+        '
+        Me.AddFileButton1.Location = New System.Drawing.Point(612, 8)
+        Me.AddFileButton1.Name = "AddFileButton1"
+        Me.AddFileButton1.Size = New System.Drawing.Size(110, 23)
+        Me.AddFileButton1.TabIndex = 160
+        Me.AddFileButton1.Text = "AddFileButton1"
+        '
+        'AddFileButton2
+        '
+        Me.AddFileButton2.Location = New System.Drawing.Point(612, 39)
+        Me.AddFileButton2.Name = "AddFileButton2"
+        Me.AddFileButton2.Size = New System.Drawing.Size(110, 23)
+        Me.AddFileButton2.TabIndex = 161
+        Me.AddFileButton2.Text = "AddFileButton2"
         '
         'PictureBoxFour
         '

@@ -9,7 +9,8 @@ INSERT INTO beneficiario DEFAULT VALUES;
 -- BookingForm.3 (QueryMode.Lookup).
 CREATE TABLE CONTACTS (ID INTEGER PRIMARY KEY AUTOINCREMENT, Client_ID INTEGER, Code TEXT, Contact TEXT, Last_Name TEXT, Department TEXT);
 
--- MainForm3.4 (QueryMode.Protocol): incoming and outgoing mail, numbered by Progressivo.
+-- MainForm3.4 (QueryMode.Protocol): incoming and outgoing mail, numbered by Progressivo; the outgoing
+-- save also sets Oggetto_Uscita, Data_Invio and Protocollo_Uscita.
 CREATE TABLE Entrate (Progressivo INTEGER PRIMARY KEY, Oggetto TEXT, Incaricati TEXT, Nota TEXT, Documento TEXT,
     Mittente TEXT, Destinatario TEXT, Annotazione TEXT, Categoria TEXT, Tipo_Documento TEXT, Classificazione TEXT,
     Mezzo_Invio TEXT, Cit_Pag_fasc TEXT, Data_Ricezione TEXT, Num_Prot_Ricezione TEXT, Prot_Mitt_Arr TEXT,
@@ -17,4 +18,4 @@ CREATE TABLE Entrate (Progressivo INTEGER PRIMARY KEY, Oggetto TEXT, Incaricati 
     Cronologico_TipoDoc TEXT, Riferimento TEXT, Fascicolo TEXT, Pratica TEXT, Ufficio TEXT, Progr_PEC TEXT, Mezzo TEXT,
     Inoltrata_da TEXT, DataConsegna DOUBLE, DataScadenza DOUBLE, DataEvasione DOUBLE, Evaso BOOLEAN, Informativa BOOLEAN,
     PEC BOOLEAN, Largh_Pre_Scaden INTEGER, Largh_Pre_Riserv INTEGER, Largh_Pre_Evasio INTEGER, Corpo TEXT, Vocedest TEXT,
-    Campo_Extra1 TEXT, Campo_Extra2 TEXT);
+    Campo_Extra1 TEXT, Campo_Extra2 TEXT, Oggetto_Uscita TEXT, Data_Invio TEXT, Protocollo_Uscita TEXT);

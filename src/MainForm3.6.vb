@@ -153,7 +153,7 @@ Partial Public NotInheritable Class MainForm3
         AppSettings.IsDebugMode = True
     End Sub
 
-    Private Sub RefreshSavedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage4.Enter
+    Private Sub RefreshSavedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         RefreshGrid("")
     End Sub
 

@@ -1665,7 +1665,7 @@ Partial NotInheritable Class MainForm3
         '
         'C1FlexGrid1
         '
-        Me.C1FlexGrid1.ColumnInfo = "5,1,0,0,0,85,Columns:"
+        Me.C1FlexGrid1.ColumnInfo = "5,1,0,0,0,85,Columns:1{Caption:""DIRECCION"";}" & Global.Microsoft.VisualBasic.ChrW(9) & "2{Caption:""TELEFONO"";}" & Global.Microsoft.VisualBasic.ChrW(9) & "3{Caption:""TELEFONO1"";}" & Global.Microsoft.VisualBasic.ChrW(9) & "4{Caption:""TELEFONO2"";}" & Global.Microsoft.VisualBasic.ChrW(9)
         Me.C1FlexGrid1.Rows.Count = 1
         Me.C1FlexGrid1.Location = New System.Drawing.Point(8, 8)
         Me.C1FlexGrid1.Name = "C1FlexGrid1"

@@ -488,6 +488,10 @@ Namespace C1.Win.C1FlexGrid
                     _cols.Count = n
                     If Integer.TryParse(parts(1), n) Then _cols.Fixed = n
                 End If
+                ' A column's Caption ("Columns:1{Caption:""Name"";}") is the text of its cell in row 0.
+                For Each m As Global.System.Text.RegularExpressions.Match In Global.System.Text.RegularExpressions.Regex.Matches(value, "(\d+)\{[^}]*?Caption:""([^""]*)""")
+                    If _rows.Count > 0 Then Item(0, CInt(m.Groups(1).Value)) = m.Groups(2).Value
+                Next
             End Set
         End Property
 

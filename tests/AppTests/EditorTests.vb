@@ -205,7 +205,7 @@ Public Class EditorTests
         Answering(DialogResult.OK, Sub() Contacto.Show())
         Contacto.FirstHintTextBox.Text = "Rossi"
         Dim before As Dictionary(Of String, String) = DataFolderState()
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(Contacto, "VerifyAndActivate", Contacto, EventArgs.Empty))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Contacto.ToolStripButtonOne.PerformClick())
         ' The licence check (L10) finds no licence file: the content panel stays disabled.
         Assert.Equal({ResourceStrings.cxg(-2071567501)}, boxes.ToArray())
         Assert.False(Contacto.ContentPanel.Enabled)

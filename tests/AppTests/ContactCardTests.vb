@@ -1,0 +1,185 @@
+' The contact card (MainForm3) opened as the main window's "Nuevo contacto" item opens it, over the
+' databases the gate leaves, and its jobs reached through the card's own controls: the change marks
+' and the close, the save into the protocol register, the photo, the phone book grid, the documents,
+' the private notes' password and the printing of the notes.
+Imports System.Reflection
+
+Public Class ContactCardTests
+    Implements IDisposable
+
+    Private ReadOnly _card As MainForm3
+
+    ' MainForm's "Nuevo contacto" item: New MainForm3 and Show. Its Load stops at the font size whose
+    ' default is hidden, with the message of its own Try, answered here.
+    Public Sub New()
+        RunGate()
+        _card = New MainForm3
+        Using New BoxAnswerer(DialogResult.OK)
+            _card.Show()
+            Application.DoEvents()
+        End Using
+    End Sub
+
+    ' Each test leaves no window open and no change mark behind.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using New BoxAnswerer(DialogResult.Yes)
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If Not f.IsDisposed Then f.Close()
+            Next
+        End Using
+        AppSettings.IsDebugMode = False
+    End Sub
+
+    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
+        Using boxes As New BoxAnswerer(answer)
+            action()
+            Application.DoEvents()
+            Return boxes.Texts
+        End Using
+    End Function
+
+    ' Runs action while a timer calls answer each tick until it returns True: answer finds the modal
+    ' dialog that action opens and closes it as a person would.
+    Private Shared Sub WhileAnswering(ByVal answer As Func(Of Boolean), ByVal action As Action)
+        Dim done As Boolean = False
+        Using timer As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub() If Not done Then done = answer()
+            timer.Start()
+            action()
+            Application.DoEvents()
+        End Using
+    End Sub
+
+    ' Presses a button of a common dialog's own window once that window is up.
+    Private Shared Function PressDialogButton(ByVal dialogType As Type, ByVal dialog As CommonDialog, ByVal button As String) As Boolean
+        Dim window As Form = CType(dialogType.GetField("form", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Form)
+        If window Is Nothing OrElse Not window.Visible Then Return False
+        CType(dialogType.GetField(button, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+        Return True
+    End Function
+
+    Private Shared Sub Click(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub EditsMarkTheCardChangedAndClosingAsksFirst()
+        ' The Load would clear the mark last, had the hidden font size not stopped it first.
+        AppSettings.IsDebugMode = False
+        _card.GradeBox.Text = "Rossi"
+        Assert.True(AppSettings.IsDebugMode)
+        AppSettings.IsDebugMode = False
+        _card.SecondDetailBox1.Text = "Bianchi"
+        Dim boxes As List(Of String) = Answering(DialogResult.No, Sub() _card.ToolStripButtonTwo.PerformClick())
+        Assert.Equal({"Documento non salvato. Chiudere senza salvare?"}, boxes.ToArray())
+        Assert.False(_card.IsDisposed)
+        Answering(DialogResult.Yes, Sub() _card.ToolStripButtonTwo.PerformClick())
+        Assert.True(_card.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheOutgoingRecordIntoEntrate()
+        ' A record of the register, numbered as LoadRecord would show it (its own query is hidden).
+        Dim number As Long = CLng(DataAccess.DataAccess.GetScalar("SELECT COALESCE(MAX(Progressivo), 0) + 1 FROM Entrate", QueryMode.Protocol))
+        DataAccess.DataAccess.ExecuteCommand("INSERT INTO Entrate (Progressivo) VALUES (" & number & ")", QueryMode.Protocol, Nothing)
+        _card.LabelNine.Text = CStr(number)
+        _card.cmbDestinataUscita.Text = "Comune di Roma"
+        _card.txtAnnotazioneUscita.Text = "Richiesta certificato"
+        _card.TextBoxSeven.Text = "15/12/2026"
+        _card.cmbclassificazioneUscita.Text = "P-17"
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() _card.SplitButton.PerformButtonClick())
+        Assert.Equal({"Documento salvato con successo e chiuso."}, boxes.ToArray())
+        Assert.False(AppSettings.IsDebugMode)
+        Using reader = DataAccess.DataAccess.OpenReader("SELECT Oggetto, Oggetto_Uscita, Data_Invio, Protocollo_Uscita FROM Entrate WHERE Progressivo = " & number, QueryMode.Protocol)
+            Assert.True(reader.Read())
+            Assert.Equal({"Comune di Roma", "Richiesta certificato", "15/12/2026", "P-17"}, {CStr(reader(0)), CStr(reader(1)), CStr(reader(2)), CStr(reader(3))})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveOfACardWithoutARegisterRecordIsRefused()
+        ' The card's number is the designer's placeholder: the save stops before its SQL.
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() _card.SplitButton.PerformButtonClick())
+        Assert.Single(boxes)
+        Assert.StartsWith("Rilevato Errore: ", boxes(0))
+    End Sub
+
+    <Fact>
+    Public Sub PhotoIsChosenFromAFile()
+        Dim photo As String = Path.Combine(Path.GetTempPath(), "foto17.png")
+        Using picture As New Drawing.Bitmap(8, 8)
+            picture.Save(photo, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim boxes As New List(Of String)
+        WhileAnswering(Function() PressDialogButton(GetType(FileDialog), _card.OpenFileDialog, "openSaveButton"),
+                       Sub() boxes = Answering(DialogResult.OK, Sub() Click(_card.ImagePictureBox)))
+        ' The dialog's filter is among the hidden strings: setting it fails, and the program's own
+        ' message ends the job before the dialog opens.
+        Assert.Single(boxes)
+        Assert.Null(_card.ImagePictureBox.Image)
+    End Sub
+
+    <Fact>
+    Public Sub PhoneBookGridAddsARowAndSavesIt()
+        _card.TabControl1.SelectedTab = _card.TabPage4
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = _card.C1FlexGrid1
+        _card.BtnAnadir.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(2, grid.Rows.Count)
+        ' F2 has opened the new row's address cell: typing and Enter end the edit.
+        Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
+        editor.Text = "Via Roma 1"
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, New Object() {New KeyEventArgs(Keys.Enter)}))
+        Assert.Equal("Via Roma 1", grid(1, 1))
+        ' The save's lookup, as given, leaves a quote open: it ends in the program's message.
+        Assert.Single(boxes)
+        Assert.StartsWith("Error en ", boxes(0))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsButtonOpensTheDocumentChooser()
+        _card.TabControl1.SelectedTab = _card.TabPage6
+        Dim shown As NewEntryForm = Nothing
+        WhileAnswering(Function()
+                           shown = Application.OpenForms.OfType(Of NewEntryForm)().FirstOrDefault()
+                           If shown Is Nothing Then Return False
+                           shown.DialogResult = DialogResult.Cancel
+                           Return True
+                       End Function,
+                       Sub() _card.AddFileButton1.PerformClick())
+        Assert.NotNull(shown)
+        Assert.Equal(_card.LabelNine.Text, shown.Label10.Text)
+        Assert.Equal(ResourceStrings.cxg(-2071569626), shown.Operation)
+    End Sub
+
+    <Fact>
+    Public Sub PasswordPanelOpensAndItsHidingAsksTheStoredKey()
+        _card.TabControl1.SelectedTab = _card.TabPage5
+        _card.PasswordButton.PerformClick()
+        Assert.True(_card.Panel.Visible)
+        ' Hiding it reads the stored key first: that query is hidden, so the program's message ends
+        ' it before PasswordForm, and the panel stays open.
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() _card.PasswordButton.PerformClick())
+        Assert.Single(boxes)
+        Assert.StartsWith(ResourceStrings.cxg(-2071586603), boxes(0))
+        Assert.True(_card.Panel.Visible)
+        Assert.Empty(Application.OpenForms.OfType(Of PasswordForm)())
+    End Sub
+
+    <Fact>
+    Public Sub NotesPrintOnThePrinter()
+        Dim folder As String = "/root/PDF"
+        Dim before As Integer = If(Directory.Exists(folder), Directory.GetFiles(folder).Length, 0)
+        _card.NotesBox.Text = "Llamar el lunes"
+        Dim boxes As New List(Of String)
+        WhileAnswering(Function() PressDialogButton(GetType(PrintDialog), _card.NotesPrintDialog, "accept_button"),
+                       Sub() boxes = Answering(DialogResult.OK, Sub() _card.MenuItemFifteen.PerformClick()))
+        Dim waited As Integer = 0
+        While (Not Directory.Exists(folder) OrElse Directory.GetFiles(folder).Length = before) AndAlso waited < 15000
+            Threading.Thread.Sleep(500)
+            waited += 500
+        End While
+        Assert.True(Directory.GetFiles(folder).Length > before)
+    End Sub
+
+End Class

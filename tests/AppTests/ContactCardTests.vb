@@ -52,11 +52,15 @@ Public Class ContactCardTests
 
     ' Presses a button of a common dialog's own window once that window is up.
     Private Shared Function PressDialogButton(ByVal dialogType As Type, ByVal dialog As CommonDialog, ByVal button As String) As Boolean
-        Dim window As Form = CType(dialogType.GetField("form", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Form)
+        Dim window As Form = CType(GetType(CommonDialog).GetField("form", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Form)
         If window Is Nothing OrElse Not window.Visible Then Return False
         CType(dialogType.GetField(button, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
         Return True
     End Function
+
+    Private Shared Sub KeyDown(ByVal control As Control, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {New KeyEventArgs(key)})
+    End Sub
 
     Private Shared Sub Click(ByVal control As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
@@ -83,6 +87,8 @@ Public Class ContactCardTests
         Dim number As Long = CLng(DataAccess.DataAccess.GetScalar("SELECT COALESCE(MAX(Progressivo), 0) + 1 FROM Entrate", QueryMode.Protocol))
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Entrate (Progressivo) VALUES (" & number & ")", QueryMode.Protocol, Nothing)
         _card.LabelNine.Text = CStr(number)
+        ' No contacts view is open, whose list the save would reload (an earlier test may leave its flag).
+        AppSettings.IsLocked = False
         _card.cmbDestinataUscita.Text = "Comune di Roma"
         _card.txtAnnotazioneUscita.Text = "Richiesta certificato"
         _card.TextBoxSeven.Text = "15/12/2026"
@@ -105,17 +111,19 @@ Public Class ContactCardTests
     End Sub
 
     <Fact>
-    Public Sub PhotoIsChosenFromAFile()
-        Dim photo As String = Path.Combine(Path.GetTempPath(), "foto17.png")
-        Using picture As New Drawing.Bitmap(8, 8)
-            picture.Save(photo, Drawing.Imaging.ImageFormat.Png)
-        End Using
-        Dim boxes As New List(Of String)
-        WhileAnswering(Function() PressDialogButton(GetType(FileDialog), _card.OpenFileDialog, "openSaveButton"),
-                       Sub() boxes = Answering(DialogResult.OK, Sub() Click(_card.ImagePictureBox)))
-        ' The dialog's filter is among the hidden strings: setting it fails, and the program's own
-        ' message ends the job before the dialog opens.
-        Assert.Single(boxes)
+    Public Sub PhotoChoiceEndsInTheMessageOfItsHiddenFilter()
+        ' The file dialog's filter is among the hidden strings: setting it fails, and the program's
+        ' own message of that failure ends the job before the dialog opens.
+        Dim expected As String = Nothing
+        Try
+            Using dialog As New OpenFileDialog
+                dialog.Filter = ResourceStrings.cxg(-2071567685)
+            End Using
+        Catch ex As ArgumentException
+            expected = ex.Message
+        End Try
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Click(_card.ImagePictureBox))
+        Assert.Equal({expected}, boxes.ToArray())
         Assert.Null(_card.ImagePictureBox.Image)
     End Sub
 
@@ -126,10 +134,12 @@ Public Class ContactCardTests
         _card.BtnAnadir.PerformClick()
         Application.DoEvents()
         Assert.Equal(2, grid.Rows.Count)
-        ' F2 has opened the new row's address cell: typing and Enter end the edit.
+        ' The button sends F2 to the grid through SendKeys, which reaches no window under the test
+        ' host: the key is pressed here. Then the address is typed and Enter ends the edit.
+        KeyDown(grid, Keys.F2)
         Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
         editor.Text = "Via Roma 1"
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, New Object() {New KeyEventArgs(Keys.Enter)}))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() KeyDown(editor, Keys.Enter))
         Assert.Equal("Via Roma 1", grid(1, 1))
         ' The save's lookup, as given, leaves a quote open: it ends in the program's message.
         Assert.Single(boxes)
@@ -169,17 +179,23 @@ Public Class ContactCardTests
     <Fact>
     Public Sub NotesPrintOnThePrinter()
         Dim folder As String = "/root/PDF"
-        Dim before As Integer = If(Directory.Exists(folder), Directory.GetFiles(folder).Length, 0)
+        Directory.CreateDirectory(folder)
+        Dim before As String() = Directory.GetFiles(folder)
         _card.NotesBox.Text = "Llamar el lunes"
-        Dim boxes As New List(Of String)
         WhileAnswering(Function() PressDialogButton(GetType(PrintDialog), _card.NotesPrintDialog, "accept_button"),
-                       Sub() boxes = Answering(DialogResult.OK, Sub() _card.MenuItemFifteen.PerformClick()))
-        Dim waited As Integer = 0
-        While (Not Directory.Exists(folder) OrElse Directory.GetFiles(folder).Length = before) AndAlso waited < 15000
+                       Sub() _card.MenuItemFifteen.PerformClick())
+        ' The job ends as a PDF a moment later; other jobs may land there too.
+        Dim printed As Boolean = False
+        For waited As Integer = 0 To 30
+            For Each pdf As String In Directory.GetFiles(folder).Except(before)
+                Using reader As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    printed = printed OrElse reader.StandardOutput.ReadToEnd().Contains("Llamar el lunes")
+                End Using
+            Next
+            If printed Then Exit For
             Threading.Thread.Sleep(500)
-            waited += 500
-        End While
-        Assert.True(Directory.GetFiles(folder).Length > before)
+        Next
+        Assert.True(printed)
     End Sub
 
 End Class

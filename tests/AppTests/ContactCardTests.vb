@@ -198,4 +198,40 @@ Public Class ContactCardTests
         Assert.True(printed)
     End Sub
 
+    <Fact>
+    Public Sub DeleteAsksThenClosesTheCardWhateverTheResult()
+        ' The delete's SQL is hidden, and the card's number is the designer's placeholder: the
+        ' program's message reports the failure, and the card closes all the same.
+        Dim boxes As List(Of String) = Answering(DialogResult.Yes, Sub() _card.DeleteButton.PerformClick())
+        Assert.Equal(ResourceStrings.cxg(-2071567781), boxes(0))
+        Assert.StartsWith(ResourceStrings.cxg(-2071586603), boxes(1))
+        Assert.True(_card.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub HintComesBackOnlyInAnEmptyFieldAndTypedTextStays()
+        _card.FirstHintTextBox.Focus()
+        _card.SecondHintTextBox.Focus()
+        Assert.Equal(ResourceStrings.cxg(-2071588715), _card.FirstHintTextBox.Text)
+        Assert.Equal(Drawing.Color.Silver, _card.FirstHintTextBox.ForeColor)
+        _card.FirstHintTextBox.Focus()
+        Assert.Equal("", _card.FirstHintTextBox.Text)
+        _card.FirstHintTextBox.Text = "Rossi"
+        _card.SecondHintTextBox.Focus()
+        _card.FirstHintTextBox.Focus()
+        Assert.Equal("Rossi", _card.FirstHintTextBox.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AThirdHighlightedFieldIsRefusedUntilOneIsCleared()
+        _card.TabControl1.SelectedTab = _card.TabPage3
+        ' Setting their captions at start has highlighted three fields; one is cleared first.
+        Click(_card.LabelOne)
+        Assert.Equal(Drawing.Color.White, _card.LabelOne.BackColor)
+        Click(_card.SecondFieldLabel)
+        Assert.Equal(Drawing.Color.PaleGreen, _card.SecondFieldLabel.BackColor)
+        Click(_card.ThirdFieldLabel)
+        Assert.Equal(Drawing.Color.White, _card.ThirdFieldLabel.BackColor)
+    End Sub
+
 End Class

@@ -18,7 +18,7 @@ Partial Public NotInheritable Class DocumentEditorForm
     Public AutoSaveEnabled As Boolean
     Private _autoSaveMinutes As Integer
 
-    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' The prompt appears only for modified, non-empty text. Answering No cancels the close and
         ' leaves the auto-save timer running.
@@ -36,13 +36,11 @@ Partial Public NotInheritable Class DocumentEditorForm
 
     End Sub
 
-    Private Sub LoadSettings(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' This read sits outside the Try. A stored size that CInt cannot convert is raised from
-        ' the Load handler and never reaches the message box below.
-        Dim mida_llestra As Integer = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071578734), ResourceStrings.GetString(-2071578714)))
+    Private Sub LoadSettings(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The steps run in order, and the first failure skips the rest. A bad height, for example,
         ' leaves the font, colours, option and auto-save at their designer values.
         Try
+            Dim mida_llestra As Integer = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071578734), ResourceStrings.GetString(-2071578714)))
             Me.Width = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071579578), ResourceStrings.GetString(-2071499995)))
             Me.Height = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071579568), ResourceStrings.GetString(-2071499989)))
             editorBox.Font = New System.Drawing.Font(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071578751), ResourceStrings.GetString(-2071586585)), mida_llestra, System.Drawing.FontStyle.Regular)
@@ -86,7 +84,7 @@ Partial Public NotInheritable Class DocumentEditorForm
 
     End Sub
 
-    Private Sub HandleResize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         dividerLine.X2 = Me.Width
         ' The editor keeps a fixed margin inside the form. For example, an 800 by 600 form gives a
         ' 775 by 500 editor.
@@ -94,7 +92,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         editorBox.Height = Me.Height - 100
     End Sub
 
-    Private Sub UpdateContextMenuState(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub UpdateContextMenuState(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles editorBox.MouseDown
         ' The menu items are refreshed only on a right-click, just before the context menu
         ' appears.
         If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -142,82 +140,82 @@ Partial Public NotInheritable Class DocumentEditorForm
     ''' Each choice passes its own number, 1 to 15, and then closes. Close runs HandleFormClosing,
     ''' so if the user answers No there, the form stays open after ComputeSignature has already run.
     ''' </summary>
-    Private Sub PickChoice1(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice1(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry9.Click
         ComputeSignature(1)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice2(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice2(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry10.Click
         ComputeSignature(2)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice3(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice3(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry11.Click
         ComputeSignature(3)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice4(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice4(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry12.Click
         ComputeSignature(4)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice5(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice5(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry13.Click
         ComputeSignature(5)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice6(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice6(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry14.Click
         ComputeSignature(6)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice7(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice7(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry15.Click
         ComputeSignature(7)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice8(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice8(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry16.Click
         ComputeSignature(8)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice9(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice9(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry17.Click
         ComputeSignature(9)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice10(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice10(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry18.Click
         ComputeSignature(10)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice11(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice11(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry19.Click
         ComputeSignature(11)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice12(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice12(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry20.Click
         ComputeSignature(12)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice13(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice13(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry21.Click
         ComputeSignature(13)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice14(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice14(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry22.Click
         ComputeSignature(14)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice15(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickChoice15(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry23.Click
         ComputeSignature(15)
         Me.Close()
     End Sub
 
-    Private Sub OnAutoSaveTick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAutoSaveTick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
         ' The timer is stopped while ComputeSignature runs so the next tick is counted from the
         ' end of this save. It restarts only while AutoSaveEnabled is True.
         timer.Enabled = False
@@ -229,7 +227,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         End If
     End Sub
 
-    Private Sub SubmitSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SubmitSelection(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry24.Click
         If MessageBox.Show(ResourceStrings.GetString(-2071499983), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Try
                 Dim codi As Integer
@@ -298,7 +296,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         End If
     End Sub
 
-    Private Sub MarkModified(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkModified(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         Modified = True
     End Sub
 
@@ -306,7 +304,7 @@ Partial Public NotInheritable Class DocumentEditorForm
     ''' Any change marks the text as modified and keeps the undo and redo items in step with the
     ''' editor.
     ''' </summary>
-    Private Sub UpdateEditMenuAfterChange(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateEditMenuAfterChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles editorBox.TextChanged
         Modified = True
         If editorBox.CanUndo = False Then
             menuEntry1.Enabled = False
@@ -320,7 +318,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         End If
     End Sub
 
-    Private Sub UpdateEditMenuAfterEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateEditMenuAfterEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles editorBox.ModifiedChanged
         Modified = True
         If editorBox.CanUndo = False Then
             menuEntry1.Enabled = False
@@ -334,17 +332,17 @@ Partial Public NotInheritable Class DocumentEditorForm
         End If
     End Sub
 
-    Private Sub DiscardAndClose(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DiscardAndClose(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry43.Click
         ' Clearing the flag first makes HandleFormClosing skip the unsaved-text prompt.
         Modified = False
         Me.Close()
     End Sub
 
-    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry44.Click
         Me.Close()
     End Sub
 
-    Private Sub SaveWindowSize(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveWindowSize(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry26.Click
         If MessageBox.Show(ResourceStrings.GetString(-2071499568), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             ' These are the same keys LoadSettings reads, so the size is used the next time the
             ' form loads.
@@ -353,35 +351,35 @@ Partial Public NotInheritable Class DocumentEditorForm
         End If
     End Sub
 
-    Private Sub UndoEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UndoEdit(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry1.Click
         If editorBox.CanUndo = True Then
             editorBox.Undo()
         End If
     End Sub
 
-    Private Sub RedoEdit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RedoEdit(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry2.Click
         If editorBox.CanRedo = True Then
             editorBox.Redo()
         End If
     End Sub
 
-    Private Sub CopySelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopySelection(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry4.Click
         editorBox.Copy()
     End Sub
 
-    Private Sub CutSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CutSelection(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry5.Click
         editorBox.Cut()
     End Sub
 
-    Private Sub PasteSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PasteSelection(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry6.Click
         editorBox.Paste()
     End Sub
 
-    Private Sub DeleteSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteSelection(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry7.Click
         editorBox.Clear()
     End Sub
 
-    Private Sub ToggleTopMost(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleTopMost(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry25.Click
         Try
             ' The check mark and TopMost are always changed together, so the menu shows the
             ' window's real state.
@@ -396,7 +394,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         End Try
     End Sub
 
-    Private Sub ChooseFont(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ChooseFont(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry30.Click
         Try
             ' SelectionFont is Nothing when the selection mixes fonts. Any error from the dialog
             ' is ignored and the selection is left unchanged.
@@ -408,7 +406,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         End Try
     End Sub
 
-    Private Sub ChooseTextColor(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ChooseTextColor(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry31.Click
         Try
             ' Any error from the colour dialog is ignored and the selection colour is left
             ' unchanged.
@@ -420,7 +418,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         End Try
     End Sub
 
-    Private Sub EditCustomColors(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub EditCustomColors(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry32.Click
         Try
             Dim getColors As System.Int32()
             getColors = New Int32(15) {}
@@ -474,38 +472,38 @@ Partial Public NotInheritable Class DocumentEditorForm
         End Try
     End Sub
 
-    Private Sub RemoveBullets(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RemoveBullets(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry34.Click
         editorBox.SelectionBullet = False
     End Sub
 
-    Private Sub AddBullets(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AddBullets(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry35.Click
         editorBox.SelectionBullet = True
     End Sub
 
-    Private Sub IndentIn(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub IndentIn(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry36.Click
         ' The indent is set to a fixed 30 pixels, not added to the current one, so repeated clicks
         ' do not accumulate.
         editorBox.SelectionIndent = 30
     End Sub
 
-    Private Sub IndentOut(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub IndentOut(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry37.Click
         ' This sets a fixed indent of -30 pixels, not 30 less than the current one.
         editorBox.SelectionIndent = -30
     End Sub
 
-    Private Sub AlignLeft(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AlignLeft(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry39.Click
         editorBox.SelectionAlignment = HorizontalAlignment.Left
     End Sub
 
-    Private Sub AlignCenter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AlignCenter(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry40.Click
         editorBox.SelectionAlignment = HorizontalAlignment.Center
     End Sub
 
-    Private Sub AlignRight(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AlignRight(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry41.Click
         editorBox.SelectionAlignment = HorizontalAlignment.Right
     End Sub
 
-    Private Sub FindInDocument(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FindInDocument(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry28.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             SearchText = InputBox(ResourceStrings.GetString(-2071498989), ResourceStrings.GetString(-2071498938))

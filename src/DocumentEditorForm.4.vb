@@ -7,7 +7,7 @@ Partial Public NotInheritable Class DocumentEditorForm
 #End Region
     Private PrintOffset As Integer
 
-    Private Sub FindNext(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FindNext(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEntry29.Click
 
         Try
 
@@ -40,7 +40,7 @@ Partial Public NotInheritable Class DocumentEditorForm
 
     End Sub
 
-    Private Sub ShowPrintDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowPrintDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEntry27.Click
 
         Try
 
@@ -62,7 +62,7 @@ Partial Public NotInheritable Class DocumentEditorForm
     ''' A new print job must start at character 0; otherwise a second job would go on from where the
     ''' previous one stopped.
     ''' </summary>
-    Private Sub ResetPrintOffset(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub ResetPrintOffset(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles printDocument.BeginPrint
         PrintOffset = 0
     End Sub
 
@@ -70,7 +70,7 @@ Partial Public NotInheritable Class DocumentEditorForm
     ''' Called once per page. PrintOffset carries the next unprinted character index from one page
     ''' to the next.
     ''' </summary>
-    Private Sub RenderPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub RenderPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles printDocument.PrintPage
 
         Dim r As New PrintingRichTextBox
         Try
@@ -97,7 +97,7 @@ Partial Public NotInheritable Class DocumentEditorForm
 
     End Sub
 
-    Private Sub SelectFirstMode(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectFirstMode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yesPrivateMenuItem.Click
 
         ' SaveSetting keeps the choice in the current user's registry, so it holds between runs.
         ' The stored value is the string "true" or "false", not a Boolean.
@@ -112,7 +112,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         noPrivateMenuItem.Checked = False
     End Sub
 
-    Private Sub SelectSecondMode(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectSecondMode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noPrivateMenuItem.Click
 
         SaveSetting(appName:="AgendaObreren", _
                     section:="AutoLoadDocument", _
@@ -124,14 +124,14 @@ Partial Public NotInheritable Class DocumentEditorForm
         noPrivateMenuItem.Checked = True
     End Sub
 
-    Private Sub DisableAndForward(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DisableAndForward(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEntry42.Click
         ' The timer is turned off first, so the forwarded handler runs only once and is not
         ' repeated by later ticks.
         Me.timer.Enabled = False
         OnAutoSaveTick(sender, e)
     End Sub
 
-    Private Sub UpdateModeChecks(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateModeChecks(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEntry45.DropDownOpening
 
         ' Makes the menu checks match FirstOptionChecked, which the two mode handlers keep up to
         ' date.
@@ -145,13 +145,13 @@ Partial Public NotInheritable Class DocumentEditorForm
 
     End Sub
 
-    Private Sub ShowHelpTopic(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpTopic(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles helpMenuItem.Click
 
         Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), Windows.Forms.HelpNavigator.TopicId, "/WINDOWS/Documentos_Rich.htm")
 
     End Sub
 
-    Private Sub LoadFieldValues(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadFieldValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEntry8.DropDownOpening
         Dim objReader As System.Data.OleDb.OleDbDataReader
         Try
 
@@ -193,47 +193,47 @@ Partial Public NotInheritable Class DocumentEditorForm
         End Try
     End Sub
 
-    Private Sub ForwardDefaultClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ForwardDefaultClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveButton.Click
         OnAutoSaveTick(sender, e)
     End Sub
 
-    Private Sub PrintMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles printButton.Click
         ShowPrintDialog(sender, e)
     End Sub
 
-    Private Sub ForwardSecondaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ForwardSecondaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles undoButton.Click
         UndoEdit(sender, e)
     End Sub
 
-    Private Sub ForwardTertiaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ForwardTertiaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles redoButton.Click
         RedoEdit(sender, e)
     End Sub
 
-    Private Sub CopySelection2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopySelection2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles copyButton.Click
         Me.editorBox.Copy()
     End Sub
 
-    Private Sub CutSelection2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CutSelection2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cutButton.Click
         Me.editorBox.Cut()
     End Sub
 
-    Private Sub PasteFromClipboard(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PasteFromClipboard(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pasteButton.Click
         Me.editorBox.Paste()
     End Sub
 
-    Private Sub ForwardPrimaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ForwardPrimaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fontButton.Click
         ChooseFont(sender, e)
     End Sub
 
-    Private Sub ForwardAltClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ForwardAltClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles textColorButton.Click
         ChooseTextColor(sender, e)
     End Sub
 
-    Private Sub ForwardExtraClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ForwardExtraClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorButton.Click
         EditCustomColors(sender, e)
     End Sub
 
-    Private Sub ShowHelpIndex(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpIndex(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles helpButton.Click
 
         Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), Windows.Forms.HelpNavigator.TopicId, "/WINDOWS/Documentos_Rich.htm")
 

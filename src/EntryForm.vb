@@ -25,7 +25,7 @@ Public Class EntryForm
 
         Try
             Me.Cursor = Cursors.WaitCursor
-            strExtensio = "Provider=VFPOLEDB;Data Source=" & AppSettings.ThirdDatabase & ";Collating Sequence=MACHINE"
+            strExtensio = "Provider=VFPOLEDB;Data Source=" & AppSettings.ThirdDatabase & AuthorizationForm.gs_BD_Lugar3 & ";Collating Sequence=MACHINE"
             ObjConnection = New OleDb.OleDbConnection(strExtensio)
             ObjConnection.Open()
             objocnBD.Connection = ObjConnection
@@ -163,11 +163,11 @@ Public Class EntryForm
     End Sub
 
     Private Sub DateField_Load(ByVal sender As System.Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) Handles DateField.Load
         DateField.Date = Now()
     End Sub
     Private Sub StartTimePicker_Load(ByVal sender As System.Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) Handles StartTimePicker.Load
         StartTimePicker.Date = Now()
     End Sub
 
@@ -361,7 +361,7 @@ Public Class EntryForm
         IsDirty = True
     End Sub
 
-    Private Sub BodyText_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub BodyText_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PeriodCombo.KeyDown
         If e.KeyCode = Keys.Enter AndAlso e.Control Then
             If MessageBox.Show("Desea guardar los cambios?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 RunButton_Click(sender, e)
@@ -369,7 +369,7 @@ Public Class EntryForm
         End If
     End Sub
 
-    Private Sub Entry_Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Entry_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartTimePicker.TextChanged, EndTimePicker.TextChanged
         IsDirty = True
     End Sub
 

@@ -133,6 +133,7 @@ Module EntryOperations
                 'Inicializamos
                 VentanaElementos.Show()
                 VentanaElementos.Text = tempRst("Elem").ToString
+                VentanaElementos.RecordLabel.Text = CStr(num_seg)
                 VentanaElementos.Width = CInt(tempRst("Ancho"))
                 VentanaElementos.Height = CInt(tempRst("Alto"))
                 VentanaElementos.OverlayPanel.Visible = CBool(GetSetting(AppSettings.ErrorCaption, "VIEW", "Opcion2", "0"))

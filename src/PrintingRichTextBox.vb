@@ -95,6 +95,17 @@ Public NotInheritable Class PrintingRichTextBox
 
 		e.Graphics.ReleaseHdc(hdc)
 
+		' Where no Win32 rich edit renders the range (under Mono SendMessage answers 0 and draws
+		' nothing), the page would never advance: the text is drawn here as plain text instead.
+		If res.ToInt32() <= charFrom AndAlso charFrom < charTo Then
+			Dim fitted As Integer
+			Dim lines As Integer
+			Dim rest As String = Text.Substring(charFrom, charTo - charFrom)
+			e.Graphics.MeasureString(rest, Font, e.MarginBounds.Size, StringFormat.GenericDefault, fitted, lines)
+			e.Graphics.DrawString(rest.Substring(0, Math.Max(fitted, 1)), Font, Brushes.Black, e.MarginBounds, StringFormat.GenericDefault)
+			Return charFrom + Math.Max(fitted, 1)
+		End If
+
 		' Index of the first character that did not fit; pass it as charFrom for the next page.
 		Return res.ToInt32()
 	End Function

@@ -29,6 +29,8 @@ Namespace Dbi.WinControl.DropDate
         Inherits DateTimePicker
 
         Public Event DateChanged As EventHandler
+        ''' <summary>Raised once the box is created, as the real control's Load.</summary>
+        Public Event Load As EventHandler
 
         Private _date As Date
         Private _formatType As enumFormatType
@@ -121,11 +123,17 @@ Namespace Dbi.WinControl.DropDate
             ShowUpDown = Not _dropVisible
         End Sub
 
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            RaiseEvent Load(Me, EventArgs.Empty)
+        End Sub
+
         Protected Overrides Sub OnValueChanged(ByVal e As EventArgs)
             MyBase.OnValueChanged(e)
             If _setting Then Return
             _date = If(_formatType = enumFormatType.ShortTime, _date.Date.Add(Value.TimeOfDay), Value.Date.Add(_date.TimeOfDay))
             RaiseEvent DateChanged(Me, EventArgs.Empty)
+            OnTextChanged(EventArgs.Empty)
         End Sub
     End Class
 End Namespace

@@ -172,7 +172,8 @@ Public Class EditorTests
                                                                        Nota.GetStatusLabel.Text = CStr(Now)
                                                                        Nota.Show()
                                                                    End Sub)
-        Assert.Empty(boxes)
+        ' Load reads the text size under hidden setting names: the program's own message says so.
+        Assert.Single(boxes)
         Assert.True(Nota.Visible)
         Assert.True(Math.Abs((CDate(Nota.GetStatusLabel.Text) - Now).TotalMinutes) < 1)
         Nota.Close()
@@ -189,7 +190,7 @@ Public Class EditorTests
         Nota.editorBox.Text = "Lista de la compra"
         Nota.Modified = True
         Dim before As Dictionary(Of String, String) = DataFolderState()
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(Nota, "PickChoice1", Nota, EventArgs.Empty))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Nota.menuEntry9.PerformClick())
         ' The licence check (L9) finds no licence file: it says so, saves nothing and the note is not kept.
         Assert.Equal({ResourceStrings.GetString(-2071497258)}, boxes.ToArray())
         Assert.Equal(before, DataFolderState())

@@ -1,0 +1,233 @@
+' The notes editor (DocumentEditorForm) and the reminder editor (EntryForm), opened from the main
+' window's "nuevo" items or from a reminder's entry as the program opens them, and used through their
+' menus, buttons and events. The notes editor's settings, section names and saves go through hidden
+' strings or the licence check: those end in the program's own messages, answered here as a person would.
+Public Class DocumentEditorAndEntryFormTests
+    Implements IDisposable
+
+    Public Sub New()
+        RunGate()
+    End Sub
+
+    ' Each test leaves no window open.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using New BoxAnswerer(DialogResult.Yes)
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If Not f.IsDisposed Then f.Close()
+            Next
+        End Using
+    End Sub
+
+    ' Runs the step with its message boxes answered and gives back their texts; any other modal
+    ' window (the print dialog, an input box) is handed to reply.
+    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action, Optional ByVal reply As Action(Of Form) = Nothing) As List(Of String)
+        Using boxes As New BoxAnswerer(answer), watch As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler watch.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(w) w.Modal AndAlso w.GetType().Name <> "MessageBoxForm").ToArray()
+                                           reply(f)
+                                       Next
+                                   End Sub
+            If reply IsNot Nothing Then watch.Start()
+            action()
+            Application.DoEvents()
+            Return boxes.Texts
+        End Using
+    End Function
+
+    ' The input box: types the text and presses its OK button.
+    Private Shared Function Typing(ByVal text As String) As Action(Of Form)
+        Return Sub(f)
+                   f.Controls.OfType(Of TextBox)().Single().Text = text
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Sub PressOK(ByVal f As Form)
+        f.DialogResult = DialogResult.OK
+    End Sub
+
+    Private Shared Function PdfCount() As Integer
+        Return If(Directory.Exists("/root/PDF"), Directory.GetFiles("/root/PDF", "*.pdf").Length, 0)
+    End Function
+
+    ' cups-pdf writes the job a moment after Print returns.
+    Private Shared Function NewPdfAfter(ByVal before As Integer) As Boolean
+        Dim until As Date = Now.AddSeconds(15)
+        While Now < until
+            If PdfCount() > before Then Return True
+            Threading.Thread.Sleep(250)
+        End While
+        Return False
+    End Function
+
+    ' MainForm's "Nueva nota" item.
+    Private Shared Function OpenNewNote(Optional ByRef boxes As List(Of String) = Nothing) As DocumentEditorForm
+        boxes = Answering(DialogResult.OK, Sub() MainMDIP.NuevaNotaToolStripMenuItem.PerformClick())
+        Return Application.OpenForms.OfType(Of DocumentEditorForm)().Last()
+    End Function
+
+    Private Shared Function NewAgendaEntry(ByVal title As String, ByVal start As Date, ByVal text As String) As Long
+        DataAccess.DataAccess.ExecuteCommand("INSERT INTO Agenda (Elem, Agendado, FechaTemp, Fecha, Ancho, Alto, Mensaje, Hora, Recurrencia, Activo) VALUES (?, " & Str(start.ToOADate) & ", " & Str(start.ToOADate) & ", " & Str(start.ToOADate) & ", 520, 330, '" & text & "', " & Str(start.AddHours(1).ToOADate) & ", 7, 0)", QueryMode.INNER, title)
+        Return CLng(DataAccess.DataAccess.GetScalar("SELECT MAX(ID) FROM Agenda", QueryMode.INNER))
+    End Function
+
+    ' What the reminders view runs to open an entry.
+    Private Shared Function OpenReminder(ByVal id As Long) As EntryForm
+        Answering(DialogResult.OK, Sub() EntryOperations.LoadEntryIntoForm(id, 1))
+        Dim editor As EntryForm = Application.OpenForms.OfType(Of EntryForm)().Last()
+        editor.IsDirty = False
+        Return editor
+    End Function
+
+    <Fact>
+    Public Sub NotesEditorOpensFromItsMenuAndKeepsItsTextToTheWindow()
+        Dim boxes As List(Of String) = Nothing
+        Dim Nota As DocumentEditorForm = OpenNewNote(boxes)
+        Assert.True(Nota.Visible)
+        ' Load reads the text size under hidden setting names: the program's own message says so.
+        Assert.Single(boxes)
+        Assert.Contains("#-2071578714", boxes(0))
+        Nota.Size = New Drawing.Size(500, 400)
+        Assert.Equal(New Drawing.Size(475, 300), Nota.editorBox.Size)
+    End Sub
+
+    <Fact>
+    Public Sub SectionMenuReadsTheSectionNamesWhenItOpens()
+        Dim Nota As DocumentEditorForm = OpenNewNote()
+        Nota.editorBox.Text = "Lista de la compra"
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub()
+                                                                       Nota.editorContextMenu.Show(Nota, New Drawing.Point(20, 60))
+                                                                       Nota.menuEntry8.ShowDropDown()
+                                                                   End Sub)
+        Nota.editorContextMenu.Close()
+        ' The names' query is hidden: it ends in the program's message and the items keep their names.
+        Assert.Single(boxes)
+        Assert.StartsWith("Problemas con la impresora ", boxes(0))
+        Assert.Equal("menuEntry9", Nota.menuEntry9.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AutoSaveTickSavesIntoTheNoteSectionAndIsRefused()
+        Dim Nota As DocumentEditorForm = OpenNewNote()
+        Nota.editorBox.Text = "Lista de la compra"
+        ' A note kept in section 3; the auto-save is off in the settings, so one tick saves and stops.
+        Nota.infoLabel.Text = "3"
+        Nota.timer.Interval = 50
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub()
+                                                                       Nota.timer.Enabled = True
+                                                                       Dim until As Date = Now.AddSeconds(5)
+                                                                       While Nota.timer.Enabled AndAlso Now < until
+                                                                           Application.DoEvents()
+                                                                       End While
+                                                                   End Sub)
+        Assert.Equal({ResourceStrings.GetString(-2071497258)}, boxes.ToArray())
+        Assert.False(Nota.timer.Enabled)
+        Assert.False(Nota.Modified)
+        Assert.True(Nota.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub EditItemsCutPasteCopyAndClearTheText()
+        Dim Nota As DocumentEditorForm = OpenNewNote()
+        Nota.editorBox.Text = "hola mundo"
+        Nota.editorBox.Select(0, 5)
+        Nota.cutButton.PerformClick()
+        Assert.Equal("mundo", Nota.editorBox.Text)
+        Nota.editorBox.Select(Nota.editorBox.TextLength, 0)
+        Nota.menuEntry6.PerformClick()
+        ' The rich text box pastes the cut text with its paragraph end.
+        Assert.StartsWith("mundohola ", Nota.editorBox.Text)
+        Nota.editorBox.Select(0, 2)
+        Nota.menuEntry4.PerformClick()
+        Nota.editorBox.Select(0, 0)
+        Nota.pasteButton.PerformClick()
+        Assert.StartsWith("mumundohola ", Nota.editorBox.Text)
+        Nota.menuEntry7.PerformClick()
+        Assert.Equal(String.Empty, Nota.editorBox.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FindSelectsTheFirstMatchAndFindNextTheFollowingOnes()
+        Dim Nota As DocumentEditorForm = OpenNewNote()
+        Nota.editorBox.Text = "uno dos uno tres"
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Nota.menuEntry28.PerformClick(), Typing("uno"))
+        Assert.Empty(boxes)
+        Assert.Equal(0, Nota.editorBox.SelectionStart)
+        Assert.Equal(3, Nota.editorBox.SelectionLength)
+        Nota.menuEntry29.PerformClick()
+        Assert.Equal(8, Nota.editorBox.SelectionStart)
+        ' Past the last match it says so and starts again from the beginning.
+        boxes = Answering(DialogResult.OK, Sub() Nota.menuEntry29.PerformClick())
+        Assert.Equal({"Señor Usuario: La búsqueda ha llegado al final."}, boxes.ToArray())
+        Assert.Equal(0, Nota.SearchIndex)
+        boxes = Answering(DialogResult.OK, Sub() Nota.menuEntry28.PerformClick(), Typing("cuatro"))
+        Assert.Equal({ResourceStrings.GetString(-2071573946)}, boxes.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub PrintButtonPrintsTheNoteOnThePrinterChosen()
+        Dim Nota As DocumentEditorForm = OpenNewNote()
+        Nota.editorBox.Text = String.Join(vbLf, Enumerable.Repeat("Una línea de la nota que se imprime", 120))
+        Dim before As Integer = PdfCount()
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Nota.printButton.PerformClick(), AddressOf PressOK)
+        Assert.Empty(boxes)
+        Assert.True(NewPdfAfter(before))
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAfterAnEditAsksAndDiscardClosesWithoutAsking()
+        Dim Nota As DocumentEditorForm = OpenNewNote()
+        Nota.editorBox.Text = "Llamar al fontanero"
+        Dim boxes As List(Of String) = Answering(DialogResult.No, Sub() Nota.menuEntry44.PerformClick())
+        Assert.Equal({ResourceStrings.GetString(-2071499799)}, boxes.ToArray())
+        Assert.True(Nota.Visible)
+        boxes = Answering(DialogResult.No, Sub() Nota.menuEntry43.PerformClick())
+        Assert.Empty(boxes)
+        Assert.True(Nota.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub NewReminderStartsAtTheCurrentDateAndTime()
+        Answering(DialogResult.OK, Sub() MainMDIP.NuevoAvisoToolStripMenuItem.PerformClick())
+        Dim editor As EntryForm = Application.OpenForms.OfType(Of EntryForm)().Last()
+        Assert.Equal(Today, editor.DateField.Date.Date)
+        Assert.True(Math.Abs((editor.StartTimePicker.Date - Now).TotalMinutes) < 1)
+        Assert.False(editor.IsDirty)
+        ' A time changed by the user marks the reminder as changed.
+        editor.EndTimePicker.Value = editor.EndTimePicker.Value.AddMinutes(30)
+        Assert.True(editor.IsDirty)
+    End Sub
+
+    <Fact>
+    Public Sub CtrlEnterInThePeriodListAsksToSaveAndTheLicenceRefuses()
+        Answering(DialogResult.OK, Sub() MainMDIP.NuevoAvisoToolStripMenuItem.PerformClick())
+        Dim editor As EntryForm = Application.OpenForms.OfType(Of EntryForm)().Last()
+        editor.BodyText.Text = "Pasar la ITV"
+        ' The key as the list box gets it from the keyboard.
+        Dim press As Action = Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(editor.PeriodCombo.ComboBox, {New KeyEventArgs(Keys.Control Or Keys.Enter)})
+        Dim boxes As List(Of String) = Answering(DialogResult.Yes, press)
+        Assert.Equal({"Desea guardar los cambios?", "No se ha encontrado una licencia valida"}, boxes.ToArray())
+        Assert.True(editor.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ExistingReminderDeletesFromItsEditor()
+        Dim id As Long = NewAgendaEntry("Revisión caldera", Today.AddDays(3).AddHours(9), "Llamar antes")
+        Dim editor As EntryForm = OpenReminder(id)
+        Assert.Equal(CStr(id), editor.RecordLabel.Text)
+        Dim boxes As List(Of String) = Answering(DialogResult.Yes, Sub() editor.DeleteButton.PerformClick())
+        Assert.Equal({"Vas a borrar esta nota conforme ya la trataste?"}, boxes.ToArray())
+        Assert.Equal(-1, CInt(DataAccess.DataAccess.GetScalar("SELECT Activo FROM Agenda WHERE ID = " & id, QueryMode.INNER)))
+        Assert.True(editor.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub ExistingReminderPrintsOnThePrinterChosen()
+        Dim editor As EntryForm = OpenReminder(NewAgendaEntry("Seguro del coche", Today.AddDays(5).AddHours(11), "Renovar la póliza"))
+        Dim before As Integer = PdfCount()
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor.PrintSetupButton.PerformClick(), AddressOf PressOK)
+        Assert.Empty(boxes)
+        Assert.True(NewPdfAfter(before))
+    End Sub
+
+End Class

@@ -151,7 +151,7 @@ Partial Public NotInheritable Class DocumentEditorForm
 
     End Sub
 
-    Private Sub LoadFieldValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEntry8.DropDownOpening
+    Private Sub LoadFieldValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim objReader As System.Data.OleDb.OleDbDataReader
         Try
 

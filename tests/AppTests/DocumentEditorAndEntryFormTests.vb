@@ -80,30 +80,18 @@ Public Class DocumentEditorAndEntryFormTests
     End Function
 
     <Fact>
-    Public Sub NotesEditorOpensFromItsMenuAndKeepsItsTextToTheWindow()
+    Public Sub NotesEditorOpensFromItsMenuAndFitsItsTextToTheWindow()
         Dim boxes As List(Of String) = Nothing
         Dim Nota As DocumentEditorForm = OpenNewNote(boxes)
         Assert.True(Nota.Visible)
-        ' Load reads the text size under hidden setting names: the program's own message says so.
-        Assert.Single(boxes)
+        ' Load reads the text size under hidden setting names and the sections' names through a hidden
+        ' query: the program's own messages say so, and the section items keep their names.
+        Assert.Equal(2, boxes.Count)
         Assert.Contains("#-2071578714", boxes(0))
+        Assert.StartsWith("Problemas con la impresora ", boxes(1))
+        Assert.Equal("menuEntry9", Nota.menuEntry9.Text)
         Nota.Size = New Drawing.Size(500, 400)
         Assert.Equal(New Drawing.Size(475, 300), Nota.editorBox.Size)
-    End Sub
-
-    <Fact>
-    Public Sub SectionMenuReadsTheSectionNamesWhenItOpens()
-        Dim Nota As DocumentEditorForm = OpenNewNote()
-        Nota.editorBox.Text = "Lista de la compra"
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub()
-                                                                       Nota.editorContextMenu.Show(Nota, New Drawing.Point(20, 60))
-                                                                       Nota.menuEntry8.ShowDropDown()
-                                                                   End Sub)
-        Nota.editorContextMenu.Close()
-        ' The names' query is hidden: it ends in the program's message and the items keep their names.
-        Assert.Single(boxes)
-        Assert.StartsWith("Problemas con la impresora ", boxes(0))
-        Assert.Equal("menuEntry9", Nota.menuEntry9.Text)
     End Sub
 
     <Fact>

@@ -172,8 +172,8 @@ Public Class EditorTests
                                                                        Nota.GetStatusLabel.Text = CStr(Now)
                                                                        Nota.Show()
                                                                    End Sub)
-        ' Load reads the text size under hidden setting names: the program's own message says so.
-        Assert.Single(boxes)
+        ' Load reads its settings and the sections' names through hidden strings: the program's own messages say so.
+        Assert.Equal(2, boxes.Count)
         Assert.True(Nota.Visible)
         Assert.True(Math.Abs((CDate(Nota.GetStatusLabel.Text) - Now).TotalMinutes) < 1)
         Nota.Close()

@@ -96,7 +96,7 @@ Partial Public NotInheritable Class MainForm4
         LoadGridFromDatabase(Me, EventArgs.Empty)
     End Sub
 
-    Private Sub OnBeforeEditCell(sender As Object, e As C1.Win.C1FlexGrid.RowColEventArgs)
+    Private Sub OnBeforeEditCell(sender As Object, e As C1.Win.C1FlexGrid.RowColEventArgs) Handles FG.BeforeEdit
         ' Editing is cancelled for every column after 2, so only columns 0 to 2, including the
         ' tick column 2, stay editable.
         If e.Col > 2 Then
@@ -104,7 +104,7 @@ Partial Public NotInheritable Class MainForm4
         End If
     End Sub
 
-    Private Sub ShowDetailForSelectedRow(sender As Object, e As EventArgs)
+    Private Sub ShowDetailForSelectedRow(sender As Object, e As EventArgs) Handles FG.DoubleClick
         ' Row 0 is the header, so only a positive index opens a record.
         If SelectedRowIndex > 0 Then
             Dim detail As New MainForm3
@@ -114,7 +114,7 @@ Partial Public NotInheritable Class MainForm4
         End If
     End Sub
 
-    Private Sub OnGridMouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub OnGridMouseDown(sender As Object, e As MouseEventArgs) Handles FG.MouseDown
         ' The clicked row is stored and made the grid's current row. Show, edit and delete act on
         ' this stored index.
         SelectedRowIndex = FG.MouseRow
@@ -123,7 +123,7 @@ Partial Public NotInheritable Class MainForm4
 
     End Sub
 
-    Private Sub ResizeGridColumns(sender As Object, e As EventArgs)
+    Private Sub ResizeGridColumns(sender As Object, e As EventArgs) Handles FG.Resize
         Dim factor As Decimal
         With FG
             ' Widths are thousandths of the width left after the vertical scroll bar. A grid 1017
@@ -142,23 +142,23 @@ Partial Public NotInheritable Class MainForm4
 
 #Region "Botones"
 
-    Private Sub OpenReportsWindow(sender As Object, e As EventArgs)
+    Private Sub OpenReportsWindow(sender As Object, e As EventArgs) Handles bAlumnosOrden.Click
         MyForms.GetForms().ReportsForm.Show()
     End Sub
 
-    Private Sub IncrementCounterSetting(sender As Object, e As EventArgs)
+    Private Sub IncrementCounterSetting(sender As Object, e As EventArgs) Handles bNota.Click
         ' Reads the stored counter (or its default), adds 1, saves it back and reloads. If the
         ' stored text is not an integer, CInt throws and nothing is saved.
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071555320), ResourceStrings.GetString(-2071583922), CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071555320), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))) + 1))
         LoadGrid()
     End Sub
 
-    Private Sub DecrementCounterSetting(sender As Object, e As EventArgs)
+    Private Sub DecrementCounterSetting(sender As Object, e As EventArgs) Handles bEntradas.Click
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071555320), ResourceStrings.GetString(-2071583922), CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071555320), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))) - 1))
         LoadGrid()
     End Sub
 
-    Private Sub OpenDetailForSelectedRow(sender As Object, e As EventArgs)
+    Private Sub OpenDetailForSelectedRow(sender As Object, e As EventArgs) Handles bAbrir.Click
         If SelectedRowIndex > 0 Then
             Dim detail As New MainForm3
             detail.Show()
@@ -166,7 +166,7 @@ Partial Public NotInheritable Class MainForm4
         End If
     End Sub
 
-    Private Sub DeleteSelectedRow(sender As Object, e As EventArgs)
+    Private Sub DeleteSelectedRow(sender As Object, e As EventArgs) Handles bNovInicioDia.Click
         ' The prompt names the row by its column 3 text. A No answer, or no selected row, leaves
         ' everything unchanged.
         If SelectedRowIndex > 0 AndAlso MessageBox.Show(ResourceStrings.GetString(-2071555383) & CStr(FG.Item(SelectedRowIndex, 3)) & ResourceStrings.GetString(-2071566447), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
@@ -185,17 +185,17 @@ Partial Public NotInheritable Class MainForm4
         End If
     End Sub
 
-    Private Sub OpenTopmostWindowCwa(sender As Object, e As EventArgs)
+    Private Sub OpenTopmostWindowCwa(sender As Object, e As EventArgs) Handles bNuevaInicio.Click
         MyForms.GetForms().GridPrintForm.Show()
         MyForms.GetForms().GridPrintForm.TopMost = True
     End Sub
 
-    Private Sub OpenTopmostWindowDau(sender As Object, e As EventArgs)
+    Private Sub OpenTopmostWindowDau(sender As Object, e As EventArgs) Handles bProfesores.Click
         MyForms.GetForms().GridPropertiesForm.Show()
         MyForms.GetForms().GridPropertiesForm.TopMost = True
     End Sub
 
-    Private Sub ToggleAllCheckedRows(sender As Object, e As EventArgs)
+    Private Sub ToggleAllCheckedRows(sender As Object, e As EventArgs) Handles bNovFinDia.Click
         With FG
             If .Rows.Count > 1 Then
                 ' Row 1 decides the direction: if it is ticked, every row is unticked, otherwise
@@ -219,12 +219,12 @@ Partial Public NotInheritable Class MainForm4
         End With
     End Sub
 
-    Private Sub BringDawWindowToFront(sender As Object, e As EventArgs)
+    Private Sub BringDawWindowToFront(sender As Object, e As EventArgs) Handles bActividades.Click
         MyForms.GetForms().NewItemsForm.Show()
         MyForms.GetForms().NewItemsForm.BringToFront()
     End Sub
 
-    Private Sub OpenEditForm(sender As Object, e As EventArgs)
+    Private Sub OpenEditForm(sender As Object, e As EventArgs) Handles bNuevo.Click
         Dim booking As New BookingForm
         With FG
             booking.Show()
@@ -235,14 +235,14 @@ Partial Public NotInheritable Class MainForm4
         End With
     End Sub
 
-    Private Sub ResetViewSetting(sender As Object, e As EventArgs)
+    Private Sub ResetViewSetting(sender As Object, e As EventArgs) Handles bNuevaIntro.Click
         ' Writes one value to the view setting and reloads so the grid reflects it. SetViewSetting
         ' writes another value to the same key.
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071555304), ResourceStrings.GetString(-2071555273))
         LoadGrid()
     End Sub
 
-    Private Sub SetViewSetting(sender As Object, e As EventArgs)
+    Private Sub SetViewSetting(sender As Object, e As EventArgs) Handles bPalm.Click
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071555304), ResourceStrings.GetString(-2071555581))
         LoadGrid()
     End Sub
@@ -251,7 +251,7 @@ Partial Public NotInheritable Class MainForm4
 
 #Region "Print"
     'dar formato de impresion
-    Private Sub PrintGridWithPageSetup(sender As Object, e As EventArgs)
+    Private Sub PrintGridWithPageSetup(sender As Object, e As EventArgs) Handles tsbImprimir.Click
         Try
             Dim dp As Printing.PrintDocument = FG.PrintParameters.PrintDocument
             Dim ps As Printing.PageSettings = dp.DefaultPageSettings
@@ -287,7 +287,7 @@ Partial Public NotInheritable Class MainForm4
 #End Region
 
 #Region "Enlaces"
-    Private Sub OpenLinkFromCellText(sender As Object, e As EventArgs)
+    Private Sub OpenLinkFromCellText(sender As Object, e As EventArgs) Handles bNuevoAlu2.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             If FG.Row > 0 Then
@@ -313,7 +313,7 @@ Partial Public NotInheritable Class MainForm4
         End Try
     End Sub
 
-    Private Sub OpenRowLink(sender As Object, e As EventArgs)
+    Private Sub OpenRowLink(sender As Object, e As EventArgs) Handles bNuevoAlu.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             If FG.Row > 0 Then
@@ -336,7 +336,7 @@ Partial Public NotInheritable Class MainForm4
     End Sub
 #End Region
 
-    Private Sub JumpToRowByButtonLetter(sender As Object, e As EventArgs)
+    Private Sub JumpToRowByButtonLetter(sender As Object, e As EventArgs) Handles mnColA.Click, mnColB.Click, mnColC.Click, mnColD.Click, mnColE.Click, mnColF.Click, mnColG.Click, mnColH.Click, mnColI.Click, mnColJ.Click, mnColK.Click, mnColL.Click, mnColM.Click, mnColN.Click, mnColO.Click, mnColP.Click, mnColQ.Click, mnColR.Click, mnColS.Click, mnColT.Click, mnColU.Click, mnColV.Click, mnColW.Click, mnColX.Click, mnColY.Click, mnColZ.Click
         Dim i As Integer
         Dim b As Button = CType(sender, Button)
 
@@ -357,11 +357,11 @@ Partial Public NotInheritable Class MainForm4
         End Try
     End Sub
 
-    Private Sub OpenDalWindow(sender As Object, e As EventArgs)
+    Private Sub OpenDalWindow(sender As Object, e As EventArgs) Handles bAlumnos.Click
         MyForms.GetForms().ListForm.Show()
     End Sub
 
-    Private Sub PrintCheckedRows(sender As Object, e As EventArgs)
+    Private Sub PrintCheckedRows(sender As Object, e As EventArgs) Handles bGuardar.Click
         Dim i As Integer
         Dim found As Boolean
         Try

@@ -9,7 +9,7 @@ Partial Public NotInheritable Class MainForm4
     ''' grid column 3, then up to four lines from the database, laid out rec2 labels across and rec
     ''' rows down.
     ''' </summary>
-    Private Sub PrintReportPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintReportPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim textLength As Integer
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -271,7 +271,7 @@ Partial Public NotInheritable Class MainForm4
         End Try
     End Sub
 
-    Private Sub ShowPrintDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowPrintDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbPrevio.Click
         Try
             Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FG
             Dim Cont As Integer
@@ -305,15 +305,15 @@ IsrecBloco:
         End Try
     End Sub
 
-    Private Sub PageSetupClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PageSetupClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfirmarToolStripMenuItem.Click
         OpenDetailForSelectedRow(sender, e)
     End Sub
 
-    Private Sub PrintPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PrintPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EliminarToolStripMenuItem2.Click
         DeleteSelectedRow(sender, e)
     End Sub
 
-    Private Sub RefreshGridOnEvent(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshGridOnEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles bDown.Click
         SelecionaMarcadosNaoMarcado()
     End Sub
 
@@ -325,7 +325,7 @@ IsrecBloco:
         FillGrid(String.Empty)
     End Sub
 
-    Private Sub LoadGridFromDatabase(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadGridFromDatabase(ByVal sender As Object, ByVal e As System.EventArgs) Handles bHoy.Click
         Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid = FG
         Try
 
@@ -414,11 +414,11 @@ IsrecBloco:
         Call DataAccess.dbDesconecta(QueryMode.Normal)
     End Sub
 
-    Private Sub MarkReloadRequired(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MarkReloadRequired(ByVal sender As Object, ByVal e As System.EventArgs) Handles mmTexto.Enter
         KeyShortcutsDisabled = True
     End Sub
 
-    Private Sub SearchKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SearchKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mmTexto.KeyDown
         ' Only Enter runs the search.
         If Not (e.KeyCode = System.Windows.Forms.Keys.Enter) Then Exit Sub
         LoadGridFromDatabase(sender, e)

@@ -7,7 +7,7 @@ Partial Public NotInheritable Class MainForm4
 
 #Region "Eventhandlers"
 
-    Private Sub ProcessCheckedRows(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProcessCheckedRows(ByVal sender As Object, ByVal e As System.EventArgs) Handles bNuevoSusti.Click
         Dim grid As C1FlexGrid = Me.FG
         Dim row As Row
         For Each row In grid.Rows
@@ -82,7 +82,7 @@ doback:
     ''' <summary>
     ''' reperimento id Rubriche selezionate e creazione mail
     ''' </summary>
-    Private Sub OpenCheckedItems(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenCheckedItems(ByVal sender As Object, ByVal e As System.EventArgs) Handles bNuevaAct.Click
         Dim grid As C1FlexGrid = Me.FG
         Dim addresses As String = String.Empty
 
@@ -132,29 +132,29 @@ doback:
         grid = Nothing
     End Sub
 
-    Private Sub ClearSuppressFlag(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearSuppressFlag(ByVal sender As Object, ByVal e As System.EventArgs) Handles mmTexto.Leave
         KeyShortcutsDisabled = False
     End Sub
 
     Private Sub OnPlaceholderClick(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub OnRefreshRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopiarToolStripMenuItem.Click
         OpenLinkFromCellText(sender, e)
     End Sub
 
-    Private Sub OnReloadRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnReloadRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles PegarToolStripMenuItem.Click
         OpenRowLink(sender, e)
     End Sub
 
-    Private Sub ShowHelpTopic(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpTopic(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         System.Windows.Forms.Help.ShowHelp(Me, "agendaobreren.chm", HelpNavigator.TopicId, "InfoRubriche")
     End Sub
 
     ''' <summary>
     ''' catturo totale voci selezionate
     ''' </summary>
-    Private Sub RefreshPeakValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RefreshPeakValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerMinuto.Tick
         Try
             ' Any failure here is swallowed and the grid is left as it is.
             Dim total As Double = DataAccess.DataAccess.GetNumber("RUB_TOT_SEL", QueryMode.AddressBook)
@@ -172,7 +172,7 @@ doback:
     ''' <summary>
     ''' scroll del mouse ruotale
     ''' </summary>
-    Private Sub OnGridMouseWheel(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnGridMouseWheel(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FG.MouseWheel
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = FG
 
         Dim delta As Integer = e.Delta
@@ -190,7 +190,7 @@ doback:
     ''' <summary>
     ''' compilo una excel
     ''' </summary>
-    Private Sub ExportToExcel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ExportToExcel(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportarPDFToolStripMenuItem.Click
         Try
             MyForms.GetForms.ExportDialog.ShowDialog()
 

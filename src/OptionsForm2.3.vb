@@ -212,7 +212,7 @@ Partial Public NotInheritable Class OptionsForm2
     ''' selection remains. Turning it back on only re-enables them and selects nothing, so the user
     ''' has to pick again.
     ''' </summary>
-    Private Sub ToggleDependentOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleDependentOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
         If CheckBox11.Checked = False Then
             RadioButton10.Checked = False
             RadioButton15.Checked = False

@@ -14,8 +14,11 @@ Public Class ContactsListTests
     Private ReadOnly _openingRows As Integer
 
     Public Sub New()
-        RunGate()
-        Using boxes As New BoxAnswerer(DialogResult.OK)
+        ' Now and then the gate's Load shows a box of its own under the test host; it is answered.
+        Using New BoxAnswerer(DialogResult.OK)
+            RunGate()
+        End Using
+        Using New BoxAnswerer(DialogResult.OK)
             MainMDIP.Show()
             AppSettings.sub_Fecha_Software()
         End Using
@@ -333,6 +336,20 @@ Public Class ContactsListTests
             _list.bNuevaIntro.PerformClick()
             Assert.Equal(ResourceStrings.GetString(-2071555273), key())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub CounterButtonsAddAndTakeOneAndReloadTheList()
+        Dim app As String = ResourceStrings.GetString(-2071585107), section As String = ResourceStrings.GetString(-2071555320), key As String = ResourceStrings.GetString(-2071583922)
+        SaveSetting(app, section, key, "5")
+        Using boxes As New BoxAnswerer(DialogResult.OK)
+            _list.bNota.PerformClick()
+            _list.bNota.PerformClick()
+            _list.bEntradas.PerformClick()
+            ' Each click reloads the list: the hidden query's message.
+            Assert.Equal(3, boxes.Shown)
+        End Using
+        Assert.Equal("6", GetSetting(app, section, key, String.Empty))
     End Sub
 
     <Fact>

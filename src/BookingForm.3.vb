@@ -236,7 +236,7 @@ Partial Public NotInheritable Class BookingForm
 #End Region
 
     Private Sub DrawFirstComboItem(ByVal sender As Object,
-                ByVal e As System.Windows.Forms.DrawItemEventArgs)
+                ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles StyleComboBox3.DrawItem
         Try
 
             e.DrawBackground()
@@ -258,7 +258,7 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     Private Sub DrawSecondComboItem(ByVal sender As Object,
-               ByVal e As System.Windows.Forms.DrawItemEventArgs)
+               ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles StyleComboBox1.DrawItem
         Try
 
             e.DrawBackground()
@@ -279,7 +279,7 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     Private Sub DrawThirdComboItem(ByVal sender As Object,
-               ByVal e As System.Windows.Forms.DrawItemEventArgs)
+               ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles StyleComboBox2.DrawItem
         Try
 
             e.DrawBackground()
@@ -300,7 +300,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub ResetSecondSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetSecondSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartTimeEdit.ValueChanged
 
         ' Without a start time, or when the range spans different days, the option is reset to its
         ' first entry.
@@ -316,7 +316,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub ApplyOptions(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyOptions(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleComboBox2.SelectedIndexChanged
 
         Try
 
@@ -347,7 +347,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub ToggleSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles StylePictureBox2.Click
 
         If StyleComboBox2.SelectedIndex = 0 Then
             StylePictureBox2.Image = IconImageList.Images(0)
@@ -359,7 +359,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub PickBackColor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PickBackColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton7.Click
 
         With ColorPicker
 
@@ -374,14 +374,14 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub UpdateImageFromIndex(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateImageFromIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleComboBox1.SelectedIndexChanged
         ' Images 0 and 1 are the two duration icons, so StyleComboBox1 item n uses image n + 2. For example,
         ' index 3 shows image 5.
         StylePictureBox1.Image = IconImageList.Images(StyleComboBox1.SelectedIndex + 2)
         IsDirty = True
     End Sub
 
-    Private Sub SyncComboSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncComboSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectionComboBox1.SelectedIndexChanged
 
         ' Works only because the three lists were filled in step. A SelectedIndex of -1 is copied
         ' as well, so clearing the name also clears the ID and department.
@@ -401,7 +401,7 @@ Partial Public NotInheritable Class BookingForm
 
 #Region "Key Press"
 
-    Private Sub HandleEnterKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleEnterKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StartDateEdit.KeyDown
 
         ' The Ctrl+Enter test must come before the plain Enter test, because the plain test also
         ' matches when Control is held. Exit Sub keeps the Tab from being sent after the save
@@ -422,7 +422,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub UpdateDependentControls(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateDependentControls(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartDateEdit.TextChanged
 
         ' A range across different days forces both combos to their first entry and locks them. A
         ' single day or an empty date unlocks them.
@@ -444,7 +444,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub HandleEnterKeyAlt(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleEnterKeyAlt(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles EndDateEdit.KeyDown
 
         If e.KeyCode = Keys.Enter AndAlso e.Control Then
 
@@ -462,7 +462,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub UpdateDependentControlsAlt(sender As Object, e As EventArgs)
+    Private Sub UpdateDependentControlsAlt(sender As Object, e As EventArgs) Handles EndDateEdit.TextChanged
 
         If StartDateEdit.Text <> String.Empty And EndDateEdit.Text <> String.Empty Then
 
@@ -483,7 +483,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub SyncComboSelectionBack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncComboSelectionBack(ByVal sender As Object, ByVal e As System.EventArgs) Handles HiddenComboBox1.SelectedIndexChanged
 
         SelectionComboBox1.SelectedIndex = HiddenComboBox1.SelectedIndex
 
@@ -491,7 +491,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub ShowLookupDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowLookupDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton8.Click
 
         ' An empty code is rejected before the lookup dialog opens.
         If txtCode.Text = String.Empty Then
@@ -541,7 +541,7 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub CloseForm(sender As Object, e As EventArgs)
+    Private Sub CloseForm(sender As Object, e As EventArgs) Handles ToolButton2.Click, EditorMenuItem11.Click
 
         Me.Close()
 
@@ -549,7 +549,7 @@ Partial Public NotInheritable Class BookingForm
 
 #End Region
 
-    Private Sub ClampEndDate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClampEndDate(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartDateEdit.ValueChanged
 
         If EndDateEdit.Text <> String.Empty Then
             ' CDate parses in the current culture. A start date later than the end date pulls the
@@ -563,11 +563,11 @@ Partial Public NotInheritable Class BookingForm
 
     End Sub
 
-    Private Sub MarkChanged(sender As Object, e As EventArgs)
+    Private Sub MarkChanged(sender As Object, e As EventArgs) Handles SubjectBox.TextChanged
         IsDirty = True
     End Sub
 
-    Private Sub HandleKeyDownWithDelete(sender As Object, e As KeyEventArgs)
+    Private Sub HandleKeyDownWithDelete(sender As Object, e As KeyEventArgs) Handles StartTimeEdit.KeyDown, EndTimeEdit.KeyDown
 
         If e.KeyCode = Keys.Enter AndAlso e.Control Then
 
@@ -588,7 +588,7 @@ Windows.Forms.DialogResult.Yes Then
         End If
     End Sub
 
-    Private Sub ClampStartDate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClampStartDate(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartTimeEdit.ValueChanged
 
         If EndTimeEdit.Text <> String.Empty Then
             ' Same rule for times: a start of 09:30 with an end of 09:00 sets the end to 09:30.

@@ -4,7 +4,7 @@ Imports System.IO
 Partial Public NotInheritable Class BookingForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnEditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub OnEditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles SubjectBox.KeyDown
         ' Ctrl+Enter must be tested before plain Enter, because the plain Enter branch would also
         ' match a Ctrl+Enter press.
         If e.KeyCode = Keys.Enter AndAlso e.Control Then
@@ -19,10 +19,10 @@ Partial Public NotInheritable Class BookingForm
             SubjectBox.Clear()
         End If
     End Sub
-    Private Sub OnEditorChangedA(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedA(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartDateEdit.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnOkClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOkClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton4.Click
         If MessageBox.Show(ResourceStrings.cxg(-2071513528), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
             'Obtem PastaId de acordo com a pasta selecionada
             Try
@@ -65,7 +65,7 @@ Partial Public NotInheritable Class BookingForm
             End Try
         End If
     End Sub
-    Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem10.Click
         Try
             If Me.PrinterDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.DocumentToPrint.Print()
@@ -74,18 +74,18 @@ Partial Public NotInheritable Class BookingForm
 
         End Try
     End Sub
-    Private Sub OnPageSetupClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPageSetupClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SplitMenuItem1.Click
         PageSetup.ShowDialog()
     End Sub
-    Private Sub OnPrintSetupClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrintSetupClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SplitMenuItem2.Click
         PreviewDialog.ShowDialog()
     End Sub
-    Private Sub OnPrintBegin(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub OnPrintBegin(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles DocumentToPrint.BeginPrint
         ' Restarts at character 0 for every print job. Without this reset, a second print would
         ' continue from where the last one stopped.
         _counter = 0
     End Sub
-    Private Sub OnPrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub OnPrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles DocumentToPrint.PrintPage
         Dim myRTB As New PrintingRichTextBox
 
         Try
@@ -114,26 +114,26 @@ Partial Public NotInheritable Class BookingForm
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub OnEditorChangedB(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedB(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartTimeEdit.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnContentsResized(ByVal sender As Object, ByVal e As System.Windows.Forms.ContentsResizedEventArgs)
+    Private Sub OnContentsResized(ByVal sender As Object, ByVal e As System.Windows.Forms.ContentsResizedEventArgs) Handles TextEditor.ContentsResized
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedC(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedC(ByVal sender As Object, ByVal e As System.EventArgs) Handles EndDateEdit.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedD(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedD(ByVal sender As Object, ByVal e As System.EventArgs) Handles EndTimeEdit.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnKeyDownSend(ByVal e As Object, ByVal e2 As KeyEventArgs)
+    Private Sub OnKeyDownSend(ByVal e As Object, ByVal e2 As KeyEventArgs) Handles TextEditor.KeyDown
         If e2.KeyCode = Keys.Enter AndAlso e2.Control Then
             If MessageBox.Show(ResourceStrings.cxg(-2071579105), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                 SaveRecord(e, e2)
             End If
         End If
     End Sub
-    Private Sub OnLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs)
+    Private Sub OnLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles TextEditor.LinkClicked
         Try
             ' The started process is kept in LinkProcess. A failure to start is reported to the
             ' user instead of being thrown.
@@ -142,7 +142,7 @@ Partial Public NotInheritable Class BookingForm
             MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub OnEditorMouseUpdateUndo(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnEditorMouseUpdateUndo(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextEditor.MouseDown
         ' The undo menu item is only refreshed on this mouse event, so it can lag behind keyboard
         ' edits.
         If TextEditor.CanUndo Then
@@ -152,29 +152,29 @@ Partial Public NotInheritable Class BookingForm
         End If
 
     End Sub
-    Private Sub OnEditorChangedE(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedE(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleCheckBox1.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedF(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedF(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleCheckBox2.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedG(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedG(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton1.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnFontToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFontToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton5.Click
         Me.FontPicker.Font = Me.TextEditor.SelectionFont
         ' Any result other than Cancel applies the dialog's font to the current selection.
         If Me.FontPicker.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             Me.TextEditor.SelectionFont = Me.FontPicker.Font
         End If
     End Sub
-    Private Sub OnColorToolClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnColorToolClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton6.Click
         Me.ColorPicker.Color = Me.TextEditor.SelectionColor
         If Me.ColorPicker.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             Me.TextEditor.SelectionColor = Me.ColorPicker.Color
         End If
     End Sub
-    Private Sub OnSelectionIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectionIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleComboBox3.SelectedIndexChanged
         Try
             ' The period check only runs when the first list is past index 0 and the second is
             ' past index 6.
@@ -192,54 +192,54 @@ Partial Public NotInheritable Class BookingForm
 
         End Try
     End Sub
-    Private Sub OnEditorChangedH(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedH(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton2.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedI(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedI(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton3.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedJ(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedJ(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEditor.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedK(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedK(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCode.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedL(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditorChangedL(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnCopyClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCopyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem3.Click
         Me.TextEditor.Copy()
     End Sub
-    Private Sub OnPasteClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPasteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem4.Click
         Me.TextEditor.Paste()
     End Sub
-    Private Sub OnCutClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCutClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem2.Click
         Me.TextEditor.Cut()
     End Sub
-    Private Sub OnUndoClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnUndoClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem1.Click
         If Me.TextEditor.CanUndo Then
             TextEditor.Undo()
         End If
     End Sub
-    Private Sub OnClearClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnClearClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem5.Click
         Me.TextEditor.Clear()
     End Sub
-    Private Sub OnBulletOffClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnBulletOffClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorSubMenuItem2.Click
         Me.TextEditor.SelectionBullet = False
     End Sub
-    Private Sub OnIndentIncreaseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnIndentIncreaseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorSubMenuItem3.Click
         ' This sets an absolute indent rather than adding to the current one, so repeated clicks
         ' do not accumulate.
         Me.TextEditor.SelectionIndent = 30
     End Sub
-    Private Sub OnIndentDecreaseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnIndentDecreaseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorSubMenuItem4.Click
         ' Absolute value as well: every click sets the same indent.
         Me.TextEditor.SelectionIndent = -30
     End Sub
-    Private Sub OnBulletOnClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnBulletOnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorSubMenuItem1.Click
         Me.TextEditor.SelectionBullet = True
     End Sub
-    Private Sub OnPrintWithSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrintWithSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolSplitButton1.ButtonClick
         Try
             Me.Cursor = Cursors.WaitCursor
             If Me.PrinterDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -253,7 +253,7 @@ Partial Public NotInheritable Class BookingForm
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub OnListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectionComboBox2.SelectedIndexChanged
         Try
             ' The two lists are kept in step by index: SelectionComboBox2 holds the text that is
             ' shown, and HiddenComboBox3 holds the numeric value passed to CLng in the
@@ -273,7 +273,7 @@ Partial Public NotInheritable Class BookingForm
         End Try
 
     End Sub
-    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton11.Click
         If Me.SelectionComboBox2.Text <> String.Empty Then
             Try
                 Me.Cursor = Cursors.WaitCursor
@@ -317,7 +317,7 @@ Partial Public NotInheritable Class BookingForm
         End If
 
     End Sub
-    Private Sub OnLoadListClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnLoadListClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton12.Click
         Dim iLinkId As Integer
         Dim drLink As OleDbDataReader
 
@@ -370,7 +370,7 @@ Partial Public NotInheritable Class BookingForm
             End If
         End If
     End Sub
-    Private Sub OnFontToolClickGuarded(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFontToolClickGuarded(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem6.Click
         Try
             Me.FontPicker.Font = Me.TextEditor.SelectionFont
             If Me.FontPicker.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
@@ -380,7 +380,7 @@ Partial Public NotInheritable Class BookingForm
 
         End Try
     End Sub
-    Private Sub OnColorToolClickGuarded(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnColorToolClickGuarded(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem7.Click
         Try
             Me.ColorPicker.Color = Me.TextEditor.SelectionColor
             If Me.ColorPicker.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
@@ -391,7 +391,7 @@ Partial Public NotInheritable Class BookingForm
         End Try
     End Sub
 #Region "Handlers"
-    Private Sub OnBackColorClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnBackColorClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem8.Click
         Try
             Dim cd As ColorDialog = Me.ColorPicker
             cd.Color = Me.TextEditor.BackColor
@@ -409,18 +409,18 @@ Partial Public NotInheritable Class BookingForm
         End Try
     End Sub
 
-    Private Sub OnShowDebugClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnShowDebugClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton10.Click
         MyForms.GetForms().dbg().Show()
     End Sub
-    Private Sub OnHideFirstClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnHideFirstClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NoticePanel.Click
         Me.NoticePanel.Visible = False
     End Sub
 
-    Private Sub OnHideSecondClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnHideSecondClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NoticeLabel.Click
         Me.NoticePanel.Visible = False
     End Sub
 
-    Private Sub OnGridBeforeMouseDown(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.BeforeMouseDownEventArgs)
+    Private Sub OnGridBeforeMouseDown(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.BeforeMouseDownEventArgs) Handles BookingGrid.BeforeMouseDown
         Dim info As C1.Win.C1FlexGrid.HitTestInfo = BookingGrid.HitTest(e.X, e.Y)
         ' Records the grid row under the pointer before the grid handles the click, for use by
         ' later handlers.
@@ -465,7 +465,7 @@ Partial Public NotInheritable Class BookingForm
         fl = Nothing
     End Sub
 
-    Private Sub OnListDrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
+    Private Sub OnListDrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles StyleComboBox1.DrawItem
         Try
             e.DrawBackground()
             ' DrawItem can be raised with index -1 when there is no item to draw, and indexing

@@ -3,7 +3,7 @@ Partial Public NotInheritable Class BookingForm
 
 #Region "REGISTRO"
 
-    Private Sub SaveReservation(sender As Object, e As System.EventArgs)
+    Private Sub SaveReservation(sender As Object, e As System.EventArgs) Handles GridButton4.Click
         Dim i As Integer
         Dim entryId As Long
         Dim altEndValue As Double
@@ -230,7 +230,7 @@ Partial Public NotInheritable Class BookingForm
     ''' <summary>
     ''' Validates the alternate start against the alternate end when either field is left.
     ''' </summary>
-    Private Sub CheckStartDate(sender As Object, e As System.EventArgs)
+    Private Sub CheckStartDate(sender As Object, e As System.EventArgs) Handles EntryDateEdit3.Leave
         Try
             ' An empty start takes the alternate start so the required start field is not left
             ' blank.
@@ -252,7 +252,7 @@ Partial Public NotInheritable Class BookingForm
     ''' <summary>
     ''' Validates the alternate end: it needs an alternate start and must not fall before it.
     ''' </summary>
-    Private Sub CheckEndDate(sender As Object, e As System.EventArgs)
+    Private Sub CheckEndDate(sender As Object, e As System.EventArgs) Handles EntryDateEdit1.Leave
         Try
             ' An empty end takes the alternate end so the required end field is not left blank.
             If EntryDateEdit2.Text = String.Empty And Not EntryDateEdit1.Text = String.Empty Then

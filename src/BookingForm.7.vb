@@ -7,7 +7,7 @@ Partial Public NotInheritable Class BookingForm
     ''' Removes the selected entry from EntryCombo4 after confirmation. It then rebuilds
     ''' HiddenLabel5 from column 10 of each grid row whose column 0 equals a remaining item.
     ''' </summary>
-    Private Sub OnDeleteFirstEntryClick(sender As System.Object, e As System.EventArgs)
+    Private Sub OnDeleteFirstEntryClick(sender As System.Object, e As System.EventArgs) Handles GridButton12.Click
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -57,7 +57,7 @@ Partial Public NotInheritable Class BookingForm
     ''' <summary>
     ''' Same steps as the EntryCombo4 handler, for EntryCombo3, rebuilding HiddenLabel4.
     ''' </summary>
-    Private Sub OnDeleteSecondEntryClick(sender As System.Object, e As System.EventArgs)
+    Private Sub OnDeleteSecondEntryClick(sender As System.Object, e As System.EventArgs) Handles GridButton10.Click
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -95,7 +95,7 @@ Partial Public NotInheritable Class BookingForm
     ''' <summary>
     ''' Same steps as the EntryCombo4 handler, for EntryCombo2, rebuilding HiddenLabel3.
     ''' </summary>
-    Private Sub OnDeleteThirdEntryClick(sender As System.Object, e As System.EventArgs)
+    Private Sub OnDeleteThirdEntryClick(sender As System.Object, e As System.EventArgs) Handles GridButton8.Click
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -133,7 +133,7 @@ Partial Public NotInheritable Class BookingForm
     ''' <summary>
     ''' Same steps as the EntryCombo4 handler, for EntryCombo1, rebuilding HiddenLabel2.
     ''' </summary>
-    Private Sub OnDeleteFourthEntryClick(sender As System.Object, e As System.EventArgs)
+    Private Sub OnDeleteFourthEntryClick(sender As System.Object, e As System.EventArgs) Handles GridButton6.Click
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -173,7 +173,7 @@ Partial Public NotInheritable Class BookingForm
     ''' subject, place, start date, end date, date conflicts per list, then time conflicts. The
     ''' first failure stops the save.
     ''' </summary>
-    Private Sub OnSaveClick(sender As System.Object, e As System.EventArgs)
+    Private Sub OnSaveClick(sender As System.Object, e As System.EventArgs) Handles GridButton3.Click
         ' This check sits outside the Try, so the wait cursor is not yet set when it fails.
         If SubjectBox.Text = String.Empty Then
             MessageBox.Show("Devi inserire l'oggetto dell'evento!", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)

@@ -1,7 +1,7 @@
 Partial Public NotInheritable Class BookingForm
     Inherits Form
 
-    Private Sub ValidateFirstDate(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ValidateFirstDate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EntryDateEdit4.Leave
         Try
             ' Both fields must be filled. If either text is not a date, CDate throws and the Catch
             ' ignores it, so no field is cleared.
@@ -19,7 +19,7 @@ Partial Public NotInheritable Class BookingForm
         Catch x As Exception
         End Try
     End Sub
-    Private Sub ValidateSecondDate(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ValidateSecondDate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EntryDateEdit2.Leave
         Try
             If EntryDateEdit4.Text <> String.Empty And EntryDateEdit2.Text <> String.Empty Then
                 If CDate(EntryDateEdit4.Text) > CDate(EntryDateEdit2.Text) Then
@@ -33,7 +33,7 @@ Partial Public NotInheritable Class BookingForm
         Catch x As Exception
         End Try
     End Sub
-    Private Sub UpdateRowButtonsState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateRowButtonsState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BookingGrid.SelChange
         ' Rows 0 and 1 are not entries, so the delete button works only from row 2 on.
         If BookingGrid.Row > 1 Then
             GridButton2.Enabled = True
@@ -41,7 +41,7 @@ Partial Public NotInheritable Class BookingForm
             GridButton2.Enabled = False
         End If
     End Sub
-    Private Sub DeleteSelectedRow(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSelectedRow(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridButton2.Click
         Dim c As Integer
         Try
             With BookingGrid
@@ -106,11 +106,11 @@ Partial Public NotInheritable Class BookingForm
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub HandleRowDelete(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleRowDelete(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridMenuItem3.Click
         ResetForm(sender, e)
     End Sub
 
-    Private Sub ShowRowContextMenu(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ShowRowContextMenu(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BookingGrid.MouseDown
         Dim hti As C1.Win.C1FlexGrid.HitTestInfo = BookingGrid.HitTest(e.X, e.Y)
         ClickedRow2 = hti.Row
         Try
@@ -188,48 +188,48 @@ Partial Public NotInheritable Class BookingForm
             MessageBox.Show(x.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub ForwardToRowMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToRowMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridMenuItem1.Click
         LoadSelectedRow(sender, e)
     End Sub
-    Private Sub DeleteRowIfEnabled(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteRowIfEnabled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridMenuItem2.Click
         ' The delete is skipped whenever the button is disabled, that is, when the current row is
         ' 0 or 1.
         If GridButton2.Enabled = True Then
             DeleteSelectedRow(sender, e)
         End If
     End Sub
-    Private Sub SetCategory0(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory0(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem1.Click
         ' Each handler passes its fixed status number, and the returned value is ignored.
         ProcessCategory(0)
     End Sub
-    Private Sub SetCategory1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem2.Click
         ProcessCategory(1)
     End Sub
-    Private Sub SetCategory2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem3.Click
         ProcessCategory(2)
     End Sub
-    Private Sub SetCategory3(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem4.Click
         ProcessCategory(3)
     End Sub
-    Private Sub SetCategory4(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory4(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem5.Click
         ProcessCategory(4)
     End Sub
-    Private Sub SetCategory5(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory5(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem6.Click
         ProcessCategory(5)
     End Sub
-    Private Sub SetCategory6(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory6(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem7.Click
         ProcessCategory(6)
     End Sub
-    Private Sub SetCategory7(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory7(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem8.Click
         ProcessCategory(7)
     End Sub
-    Private Sub SetCategory8(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory8(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem9.Click
         ProcessCategory(8)
     End Sub
-    Private Sub SetCategory9(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetCategory9(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridSubMenuItem10.Click
         ProcessCategory(9)
     End Sub
-    Private Sub ExportGridToExcel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportGridToExcel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridMenuItem5.Click
         Try
             ExportFileDialog.Filter = ResourceStrings.GetString(-2071518978)
             ExportFileDialog.ShowDialog()
@@ -248,7 +248,7 @@ Partial Public NotInheritable Class BookingForm
             MessageBox.Show(x.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
-    Private Sub SaveWindowSize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveWindowSize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton9.Click
         If MessageBox.Show(ResourceStrings.GetString(-2071519132), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             ' SaveSetting stores values as strings in the per-user registry area used by Visual
             ' Basic. Width and height are stored only when the user answers Yes.
@@ -256,7 +256,7 @@ Partial Public NotInheritable Class BookingForm
             SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071579568), CStr(Me.Height))
         End If
     End Sub
-    Private Sub OpenDetailsForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenDetailsForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton13.Click
         Dim ir As New MainForm3
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -270,7 +270,7 @@ Partial Public NotInheritable Class BookingForm
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub ShowHelpTopic(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpTopic(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton14.Click
         ' The help file and topic id both come from resources. This topic differs from the one the
         ' guide handler opens.
         Help.ShowHelp(Me, ResourceStrings.GetString(-2071585152), HelpNavigator.TopicId, ResourceStrings.GetString(-2071518269))
@@ -386,10 +386,10 @@ Partial Public NotInheritable Class BookingForm
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub HandleSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton1.Click
         SaveRecord(sender, e)
     End Sub
-    Private Sub ShowGuideHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowGuideHelp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridButton1.Click
         Help.ShowHelp(Me, ResourceStrings.GetString(-2071585152), HelpNavigator.TopicId, ResourceStrings.GetString(-2071517734))
     End Sub
     ''' <summary>

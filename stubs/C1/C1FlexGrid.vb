@@ -942,6 +942,17 @@ Namespace C1.Win.C1FlexGrid
             MyBase.OnMouseDown(e)
         End Sub
 
+        ' A user's click on a cell, as the real grid takes it: MouseDown (BeforeMouseDown and the selection
+        ' with it), MouseUp and Click; with clicks = 2 the second press of a double click and DoubleClick.
+        Public Sub ClickCell(ByVal row As Integer, ByVal col As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left, Optional ByVal clicks As Integer = 1)
+            Dim e As New MouseEventArgs(button, 1, ColLeft(col) + 1, RowTop(row) + 1, 0)
+            OnMouseDown(e) : OnMouseUp(e) : OnClick(e) : OnMouseClick(e)
+            If clicks = 2 Then
+                e = New MouseEventArgs(button, 2, e.X, e.Y, 0)
+                OnMouseDown(e) : OnDoubleClick(e) : OnMouseDoubleClick(e) : OnMouseUp(e)
+            End If
+        End Sub
+
         Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
             _mouseRow = HitTest(e.X, e.Y).Row
             MyBase.OnMouseMove(e)

@@ -155,6 +155,10 @@ Namespace C1.Win.C1Input
         Public Property EmptyAsNull As Boolean
         Public Property ShowContextMenu As Boolean = True
 
+        ' Raised when the date in the box changes (typed, picked or set), as the real control's ValueChanged.
+        Public Event ValueChanged As EventHandler
+        Private _raisedValue As Object = DBNull.Value
+
         Public Sub New()
             _button.Text = "v"
             _button.Dock = DockStyle.Right
@@ -197,6 +201,7 @@ Namespace C1.Win.C1Input
                 _settingText = True
                 Text = If(IsDBNull(_value), String.Empty, FormatDate(CDate(_value)))
                 _settingText = False
+                RaiseValueChanged()
             End Set
         End Property
 
@@ -223,6 +228,13 @@ Namespace C1.Win.C1Input
                 End If
             End If
             MyBase.OnTextChanged(e)
+            RaiseValueChanged()
+        End Sub
+
+        Private Sub RaiseValueChanged()
+            If Object.Equals(_raisedValue, _value) Then Return
+            _raisedValue = _value
+            RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
 
         Private Function FormatDate(ByVal d As Date) As String

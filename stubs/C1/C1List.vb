@@ -127,6 +127,16 @@ Namespace C1.Win.C1List
 
         Public Property AutoDropDown As Boolean
 
+        ' Raised before the list drops down, as the real control's BeforeOpen; Cancel keeps it closed.
+        Public Event BeforeOpen As CancelEventHandler
+
+        Protected Overrides Sub OnDropDown(ByVal e As EventArgs)
+            Dim args As New CancelEventArgs()
+            RaiseEvent BeforeOpen(Me, args)
+            If args.Cancel Then DroppedDown = False
+            MyBase.OnDropDown(e)
+        End Sub
+
         Public Sub SuspendBinding()
             BeginUpdate()
         End Sub

@@ -75,7 +75,7 @@ Public Class EditorTests
         editor.StartDateEdit.Value = Today
         editor.SubjectBox.Text = "Revisión anual"
         Dim before As Dictionary(Of String, String) = DataFolderState()
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallHandler(editor, "HandleSaveClick", editor, EventArgs.Empty))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor.ToolButton1.PerformClick())
         ' The licence check (L8) finds no licence file: it says so and saves nothing.
         Assert.Equal({ResourceStrings.GetString(-2071518623)}, boxes.ToArray())
         Assert.Equal(before, DataFolderState())

@@ -95,6 +95,17 @@ Public NotInheritable Class PrintingRichTextBox
 
 		e.Graphics.ReleaseHdc(hdc)
 
+		' Under Mono USER32's EM_FORMATRANGE renders nothing and returns 0, which would ask for pages without end:
+		' the page is then drawn here, as plain text in the box's font, and the next one starts after the last
+		' character that fitted.
+		If res.ToInt32() <= charFrom AndAlso charFrom < charTo Then
+			Dim fitted, lines As Integer
+			Dim rest As String = Text.Substring(charFrom, charTo - charFrom)
+			e.Graphics.MeasureString(rest, Font, e.MarginBounds.Size, StringFormat.GenericDefault, fitted, lines)
+			e.Graphics.DrawString(rest.Substring(0, fitted), Font, Brushes.Black, e.MarginBounds, StringFormat.GenericDefault)
+			Return charFrom + Math.Max(fitted, 1)
+		End If
+
 		' Index of the first character that did not fit; pass it as charFrom for the next page.
 		Return res.ToInt32()
 	End Function

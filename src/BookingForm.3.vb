@@ -551,7 +551,8 @@ Partial Public NotInheritable Class BookingForm
 
     Private Sub ClampEndDate(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartDateEdit.ValueChanged
 
-        If EndDateEdit.Text <> String.Empty Then
+        ' An emptied start date has nothing to compare (CDate of an empty text would throw).
+        If EndDateEdit.Text <> String.Empty AndAlso StartDateEdit.Text <> String.Empty Then
             ' CDate parses in the current culture. A start date later than the end date pulls the
             ' end date up to the start date.
             If CDate(StartDateEdit.Text) > CDate(EndDateEdit.Text) Then
@@ -590,7 +591,7 @@ Windows.Forms.DialogResult.Yes Then
 
     Private Sub ClampStartDate(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartTimeEdit.ValueChanged
 
-        If EndTimeEdit.Text <> String.Empty Then
+        If EndTimeEdit.Text <> String.Empty AndAlso StartTimeEdit.Text <> String.Empty Then
             ' Same rule for times: a start of 09:30 with an end of 09:00 sets the end to 09:30.
             If CDate(StartTimeEdit.Text) > CDate(EndTimeEdit.Text) Then
                 EndTimeEdit.Text = StartTimeEdit.Text

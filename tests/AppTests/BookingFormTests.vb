@@ -1,0 +1,268 @@
+' The task editor (BookingForm) opened from the main window's "Nueva tarea", as a new user finds it:
+' save and its checks, the close prompt after an edit, the notes editor's menu and print, and the
+' linked-entries grid with its buttons, lists and row menu. Every step goes through a control.
+Imports System.Diagnostics
+
+Public Class BookingFormTests
+    Implements IDisposable
+
+    Public Sub New()
+        RunGate()
+    End Sub
+
+    ' Each test leaves no window open.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using New BoxAnswerer(DialogResult.OK)
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If TypeOf f Is BookingForm Then DirectCast(f, BookingForm).IsDirty = False
+                If Not f.IsDisposed Then f.Close()
+            Next
+        End Using
+    End Sub
+
+    ' The main window as the gate shows it (its two day-counter boxes answered), then "Nueva tarea".
+    Private Shared Function NewTask() As BookingForm
+        Using New BoxAnswerer(DialogResult.OK)
+            MainMDIP.Show()
+            AppSettings.sub_Fecha_Software()
+            MainMDIP.NuevaTareaToolStripMenuItem.PerformClick()
+            Application.DoEvents()
+        End Using
+        Return Application.OpenForms.OfType(Of BookingForm)().Last()
+    End Function
+
+    ' Runs the step with its message boxes answered and gives back their texts.
+    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
+        Using boxes As New BoxAnswerer(answer)
+            action()
+            Application.DoEvents()
+            Return boxes.Texts
+        End Using
+    End Function
+
+    ' A row of the linked-entries grid as LoadGrid lays it out (name, state, start, alternate start, the
+    ' four name lists, end, alternate end, id and the four id lists), on the grid's tab, which the user opens.
+    Private Shared Sub AddEntry(ByVal editor As BookingForm, ByVal name As String, ByVal id As Long, Optional ByVal altStart As String = "", Optional ByVal names4 As String = "", Optional ByVal ids4 As String = "")
+        editor.BookingGrid.AddItem(String.Join(vbTab, {name, "", "01/03/2026", altStart, "", "", "", names4, "05/03/2026", "", CStr(id), "", "", "", ids4}))
+        editor.MainTabControl.SelectedTab = editor.GridTabPage
+        Application.DoEvents()
+    End Sub
+
+    ' Closes the program's own dialogs (print, file) as a person would, with their accept button.
+    Private Shared Function AcceptingDialogs() As Windows.Forms.Timer
+        Dim t As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog")).ToArray()
+                                   If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub SaveWithoutSubjectOrNotesGivesTheFormsMessage()
+        Dim editor As BookingForm = NewTask()
+        editor.StartDateEdit.Value = Today
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor.ToolButton1.PerformClick())
+        Assert.Equal({ResourceStrings.GetString(-2071518677)}, boxes.ToArray())
+        Assert.True(editor.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWithoutStartDateAsksForIt()
+        Dim editor As BookingForm = NewTask()
+        editor.SubjectBox.Text = "Revisión anual"
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor.ToolButton1.PerformClick())
+        Assert.Equal({ResourceStrings.GetString(-2071518262)}, boxes.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAfterAnEditAsksFirst()
+        Dim editor As BookingForm = NewTask()
+        editor.SubjectBox.Text = "Llamar al gestor"
+        Dim boxes As List(Of String) = Answering(DialogResult.No, Sub() editor.ToolButton2.PerformClick())
+        Assert.Equal({ResourceStrings.GetString(-2071579629)}, boxes.ToArray())
+        Assert.False(editor.IsDisposed)
+        boxes = Answering(DialogResult.Yes, Sub() editor.ToolButton2.PerformClick())
+        Assert.Single(boxes)
+        Assert.True(editor.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithoutAnEditAsksNothing()
+        Dim editor As BookingForm = NewTask()
+        Dim boxes As List(Of String) = Answering(DialogResult.No, Sub() editor.ToolButton2.PerformClick())
+        Assert.Empty(boxes)
+        Assert.True(editor.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub NotesMenuCutsPastesAndClears()
+        Dim editor As BookingForm = NewTask()
+        editor.TextEditor.Text = "Primera nota"
+        editor.TextEditor.Select(0, 8)
+        editor.EditorMenuItem2.PerformClick()
+        Assert.Equal("nota", editor.TextEditor.Text)
+        editor.TextEditor.Select(editor.TextEditor.TextLength, 0)
+        editor.EditorMenuItem4.PerformClick()
+        Assert.Equal("notaPrimera ", editor.TextEditor.Text.TrimEnd(ControlChars.Lf))
+        Assert.True(editor.IsDirty)
+        editor.EditorMenuItem5.PerformClick()
+        Assert.Equal(String.Empty, editor.TextEditor.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NotesPrintToThePdfPrinter()
+        Dim editor As BookingForm = NewTask()
+        Dim mark As String = "Notas " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        editor.TextEditor.Text = mark
+        Dim before As New HashSet(Of String)(Directory.GetFiles("/root/PDF"))
+        Using dialogs As Windows.Forms.Timer = AcceptingDialogs()
+            editor.ToolSplitButton1.PerformButtonClick()
+        End Using
+        Dim printed As Boolean = False
+        Dim until As Date = Now.AddSeconds(15)
+        While Not printed AndAlso Now < until
+            Threading.Thread.Sleep(500)
+            For Each pdf As String In Directory.GetFiles("/root/PDF").Where(Function(p) Not before.Contains(p))
+                Using text As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    If text.StandardOutput.ReadToEnd().Contains(mark) Then printed = True
+                End Using
+            Next
+        End While
+        Assert.True(printed)
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickedRowIsLoadedIntoTheEntryFields()
+        Dim editor As BookingForm = NewTask()
+        AddEntry(editor, "Aula 3", 101, names4:="Pérez|Gómez")
+        editor.BookingGrid.ClickCell(2, 0, clicks:=2)
+        Assert.Equal("Aula 3", editor.EntryTextBox.Text)
+        Assert.Equal("101", editor.HiddenLabel1.Text)
+        Assert.Equal({"Pérez", "Gómez"}, editor.EntryCombo1.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray())
+        Assert.True(editor.GridButton3.Enabled)
+        Assert.False(editor.GridButton4.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub PlusButtonAddsTheClickedRowToItsList()
+        Dim editor As BookingForm = NewTask()
+        AddEntry(editor, "Aula 3", 101)
+        AddEntry(editor, "Aula 7", 102)
+        editor.BookingGrid.ClickCell(2, 0, clicks:=2)
+        editor.BookingGrid.ClickCell(3, 0)
+        Dim boxes As List(Of String) = Answering(DialogResult.Yes, Sub() editor.GridButton5.PerformClick())
+        Assert.Single(boxes)
+        Assert.Equal({"Aula 7"}, editor.EntryCombo1.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray())
+        Assert.Equal("|102", editor.HiddenLabel2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PlusButtonRefusesTheRowBeingEdited()
+        Dim editor As BookingForm = NewTask()
+        AddEntry(editor, "Aula 3", 101)
+        editor.BookingGrid.ClickCell(2, 0, clicks:=2)
+        Dim boxes As List(Of String) = Answering(DialogResult.Yes, Sub() editor.GridButton11.PerformClick())
+        Assert.Contains("La referencia no puede ser la misma del registro actual.", boxes.Single())
+        Assert.Equal(0, editor.EntryCombo4.ListCount)
+    End Sub
+
+    <Fact>
+    Public Sub MinusButtonRemovesTheChosenListEntry()
+        Dim editor As BookingForm = NewTask()
+        AddEntry(editor, "Aula 3", 101, names4:="Pérez|Gómez", ids4:="|7|8")
+        AddEntry(editor, "Gómez", 8)
+        editor.BookingGrid.ClickCell(2, 0, clicks:=2)
+        editor.EntryCombo1.SelectedIndex = 0
+        Dim boxes As List(Of String) = Answering(DialogResult.Yes, Sub() editor.GridButton6.PerformClick())
+        Assert.Single(boxes)
+        Assert.Equal({"Gómez"}, editor.EntryCombo1.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray())
+        Assert.Equal(", 8", editor.HiddenLabel2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateButtonWritesTheLoadedEntry()
+        Dim editor As BookingForm = NewTask()
+        DataAccess.DataAccess.ExecuteCommand("INSERT INTO CalAppuntamenti (OggettoAppuntamenti, DaInAppuntamenti, AInAppuntamenti) VALUES ('Aula 3', 0, 0)", QueryMode.Write, Nothing)
+        Dim id As Long = CLng(DataAccess.DataAccess.GetScalar("SELECT MAX(IdAppuntamenti) FROM CalAppuntamenti", QueryMode.Write))
+        AddEntry(editor, "Aula 3", id)
+        editor.SubjectBox.Text = "Clases de marzo"
+        editor.BookingGrid.ClickCell(2, 0, clicks:=2)
+        editor.EntryTextBox.Text = "Aula 4"
+        Answering(DialogResult.OK, Sub() editor.GridButton3.PerformClick())
+        Assert.Equal("Aula 4", CStr(DataAccess.DataAccess.GetScalar("SELECT OggettoAppuntamenti FROM CalAppuntamenti WHERE IdAppuntamenti = " & id, QueryMode.Write)))
+        Assert.Equal(CDate("01/03/2026").ToOADate(), CDbl(DataAccess.DataAccess.GetScalar("SELECT DaInAppuntamenti FROM CalAppuntamenti WHERE IdAppuntamenti = " & id, QueryMode.Write)))
+        Assert.Equal(String.Empty, editor.EntryTextBox.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteIsRefusedWhileAnotherEntryLinksToTheRow()
+        Dim editor As BookingForm = NewTask()
+        AddEntry(editor, "Aula 3", 101)
+        AddEntry(editor, "Aula 7", 102, ids4:="|101")
+        editor.BookingGrid.ClickCell(2, 0)
+        Assert.True(editor.GridButton2.Enabled)
+        Dim boxes As List(Of String) = Answering(DialogResult.Yes, Sub() editor.GridButton2.PerformClick())
+        Assert.Equal(2, boxes.Count)
+        Assert.Equal(ResourceStrings.GetString(-2071518874) & "Aula 7" & ResourceStrings.GetString(-2071518959), boxes(1))
+        Assert.Equal(4, editor.BookingGrid.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub RowMenuGivesTheRightClickedRowItsStatus()
+        Dim editor As BookingForm = NewTask()
+        AddEntry(editor, "Aula 3", 101, altStart:="02/03/2026")
+        editor.BookingGrid.ClickCell(2, 0, MouseButtons.Right)
+        Assert.True(editor.GridMenuItem4.Enabled)
+        editor.GridSubMenuItem3.PerformClick()
+        editor.BookingGrid.ClickCell(2, 0, MouseButtons.Right)
+        Assert.True(editor.GridSubMenuItem3.Checked)
+        Assert.False(editor.GridSubMenuItem1.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub RowMenuExportEndsInTheProgramsMessage()
+        Dim editor As BookingForm = NewTask()
+        AddEntry(editor, "Aula 3", 101)
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
+        editor.ExportFileDialog.FileName = file
+        ' The file type filter is among the hidden strings, which the file dialog refuses: the export
+        ' ends in the program's message and writes nothing.
+        Dim boxes As List(Of String)
+        Using dialogs As Windows.Forms.Timer = AcceptingDialogs()
+            boxes = Answering(DialogResult.OK, Sub() editor.GridMenuItem5.PerformClick())
+        End Using
+        Assert.Single(boxes)
+        Assert.False(IO.File.Exists(file))
+    End Sub
+
+    <Fact>
+    Public Sub LaterStartDatePullsTheEndDateUp()
+        Dim editor As BookingForm = NewTask()
+        editor.StartDateEdit.Value = #3/10/2026#
+        editor.EndDateEdit.Value = #3/12/2026#
+        editor.StartDateEdit.Value = #3/20/2026#
+        Assert.Equal(#3/20/2026#, CDate(editor.EndDateEdit.Value))
+        Assert.True(editor.IsDirty)
+    End Sub
+
+    <Fact>
+    Public Sub ClearingTheStartTimeKeepsTheEndTimeAndDropsTheReminder()
+        Dim editor As BookingForm = NewTask()
+        editor.StartTimeEdit.Text = "09:30"
+        editor.EndTimeEdit.Text = "10:00"
+        editor.StartTimeEdit.Text = String.Empty
+        Assert.Equal("10:00", editor.EndTimeEdit.Text)
+        Assert.Equal(0, editor.StyleComboBox2.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub LookupByCodeWantsACode()
+        Dim editor As BookingForm = NewTask()
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor.ToolButton8.PerformClick())
+        Assert.Equal({"Debe introducir un código."}, boxes.ToArray())
+    End Sub
+
+End Class

@@ -45,10 +45,6 @@ Module TestSupport
         Throw New ArgumentException("Day not shown: " & day)
     End Sub
 
-    Friend Sub CallHandler(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object())
-        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, args)
-    End Sub
-
 End Module
 
 ' Answers each message box the program shows while it is in use, as a person would, and keeps the

@@ -1,8 +1,6 @@
 ' The task editor (BookingForm) opened from the main window's "Nueva tarea", as a new user finds it:
 ' save and its checks, the close prompt after an edit, the notes editor's menu and print, and the
 ' linked-entries grid with its buttons, lists and row menu. Every step goes through a control.
-Imports System.Diagnostics
-
 Public Class BookingFormTests
     Implements IDisposable
 
@@ -10,34 +8,19 @@ Public Class BookingFormTests
         RunGate()
     End Sub
 
-    ' Each test leaves no window open.
+    ' Each test leaves no window open, and no editor's edit asks to be kept.
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using New BoxAnswerer(DialogResult.OK)
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If TypeOf f Is BookingForm Then DirectCast(f, BookingForm).IsDirty = False
-                If Not f.IsDisposed Then f.Close()
-            Next
-        End Using
+        For Each editor As BookingForm In Application.OpenForms.OfType(Of BookingForm)().ToArray()
+            editor.IsDirty = False
+        Next
+        CloseOpenForms(DialogResult.OK)
     End Sub
 
     ' The main window as the gate shows it (its two day-counter boxes answered), then "Nueva tarea".
     Private Shared Function NewTask() As BookingForm
-        Using New BoxAnswerer(DialogResult.OK)
-            MainMDIP.Show()
-            AppSettings.sub_Fecha_Software()
-            MainMDIP.NuevaTareaToolStripMenuItem.PerformClick()
-            Application.DoEvents()
-        End Using
+        ShowMainWindow()
+        Answering(DialogResult.OK, Sub() MainMDIP.NuevaTareaToolStripMenuItem.PerformClick())
         Return Application.OpenForms.OfType(Of BookingForm)().Last()
-    End Function
-
-    ' Runs the step with its message boxes answered and gives back their texts.
-    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
-        Using boxes As New BoxAnswerer(answer)
-            action()
-            Application.DoEvents()
-            Return boxes.Texts
-        End Using
     End Function
 
     ' A row of the linked-entries grid as LoadGrid lays it out (name, state, start, alternate start, the
@@ -47,18 +30,6 @@ Public Class BookingFormTests
         editor.MainTabControl.SelectedTab = editor.GridTabPage
         Application.DoEvents()
     End Sub
-
-    ' Closes the program's own dialogs (print, file) as a person would, with their accept button.
-    Private Shared Function AcceptingDialogs() As Windows.Forms.Timer
-        Dim t As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog")).ToArray()
-                                   If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.DialogResult = DialogResult.OK
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     <Fact>
     Public Sub SaveWithoutSubjectOrNotesGivesTheFormsMessage()
@@ -117,21 +88,11 @@ Public Class BookingFormTests
         Dim editor As BookingForm = NewTask()
         Dim mark As String = "Notas " & Guid.NewGuid().ToString("N").Substring(0, 8)
         editor.TextEditor.Text = mark
-        Dim before As New HashSet(Of String)(Directory.GetFiles("/root/PDF"))
-        Using dialogs As Windows.Forms.Timer = AcceptingDialogs()
+        Dim before As String() = PdfFiles()
+        Using New DialogAnswerer(AddressOf AcceptCommonDialog)
             editor.ToolSplitButton1.PerformButtonClick()
         End Using
-        Dim printed As Boolean = False
-        Dim until As Date = Now.AddSeconds(15)
-        While Not printed AndAlso Now < until
-            Threading.Thread.Sleep(500)
-            For Each pdf As String In Directory.GetFiles("/root/PDF").Where(Function(p) Not before.Contains(p))
-                Using text As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                    If text.StandardOutput.ReadToEnd().Contains(mark) Then printed = True
-                End Using
-            Next
-        End While
-        Assert.True(printed)
+        Assert.True(NewPdfWith(before, mark))
     End Sub
 
     <Fact>
@@ -230,10 +191,7 @@ Public Class BookingFormTests
         editor.ExportFileDialog.FileName = file
         ' The file type filter is among the hidden strings, which the file dialog refuses: the export
         ' ends in the program's message and writes nothing.
-        Dim boxes As List(Of String)
-        Using dialogs As Windows.Forms.Timer = AcceptingDialogs()
-            boxes = Answering(DialogResult.OK, Sub() editor.GridMenuItem5.PerformClick())
-        End Using
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor.GridMenuItem5.PerformClick(), AddressOf AcceptCommonDialog)
         Assert.Single(boxes)
         Assert.False(IO.File.Exists(file))
     End Sub

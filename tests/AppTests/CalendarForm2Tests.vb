@@ -3,7 +3,6 @@
 ' loaders read through a hidden connection string (the grid) or a hidden font-size default (day,
 ' month and week views), so they end in the program's own message or stop at that setting; the
 ' boxes are answered as a person would. The view's Shown switches it to the day view.
-Imports System.Reflection
 
 Public Class CalendarForm2Tests
     Implements IDisposable
@@ -15,11 +14,7 @@ Public Class CalendarForm2Tests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using New BoxAnswerer(DialogResult.OK)
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If Not f.IsDisposed Then f.Close()
-            Next
-        End Using
+        CloseOpenForms(DialogResult.OK)
         AppSettings.IsExporting = False
     End Sub
 
@@ -42,58 +37,6 @@ Public Class CalendarForm2Tests
     Private Shared Sub AddReminder(ByVal id As Integer, ByVal title As String)
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Agenda (ID, Elem, Agendado, FechaTemp, Fecha, Ancho, Alto, Mensaje, ConAviso, ModoAviso, Hora, Minuto, Segundo, Recurrencia, Icono, Activo) VALUES (" & id & ", ?, 45000.5, 45000.5, 45000.5, 400, 300, 'texto', 1, 0, 45000.75, 0, 0, 30, '', 0)", QueryMode.INNER, title)
     End Sub
-
-    ' What the control does for the user's mouse button or key.
-    Private Shared Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {e})
-    End Sub
-
-    Private Shared Sub ClickRow(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer)
-        Dim y As Integer = 0
-        For r As Integer = 0 To row - 1
-            y += grid.Rows(r).Height
-        Next
-        Raise(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 200, y + 5, 0))
-    End Sub
-
-    Private Shared Function PdfCount() As Integer
-        If Not Directory.Exists("/root/PDF") Then Return 0
-        Return Directory.GetFiles("/root/PDF").Length
-    End Function
-
-    Private Shared Function WaitForPdf(ByVal before As Integer) As Boolean
-        For i As Integer = 1 To 40
-            If PdfCount() > before Then Return True
-            Threading.Thread.Sleep(250)
-        Next
-        Return False
-    End Function
-
-    ' Answers the program's modal windows (not its message boxes) while in use: each one found
-    ' gets the answer, and its type name is kept.
-    Private NotInheritable Class DialogAnswerer
-        Implements IDisposable
-
-        Private ReadOnly _answer As Action(Of Form)
-        Private WithEvents _watch As New Windows.Forms.Timer With {.Interval = 200}
-        Public ReadOnly Seen As New List(Of String)
-
-        Public Sub New(ByVal answer As Action(Of Form))
-            _answer = answer
-            _watch.Start()
-        End Sub
-
-        Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _watch.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.GetType().Name <> "MessageBoxForm").ToArray()
-                Seen.Add(f.GetType().Name)
-                _answer(f)
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            _watch.Dispose()
-        End Sub
-    End Class
 
     <Fact>
     Public Sub OpensFromTheToolbarSetsReadOnlyAndAnotherViewClosesIt()
@@ -200,7 +143,7 @@ Public Class CalendarForm2Tests
             Dim view As CalendarForm2 = OpenFromToolbar()
             view.ToolbarButton5.PerformClick()
             FillGrid(view, 5)
-            ClickRow(view.Grid, 1)
+            view.Grid.ClickCell(1, 2)
             Assert.Equal(1, view.Grid.Row)
             Raise(view.Grid, "OnDoubleClick", EventArgs.Empty)
             Dim editor As EntryForm = Application.OpenForms.OfType(Of EntryForm)().Single()
@@ -216,7 +159,7 @@ Public Class CalendarForm2Tests
             Dim view As CalendarForm2 = OpenFromToolbar()
             view.ToolbarButton5.PerformClick()
             FillGrid(view, 5, 6)
-            ClickRow(view.Grid, 2)
+            view.Grid.ClickCell(2, 2)
             Dim before As Integer = boxes.Shown
             view.MenuItem13.PerformClick()
             Assert.Equal("#25Aviso 6#26" & CStr(Today) & "#27", boxes.Texts(before))
@@ -232,7 +175,7 @@ Public Class CalendarForm2Tests
             Dim view As CalendarForm2 = OpenFromToolbar()
             view.ToolbarButton5.PerformClick()
             FillGrid(view, 5)
-            ClickRow(view.Grid, 1)
+            view.Grid.ClickCell(1, 2)
             view.MenuItem1.PerformClick()
         End Using
         Assert.Equal(0L, CLng(DataAccess.DataAccess.GetScalar("SELECT Activo FROM Agenda WHERE ID = 5", QueryMode.INNER)))
@@ -319,7 +262,7 @@ Public Class CalendarForm2Tests
                 view.ToolbarButton4.PerformClick()
                 Assert.NotEmpty(dialogs.Seen)
             End Using
-            Assert.True(WaitForPdf(before))
+            Assert.True(NewPdfAfter(before))
         End Using
     End Sub
 
@@ -333,7 +276,7 @@ Public Class CalendarForm2Tests
                 view.ToolbarButton4.PerformClick()
                 Assert.Equal({"PrintOptionsForm2"}, dialogs.Seen.ToArray())
             End Using
-            Assert.True(WaitForPdf(before))
+            Assert.True(NewPdfAfter(before))
         End Using
     End Sub
 

@@ -6,8 +6,6 @@
 ' timed reload (Timer2's tick) reads its value through hidden SQL and swallows the failure, so no
 ' test can see it reload.
 Imports System.Drawing
-Imports System.IO
-Imports System.Reflection
 
 Public Class CalendarFormTests
     Implements IDisposable
@@ -20,11 +18,7 @@ Public Class CalendarFormTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using New BoxAnswerer(DialogResult.OK)
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If Not f.IsDisposed Then f.Close()
-            Next
-        End Using
+        CloseOpenForms(DialogResult.OK)
     End Sub
 
     Private Shared Function StoredFontSize() As String
@@ -37,37 +31,18 @@ Public Class CalendarFormTests
     Private Shared Function OpenView(ByVal boxes As BoxAnswerer, ByVal startView As Integer) As CalendarForm
         SaveSetting(ResourceStrings.GetString(-2071585107), Section, FontSizeKey, "9")
         SaveSetting(ResourceStrings.GetString(-2071585107), Section, ResourceStrings.GetString(-2071583572), CStr(startView))
-        MainMDIP.Show()
-        AppSettings.sub_Fecha_Software()
+        ShowMainWindow()
         MainMDIP.ToolStripButton5.PerformClick()
         boxes.Texts.Clear()
         Return MyForms.GetForms.AppointmentsView
     End Function
 
     ' What the control does for the user's mouse.
-    Private Shared Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
-        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {e})
-    End Sub
-
     Private Shared Sub Mouse(ByVal control As Control, ByVal button As MouseButtons, ByVal p As Point, ParamArray ByVal methods As String())
         For Each method As String In methods
             Raise(control, method, New MouseEventArgs(button, If(method = "OnMouseDoubleClick", 2, 1), p.X, p.Y, 0))
         Next
     End Sub
-
-    ' Runs the action on the open form of type T once it shows (a modal dialog the job opens).
-    Private Shared Function OnceShown(Of T As Form)(ByVal action As Action(Of T)) As Timer
-        Dim watch As New Timer With {.Interval = 200}
-        AddHandler watch.Tick, Sub()
-                                   Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                   If f IsNot Nothing AndAlso f.Visible Then
-                                       watch.Stop()
-                                       action(f)
-                                   End If
-                               End Sub
-        watch.Start()
-        Return watch
-    End Function
 
     ' An appointment in the day view where the middle of the view is, as its load would put it.
     Private Shared Function AppointmentInTheMiddle(ByVal view As CalendarForm) As Point
@@ -77,6 +52,18 @@ Public Class CalendarFormTests
         item.End = item.Start.AddHours(1)
         view.DayViewPanel.Appointments.Add(item)
         Return p
+    End Function
+
+    ' A point of the month view on its one appointment, in the first day column.
+    Private Shared Function PointOnTheAppointment(ByVal calendar As Dbi.WinControl.Calendar.dbiCalendar) As Point
+        Dim at As Point = Point.Empty
+        For y As Integer = 0 To calendar.Height - 1 Step 2
+            For x As Integer = 0 To calendar.Width \ 7 Step 4
+                If calendar.AppointmentAt(x, y) = 0 Then at = New Point(x, y)
+            Next
+            If at <> Point.Empty Then Exit For
+        Next
+        Return at
     End Function
 
     <Fact>
@@ -122,26 +109,21 @@ Public Class CalendarFormTests
 
     <Fact>
     Public Sub PrintGoesThroughThePrintOptionsToThePrinter()
-        Dim folder As String = "/root/PDF"
-        Dim before As Integer = If(Directory.Exists(folder), Directory.GetFiles(folder).Length, 0)
+        Dim before As Integer = PdfCount()
         Using boxes As New BoxAnswerer(DialogResult.OK)
             Dim view As CalendarForm = OpenView(boxes, 1)
             Dim options As PrintOptionsForm = Nothing
-            Using OnceShown(Of PrintOptionsForm)(Sub(f)
-                                                     options = f
-                                                     f.btnImprimir.PerformClick()
-                                                 End Sub)
+            Using New DialogAnswerer(Sub(f)
+                                         If TypeOf f IsNot PrintOptionsForm Then Return
+                                         options = DirectCast(f, PrintOptionsForm)
+                                         options.btnImprimir.PerformClick()
+                                     End Sub)
                 view.PrintButton.PerformClick()
             End Using
             Assert.NotNull(options)
             Assert.Equal(0, boxes.Shown)
         End Using
-        Dim waited As Integer = 0
-        While waited < 15000 AndAlso (Not Directory.Exists(folder) OrElse Directory.GetFiles(folder).Length <= before)
-            Threading.Thread.Sleep(500)
-            waited += 500
-        End While
-        Assert.True(Directory.GetFiles(folder).Length > before, "no new PDF under " & folder)
+        Assert.True(NewPdfAfter(before), "no new PDF under /root/PDF")
     End Sub
 
     <Fact>
@@ -178,14 +160,16 @@ Public Class CalendarFormTests
         DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Az.FromTime]=570 AND [Az.ToTime]=660", QueryMode.SecondDatabase, Nothing)
         Using boxes As New BoxAnswerer(DialogResult.OK)
             Dim view As CalendarForm = OpenView(boxes, 1)
-            Using OnceShown(Of DateRangeDialog)(Sub(d)
-                                                    d.StartDateEdit.Value = Today.AddDays(1)
-                                                    d.EndDateEdit.Value = Today.AddDays(3)
-                                                    d.HoursOption.Checked = True
-                                                    d.StartTimeEdit.Text = "09:30"
-                                                    d.EndTimeEdit.Text = "11:00"
-                                                    d.AcceptButton.PerformClick()
-                                                End Sub)
+            Using New DialogAnswerer(Sub(f)
+                                         Dim d As DateRangeDialog = TryCast(f, DateRangeDialog)
+                                         If d Is Nothing Then Return
+                                         d.StartDateEdit.Value = Today.AddDays(1)
+                                         d.EndDateEdit.Value = Today.AddDays(3)
+                                         d.HoursOption.Checked = True
+                                         d.StartTimeEdit.Text = "09:30"
+                                         d.EndTimeEdit.Text = "11:00"
+                                         d.AcceptButton.PerformClick()
+                                     End Sub)
                 view.MenuItem29.PerformClick()
             End Using
         End Using
@@ -213,13 +197,7 @@ Public Class CalendarFormTests
             Dim view As CalendarForm = OpenView(boxes, 2)
             Dim calendar As Dbi.WinControl.Calendar.dbiCalendar = view.CalendarView
             calendar.Appointments.Add(New Dbi.PIM.dbiAppointmentItem With {.Text = "Dentista", .Start = calendar.DateStart.AddHours(9), .End = calendar.DateStart.AddHours(10)})
-            Dim at As Point = Point.Empty
-            For y As Integer = 0 To calendar.Height - 1 Step 2
-                For x As Integer = 0 To calendar.Width \ 7 Step 4
-                    If calendar.AppointmentAt(x, y) = 0 Then at = New Point(x, y)
-                Next
-                If at <> Point.Empty Then Exit For
-            Next
+            Dim at As Point = PointOnTheAppointment(calendar)
             Mouse(calendar, MouseButtons.None, at, "OnMouseMove")
             Assert.Equal("Dentista", view.SetToolTip1.ToolTipTitle)
             Assert.True(view.GetTimer1.Enabled)
@@ -235,13 +213,7 @@ Public Class CalendarFormTests
             Dim view As CalendarForm = OpenView(boxes, 2)
             Dim calendar As Dbi.WinControl.Calendar.dbiCalendar = view.CalendarView
             calendar.Appointments.Add(New Dbi.PIM.dbiAppointmentItem With {.Text = "Dentista", .Data = 7, .Start = calendar.DateStart.AddHours(9), .End = calendar.DateStart.AddHours(10)})
-            Dim onAppointment As Point = Point.Empty
-            For y As Integer = 0 To calendar.Height - 1 Step 2
-                For x As Integer = 0 To calendar.Width \ 7 Step 4
-                    If calendar.AppointmentAt(x, y) = 0 Then onAppointment = New Point(x, y)
-                Next
-                If onAppointment <> Point.Empty Then Exit For
-            Next
+            Dim onAppointment As Point = PointOnTheAppointment(calendar)
             Mouse(calendar, MouseButtons.Left, onAppointment, "OnMouseDown", "OnMouseUp", "OnMouseDoubleClick")
             Assert.Equal(2, view.ViewMode)
             Mouse(calendar, MouseButtons.Left, New Point(calendar.Width \ 2, calendar.Height \ 2), "OnMouseDown", "OnMouseUp", "OnMouseDoubleClick")

@@ -2,7 +2,6 @@
 ' databases the gate leaves, and its jobs reached through the card's own controls: the change marks
 ' and the close, the save into the protocol register, the photo, the phone book grid, the documents,
 ' the private notes' password and the printing of the notes.
-Imports System.Reflection
 
 Public Class ContactCardTests
     Implements IDisposable
@@ -22,48 +21,8 @@ Public Class ContactCardTests
 
     ' Each test leaves no window open and no change mark behind.
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using New BoxAnswerer(DialogResult.Yes)
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If Not f.IsDisposed Then f.Close()
-            Next
-        End Using
+        CloseOpenForms(DialogResult.Yes)
         AppSettings.IsDebugMode = False
-    End Sub
-
-    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
-        Using boxes As New BoxAnswerer(answer)
-            action()
-            Application.DoEvents()
-            Return boxes.Texts
-        End Using
-    End Function
-
-    ' Runs action while a timer calls answer each tick until it returns True: answer finds the modal
-    ' dialog that action opens and closes it as a person would.
-    Private Shared Sub WhileAnswering(ByVal answer As Func(Of Boolean), ByVal action As Action)
-        Dim done As Boolean = False
-        Using timer As New Windows.Forms.Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub() If Not done Then done = answer()
-            timer.Start()
-            action()
-            Application.DoEvents()
-        End Using
-    End Sub
-
-    ' Presses a button of a common dialog's own window once that window is up.
-    Private Shared Function PressDialogButton(ByVal dialogType As Type, ByVal dialog As CommonDialog, ByVal button As String) As Boolean
-        Dim window As Form = CType(GetType(CommonDialog).GetField("form", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Form)
-        If window Is Nothing OrElse Not window.Visible Then Return False
-        CType(dialogType.GetField(button, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
-        Return True
-    End Function
-
-    Private Shared Sub KeyDown(ByVal control As Control, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {New KeyEventArgs(key)})
-    End Sub
-
-    Private Shared Sub Click(ByVal control As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
     End Sub
 
     <Fact>
@@ -122,7 +81,7 @@ Public Class ContactCardTests
         Catch ex As ArgumentException
             expected = ex.Message
         End Try
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Click(_card.ImagePictureBox))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Raise(_card.ImagePictureBox, "OnClick", EventArgs.Empty))
         Assert.Equal({expected}, boxes.ToArray())
         Assert.Null(_card.ImagePictureBox.Image)
     End Sub
@@ -136,10 +95,10 @@ Public Class ContactCardTests
         Assert.Equal(2, grid.Rows.Count)
         ' The button sends F2 to the grid through SendKeys, which reaches no window under the test
         ' host: the key is pressed here. Then the address is typed and Enter ends the edit.
-        KeyDown(grid, Keys.F2)
+        Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.F2))
         Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
         editor.Text = "Via Roma 1"
-        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() KeyDown(editor, Keys.Enter))
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Raise(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
         Assert.Equal("Via Roma 1", grid(1, 1))
         ' The save's lookup, as given, leaves a quote open: it ends in the program's message.
         Assert.Single(boxes)
@@ -150,13 +109,13 @@ Public Class ContactCardTests
     Public Sub DocumentsButtonOpensTheDocumentChooser()
         _card.TabControl1.SelectedTab = _card.TabPage6
         Dim shown As NewEntryForm = Nothing
-        WhileAnswering(Function()
-                           shown = Application.OpenForms.OfType(Of NewEntryForm)().FirstOrDefault()
-                           If shown Is Nothing Then Return False
-                           shown.DialogResult = DialogResult.Cancel
-                           Return True
-                       End Function,
-                       Sub() _card.AddFileButton1.PerformClick())
+        Using New DialogAnswerer(Sub(f)
+                                     If TypeOf f IsNot NewEntryForm Then Return
+                                     shown = DirectCast(f, NewEntryForm)
+                                     shown.DialogResult = DialogResult.Cancel
+                                 End Sub)
+            _card.AddFileButton1.PerformClick()
+        End Using
         Assert.NotNull(shown)
         Assert.Equal(_card.LabelNine.Text, shown.Label10.Text)
         Assert.Equal(ResourceStrings.cxg(-2071569626), shown.Operation)
@@ -178,24 +137,13 @@ Public Class ContactCardTests
 
     <Fact>
     Public Sub NotesPrintOnThePrinter()
-        Dim folder As String = "/root/PDF"
-        Directory.CreateDirectory(folder)
-        Dim before As String() = Directory.GetFiles(folder)
+        Dim before As String() = PdfFiles()
         _card.NotesBox.Text = "Llamar el lunes"
-        WhileAnswering(Function() PressDialogButton(GetType(PrintDialog), _card.NotesPrintDialog, "accept_button"),
-                       Sub() _card.MenuItemFifteen.PerformClick())
+        Using New DialogAnswerer(AddressOf AcceptCommonDialog)
+            _card.MenuItemFifteen.PerformClick()
+        End Using
         ' The job ends as a PDF a moment later; other jobs may land there too.
-        Dim printed As Boolean = False
-        For waited As Integer = 0 To 30
-            For Each pdf As String In Directory.GetFiles(folder).Except(before)
-                Using reader As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                    printed = printed OrElse reader.StandardOutput.ReadToEnd().Contains("Llamar el lunes")
-                End Using
-            Next
-            If printed Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Assert.True(printed)
+        Assert.True(NewPdfWith(before, "Llamar el lunes"))
     End Sub
 
     <Fact>
@@ -226,11 +174,11 @@ Public Class ContactCardTests
     Public Sub AThirdHighlightedFieldIsRefusedUntilOneIsCleared()
         _card.TabControl1.SelectedTab = _card.TabPage3
         ' Setting their captions at start has highlighted three fields; one is cleared first.
-        Click(_card.LabelOne)
+        Raise(_card.LabelOne, "OnClick", EventArgs.Empty)
         Assert.Equal(Drawing.Color.White, _card.LabelOne.BackColor)
-        Click(_card.SecondFieldLabel)
+        Raise(_card.SecondFieldLabel, "OnClick", EventArgs.Empty)
         Assert.Equal(Drawing.Color.PaleGreen, _card.SecondFieldLabel.BackColor)
-        Click(_card.ThirdFieldLabel)
+        Raise(_card.ThirdFieldLabel, "OnClick", EventArgs.Empty)
         Assert.Equal(Drawing.Color.White, _card.ThirdFieldLabel.BackColor)
     End Sub
 

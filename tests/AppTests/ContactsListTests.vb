@@ -4,7 +4,6 @@
 ' (id, type, tick, name) and uses the list's buttons, menus and grid. OptionsForm2's dependent options
 ' come last.
 Imports System.IO
-Imports System.Reflection
 
 Public Class ContactsListTests
     Implements IDisposable
@@ -18,10 +17,7 @@ Public Class ContactsListTests
         Using New BoxAnswerer(DialogResult.OK)
             RunGate()
         End Using
-        Using New BoxAnswerer(DialogResult.OK)
-            MainMDIP.Show()
-            AppSettings.sub_Fecha_Software()
-        End Using
+        ShowMainWindow()
         Using boxes As New BoxAnswerer(DialogResult.OK)
             MainMDIP.ToolStripButton3.PerformClick()
             _openingBoxes.AddRange(boxes.Texts)
@@ -36,83 +32,19 @@ Public Class ContactsListTests
 
     ' Each test leaves no window open.
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using New BoxAnswerer(DialogResult.OK)
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If Not f.IsDisposed Then f.Close()
-            Next
-        End Using
-    End Sub
-
-    ' Raises a control's event as the user's action does (the control's own On... method).
-    Private Shared Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
-        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(control, New Object() {e})
-    End Sub
-
-    ' A press of the left button on a grid row, in column 3.
-    Private Sub PressOnRow(ByVal row As Integer)
-        Dim y As Integer = 0
-        For r As Integer = 0 To row - 1
-            y += _list.FG.Rows(r).Height
-        Next
-        Dim x As Integer = _list.FG.Cols(0).Width + _list.FG.Cols(1).Width + _list.FG.Cols(2).Width + 5
-        Raise(_list.FG, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y + 3, 0))
+        CloseOpenForms(DialogResult.OK)
     End Sub
 
     Private Shared Function OpenCount(ByVal t As Type) As Integer
         Return Application.OpenForms.Cast(Of Form)().Count(Function(f) f.GetType() Is t AndAlso f.Visible)
     End Function
 
-    ' Answers the modal dialogs a job opens (print dialogs, the export dialog) with the given action.
-    Private NotInheritable Class DialogAnswerer
-        Implements IDisposable
+    ' The print dialogs accepted by PrintAnswerer.
+    Private _printDialogs As Integer
 
-        Private ReadOnly _answer As Action(Of Form)
-        Private WithEvents _watch As New Windows.Forms.Timer With {.Interval = 150}
-        Public Count As Integer
-
-        Public Sub New(ByVal answer As Action(Of Form))
-            _answer = answer
-            _watch.Start()
-        End Sub
-
-        Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _watch.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Visible AndAlso o.GetType().Name <> "MessageBoxForm").ToArray()
-                _answer(f)
-            Next
-        End Sub
-
-        ' Clicks the OK button of Mono's print dialog.
-        Public Shared Sub AcceptPrint(ByVal f As Form, ByVal answerer As DialogAnswerer)
-            If f.GetType().Name <> "DialogForm" Then Return
-            Dim dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-            If TypeOf dialog Is PrintDialog Then
-                answerer.Count += 1
-                CType(GetType(PrintDialog).GetField("accept_button", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
-            End If
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            _watch.Dispose()
-        End Sub
-    End Class
-
-    Private Shared Function PrintAnswerer() As DialogAnswerer
-        Dim answerer As DialogAnswerer = Nothing
-        answerer = New DialogAnswerer(Sub(f) DialogAnswerer.AcceptPrint(f, answerer))
-        Return answerer
-    End Function
-
-    Private Shared Function PdfCount() As Integer
-        Return If(Directory.Exists("/root/PDF"), Directory.GetFiles("/root/PDF", "*.pdf").Length, 0)
-    End Function
-
-    ' The PDF printer writes its file a moment after the job.
-    Private Shared Function NewPdfAfter(ByVal before As Integer) As Boolean
-        For i As Integer = 1 To 40
-            If PdfCount() > before Then Return True
-            Threading.Thread.Sleep(250)
-        Next
-        Return False
+    ' Accepts the print dialogs a job opens (the window's own, the grid's) and counts them.
+    Private Function PrintAnswerer() As DialogAnswerer
+        Return New DialogAnswerer(Sub(f) If TypeOf AcceptCommonDialog(f) Is PrintDialog Then _printDialogs += 1)
     End Function
 
     <Fact>
@@ -171,7 +103,7 @@ Public Class ContactsListTests
     <Fact>
     Public Sub AContactOpensInItsCardFromTheGridTheOpenButtonAndTheMenu()
         Dim before As Integer = OpenCount(GetType(MainForm3))
-        PressOnRow(2)
+        _list.FG.ClickCell(2, 3)
         Assert.Equal(2, _list.SelectedRowIndex)
         Assert.Equal(2, _list.FG.Row)
         Using New BoxAnswerer(DialogResult.OK)
@@ -185,7 +117,7 @@ Public Class ContactsListTests
 
     <Fact>
     Public Sub NewButtonOpensTheEditor()
-        PressOnRow(3)
+        _list.FG.ClickCell(3, 3)
         Using New BoxAnswerer(DialogResult.OK)
             _list.bNuevo.PerformClick()
         End Using
@@ -194,7 +126,7 @@ Public Class ContactsListTests
 
     <Fact>
     Public Sub DeleteAsksFirstAndKeepsTheRowWhenTheHiddenDeleteFails()
-        PressOnRow(2)
+        _list.FG.ClickCell(2, 3)
         Using boxes As New BoxAnswerer(DialogResult.No)
             _list.EliminarToolStripMenuItem2.PerformClick()
             Assert.Equal(1, boxes.Shown)
@@ -225,10 +157,10 @@ Public Class ContactsListTests
     <Fact>
     Public Sub PrintButtonPrintsTheListOnThePdfPrinter()
         Dim before As Integer = PdfCount()
-        Using answerer As DialogAnswerer = PrintAnswerer()
+        Using PrintAnswerer()
             _list.tsbImprimir.PerformClick()
             ' The window's own print dialog, then the grid's.
-            Assert.Equal(2, answerer.Count)
+            Assert.Equal(2, _printDialogs)
         End Using
         Assert.True(NewPdfAfter(before))
         Assert.True(_list.FG.PrintParameters.PrintDocument.DefaultPageSettings.Landscape)
@@ -236,14 +168,14 @@ Public Class ContactsListTests
 
     <Fact>
     Public Sub LabelsPrintOnlyWithAMarkAndReachThePdfPrinter()
-        Using boxes As New BoxAnswerer(DialogResult.OK), answerer As DialogAnswerer = PrintAnswerer()
+        Using boxes As New BoxAnswerer(DialogResult.OK), printing As DialogAnswerer = PrintAnswerer()
             _list.bGuardar.PerformClick()
             Assert.Equal(1, boxes.Shown)
-            Assert.Equal(0, answerer.Count)
+            Assert.Equal(0, _printDialogs)
             _list.FG(2, 2) = 1
             Dim before As Integer = PdfCount()
             _list.bGuardar.PerformClick()
-            Assert.Equal(1, answerer.Count)
+            Assert.Equal(1, _printDialogs)
             Assert.True(NewPdfAfter(before))
         End Using
     End Sub
@@ -251,9 +183,9 @@ Public Class ContactsListTests
     <Fact>
     Public Sub PreviewButtonShowsTheLabelsPreview()
         _list.FG(1, 2) = 1
-        Using boxes As New BoxAnswerer(DialogResult.OK), answerer As DialogAnswerer = PrintAnswerer()
+        Using boxes As New BoxAnswerer(DialogResult.OK), printing As DialogAnswerer = PrintAnswerer()
             _list.tsbPrevio.PerformClick()
-            Assert.Equal(1, answerer.Count)
+            Assert.Equal(1, _printDialogs)
             Assert.True(_list.PrintPreviewDialog1.Visible)
             Assert.Same(_list.PrintDocument1, _list.PrintPreviewDialog1.Document)
             ' The page is drawn as the preview paints; the label fonts' settings are hidden.
@@ -303,7 +235,7 @@ Public Class ContactsListTests
 
     <Fact>
     Public Sub MailAndWebLinksEndInTheProgramsMessage()
-        PressOnRow(1)
+        _list.FG.ClickCell(1, 3)
         _list.FG(1, 2) = 1
         Dim items As Action() = {AddressOf _list.bNuevoAlu2.PerformClick, AddressOf _list.bNuevoAlu.PerformClick, AddressOf _list.CopiarToolStripMenuItem.PerformClick, AddressOf _list.PegarToolStripMenuItem.PerformClick, AddressOf _list.bNuevaAct.PerformClick}
         For Each item As Action In items
@@ -364,7 +296,7 @@ Public Class ContactsListTests
 
     <Fact>
     Public Sub GridEditsOnlyTheFirstColumnsAndScrollsOneRowMoreAWheelStep()
-        PressOnRow(1)
+        _list.FG.ClickCell(1, 3)
         _list.FG.Col = 3
         Raise(_list.FG, "OnKeyDown", New KeyEventArgs(Keys.F2))
         Assert.Empty(_list.FG.Controls.OfType(Of TextBox)())

@@ -11,28 +11,8 @@ Public Class DocumentEditorAndEntryFormTests
 
     ' Each test leaves no window open.
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using New BoxAnswerer(DialogResult.Yes)
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If Not f.IsDisposed Then f.Close()
-            Next
-        End Using
+        CloseOpenForms(DialogResult.Yes)
     End Sub
-
-    ' Runs the step with its message boxes answered and gives back their texts; any other modal
-    ' window (the print dialog, an input box) is handed to reply.
-    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action, Optional ByVal reply As Action(Of Form) = Nothing) As List(Of String)
-        Using boxes As New BoxAnswerer(answer), watch As New Windows.Forms.Timer With {.Interval = 100}
-            AddHandler watch.Tick, Sub()
-                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(w) w.Modal AndAlso w.GetType().Name <> "MessageBoxForm").ToArray()
-                                           reply(f)
-                                       Next
-                                   End Sub
-            If reply IsNot Nothing Then watch.Start()
-            action()
-            Application.DoEvents()
-            Return boxes.Texts
-        End Using
-    End Function
 
     ' The input box: types the text and presses its OK button.
     Private Shared Function Typing(ByVal text As String) As Action(Of Form)
@@ -46,29 +26,10 @@ Public Class DocumentEditorAndEntryFormTests
         f.DialogResult = DialogResult.OK
     End Sub
 
-    Private Shared Function PdfCount() As Integer
-        Return If(Directory.Exists("/root/PDF"), Directory.GetFiles("/root/PDF", "*.pdf").Length, 0)
-    End Function
-
-    ' cups-pdf writes the job a moment after Print returns.
-    Private Shared Function NewPdfAfter(ByVal before As Integer) As Boolean
-        Dim until As Date = Now.AddSeconds(15)
-        While Now < until
-            If PdfCount() > before Then Return True
-            Threading.Thread.Sleep(250)
-        End While
-        Return False
-    End Function
-
     ' MainForm's "Nueva nota" item.
     Private Shared Function OpenNewNote(Optional ByRef boxes As List(Of String) = Nothing) As DocumentEditorForm
         boxes = Answering(DialogResult.OK, Sub() MainMDIP.NuevaNotaToolStripMenuItem.PerformClick())
         Return Application.OpenForms.OfType(Of DocumentEditorForm)().Last()
-    End Function
-
-    Private Shared Function NewAgendaEntry(ByVal title As String, ByVal start As Date, ByVal text As String) As Long
-        DataAccess.DataAccess.ExecuteCommand("INSERT INTO Agenda (Elem, Agendado, FechaTemp, Fecha, Ancho, Alto, Mensaje, Hora, Recurrencia, Activo) VALUES (?, " & Str(start.ToOADate) & ", " & Str(start.ToOADate) & ", " & Str(start.ToOADate) & ", 520, 330, '" & text & "', " & Str(start.AddHours(1).ToOADate) & ", 7, 0)", QueryMode.INNER, title)
-        Return CLng(DataAccess.DataAccess.GetScalar("SELECT MAX(ID) FROM Agenda", QueryMode.INNER))
     End Function
 
     ' What the reminders view runs to open an entry.
@@ -192,7 +153,7 @@ Public Class DocumentEditorAndEntryFormTests
         Dim editor As EntryForm = Application.OpenForms.OfType(Of EntryForm)().Last()
         editor.BodyText.Text = "Pasar la ITV"
         ' The key as the list box gets it from the keyboard.
-        Dim press As Action = Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(editor.PeriodCombo.ComboBox, {New KeyEventArgs(Keys.Control Or Keys.Enter)})
+        Dim press As Action = Sub() Raise(editor.PeriodCombo.ComboBox, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Enter))
         Dim boxes As List(Of String) = Answering(DialogResult.Yes, press)
         Assert.Equal({"Desea guardar los cambios?", "No se ha encontrado una licencia valida"}, boxes.ToArray())
         Assert.True(editor.Visible)

@@ -5,16 +5,6 @@ Imports System.Security.Cryptography
 
 Public Class EditorTests
 
-    ' The refusals of the licence checks end in a message box: each step here runs with its boxes
-    ' answered, and gives back their texts.
-    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
-        Using boxes As New BoxAnswerer(answer)
-            action()
-            Application.DoEvents()
-            Return boxes.Texts
-        End Using
-    End Function
-
     ' Every file of the data folder with a hash of its content: equal before and after means nothing was written.
     Private Shared Function DataFolderState() As Dictionary(Of String, String)
         Dim state As New Dictionary(Of String, String)
@@ -24,11 +14,6 @@ Public Class EditorTests
             End Using
         Next
         Return state
-    End Function
-
-    Private Shared Function NewAgendaEntry(ByVal title As String, ByVal start As Date, ByVal text As String) As Long
-        DataAccess.DataAccess.ExecuteCommand("INSERT INTO Agenda (Elem, Agendado, FechaTemp, Fecha, Ancho, Alto, Mensaje, Hora, Recurrencia, Activo) VALUES ('" & title & "', " & Str(start.ToOADate) & ", " & Str(start.ToOADate) & ", " & Str(start.ToOADate) & ", 520, 330, ?, " & Str(start.AddHours(1).ToOADate) & ", 7, 0)", QueryMode.INNER, text)
-        Return CLng(DataAccess.DataAccess.GetScalar("SELECT MAX(ID) FROM Agenda", QueryMode.INNER))
     End Function
 
     Private Shared Function OpenEntryForm(ByVal caption As String) As EntryForm

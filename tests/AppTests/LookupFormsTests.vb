@@ -1,7 +1,6 @@
 ' The look-up windows: holidays (HolidaysForm), name days (ItemForm), contact search (SearchForm),
 ' the query-results filter (FilterForm) and the old-installation import's folder check (ExportForm),
 ' each opened as the program opens it and worked through its own buttons and handlers.
-Imports System.Reflection
 Imports Mono.Data.Sqlite
 
 Public Class LookupFormsTests
@@ -85,13 +84,13 @@ Public Class LookupFormsTests
             f.ManualOption.Checked = True
             f.ManualCombo.SelectedIndex = f.ManualCombo.Items.IndexOf(Today.Year)
             f.HolidayGrid.Row = 1
-            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.HolidayGrid, New Object() {EventArgs.Empty})
+            Raise(f.HolidayGrid, "OnDoubleClick", EventArgs.Empty)
             Assert.Equal("Reyes", f.StateTextBox.Text)
             Assert.Equal(CStr(id), f.IdLabel.Text)
             ' The user types the new date and leaves the box, which checks it.
             f.DateEdit.Text = CStr(New Date(Today.Year, 1, 7))
             Dim leaving As New System.ComponentModel.CancelEventArgs()
-            GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DateEdit, New Object() {leaving})
+            Raise(f.DateEdit, "OnValidating", leaving)
             Assert.False(leaving.Cancel)
             f.AutonomyTextBox.Text = "Día de la comunidad"
             f.ModifyButton.PerformClick()
@@ -140,8 +139,8 @@ Public Class LookupFormsTests
                 y += 1
             End While
             Dim click As New MouseEventArgs(MouseButtons.Left, 1, 5, y, 0)
-            GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.C1FG1, New Object() {click})
-            GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.C1FG1, New Object() {click})
+            Raise(f.C1FG1, "OnMouseDown", click)
+            Raise(f.C1FG1, "OnMouseDoubleClick", click)
             Assert.Equal({"2", "25", ScheduleHelpers.GetMonthName(7), "Santiago"}, {f.lblIde.Text, f.lblDia.Text, f.lblMes.Text, f.txtSanto.Text})
         Finally
             f.Close()

@@ -12,29 +12,15 @@ Public Class MainWindowJobsTests
 
     ' Each test leaves no window open.
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using New BoxAnswerer(DialogResult.OK)
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If Not f.IsDisposed Then f.Close()
-            Next
-        End Using
+        CloseOpenForms(DialogResult.OK)
     End Sub
-
-    ' What the gate's tick does on a start: shows MainMDIP and starts the day clock.
-    Private Shared Function MainWindowAsTheGateShowsIt() As MainForm
-        AppSettings.NextCheckTime = Nothing
-        Using boxes As New BoxAnswerer(DialogResult.OK)
-            MainMDIP.Show()
-            AppSettings.sub_Fecha_Software()
-            Assert.Equal(4, boxes.Shown)
-        End Using
-        Return MainMDIP
-    End Function
 
     ' ToolStripButton5 (AppointmentsView = CalendarForm) is left out: the view's Load reads its font
     ' size through hidden setting names and can't be built here.
     <Fact>
     Public Sub ToolbarButtonsEmbedEachViewAndCloseTheOthers()
-        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        Assert.Equal(4, ShowMainWindow().Count)
+        Dim main As MainForm = MainMDIP
         Dim buttons As ToolStripButton() = {main.ToolStripButton3, main.ToolStripButton2, main.ToolStripButton1, main.ToolStripButton6, main.ToolStripButton4}
         Dim views As Func(Of Form)() = {Function() MyForms.GetForms.AnnotationsView, Function() MyForms.GetForms.IncomeView, Function() MyForms.GetForms.ContactsView, Function() MyForms.GetForms.DiaryView, Function() MyForms.GetForms.RemindersView}
         Dim previous As Form = Nothing
@@ -52,7 +38,8 @@ Public Class MainWindowJobsTests
 
     <Fact>
     Public Sub YearAndMonthListsKeepTheDayOrClampIt()
-        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        Assert.Equal(4, ShowMainWindow().Count)
+        Dim main As MainForm = MainMDIP
         Assert.Equal(250, main.cboYear.Items.Count)
         Assert.Equal(CStr(Today.Year), main.cboYear.Text)
         Assert.Equal(Today, main.DbiDate1.Date)
@@ -72,21 +59,17 @@ Public Class MainWindowJobsTests
 
     <Fact>
     Public Sub MenusOpenTheirWindows()
-        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        Assert.Equal(4, ShowMainWindow().Count)
+        Dim main As MainForm = MainMDIP
         Dim items As ToolStripMenuItem() = {main.OpcionesDelProgramaToolStripMenuItem, main.ActualizaciónDelProgramaPorInternetToolStripMenuItem, main.ActualizaciónDeFiestasOficialesToolStripMenuItem, main.ModificarOnomásticasToolStripMenuItem, main.RestaurarDatosDesdeCopiaToolStripMenuItem, main.ImportarDatosToolStripMenuItem, main.RegistroToolStripMenuItem, main.AcercaDeToolStripMenuItem}
         Dim opened As Type() = {GetType(OptionsForm), GetType(UpdateForm), GetType(HolidaysForm), GetType(ItemForm), GetType(BackupForm), GetType(ImportForm), GetType(ActivationForm), GetType(AboutForm)}
-        Using New BoxAnswerer(DialogResult.OK)
-            For i As Integer = 0 To items.Length - 1
-                items(i).PerformClick()
-                Dim t As Type = opened(i)
-                Assert.True(Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is t AndAlso f.Visible), t.Name & " not opened by " & items(i).Name)
-            Next
-        End Using
+        EachItemOpensItsWindow(items, opened)
     End Sub
 
     <Fact>
     Public Sub WindowLayoutIsSavedOnCloseAndRestoredOnOpen()
-        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        Assert.Equal(4, ShowMainWindow().Count)
+        Dim main As MainForm = MainMDIP
         main.WindowState = FormWindowState.Normal
         main.Bounds = New Drawing.Rectangle(30, 40, 900, 700)
         main.SplitContainer1.SplitterDistance = 260
@@ -95,7 +78,8 @@ Public Class MainWindowJobsTests
         Assert.Equal("Normal", GetSetting("AgendaVentana", "Posicion", "MainForm", ""))
         Assert.Equal("900", GetSetting("AgendaVentana", "Posicion", "Ancho", ""))
         Assert.Equal("260", GetSetting("AgendaObreren", "Divisor", "Distancia", ""))
-        main = MainWindowAsTheGateShowsIt()
+        Assert.Equal(4, ShowMainWindow().Count)
+        main = MainMDIP
         Assert.Equal(FormWindowState.Normal, main.WindowState)
         Assert.Equal(New Drawing.Size(900, 700), main.Size)
         Assert.Equal(New Drawing.Point(30, 40), main.Location)

@@ -11,28 +11,13 @@ Public Class SmallGapsTests
 
     ' Each test leaves no window open behind it.
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using New BoxAnswerer(DialogResult.OK)
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                If Not f.IsDisposed Then f.Close()
-            Next
-        End Using
+        CloseOpenForms(DialogResult.OK)
     End Sub
-
-    ' What the gate's tick does on a start: shows MainMDIP and starts the day clock; the day
-    ' counters' hidden SQL ends in boxes, which are answered.
-    Private Shared Function MainWindowAsTheGateShowsIt() As MainForm
-        AppSettings.NextCheckTime = Nothing
-        Using New BoxAnswerer(DialogResult.OK)
-            MainMDIP.Show()
-            AppSettings.sub_Fecha_Software()
-        End Using
-        Return MainMDIP
-    End Function
 
     ' The main window is closed and shown again, as on the next start; whether the box came up.
     Private Shared Function NextStartShowsTheNews() As Boolean
         MainMDIP.Close()
-        MainWindowAsTheGateShowsIt()
+        ShowMainWindow()
         Return Application.OpenForms.OfType(Of NoticeForm)().Any(Function(f) f.Visible)
     End Function
 
@@ -40,7 +25,7 @@ Public Class SmallGapsTests
     Public Sub WhatsNewBoxStopsOnceAcknowledged()
         SaveSetting("Agenda de familias", "Novedades", "Contador", "0")
         Try
-            MainWindowAsTheGateShowsIt()
+            ShowMainWindow()
             Assert.True(MyForms.GetForms.WelcomeForm.Visible)
             MyForms.GetForms.WelcomeForm.OkButton.PerformClick()
             Assert.Equal("1", GetSetting("Agenda de familias", "Novedades", "Contador", ""))
@@ -114,16 +99,11 @@ Public Class SmallGapsTests
 
     <Fact>
     Public Sub NewMenuItemsOpenTheirWindows()
-        Dim main As MainForm = MainWindowAsTheGateShowsIt()
+        ShowMainWindow()
+        Dim main As MainForm = MainMDIP
         Dim items As ToolStripMenuItem() = {main.OpcionesDeCitasYAlarmasToolStripMenuItem, main.PreferenciasDelCalendarioToolStripMenuItem, main.LugaresDeTrabajoToolStripMenuItem, main.LocalizarTextoToolStripMenuItem, main.RealizarOProgramarCopiasToolStripMenuItem}
         Dim opened As Type() = {GetType(AlarmSettingsForm), GetType(FontColorForm), GetType(OptionsForm2), GetType(FilterForm), GetType(BackupScheduleForm)}
-        Using New BoxAnswerer(DialogResult.OK)
-            For i As Integer = 0 To items.Length - 1
-                items(i).PerformClick()
-                Dim t As Type = opened(i)
-                Assert.True(Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is t AndAlso f.Visible), t.Name & " not opened by " & items(i).Name)
-            Next
-        End Using
+        EachItemOpensItsWindow(items, opened)
         ' The filter fills the query window, which comes up with it.
         Assert.True(MyForms.GetForms.ContenedorConsulta.Visible)
     End Sub
@@ -141,7 +121,8 @@ Public Class SmallGapsTests
             Next
         End Using
         Try
-            Dim main As MainForm = MainWindowAsTheGateShowsIt()
+            ShowMainWindow()
+            Dim main As MainForm = MainMDIP
             main.ImportarDatosToolStripMenuItem.PerformClick()
             Dim import As ImportForm = MyForms.GetForms.ImportForm
             Using boxes As New BoxAnswerer(DialogResult.OK)

@@ -61,9 +61,17 @@ Public Class MainWindowJobsTests
     Public Sub MenusOpenTheirWindows()
         Assert.Equal(4, ShowMainWindow().Count)
         Dim main As MainForm = MainMDIP
-        Dim items As ToolStripMenuItem() = {main.OpcionesDelProgramaToolStripMenuItem, main.ActualizaciónDelProgramaPorInternetToolStripMenuItem, main.ActualizaciónDeFiestasOficialesToolStripMenuItem, main.ModificarOnomásticasToolStripMenuItem, main.RestaurarDatosDesdeCopiaToolStripMenuItem, main.ImportarDatosToolStripMenuItem, main.RegistroToolStripMenuItem, main.AcercaDeToolStripMenuItem}
-        Dim opened As Type() = {GetType(OptionsForm), GetType(UpdateForm), GetType(HolidaysForm), GetType(ItemForm), GetType(BackupForm), GetType(ImportForm), GetType(ActivationForm), GetType(AboutForm)}
-        EachItemOpensItsWindow(items, opened)
+        Dim items As ToolStripMenuItem() = {main.OpcionesDelProgramaToolStripMenuItem, main.OpcionesDeCitasYAlarmasToolStripMenuItem, main.PreferenciasDelCalendarioToolStripMenuItem, main.LugaresDeTrabajoToolStripMenuItem, main.ActualizaciónDelProgramaPorInternetToolStripMenuItem, main.ActualizaciónDeFiestasOficialesToolStripMenuItem, main.ModificarOnomásticasToolStripMenuItem, main.RealizarOProgramarCopiasToolStripMenuItem, main.RestaurarDatosDesdeCopiaToolStripMenuItem, main.ImportarDatosToolStripMenuItem, main.LocalizarTextoToolStripMenuItem, main.RegistroToolStripMenuItem, main.AcercaDeToolStripMenuItem}
+        Dim opened As Type() = {GetType(OptionsForm), GetType(AlarmSettingsForm), GetType(FontColorForm), GetType(OptionsForm2), GetType(UpdateForm), GetType(HolidaysForm), GetType(ItemForm), GetType(BackupScheduleForm), GetType(BackupForm), GetType(ImportForm), GetType(FilterForm), GetType(ActivationForm), GetType(AboutForm)}
+        Using New BoxAnswerer(DialogResult.OK)
+            For i As Integer = 0 To items.Length - 1
+                items(i).PerformClick()
+                Dim t As Type = opened(i)
+                Assert.True(Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is t AndAlso f.Visible), t.Name & " not opened by " & items(i).Name)
+            Next
+        End Using
+        ' The filter fills the query window, which comes up with it.
+        Assert.True(MyForms.GetForms.ContenedorConsulta.Visible)
     End Sub
 
     <Fact>

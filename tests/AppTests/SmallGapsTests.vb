@@ -1,5 +1,5 @@
 ' Small gaps of the main window and the tray host: the what's-new box's counter, the backup schedule
-' window, the menu items of the option and filter windows, and ImportForm's bloc list.
+' window and ImportForm's bloc list (the new menu items are in MainWindowJobsTests).
 Imports Mono.Data.Sqlite
 
 Public Class SmallGapsTests
@@ -95,17 +95,6 @@ Public Class SmallGapsTests
         Finally
             host.Dispose()
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub NewMenuItemsOpenTheirWindows()
-        ShowMainWindow()
-        Dim main As MainForm = MainMDIP
-        Dim items As ToolStripMenuItem() = {main.OpcionesDeCitasYAlarmasToolStripMenuItem, main.PreferenciasDelCalendarioToolStripMenuItem, main.LugaresDeTrabajoToolStripMenuItem, main.LocalizarTextoToolStripMenuItem, main.RealizarOProgramarCopiasToolStripMenuItem}
-        Dim opened As Type() = {GetType(AlarmSettingsForm), GetType(FontColorForm), GetType(OptionsForm2), GetType(FilterForm), GetType(BackupScheduleForm)}
-        EachItemOpensItsWindow(items, opened)
-        ' The filter fills the query window, which comes up with it.
-        Assert.True(MyForms.GetForms.ContenedorConsulta.Visible)
     End Sub
 
     <Fact>

@@ -45,17 +45,6 @@ Module TestSupport
         Throw New ArgumentException("Day not shown: " & day)
     End Sub
 
-    ' Clicks each menu item, its boxes answered, and checks that a window of the type beside it comes up.
-    Friend Sub EachItemOpensItsWindow(ByVal items As ToolStripMenuItem(), ByVal opened As Type())
-        Using New BoxAnswerer(DialogResult.OK)
-            For i As Integer = 0 To items.Length - 1
-                items(i).PerformClick()
-                Dim t As Type = opened(i)
-                Assert.True(Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is t AndAlso f.Visible), t.Name & " not opened by " & items(i).Name)
-            Next
-        End Using
-    End Sub
-
     ' Closes every open window, its message boxes answered with answer: what each test leaves behind.
     Friend Sub CloseOpenForms(ByVal answer As DialogResult)
         Using New BoxAnswerer(answer)

@@ -77,6 +77,10 @@ Public Class MainForm
             Me.Height = CInt(GetSetting("AgendaVentana", "Posicion", "Alto", ""))
             Me.Left = CInt(GetSetting("AgendaVentana", "Posicion", "Izquierda", ""))
             Me.Top = CInt(GetSetting("AgendaVentana", "Posicion", "Arriba", ""))
+            ' Under Mono a window restored to Normal here shows the MDI client area in front of
+            ' SplitContainer1; moving the container back and then to the front stacks it above again.
+            SplitContainer1.SendToBack()
+            SplitContainer1.BringToFront()
         End If
 
         ' Stretches the divider line to the form height at the left edge of Panel2.

@@ -94,6 +94,30 @@ Public Class MainWindowJobsTests
         Assert.Equal(260, main.SplitContainer1.SplitterDistance)
     End Sub
 
+    ' A window closed while not maximized opens at its stored size and place on the next start; the
+    ' views still stand in front of the MDI client area.
+    <Fact>
+    Public Sub NormalLayoutStartShowsTheViews()
+        SaveSetting("AgendaVentana", "Posicion", "MainForm", "Normal")
+        SaveSetting("AgendaVentana", "Posicion", "Ancho", "1000")
+        SaveSetting("AgendaVentana", "Posicion", "Alto", "700")
+        SaveSetting("AgendaVentana", "Posicion", "Izquierda", "20")
+        SaveSetting("AgendaVentana", "Posicion", "Arriba", "20")
+        ShowMainWindow()
+        Dim main As MainForm = MainMDIP
+        Using New BoxAnswerer(DialogResult.OK)
+            main.ToolStripButton6.PerformClick()
+        End Using
+        Dim view As Form = MyForms.GetForms.DiaryView
+        Application.DoEvents()
+        ' What the screen shows at the view's left margin: the view's own background, not the grey MDI client area.
+        Dim point As Drawing.Point = view.PointToScreen(New Drawing.Point(10, view.ClientSize.Height \ 2))
+        Using shot As New Drawing.Bitmap(1, 1), g As Drawing.Graphics = Drawing.Graphics.FromImage(shot)
+            g.CopyFromScreen(point, Drawing.Point.Empty, shot.Size)
+            Assert.Equal(view.BackColor.ToArgb(), shot.GetPixel(0, 0).ToArgb())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TrayItemsOpenTheMainWindowAndItsViews()
         Dim host As New MainForm2()

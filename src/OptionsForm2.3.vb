@@ -232,4 +232,60 @@ Partial Public NotInheritable Class OptionsForm2
             RadioButton12.Enabled = True
         End If
     End Sub
+
+    ''' <summary>
+    ''' Saves the workplaces (SaveSettings checks each chosen folder and writes its location file)
+    ''' and closes the window.
+    ''' </summary>
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        SaveSettings()
+        Close()
+    End Sub
+
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        DialogResult = Windows.Forms.DialogResult.Cancel
+        Close()
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), HelpNavigator.TopicId, ResourceStrings.cxg(-2071530696))
+    End Sub
+
+    ''' <summary>
+    ''' The five workplace groups can be set only while the workplaces are on (RadioButton56);
+    ''' checking RadioButton57 unchecks it.
+    ''' </summary>
+    Private Sub ToggleWorkplaces(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton56.CheckedChanged
+        GroupBox31.Enabled = RadioButton56.Checked
+        GroupBox36.Enabled = RadioButton56.Checked
+        GroupBox41.Enabled = RadioButton56.Checked
+        GroupBox46.Enabled = RadioButton56.Checked
+        GroupBox51.Enabled = RadioButton56.Checked
+    End Sub
+
+    ''' <summary>
+    ''' In each group the first radio enables its folder box and "..." button; the second one, which
+    ''' unchecks it, disables them.
+    ''' </summary>
+    Private Sub ToggleWorkplaceFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton34.CheckedChanged, RadioButton39.CheckedChanged, RadioButton44.CheckedChanged, RadioButton49.CheckedChanged, RadioButton54.CheckedChanged
+        TextBox33.Enabled = RadioButton34.Checked
+        Button32.Enabled = RadioButton34.Checked
+        TextBox38.Enabled = RadioButton39.Checked
+        Button37.Enabled = RadioButton39.Checked
+        TextBox43.Enabled = RadioButton44.Checked
+        Button42.Enabled = RadioButton44.Checked
+        TextBox48.Enabled = RadioButton49.Checked
+        Button47.Enabled = RadioButton49.Checked
+        TextBox53.Enabled = RadioButton54.Checked
+        Button52.Enabled = RadioButton54.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Each "..." button puts the folder the user picks into the box of its own group.
+    ''' </summary>
+    Private Sub BrowseWorkplaceFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button32.Click, Button37.Click, Button42.Click, Button47.Click, Button52.Click
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
+            CType(sender, Button).Parent.Controls.OfType(Of TextBox)().First().Text = FolderBrowserDialog1.SelectedPath
+        End If
+    End Sub
 End Class

@@ -17,6 +17,8 @@ Public NotInheritable Class AuthorizationForm
     Friend Const gs_Carpeta_Raiz As String = "/AgendaObreren/"
     Friend Const gs_Carpeta_BD As String = "/BD"
     Friend Const gs_Carpeta_BD_Respaldo As String = "/Respaldo"
+    Friend Const gs_Carpeta_Sonidos As String = "/Sonidos"
+    Friend Const gs_Carpeta_Plantillas As String = "/Plantillas"
     Friend Const log_BD_Archivo As String = "/AgendaObreren.log"
     Friend Const gs_BD_Sec As String = "/Secuencial.dat"
 
@@ -123,7 +125,7 @@ Public NotInheritable Class AuthorizationForm
             End Try
         End If
 
-        ' Verificar si las carpetas de la BD y de Respaldo existen
+        ' Verificar si las carpetas de la BD, de Respaldo, de Sonidos y de Plantillas existen
         Try
             If Not Directory.Exists(AppSettings.SixthDatabase & gs_Carpeta_BD) Then
                 Directory.CreateDirectory(AppSettings.SixthDatabase & gs_Carpeta_BD)
@@ -131,6 +133,14 @@ Public NotInheritable Class AuthorizationForm
 
             If Not Directory.Exists(AppSettings.SixthDatabase & gs_Carpeta_BD_Respaldo) Then
                 Directory.CreateDirectory(AppSettings.SixthDatabase & gs_Carpeta_BD_Respaldo)
+            End If
+
+            If Not Directory.Exists(AppSettings.SixthDatabase & gs_Carpeta_Sonidos) Then
+                Directory.CreateDirectory(AppSettings.SixthDatabase & gs_Carpeta_Sonidos)
+            End If
+
+            If Not Directory.Exists(AppSettings.SixthDatabase & gs_Carpeta_Plantillas) Then
+                Directory.CreateDirectory(AppSettings.SixthDatabase & gs_Carpeta_Plantillas)
             End If
         Catch ex As IOException
             MessageBox.Show("No Existe o No se puede Crear la Carpeta de Agenda. Consulte con el Administrador de Red" & vbCrLf & ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -192,6 +192,7 @@ Partial NotInheritable Class MainForm3
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm3))
         Me.DropDate = New Dbi.WinControl.DropDate.dbiDropDate()
         Me.PictureBoxHeader = New System.Windows.Forms.PictureBox()
         Me.ImageList = New System.Windows.Forms.ImageList(Me._components)
@@ -429,8 +430,7 @@ Partial NotInheritable Class MainForm3
         '
         'ImageList
         '
-        Me.ImageList.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
-        Me.ImageList.ImageSize = New System.Drawing.Size(16, 16)
+        Me.ImageList.ImageStream = CType(resources.GetObject("ImageList.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImageList.TransparentColor = System.Drawing.Color.Transparent
         '
         'CategoryComboBox

@@ -19,3 +19,6 @@ CREATE TABLE Entrate (Progressivo INTEGER PRIMARY KEY, Oggetto TEXT, Incaricati 
     Inoltrata_da TEXT, DataConsegna DOUBLE, DataScadenza DOUBLE, DataEvasione DOUBLE, Evaso BOOLEAN, Informativa BOOLEAN,
     PEC BOOLEAN, Largh_Pre_Scaden INTEGER, Largh_Pre_Riserv INTEGER, Largh_Pre_Evasio INTEGER, Corpo TEXT, Vocedest TEXT,
     Campo_Extra1 TEXT, Campo_Extra2 TEXT, Oggetto_Uscita TEXT, Data_Invio TEXT, Protocollo_Uscita TEXT);
+
+-- MainForm3.4 (QueryMode.Protocol): the recipients listed, after "Nessuno", in the card's two note combos.
+CREATE TABLE Destinatari (Nessuno TEXT);

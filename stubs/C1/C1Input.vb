@@ -224,7 +224,8 @@ Namespace C1.Win.C1Input
                     _value = DBNull.Value
                 ElseIf Date.TryParse(Text, d) Then
                     If TypeOf _value Is Date Then
-                        d = If(_formatType = FormatTypeEnum.ShortTime, CDate(_value).Date + d.TimeOfDay, If(_formatType = FormatTypeEnum.ShortDate, d.Date + CDate(_value).TimeOfDay, d))
+                        Dim edited As FormatTypeEnum = TypeGivenBy(EditFormat)
+                        d = If(edited = FormatTypeEnum.ShortTime, CDate(_value).Date + d.TimeOfDay, If(edited = FormatTypeEnum.ShortDate, d.Date + CDate(_value).TimeOfDay, d))
                     End If
                     _value = d
                 End If
@@ -239,8 +240,13 @@ Namespace C1.Win.C1Input
             RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
 
+        ' The type a format gives (the box is shown by DisplayFormat and read by EditFormat), or the box's FormatType where it gives none.
+        Private Function TypeGivenBy(ByVal format As FormatInfo) As FormatTypeEnum
+            Return If(format.FormatType = FormatTypeEnum.DefaultFormat, _formatType, format.FormatType)
+        End Function
+
         Private Function FormatDate(ByVal d As Date) As String
-            Select Case _formatType
+            Select Case TypeGivenBy(DisplayFormat)
                 Case FormatTypeEnum.ShortDate
                     Return d.ToString("d")
                 Case FormatTypeEnum.ShortTime

@@ -48,6 +48,20 @@ Public Class BookingFormTests
         Assert.Equal({ResourceStrings.GetString(-2071518262)}, boxes.ToArray())
     End Sub
 
+    ' The end time typed and left shows as a time, so the save's check of an end before the start sees it.
+    <Fact>
+    Public Sub EndTimeShowsAsATimeAndAnEndBeforeTheStartIsRefused()
+        Dim editor As BookingForm = NewTask()
+        editor.StartDateEdit.Value = Today
+        editor.SubjectBox.Text = "Revisión anual"
+        editor.StartTimeEdit.Value = New TimeSpan(10, 0, 0)
+        editor.EndTimeEdit.Text = "09:00"
+        Raise(editor.EndTimeEdit, "OnValidating", New ComponentModel.CancelEventArgs())
+        Assert.Equal("09:00", editor.EndTimeEdit.Text)
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor.ToolButton1.PerformClick())
+        Assert.Equal({ResourceStrings.GetString(-2071518474)}, boxes.ToArray())
+    End Sub
+
     <Fact>
     Public Sub ClosingAfterAnEditAsksFirst()
         Dim editor As BookingForm = NewTask()

@@ -1,5 +1,6 @@
 ' Small gaps of the main window and the tray host: the what's-new box's counter, the backup schedule
-' window and ImportForm's bloc list (the new menu items are in MainWindowJobsTests).
+' window and the scheduled copy, ImportForm's bloc list and the contact card's recipient lists (the
+' new menu items are in MainWindowJobsTests).
 Imports Mono.Data.Sqlite
 
 Public Class SmallGapsTests
@@ -126,6 +127,58 @@ Public Class SmallGapsTests
         Finally
             SqliteConnection.ClearAllPools()
             IO.File.Delete(backup)
+        End Try
+    End Sub
+
+    ' The contact card's Load, once its font size is stored (as its own size items store it), lists the
+    ' recipients of the protocol register after "Nessuno" and leaves the untouched card unmarked.
+    <Fact>
+    Public Sub ContactCardListsTheRecipientsAndClosesUntouchedWithoutAsking()
+        Dim app As String = ResourceStrings.cxg(-2071585107), section As String = ResourceStrings.cxg(-2071565532), key As String = ResourceStrings.cxg(-2071583922)
+        SaveSetting(app, section, key, "10")
+        DataAccess.DataAccess.ExecuteCommand("INSERT INTO Destinatari (Nessuno) VALUES (?)", QueryMode.Protocol, "Comune di Roma")
+        Try
+            ShowMainWindow()
+            Assert.Empty(Answering(DialogResult.OK, Sub() MainMDIP.NuevoContactoToolStripMenuItem.PerformClick()))
+            Dim card As MainForm3 = Application.OpenForms.OfType(Of MainForm3)().Last()
+            Assert.Equal({"Nessuno", "Comune di Roma"}, card.ComboBoxFour.Items.Cast(Of String)().ToArray())
+            Assert.Equal({"Nessuno", "Comune di Roma"}, card.ComboBoxFive.Items.Cast(Of String)().ToArray())
+            Assert.Empty(Answering(DialogResult.No, Sub() card.ToolStripButtonTwo.PerformClick()))
+            Assert.True(card.IsDisposed)
+        Finally
+            DeleteSetting(app, section, key)
+            DataAccess.DataAccess.ExecuteCommand("DELETE FROM Destinatari", QueryMode.Protocol, Nothing)
+        End Try
+    End Sub
+
+    ' A copy scheduled for today, a moment from now, runs on the tray host's timer to its end: the
+    ' databases and the Plantillas folder reach the chosen folder and the next copy is scheduled.
+    <Fact>
+    Public Sub ScheduledCopyRunsToItsEnd()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "t-copy-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim host As MainForm2 = MyForms.GetForms.MainForm2
+        Try
+            Dim f As BackupScheduleForm = ScheduleWindow(host)
+            f.txtRuta.Text = folder
+            Days(f)(Now.DayOfWeek).Checked = True
+            f.dtpHora.Value = Now.AddSeconds(2)
+            f.btnAceptar.PerformClick()
+            ' The copy holds the tray host's thread for its pauses (about 11 s) and then closes its window.
+            Dim until As Date = Now.AddSeconds(40)
+            While Now < until AndAlso Not (Directory.Exists(folder & "/Plantillas") AndAlso host.Timer2.Enabled)
+                Application.DoEvents()
+                Threading.Thread.Sleep(100)
+            End While
+            For Each name As String In {"ObrerenAgenda2010.adb", "dbiddaten.mdb", "AgendaObreren.accdb"}
+                Assert.True(File.Exists(Path.Combine(folder, name)), name)
+            Next
+            Assert.True(Directory.Exists(folder & "/Plantillas"))
+            Assert.True(host.Timer2.Enabled)
+        Finally
+            host.Dispose()
+            File.Delete(AppSettings.SixthDatabase & "CopiasProgramadas.dat")
+            Directory.Delete(folder, True)
         End Try
     End Sub
 

@@ -27,6 +27,8 @@ Public Class StartTests
         Next
         Assert.True(Directory.Exists(folder & AuthorizationForm.gs_Carpeta_BD))
         Assert.True(Directory.Exists(folder & AuthorizationForm.gs_Carpeta_BD_Respaldo))
+        Assert.True(Directory.Exists(folder & AuthorizationForm.gs_Carpeta_Sonidos))
+        Assert.True(Directory.Exists(folder & AuthorizationForm.gs_Carpeta_Plantillas))
         Assert.Equal(folder, File.ReadAllText(folder & AuthorizationForm.log_BD_Archivo).Trim())
         Assert.Matches("^[0-9]+$", CStr(New BinaryReader(File.OpenRead(folder & AuthorizationForm.gs_BD_Sec)).ReadInt64()))
     End Sub

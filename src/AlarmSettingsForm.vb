@@ -213,10 +213,10 @@ Public NotInheritable Class AlarmSettingsForm
             txtAudio.Enabled = False
         Else
             lblSonAlarma.Enabled = True
-            lblArchivoSon.Enabled = True
+            lblArchivoSon.Enabled = (cboSonido.SelectedIndex = 1)
             cboSonido.Enabled = True
-            btnAudio.Enabled = True
-            txtAudio.Enabled = True
+            btnAudio.Enabled = (cboSonido.SelectedIndex = 1)
+            txtAudio.Enabled = (cboSonido.SelectedIndex = 1)
         End If
 
     End Sub

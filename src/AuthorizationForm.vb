@@ -336,7 +336,9 @@ Public NotInheritable Class AuthorizationForm
                                 connection.Close()
                             End If
                         End If
-                    Catch iexc As IOException
+                    Catch iexc As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(iexc.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.FirstDatabase = AppSettings.SixthDatabase
@@ -365,6 +367,8 @@ Public NotInheritable Class AuthorizationForm
                         reader.Close()
                         connection.Close()
                     Catch ex As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.FirstDatabase = AppSettings.SixthDatabase
                         AppSettings.IsFormOpen = False
@@ -415,7 +419,9 @@ Public NotInheritable Class AuthorizationForm
                                 connection.Close()
                             End If
                         End If
-                    Catch iexc As IOException
+                    Catch iexc As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(iexc.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.SecondDatabase = AppSettings.SixthDatabase
@@ -446,6 +452,8 @@ Public NotInheritable Class AuthorizationForm
                         reader.Close()
                         connection.Close()
                     Catch ex As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.SecondDatabase = AppSettings.SixthDatabase
@@ -497,7 +505,9 @@ Public NotInheritable Class AuthorizationForm
                                 connection.Close()
                             End If
                         End If
-                    Catch iexc As IOException
+                    Catch iexc As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(iexc.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.ThirdDatabase = AppSettings.SixthDatabase
@@ -528,6 +538,8 @@ Public NotInheritable Class AuthorizationForm
                         reader.Close()
                         connection.Close()
                     Catch ex As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.ThirdDatabase = AppSettings.SixthDatabase
@@ -577,7 +589,9 @@ Public NotInheritable Class AuthorizationForm
                                 connection.Close()
                             End If
                         End If
-                    Catch iexc As IOException
+                    Catch iexc As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(iexc.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.FourthDatabase = AppSettings.SixthDatabase
@@ -606,6 +620,8 @@ Public NotInheritable Class AuthorizationForm
                         reader.Close()
                         connection.Close()
                     Catch ex As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.FourthDatabase = AppSettings.SixthDatabase
@@ -655,7 +671,9 @@ Public NotInheritable Class AuthorizationForm
                                 connection.Close()
                             End If
                         End If
-                    Catch iexc As IOException
+                    Catch iexc As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(iexc.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.FifthDatabase = AppSettings.SixthDatabase
@@ -684,6 +702,8 @@ Public NotInheritable Class AuthorizationForm
                         reader.Close()
                         connection.Close()
                     Catch ex As Exception
+                        If reader IsNot Nothing Then reader.Close()
+                        If connection IsNot Nothing Then connection.Close()
                         MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Colocar el Directorio la BD Principal
                         AppSettings.FifthDatabase = AppSettings.SixthDatabase

@@ -90,7 +90,7 @@ Public NotInheritable Class BackupForm
         If System.IO.File.Exists(String.Empty & txtRuta.Text & cSBD) Then
             myPath = txtRuta.Text
         ElseIf System.IO.File.Exists(String.Empty & txtRuta.Text & cCBaseDatos) Then
-            myPath = txtRuta.Text & cSBD
+            myPath = txtRuta.Text
         Else
             MessageBox.Show(cMsg38, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -118,6 +118,8 @@ Public NotInheritable Class BackupForm
 
                 If System.IO.File.Exists(String.Empty & myPath & cSBD) Then
                     FileCopy(String.Empty & myPath & cSBD, String.Empty & AppSettings.SixthDatabase & cCBaseDatos)
+                ElseIf System.IO.File.Exists(String.Empty & myPath & cCBaseDatos) Then
+                    FileCopy(String.Empty & myPath & cCBaseDatos, String.Empty & AppSettings.SixthDatabase & cCBaseDatos)
                 End If
 
                 If System.IO.File.Exists(String.Empty & myPath & cSensores) Then

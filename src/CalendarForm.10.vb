@@ -110,8 +110,8 @@ Partial Public Class CalendarForm
                 GetPrintDialog.Reset()
                 GetPrintDialog.Document = dasdasdasd
                 GetPrintDialog.AllowSomePages = True
-                ' If the dialog is cancelled, execution falls through to the print form below
-                ' instead of leaving.
+                ' If the dialog is cancelled, the method leaves without opening the print form
+                ' below.
                 If GetPrintDialog.ShowDialog() = DialogResult.OK Then
                     Me.Cursor = Cursors.WaitCursor
                     ' The printer chosen in the dialog is copied onto the grid's document before
@@ -122,6 +122,8 @@ Partial Public Class CalendarForm
                     GetResultGrid.PrintGrid(ResourceStrings.GetString(-2071496271), PrintGridFlags.FitToPageWidth Or PrintGridFlags.ShowPrintDialog, ResourceStrings.GetString(-2071496245) & Format(Now, ResourceStrings.GetString(-2071582766)), ResourceStrings.GetString(-2071569948))
                     ' Leaves before the shared print form. The Finally block still restores the
                     ' cursor.
+                    Exit Sub
+                Else
                     Exit Sub
                 End If
             ElseIf ViewMode = 2 Or ViewMode = 3 Then

@@ -156,9 +156,8 @@ Partial Public NotInheritable Class CalendarForm
                 If SelectedRow > 0 Then
                     GetContextMenu2().Items(ResourceStrings.GetString(-2071496350)).Enabled = True
                     ' Column 14 holds the contact id, and the contact item is enabled only when it
-                    ' is positive. A non-numeric cell throws here, and the empty catch leaves the
-                    ' remaining items in their previous state.
-                    If CDbl(GetResultGrid().Item(SelectedRow, 14)) > 0 Then
+                    ' is positive. An empty or non-numeric cell disables the contact item.
+                    If IsNumeric(GetResultGrid().Item(SelectedRow, 14)) AndAlso CDbl(GetResultGrid().Item(SelectedRow, 14)) > 0 Then
                         GetContextMenu2().Items(ResourceStrings.GetString(-2071496336)).Enabled = True
                     Else
                         GetContextMenu2().Items(ResourceStrings.GetString(-2071496336)).Enabled = False
@@ -445,8 +444,9 @@ Partial Public NotInheritable Class CalendarForm
     Private Sub ShowMainWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetToolButton6.Click
         My.Forms.MainForm.Show()
 
-        ' TopMost stays true after this call.
+        ' TopMost is set only briefly, to bring the window to the front.
         My.Forms.MainForm.TopMost = True
+        My.Forms.MainForm.TopMost = False
     End Sub
     Private Sub AllowAppointmentAdd(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.BeforeAppointmentAddEventArgs) Handles DayViewPanel.BeforeAppointmentAdd
         e.AllowAdd = True

@@ -43,6 +43,7 @@ Partial Public NotInheritable Class CalendarForm
         Catch ex As Exception
             ' Errors are shown to the user and not rethrown. Rows after the failing one keep their
             ' text markers.
+            Me.GetResultGrid.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub

@@ -25,6 +25,8 @@ Partial Public Class CalendarForm
         Dim strTk As String
 
         Dim cmd As New OleDbCommand
+        Dim objConnection As System.Data.OleDb.OleDbConnection = Nothing
+        Dim bolRedraw As Boolean
         Dim sde As Double
         Dim itf As Integer, ipa As Integer, ivl As Integer
 
@@ -40,11 +42,10 @@ Partial Public Class CalendarForm
             Dim strConnSql As String = ResourceStrings.GetString(-2071586429) & AppSettings.SecondDatabase & ResourceStrings.GetString(-2071586557)
             ' The queries name AppSettings.SeventhDatabase inside their SQL text, separately from
             ' the database in this connection string.
-            Dim objConnection As New System.Data.OleDb.OleDbConnection(strConnSql)
+            objConnection = New System.Data.OleDb.OleDbConnection(strConnSql)
 
             objConnection.Open()
             cmd.Connection = objConnection
-            Dim bolRedraw As Boolean
 
             ' The caller's Redraw state is kept so it can be restored once the bulk fill finishes.
             bolRedraw = GetResultGrid().Redraw
@@ -413,10 +414,10 @@ Partial Public Class CalendarForm
 
                     ' Start and end are clamped to the window so the loop covers only the overlap.
                     ' For example, an item running from 44960 to 44980, with a window from 44970.5
-                    ' to 45090.5, gives sde = 44970.5 and tDesc = 44980. That adds rows for
-                    ' 44970.5 through 44979.5, which is 10 rows. If sde ends up above tDesc, no
+                    ' to 45090.5, gives sde = 44970 and tDesc = 44980. That adds rows for
+                    ' 44970 through 44980, which is 11 rows. If sde ends up above tDesc, no
                     ' rows are added.
-                    sde = CDbl(IIf(CDbl(dr(ResourceStrings.GetString(-2071588288))) < AppSettings.LastRunTime.ToOADate - 30, (AppSettings.LastRunTime.ToOADate - 30), CDbl(dr(ResourceStrings.GetString(-2071588288)))))
+                    sde = CDbl(IIf(CDbl(dr(ResourceStrings.GetString(-2071588288))) < AppSettings.LastRunTime.Date.ToOADate - 30, (AppSettings.LastRunTime.Date.ToOADate - 30), CDbl(dr(ResourceStrings.GetString(-2071588288)))))
                     tDesc = CDbl(IIf(CDbl(dr(ResourceStrings.GetString(-2071584044))) > AppSettings.LastRunTime.ToOADate + 90, AppSettings.LastRunTime.ToOADate + 90, CDbl(dr(ResourceStrings.GetString(-2071584044)))))
                     itf = ScheduleDatabase.GetRecordNumber(CLng(dr(ResourceStrings.GetString(-2071584051))))
                     ' ivl is written to column 7, a column the first query's rows do not fill this
@@ -611,6 +612,9 @@ Partial Public Class CalendarForm
         Finally
             ' The cursor is restored whether the load succeeds or fails.
             Me.Cursor = Cursors.Default
+            If grilla IsNot Nothing Then grilla.Redraw = bolRedraw
+            If dr IsNot Nothing AndAlso dr.IsClosed = False Then dr.Close()
+            If objConnection IsNot Nothing Then objConnection.Close()
         End Try
 
     End Sub

@@ -22,9 +22,9 @@ Partial Public NotInheritable Class CalendarForm
             Try
                 Me.Cursor = Cursors.WaitCursor
                 appointmentId = ScheduleHelpers.GenerateUniqueNumber()
-                ' A start exactly at midnight is treated as an all-day entry, and its times are
+                ' An appointment flagged as all day is stored as an all-day entry, and its times are
                 ' stored as -1 instead of minutes.
-                If dayView.Appointments(appointmentIndex).Start = dayView.Appointments(appointmentIndex).Start.Date Then
+                If dayView.Appointments(appointmentIndex).AllDayEvent Then
                     tempDate = dayView.Appointments(appointmentIndex).Start
                     startDate = tempDate.Date
                     tempDate = dayView.Appointments(appointmentIndex).[End]
@@ -111,7 +111,8 @@ Partial Public NotInheritable Class CalendarForm
                     endTime = (endDate.Hour * 60 + endDate.Minute)
                 End If
                 Dim connections As DatabaseConnections = DataAccess.DataAccess
-                If connections.ExecuteCommand(ResourceStrings.GetString(-2071508053) & dayValue & ResourceStrings.GetString(-2071579290) & dayValue & ResourceStrings.GetString(-2071513781) & startTime & ResourceStrings.GetString(-2071513763) & endTime & ResourceStrings.GetString(-2071583774) & appointmentId & String.Empty, QueryMode.WithParameter, rtfText) = 1 Then
+                ' An end at midnight (00:00 of the next day) keeps the start day as its end day.
+                If connections.ExecuteCommand(ResourceStrings.GetString(-2071508053) & dayValue & ResourceStrings.GetString(-2071579290) & IIf(endTime = 0, dayValue, endDate.Date.ToOADate()) & ResourceStrings.GetString(-2071513781) & startTime & ResourceStrings.GetString(-2071513763) & endTime & ResourceStrings.GetString(-2071583774) & appointmentId & String.Empty, QueryMode.WithParameter, rtfText) = 1 Then
                     ScheduleDatabase.ScheduleReminders()
                     ScheduleDatabase.ValidateClock()
                 Else
@@ -176,6 +177,7 @@ Partial Public NotInheritable Class CalendarForm
                 MessageBox.Show(ResourceStrings.GetString(-2071576782) & CStr(deletedCount) & ResourceStrings.GetString(-2071507825), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             End If
         Catch ex As Exception
+            If command.Connection IsNot Nothing Then command.Connection.Close()
             MessageBox.Show(ResourceStrings.GetString(-2071507823), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End Try
         ' The selection is cleared before reloading so the view does not point at a deleted row.
@@ -240,6 +242,8 @@ Partial Public NotInheritable Class CalendarForm
             reader.Close()
             connection.Close()
         Catch loadError
+            If reader IsNot Nothing Then reader.Close()
+            If connection IsNot Nothing Then connection.Close()
             MessageBox.Show(ResourceStrings.GetString(-2071507724) & loadError.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End Try
     End Sub

@@ -15,7 +15,7 @@ Partial Public Class CalendarForm
     Public Sub LoadAppointments(ByVal nbcaraLoad As Integer)
 
         Dim appStore As dbiAppointmentItem
-        Dim drTodo As OleDbDataReader
+        Dim drTodo As OleDbDataReader = Nothing
         Dim CalendarTodo As dbiCalendar
         Dim cbValue As Double
         Dim i As Integer
@@ -25,6 +25,7 @@ Partial Public Class CalendarForm
         Dim cmTodo As New OleDbCommand
 
         Dim shl As Integer
+        Dim hlTodo As OleDbConnection = Nothing
         Try
             Cursor = Cursors.WaitCursor
 
@@ -33,7 +34,7 @@ Partial Public Class CalendarForm
             Dim kkHl As String = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source=" & _
                        AppSettings.SecondDatabase & ResourceStrings.cxg(-2071586557)
 
-            Dim hlTodo As New OleDbConnection(kkHl)
+            hlTodo = New OleDbConnection(kkHl)
             hlTodo.Open()
             cmTodo.Connection = hlTodo
 
@@ -44,9 +45,9 @@ Partial Public Class CalendarForm
 
             ' First day of LastRunTime's month. The month grid and its leading days are worked out
             ' from this date.
-            Dim startMnth As Date = "01/" & _
-                                        Month(AppSettings.LastRunTime) & _
-                                    "/" & Year(AppSettings.LastRunTime)
+            Dim startMnth As Date = New Date(Year(AppSettings.LastRunTime), _
+                                        Month(AppSettings.LastRunTime), _
+                                    1)
             Dim TodayMnth As Date = startMnth.Date
             CalendarTodo.DateRows = ScheduleHelpers.GetDisplayWeekRows(TodayMnth)
             CalendarTodo.Date = AppSettings.LastRunTime
@@ -60,9 +61,9 @@ Partial Public Class CalendarForm
                     ' back DayOfWeek - 1, so a Wednesday (3) gives -2.
                     i = IIf(AppSettings.LastRunTime.DayOfWeek = 0, -6, -AppSettings.LastRunTime.DayOfWeek + 1)
                     CalendarTodo.DateStart = DateAdd(DateInterval.Day, i, AppSettings.LastRunTime)
-                    ' The Monday range ends seven days after DateStart; the Sunday range below
-                    ' ends six days after it.
-                    CalendarTodo.DateEnd = DateAdd(DateInterval.Day, 7, CalendarTodo.DateStart)
+                    ' The Monday range ends six days after DateStart, like the Sunday range
+                    ' below.
+                    CalendarTodo.DateEnd = DateAdd(DateInterval.Day, 6, CalendarTodo.DateStart)
                 ElseIf CalendarTodo.FirstDayOfWeek = DayOfWeek.Sunday Then
                     ' The offset back to Sunday is simply minus DayOfWeek.
                     i = -AppSettings.LastRunTime.DayOfWeek
@@ -171,7 +172,7 @@ Partial Public Class CalendarForm
                                 ' start and end are then the same moment.
                                 If CInt(drTodo.Item(ResourceStrings.cxg(-2071548549))) = -1 Then
                                     appStore.AllDayEvent = True
-                                    appStore.Start = ScheduleHelpers.BuildDateTimeFromParts(CalendarTodo.Date.Date.ToOADate + i, 0)
+                                    appStore.Start = ScheduleHelpers.BuildDateTimeFromParts(CalendarTodo.DateStart.Date.ToOADate + i, 0)
                                     appStore.End = appStore.Start
                                     appStore.BackColor = Color.Bisque
                                     appStore.BackColorTo = Color.BurlyWood
@@ -625,6 +626,13 @@ Partial Public Class CalendarForm
         Finally
             ' This runs on both success and failure, so the wait cursor never sticks.
             Cursor = Cursors.Default
+            If drTodo IsNot Nothing AndAlso Not drTodo.IsClosed Then
+                drTodo.Close()
+            End If
+            cmTodo.Dispose()
+            If hlTodo IsNot Nothing Then
+                hlTodo.Close()
+            End If
 
         End Try
 

@@ -13,13 +13,13 @@ Partial Public NotInheritable Class CalendarForm
     ''' </summary>
     Public Sub LoadAppointments()
         Dim e As dbiAppointmentItem
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
         Dim dayView As dbiDayView
         Dim i As Integer
         Dim todayCount As Integer
         Dim fontSize As Integer
         Dim command As New OleDb.OleDbCommand
-        Dim connection As OleDb.OleDbConnection
+        Dim connection As OleDb.OleDbConnection = Nothing
         Dim connectionString As String
         Dim nextDate As Double
 
@@ -123,7 +123,7 @@ Partial Public NotInheritable Class CalendarForm
                                     Else
                                         ' With no description, the trimmed notes text is used as
                                         ' the label, cut to its first 60 characters.
-                                        If NotesBox.Text.Length > 60 Then
+                                        If NotesBox.Text.Trim.Length > 60 Then
                                             e.Text = NotesBox.Text.Trim.Remove(60)
                                         Else
                                             e.Text = NotesBox.Text.Trim
@@ -133,7 +133,7 @@ Partial Public NotInheritable Class CalendarForm
                                     ' With a null description and empty notes, e.Text is not set
                                     ' at all.
                                     If NotesBox.Text <> System.String.Empty Then
-                                        If NotesBox.Text.Length > 60 Then
+                                        If NotesBox.Text.Trim.Length > 60 Then
                                             e.Text = NotesBox.Text.Trim.Remove(60)
                                         Else
                                             e.Text = NotesBox.Text.Trim
@@ -204,7 +204,7 @@ Partial Public NotInheritable Class CalendarForm
                                         e.Text = CStr(reader.Item(ResourceStrings.GetString(-2071543868)))
                                         e.ContactID = CStr(reader.Item(ResourceStrings.GetString(-2071548924)))
                                     Else
-                                        If NotesBox.Text.Length > 60 Then
+                                        If NotesBox.Text.Trim.Length > 60 Then
                                             e.Text = NotesBox.Text.Trim.Remove(60)
                                         Else
                                             e.Text = NotesBox.Text.Trim
@@ -212,7 +212,7 @@ Partial Public NotInheritable Class CalendarForm
                                     End If
                                 Else
                                     If NotesBox.Text <> System.String.Empty Then
-                                        If NotesBox.Text.Length > 60 Then
+                                        If NotesBox.Text.Trim.Length > 60 Then
                                             e.Text = NotesBox.Text.Trim.Remove(60)
                                         Else
                                             e.Text = NotesBox.Text.Trim
@@ -278,7 +278,7 @@ Partial Public NotInheritable Class CalendarForm
                                     e.Text = CStr(reader.Item(ResourceStrings.GetString(-2071543868)))
                                     e.ContactID = CStr(reader.Item(ResourceStrings.GetString(-2071548924)))
                                 Else
-                                    If NotesBox.Text.Length > 60 Then
+                                    If NotesBox.Text.Trim.Length > 60 Then
                                         e.Text = NotesBox.Text.Trim.Remove(60)
                                     Else
                                         e.Text = NotesBox.Text.Trim
@@ -286,7 +286,7 @@ Partial Public NotInheritable Class CalendarForm
                                 End If
                             Else
                                 If NotesBox.Text <> System.String.Empty Then
-                                    If NotesBox.Text.Length > 60 Then
+                                    If NotesBox.Text.Trim.Length > 60 Then
                                         e.Text = NotesBox.Text.Trim.Remove(60)
                                     Else
                                         e.Text = NotesBox.Text.Trim
@@ -362,7 +362,7 @@ Partial Public NotInheritable Class CalendarForm
                                             e.Text = CStr(reader.Item(ResourceStrings.GetString(-2071543868)))
                                             e.ContactID = CStr(reader.Item(ResourceStrings.GetString(-2071548924)))
                                         Else
-                                            If NotesBox.Text.Length > 60 Then
+                                            If NotesBox.Text.Trim.Length > 60 Then
                                                 e.Text = NotesBox.Text.Trim.Remove(60)
                                             Else
                                                 e.Text = NotesBox.Text.Trim
@@ -370,7 +370,7 @@ Partial Public NotInheritable Class CalendarForm
                                         End If
                                     Else
                                         If NotesBox.Text <> System.String.Empty Then
-                                            If NotesBox.Text.Length > 60 Then
+                                            If NotesBox.Text.Trim.Length > 60 Then
                                                 e.Text = NotesBox.Text.Trim.Remove(60)
                                             Else
                                                 e.Text = NotesBox.Text.Trim
@@ -468,7 +468,7 @@ Partial Public NotInheritable Class CalendarForm
                                     e.Text = CStr(reader.Item(ResourceStrings.GetString(-2071543868)))
                                     e.ContactID = CStr(reader.Item(ResourceStrings.GetString(-2071548924)))
                                 Else
-                                    If NotesBox.Text.Length > 60 Then
+                                    If NotesBox.Text.Trim.Length > 60 Then
                                         e.Text = NotesBox.Text.Trim.Remove(60)
                                     Else
                                         e.Text = NotesBox.Text.Trim
@@ -477,7 +477,7 @@ Partial Public NotInheritable Class CalendarForm
                             Else
                                 'descrizione
                                 If NotesBox.Text <> System.String.Empty Then
-                                    If NotesBox.Text.Length > 60 Then
+                                    If NotesBox.Text.Trim.Length > 60 Then
                                         e.Text = NotesBox.Text.Trim.Remove(60)
                                     Else
                                         e.Text = NotesBox.Text.Trim
@@ -556,6 +556,8 @@ Partial Public NotInheritable Class CalendarForm
             MessageBox.Show(ResourceStrings.GetString(-2071507867) & ex.Message & System.String.Empty, AppSettings.ErrorCaption,
                            MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+            If connection IsNot Nothing Then connection.Close()
             Me.Cursor = Cursors.Default
         End Try
 

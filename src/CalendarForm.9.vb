@@ -11,9 +11,9 @@ Partial Public NotInheritable Class CalendarForm
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
                 With Me
-                    ' The text is day/month/year, and CDate reads it with the current culture's
-                    ' order. For example, a LastRunTime in March of year Y gives "1/3/Y".
-                    .DeleteAppointment(CDate("1/" & Month(AppSettings.LastRunTime) & "/" & Year(AppSettings.LastRunTime)).ToOADate, 1)
+                    ' The date is built from its parts, so it does not depend on the current
+                    ' culture's order. For example, a LastRunTime in March of year Y gives 1 March Y.
+                    .DeleteAppointment(New Date(Year(AppSettings.LastRunTime), Month(AppSettings.LastRunTime), 1).ToOADate, 1)
                 End With
             Catch As__Excep1 As Exception
                 MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -77,6 +77,7 @@ Partial Public NotInheritable Class CalendarForm
             Catch As__Excep1 As Exception
                 MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
+                If cm.Connection IsNot Nothing Then cm.Connection.Close()
                 Cursor = Cursors.Default 'default cursor
             End Try
             ' The previous selection may refer to a deleted row, so it is cleared before
@@ -291,10 +292,11 @@ Partial Public NotInheritable Class CalendarForm
                             End If
                         End If
                     Else
-                        ' A row clashes when it starts in [start, end) or ends in (start, end].
+                        ' A row clashes when it starts in [start, end), ends in (start, end], or
+                        ' encloses the window.
                         ' For example, with a window of 540 to 600, a row from 570 to 630 clashes
                         ' and a row from 600 to 660 does not.
-                        MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>=" & RangeStartMinute & " AND [Az.FromTime]<" & FontSizeStep & ") OR ([Az.ToTime]>" & RangeStartMinute & " AND [Az.ToTime]<=" & FontSizeStep & "))", QueryMode.SecondDatabase)
+                        MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>=" & RangeStartMinute & " AND [Az.FromTime]<" & FontSizeStep & ") OR ([Az.ToTime]>" & RangeStartMinute & " AND [Az.ToTime]<=" & FontSizeStep & ") OR ([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>" & FontSizeStep & "))", QueryMode.SecondDatabase)
                         If MittDati.HasRows Then
                             MessageBox.Show("Impossible to add a new event on the date " & Date.FromOADate(Data).Date & ".", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)

@@ -55,6 +55,7 @@ Partial Public NotInheritable Class CalendarForm
         pathjjj = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source= " & AppSettings.SecondDatabase & " "
         accessconn11 = New OleDbConnection(pathjjj)
         accessconn11.Open()
+        Try
         myCmd4.Connection = accessconn11
 
 
@@ -353,7 +354,7 @@ Partial Public NotInheritable Class CalendarForm
                                     ' the shown text; 13 is the record ID; 14 and 15 follow.
                                     ' Formatting the day as dd/MM/yy and reading it back drops the
                                     ' time of day, so every row of one day holds the same value.
-                                    .AddItem(0 & vbTab & CStr(IIf(CInt(adapterrip("Completata")) = 100, 1, 0)) & vbTab & CStr(IIf(CInt(adapterrip("N_Prior")) = 0, String.Empty, CInt(adapterrip("N_Prior")))) & vbTab & CStr(IIf(CBool(adapterrip("Segnala_Winapp")), 10, String.Empty)) & vbTab & CStr(IIf(CInt(adapterrip("Ricorsive")) <> 0, 2, String.Empty)) & vbTab & Tipogg & vbTab & VistaCancro & vbTab & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & AppointStartora & vbTab & AppointEndora & vbTab & str & vbTab & CLng(adapterrip("ID_NewActiv")) & vbTab & CDbl(adapterrip("descrizione")) & vbTab & CStr(adapterrip("Categoria")))
+                                    .AddItem(0 & vbTab & CStr(IIf(CInt(adapterrip("Completata")) = 100, 1, 0)) & vbTab & CStr(IIf(CInt(adapterrip("N_Prior")) = 0, String.Empty, CInt(adapterrip("N_Prior")))) & vbTab & CStr(IIf(CBool(adapterrip("Segnala_Winapp")), 10, String.Empty)) & vbTab & CStr(IIf(CInt(adapterrip("Ricorsive")) <> 0, 2, String.Empty)) & vbTab & Tipogg & vbTab & VistaCancro & vbTab & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & AppointStartora & vbTab & AppointEndora & vbTab & str & vbTab & CLng(adapterrip("ID_NewActiv")) & vbTab & CStr(adapterrip("descrizione")) & vbTab & CStr(adapterrip("Categoria")))
 
                                     .Row = .Rows.Count - 1
 
@@ -457,7 +458,7 @@ Partial Public NotInheritable Class CalendarForm
                                     End If
 
                                     With Gridriep
-                                        .AddItem(0 & vbTab & CStr(IIf(CInt(adapterrip("Completata")) = 100, 1, 0)) & vbTab & CStr(IIf(CInt(adapterrip("N_Prior")) = 0, String.Empty, CInt(adapterrip("N_Prior")))) & vbTab & CStr(IIf(CBool(adapterrip("Segnala_Winapp")), 10, String.Empty)) & vbTab & CStr(IIf(CInt(adapterrip("Ricorsive")) <> 0, 2, String.Empty)) & vbTab & Tipogg & vbTab & VistaCancro & vbTab & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & AppointStartora & vbTab & AppointEndora & vbTab & str & vbTab & CLng(adapterrip("ID_NewActiv")) & vbTab & CDbl(adapterrip("descrizione")) & vbTab & CStr(adapterrip("Categoria")))
+                                        .AddItem(0 & vbTab & CStr(IIf(CInt(adapterrip("Completata")) = 100, 1, 0)) & vbTab & CStr(IIf(CInt(adapterrip("N_Prior")) = 0, String.Empty, CInt(adapterrip("N_Prior")))) & vbTab & CStr(IIf(CBool(adapterrip("Segnala_Winapp")), 10, String.Empty)) & vbTab & CStr(IIf(CInt(adapterrip("Ricorsive")) <> 0, 2, String.Empty)) & vbTab & Tipogg & vbTab & VistaCancro & vbTab & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & AppointStartora & vbTab & AppointEndora & vbTab & str & vbTab & CLng(adapterrip("ID_NewActiv")) & vbTab & CStr(adapterrip("descrizione")) & vbTab & CStr(adapterrip("Categoria")))
 
                                         .Row = .Rows.Count - 1
 
@@ -548,7 +549,7 @@ Partial Public NotInheritable Class CalendarForm
                             ' A record that does not recur gets exactly one row, with its own Data
                             ' and Data_Fine in columns 8 and 9. It is not clipped to the period
                             ' and not split into days.
-                            .AddItem(0 & vbTab & CStr(IIf(CInt(adapterrip("Completata")) = 100, 1, 0)) & vbTab & CStr(IIf(CInt(adapterrip("N_Prior")) = 0, String.Empty, CInt(adapterrip("N_Prior")))) & vbTab & CStr(IIf(CBool(adapterrip("Segnala_Winapp")), 10, String.Empty)) & vbTab & CStr(IIf(CInt(adapterrip("Ricorsive")) <> 0, 2, String.Empty)) & vbTab & Tipogg & vbTab & VistaCancro & vbTab & vbTab & CDate(Format(Date.FromOADate(CDbl(adapterrip("Data"))), "dd/MM/yy")) & vbTab & CDate(Format(Date.FromOADate(CDbl(adapterrip("Data_Fine"))), "dd/MM/yy")) & vbTab & AppointStartora & vbTab & AppointEndora & vbTab & str & vbTab & CLng(adapterrip("ID_NewActiv")) & vbTab & CDbl(adapterrip("descrizione")) & vbTab & CStr(adapterrip("Categoria")))
+                            .AddItem(0 & vbTab & CStr(IIf(CInt(adapterrip("Completata")) = 100, 1, 0)) & vbTab & CStr(IIf(CInt(adapterrip("N_Prior")) = 0, String.Empty, CInt(adapterrip("N_Prior")))) & vbTab & CStr(IIf(CBool(adapterrip("Segnala_Winapp")), 10, String.Empty)) & vbTab & CStr(IIf(CInt(adapterrip("Ricorsive")) <> 0, 2, String.Empty)) & vbTab & Tipogg & vbTab & VistaCancro & vbTab & vbTab & CDate(Format(Date.FromOADate(CDbl(adapterrip("Data"))), "dd/MM/yy")) & vbTab & CDate(Format(Date.FromOADate(CDbl(adapterrip("Data_Fine"))), "dd/MM/yy")) & vbTab & AppointStartora & vbTab & AppointEndora & vbTab & str & vbTab & CLng(adapterrip("ID_NewActiv")) & vbTab & CStr(adapterrip("descrizione")) & vbTab & CStr(adapterrip("Categoria")))
 
                             .Row = .Rows.Count - 1
 
@@ -1110,7 +1111,7 @@ Partial Public NotInheritable Class CalendarForm
 
                         With Gridriep
 
-                            .AddItem(0 & vbTab & CStr(IIf(CInt(adapterrip("Completata")) = 100, 1, 0)) & vbTab & CStr(IIf(CInt(adapterrip("N_Prior")) = 0, String.Empty, CInt(adapterrip("N_Prior")))) & vbTab & CStr(IIf(CBool(adapterrip("Segnala_Winapp")), 10, String.Empty)) & vbTab & CStr(IIf(CInt(adapterrip("Ricorsive")) <> 0, 2, String.Empty)) & vbTab & Tipogg & vbTab & VistaCancro & vbTab & VistaFiltro & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & AppointStartora & vbTab & AppointEndora & vbTab & str & vbTab & CLng(adapterrip("ID_NewActiv")) & vbTab & CDbl(adapterrip("descrizione")) & vbTab & CStr(adapterrip("Categoria")))
+                            .AddItem(0 & vbTab & CStr(IIf(CInt(adapterrip("Completata")) = 100, 1, 0)) & vbTab & CStr(IIf(CInt(adapterrip("N_Prior")) = 0, String.Empty, CInt(adapterrip("N_Prior")))) & vbTab & CStr(IIf(CBool(adapterrip("Segnala_Winapp")), 10, String.Empty)) & vbTab & CStr(IIf(CInt(adapterrip("Ricorsive")) <> 0, 2, String.Empty)) & vbTab & Tipogg & vbTab & VistaCancro & vbTab & VistaFiltro & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & CDate(Format(Date.FromOADate(dblGiorni), "dd/MM/yy")) & vbTab & AppointStartora & vbTab & AppointEndora & vbTab & str & vbTab & CLng(adapterrip("ID_NewActiv")) & vbTab & CStr(adapterrip("descrizione")) & vbTab & CStr(adapterrip("Categoria")))
 
                             .Row = .Rows.Count - 1
 
@@ -1227,6 +1228,9 @@ Partial Public NotInheritable Class CalendarForm
         ' This only drops the local reference. The grid itself stays on the form.
         Gridriep = Nothing
 
+        Finally
+            If accessconn11.State <> ConnectionState.Closed Then accessconn11.Close()
+        End Try
 
     End Sub
 End Class

@@ -176,6 +176,9 @@ Partial Public NotInheritable Class CalendarForm2
         Catch ex As Exception
             MessageBox.Show("Se ha producido un error." & vbCrLf & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
+            If reader IsNot Nothing AndAlso reader.IsClosed = False Then reader.Close()
+            command.Dispose()
+            If connection IsNot Nothing AndAlso connection.State <> ConnectionState.Closed Then connection.Close()
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -324,7 +327,7 @@ Partial Public NotInheritable Class CalendarForm2
                     ' list leaves intervalDays at 0.
                     Select Case intervalText
                         Case "Todos los dias" : intervalDays = 0
-                        Case "Todos los dias laborales " : intervalDays = 1
+                        Case "Todos los dias laborales" : intervalDays = 1
                         Case "Semanal" : intervalDays = 7
                         Case "Mensual" : intervalDays = 30
                         Case "Bimensual" : intervalDays = 60

@@ -73,13 +73,16 @@ Partial Public Class CalendarForm2
                                         Replace(CStr(_end), ResourceStrings.GetString(-2071585036), ResourceStrings.GetString(-2071585028)) & ResourceStrings.GetString(-2071583848) & _resizeableVertically & _
                                         ResourceStrings.GetString(-2071579377) & cadenaColor & ResourceStrings.GetString(-2071583811) & _
                                         _cw & ResourceStrings.GetString(-2071579168) & _ch & ResourceStrings.GetString(-2071579368)
-                    ' A result other than 1 leaves through Exit Sub, so the focus call and the
-                    ' resets of IsAdding and TextChanged below are skipped. Only AppointmentMoved,
-                    ' cleared at the top, ends up False. Finally still restores the cursor.
+                    ' A result other than 1 shows an error, clears IsAdding and leaves through
+                    ' Exit Sub, so the focus call and the TextChanged reset below are skipped.
+                    ' AppointmentMoved was cleared at the top. Finally still restores the cursor.
                     If resp.UpdateRecord(camposAppointment,
                                          QueryMode.Id,
                                          _text) <> 1 Then
                         Me.Cursor = Cursors.Default
+                        MessageBox.Show(ResourceStrings.GetString(-2071583988), AppSettings.ErrorCaption, MessageBoxButtons.OK,
+                                        MessageBoxIcon.Information)
+                        IsAdding = False
                         Exit Sub
                     End If
                     Me.Cursor = Cursors.Default
@@ -247,6 +250,12 @@ Partial Public Class CalendarForm2
             MessageBox.Show(ResourceStrings.GetString(-2071584252) & exp.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK,
                             MessageBoxIcon.Information)
         Finally
+            If _dReader IsNot Nothing AndAlso Not _dReader.IsClosed Then
+                _dReader.Close()
+            End If
+            If _sqlConn IsNot Nothing Then
+                _sqlConn.Dispose()
+            End If
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -311,8 +320,8 @@ Partial Public Class CalendarForm2
                     .DateEnd = DateAdd(DateInterval.Day, .DateRows * 7, .DateStart)
                 End If
 
-                _sqlCmd.CommandText = ResourceStrings.GetString(-2071584213) & .DateStart.ToOADate() & _
-                ResourceStrings.GetString(-2071584071) & .DateEnd.ToOADate() & _
+                _sqlCmd.CommandText = ResourceStrings.GetString(-2071584213) & .DateStart.Date.ToOADate() & _
+                ResourceStrings.GetString(-2071584071) & .DateEnd.Date.ToOADate() & _
                 ResourceStrings.GetString(-2071584166) & AppSettings.SeventhDatabase & _
                 ResourceStrings.GetString(-2071583359)
                 _dReader = _sqlCmd.ExecuteReader()
@@ -366,6 +375,12 @@ Partial Public Class CalendarForm2
             MessageBox.Show(ResourceStrings.GetString(-2071583333) & exp.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK,
                             MessageBoxIcon.Information)
         Finally
+            If _dReader IsNot Nothing AndAlso Not _dReader.IsClosed Then
+                _dReader.Close()
+            End If
+            If _sqlConn IsNot Nothing Then
+                _sqlConn.Dispose()
+            End If
             Me.Cursor = Cursors.Default
         End Try
     End Sub

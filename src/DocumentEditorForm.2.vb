@@ -50,6 +50,7 @@ Partial Public Class DocumentEditorForm
             End If
 
             id = GetTitleSnippet(Me.editorBox.Text)
+            id = id.Replace("'", "''")
 
             If id.Length = 0 Then
                 MessageBox.Show(ResourceStrings.GetString(-2071497416), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -219,9 +219,11 @@ Partial Public NotInheritable Class DocumentEditorForm
         ' The timer is stopped while ComputeSignature runs so the next tick is counted from the
         ' end of this save. It restarts only while AutoSaveEnabled is True.
         timer.Enabled = False
-        ' infoLabel must hold a number here. Nothing in this handler catches a CInt failure, and
-        ' the timer stays stopped if one happens.
-        ComputeSignature(CInt(infoLabel.Text))
+        ' An empty infoLabel skips the save. Otherwise it must hold a number here. Nothing in this
+        ' handler catches a CInt failure, and the timer stays stopped if one happens.
+        If infoLabel.Text <> String.Empty Then
+            ComputeSignature(CInt(infoLabel.Text))
+        End If
         If AutoSaveEnabled = True Then
             timer.Enabled = True
         End If

@@ -92,6 +92,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         Catch Ex As Exception
             MessageBox.Show(Ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
+            r.Dispose()
             Me.Cursor = Windows.Forms.Cursors.Default
         End Try
 
@@ -185,10 +186,12 @@ Partial Public NotInheritable Class DocumentEditorForm
 
                 End While
             End If
-            DataAccess.DataAccess.Cerrar_Lector_BD(QueryMode.Documents)
         Catch Ex As Exception
             MessageBox.Show("Problemas con la impresora " & Ex.Message & "", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
+            If objReader IsNot Nothing Then
+                DataAccess.DataAccess.Cerrar_Lector_BD(QueryMode.Documents)
+            End If
             Me.Cursor = Windows.Forms.Cursors.Default
         End Try
     End Sub

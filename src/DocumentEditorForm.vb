@@ -90,30 +90,32 @@ Partial Public NotInheritable Class DocumentEditorForm
         sText = String.Empty
 
         Try
-            For i As Integer = 0 To editorBox.Text.Length
-                If editorBox.Text.Substring(0, 1) = ResourceStrings.cxg(-2071497266) Then
-                    editorBox.Text = editorBox.Text.Substring(2, editorBox.Text.Length - 2)
-                ElseIf editorBox.Text.Substring(0, 1) = ResourceStrings.cxg(-2071588969) Then
-                    editorBox.Text = editorBox.Text.Substring(1, editorBox.Text.Length - 1)
+            For i As Integer = 0 To text.Length
+                If text.Length = 0 Then
+                    Exit For
+                ElseIf text.Substring(0, 1) = ResourceStrings.cxg(-2071497266) Then
+                    text = text.Substring(2, text.Length - 2)
+                ElseIf text.Substring(0, 1) = ResourceStrings.cxg(-2071588969) Then
+                    text = text.Substring(1, text.Length - 1)
                 Else
                     Exit For
                 End If
             Next
 
-            lLen = editorBox.Text.IndexOf(ControlChars.Lf)
-            If editorBox.Text.IndexOf(ControlChars.Tab) < lLen And editorBox.Text.IndexOf(ControlChars.Tab) > 0 Then lLen = editorBox.Text.IndexOf(ControlChars.Tab)
+            lLen = text.IndexOf(ControlChars.Lf)
+            If text.IndexOf(ControlChars.Tab) < lLen And text.IndexOf(ControlChars.Tab) > 0 Then lLen = text.IndexOf(ControlChars.Tab)
 
             If lLen > 50 Then
                 lLen = 50
             ElseIf lLen <= 0 Then
-                If editorBox.Text.Length <= 50 Then
-                    lLen = editorBox.Text.Length
+                If text.Length <= 50 Then
+                    lLen = text.Length
                 Else
                     lLen = 50
                 End If
             End If
 
-            sText = editorBox.Text.Substring(0, lLen)
+            sText = text.Substring(0, lLen)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -156,6 +156,7 @@ Public Class EntryForm
         Catch excepcion As Exception
             MessageBox.Show("Lo sentimos, pero se produjo el error interno: " _
             & excepcion.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If ObjConnection IsNot Nothing Then ObjConnection.Dispose()
         Finally
             ' Also runs on every Exit Sub inside the Try, so the cursor is always reset.
             Me.Cursor = Cursors.Default
@@ -186,18 +187,18 @@ Public Class EntryForm
         ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             PeriodCombo.SelectedIndex = 0
-            ' A missing key returns "Nada", which makes CInt throw; the empty Catch then skips
-            ' every later step, so order here decides which settings still apply. A stored 465 or
-            ' 297 leaves the designed size.
-            If CInt(GetSetting("OBREREN", "NOTAS", "CX", "Nada")) <> 465 Then
+            ' A missing CX or CY returns the designed size, a missing MODOTEXTO or MODSEGUIMENT the
+            ' "0" that the notes options window shows for it. A stored 465 or 297 leaves the
+            ' designed size.
+            If CInt(GetSetting("OBREREN", "NOTAS", "CX", "465")) <> 465 Then
                 Me.Width = CInt(GetSetting("OBREREN", "NOTAS", "CX", "Nada"))
             End If
-            If CInt(GetSetting("OBREREN", "NOTAS", "CY", "Nada")) <> 297 Then
+            If CInt(GetSetting("OBREREN", "NOTAS", "CY", "297")) <> 297 Then
                 Me.Height = CInt(GetSetting("OBREREN", "NOTAS", "CY", "Nada"))
             End If
             ' Only a stored value of exactly 1 turns AutoSave on here, while SettingsButton_Click
             ' accepts any value CBool reads as True.
-            If CInt(GetSetting("OBREREN", "NOTAS", "MODOTEXTO", "Nada")) = 1 Then
+            If CInt(GetSetting("OBREREN", "NOTAS", "MODOTEXTO", "0")) = 1 Then
                 AutoSave = True
                 SpareButton.Image = IconImages.Images(1)
             Else
@@ -207,7 +208,7 @@ Public Class EntryForm
             ' FilterEnabled is the inverse of MODSEGUIMENT. Image 3 always pairs with
             ' FilterEnabled True and image 2 with False, here, in ToggleButton_Click and in
             ' SettingsButton_Click.
-            If CInt(GetSetting("OBREREN", "NOTAS", "MODSEGUIMENT", "Nada")) <> 0 Then
+            If CInt(GetSetting("OBREREN", "NOTAS", "MODSEGUIMENT", "0")) <> 0 Then
                 FilterEnabled = False
                 ToggleButton.Image = IconImages.Images(2)
             Else
@@ -430,6 +431,7 @@ Public Class EntryForm
         Else
             e.HasMorePages = False
         End If
+        rtb.Dispose()
     End Sub
 
     Private Sub BodyText_KeyDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _

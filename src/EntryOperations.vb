@@ -8,8 +8,8 @@ Option Explicit On
 Module EntryOperations
 
     ''' <summary>
-    ''' Looks up the next entry scheduled at or after the current moment and warns when the query
-    ''' does not report exactly one result.
+    ''' Looks up the next entry scheduled at or after the current moment and warns when there is
+    ''' none.
     ''' </summary>
     Public Sub CheckAccessDate()
         'Declaraciones
@@ -20,11 +20,13 @@ Module EntryOperations
             'Inicializamos
             dFecha = Now.ToOADate
             'Obtenemos el resultado
-            If DataAccess.DataAccess.EjecutaUpdateUniversal _
-                ("select * From Agenda where top 1 Fecha>= " + Replace(CStr(dFecha), ",", ".") + " Order By Fecha", _
-                             QueryMode.INNER, _
-                             String.Empty _
-                             ) <> 1 Then
+            Dim tempRst As System.Data.OleDb.OleDbDataReader = DataAccess.DataAccess.Ejecuta_Universal_Select _
+                ("select * From Agenda where Fecha>= " + Replace(CStr(dFecha), ",", ".") + " Order By Fecha", _
+                             QueryMode.INNER _
+                             )
+            Dim blnHay As Boolean = tempRst.HasRows
+            DataAccess.DataAccess.CerrarReader(QueryMode.INNER)
+            If Not blnHay Then
                 MessageBox.Show(My.Resources.ResMensajes.Str33_NO_HAY_MAS_ELEMENTOS_PARA_AGENDAR, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 Exit Sub
             End If
@@ -83,9 +85,9 @@ Module EntryOperations
     ''' </summary>
     Public Function CountEntriesOnDate(ByVal fecha As Date) As Integer
         'Declaraciones
-        Dim conexion As System.Data.OleDb.OleDbConnection
+        Dim conexion As System.Data.OleDb.OleDbConnection = Nothing
         Dim comando As New System.Data.OleDb.OleDbCommand
-        Dim lector As System.Data.OleDb.OleDbDataReader
+        Dim lector As System.Data.OleDb.OleDbDataReader = Nothing
         Dim intTotal As Integer = 0
         Dim strConexion As String
         Try
@@ -106,6 +108,9 @@ Module EntryOperations
             End If
         Catch excepc As Exception
             MessageBox.Show("" + excepc.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        Finally
+            If lector IsNot Nothing AndAlso Not lector.IsClosed Then lector.Close()
+            If conexion IsNot Nothing AndAlso conexion.State = ConnectionState.Open Then conexion.Close()
         End Try
         Return intTotal
     End Function
@@ -182,6 +187,7 @@ Module EntryOperations
             MessageBox.Show(My.Resources.ResMensajes.Str98B + excepc.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             ' The already shown window is closed so a half-filled form is not left open.
             VentanaElementos.Close()
+            If tempRst IsNot Nothing Then DataAccess.DataAccess.CerrarReader(QueryMode.INNER)
         End Try
     End Sub
 
@@ -192,9 +198,9 @@ Module EntryOperations
     Public Sub DeleteEntries(ByVal dFecha As Double, ByVal intModo As Integer)
         'Declaraciones
         Dim comando As New System.Data.OleDb.OleDbCommand
+        Dim conexion As System.Data.OleDb.OleDbConnection = Nothing
         CalendarForm2.PrepareRefresh()
         Try
-            Dim conexion As System.Data.OleDb.OleDbConnection
             Dim intRegistros As Integer
             Dim strConexion As String = "" & AppSettings.ThirdDatabase & ""
             conexion = New System.Data.OleDb.OleDbConnection(strConexion)
@@ -219,6 +225,7 @@ Module EntryOperations
             End If
             conexion.Close()
         Catch excepc As Exception
+            If conexion IsNot Nothing AndAlso conexion.State = ConnectionState.Open Then conexion.Close()
             MessageBox.Show("", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End Try
         If CalendarForm2.ViewMode = 0 Then

@@ -67,6 +67,7 @@ Public Class ExportForm
         Dim Empresa As String
         Dim Observaciones As String
         Dim cmd1 As New OleDbCommand
+        Dim hayErrores As Boolean = False
         parametro = New OleDbParameter("@Descripcion", OleDbType.LongVarWChar)
         RutaImagen = String.Empty
         'Inicio de Importado
@@ -132,14 +133,17 @@ Public Class ExportForm
                         Try
                             If DataAccess.czg(ResourceStrings.cxg(-2071549056) & CStr(rs(ResourceStrings.cxg(-2071565334))) & ResourceStrings.cxg(-2071547274), QueryMode.Contacts) = -1 Then DataAccess.ct(ResourceStrings.cxg(-2071546722) & CStr(rs(ResourceStrings.cxg(-2071565334))) & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 If dbM.State = ConnectionState.Open Then dbM.Close()
             Catch ex As Exception
+                hayErrores = True
                 MessageBox.Show(ResourceStrings.cxg(-2071549002) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Finally
+                If dbM IsNot Nothing AndAlso dbM.State = ConnectionState.Open Then dbM.Close()
                 Me.Cursor = Cursors.Default
             End Try
             Try
@@ -191,7 +195,7 @@ Public Class ExportForm
                                 Empresa = CStr(rs(ResourceStrings.cxg(-2071565603))).Trim()
                                 If RutaImagen <> String.Empty Then
                                     If IO.File.Exists(RutaImagen & "\" & Empresa) Then
-                                        System.IO.File.Copy(RutaImagen & "\" & Empresa, AppSettings.SixthDatabase & "\logoEmpre" & Empresa)
+                                        System.IO.File.Copy(RutaImagen & "\" & Empresa, AppSettings.SixthDatabase & "\logoEmpre" & Empresa, True)
                                     End If
                                 End If
                             End If
@@ -273,23 +277,28 @@ Public Class ExportForm
                                                 DataAccess.ct(ResourceStrings.cxg(-2071567102) & CodCont & ResourceStrings.cxg(-2071579377) & Detalle1 & ResourceStrings.cxg(-2071548525) & Detalle2 & _
                                                               ResourceStrings.cxg(-2071548525) & Detalle3 & ResourceStrings.cxg(-2071548525) & Detalle4 & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
                                             Catch
+                                                hayErrores = True
                                             End Try
                                         End While
                                     End If
                                     If Not rs1.IsClosed Then rs1.Close()
                                     cmd1.Dispose()
                                 Catch
+                                    hayErrores = True
                                 End Try
                             End If
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 If dbM.State = ConnectionState.Open Then dbM.Close()
             Catch ex As Exception
+                hayErrores = True
                 MessageBox.Show(ResourceStrings.cxg(-2071549002) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Finally
+                If dbM IsNot Nothing AndAlso dbM.State = ConnectionState.Open Then dbM.Close()
                 Me.Cursor = Cursors.Default
             End Try
         End If
@@ -318,6 +327,7 @@ Public Class ExportForm
                                               ResourceStrings.cxg(-2071548806) & CStr(rs(ResourceStrings.cxg(-2071555212))) & ResourceStrings.cxg(-2071548019) & CLng(CStr(rs(ResourceStrings.cxg(-2071584051)))) & String.Empty, QueryMode.Appointments, String.Empty)
                             End If
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
@@ -325,6 +335,7 @@ Public Class ExportForm
                 cmd.Dispose()
                 Me.Cursor = Cursors.Default
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -340,6 +351,7 @@ Public Class ExportForm
                                           ResourceStrings.cxg(-2071579168) & CInt(rs(ResourceStrings.cxg(-2071548139))) & ResourceStrings.cxg(-2071579168) & CInt(rs(ResourceStrings.cxg(-2071548135))) & _
                                           ResourceStrings.cxg(-2071579368), QueryMode.Appointments, String.Empty)
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
@@ -347,7 +359,9 @@ Public Class ExportForm
                 cmd.Dispose()
                 If dbM.State = ConnectionState.Open Then dbM.Close()
             Catch
+                hayErrores = True
             Finally
+                If dbM IsNot Nothing AndAlso dbM.State = ConnectionState.Open Then dbM.Close()
                 Me.Cursor = Cursors.Default
             End Try
         End If
@@ -370,6 +384,7 @@ Public Class ExportForm
                                 DataAccess.ct(ResourceStrings.cxg(-2071577239) & CLng(rs(ResourceStrings.cxg(-2071588288))) & String.Empty, QueryMode.Annotations, CStr(rs(ResourceStrings.cxg(-2071588057))))
                             End If
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
@@ -377,7 +392,9 @@ Public Class ExportForm
                 cmd.Dispose()
                 If dbM.State = ConnectionState.Open Then dbM.Close()
             Catch
+                hayErrores = True
             Finally
+                If dbM IsNot Nothing AndAlso dbM.State = ConnectionState.Open Then dbM.Close()
                 Me.Cursor = Cursors.Default
             End Try
         End If
@@ -400,12 +417,14 @@ Public Class ExportForm
                                 DataAccess.ct(ResourceStrings.cxg(-2071548200) & CStr(rs(ResourceStrings.cxg(-2071548204))) & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
                             End If
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -418,16 +437,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071548386) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -440,16 +461,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071551567) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -462,16 +485,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071551690) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -484,16 +509,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071551829) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -506,16 +533,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071551968) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -528,16 +557,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071551067) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -550,16 +581,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071551206) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -572,16 +605,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071551329) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -594,16 +629,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071551468) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -616,16 +653,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071550584) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -638,16 +677,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071550709) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -660,16 +701,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071550834) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -682,16 +725,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071550975) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -704,16 +749,18 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071550076) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
                 If Not rs.IsClosed Then rs.Close()
                 cmd.Dispose()
             Catch
+                hayErrores = True
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -726,10 +773,11 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             DataAccess.ct(ResourceStrings.cxg(-2071550201) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
-                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
+                                          CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
+                            hayErrores = True
                         End Try
                     End While
                 End If
@@ -737,11 +785,17 @@ Public Class ExportForm
                 cmd.Dispose()
                 If dbM.State = ConnectionState.Open Then dbM.Close()
             Catch
+                hayErrores = True
             Finally
+                If dbM IsNot Nothing AndAlso dbM.State = ConnectionState.Open Then dbM.Close()
                 Me.Cursor = Cursors.Default
             End Try
         End If
-        MessageBox.Show("Importación Realizada con éxito", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        If hayErrores Then
+            MessageBox.Show("La importación terminó con errores; algunos datos no se importaron.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Else
+            MessageBox.Show("Importación Realizada con éxito", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        End If
     End Sub
     Private Sub HelpButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click
         Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), HelpNavigator.TopicId, "10")

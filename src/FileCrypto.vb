@@ -21,7 +21,9 @@ Module FileCrypto
         Dim fileStream As New FileStream(inputFile, FileMode.Open, FileAccess.Read)
         'At second: open file to store the encrypted stream
 
-        Dim fileStreamEncryption As New FileStream(outputFile, FileMode.Create, FileAccess.Write)
+        Dim fileStreamEncryption As FileStream = Nothing
+        Try
+        fileStreamEncryption = New FileStream(outputFile, FileMode.Create, FileAccess.Write)
         encryptingDesObject = New DESCryptoServiceProvider()
         'you should set the greatest secrecy of cryptography---KEY 
         encryptingDesObject.Key = ASCIIEncoding.ASCII.GetBytes(key)
@@ -48,6 +50,10 @@ Module FileCrypto
         encryptionStream.Dispose()
         fileStream.Dispose()
         fileStreamEncryption.Dispose()
+        Finally
+            If fileStreamEncryption IsNot Nothing Then fileStreamEncryption.Dispose()
+            fileStream.Dispose()
+        End Try
 
     End Sub
 
@@ -61,10 +67,11 @@ Module FileCrypto
 
         Dim de As System.Security.Cryptography.ICryptoTransform
         Dim cs As CryptoStream
-        Dim sr As StreamWriter
+        Dim sr As StreamWriter = Nothing
 
         'open the encrypted file
         Dim fl As New FileStream(inputFile, FileMode.Open, FileAccess.Read)
+        Try
 
         'create the decryption object use Key and IV as same as you encrypt file
         de = e.CreateDecryptor
@@ -82,6 +89,15 @@ Module FileCrypto
         cs.Dispose()
         sr.Dispose()
         fl.Dispose()
+        Catch
+            If sr IsNot Nothing Then
+                sr.Dispose()
+                File.Delete(outputFile)
+            End If
+            Throw
+        Finally
+            fl.Dispose()
+        End Try
     End Sub
 
 End Module

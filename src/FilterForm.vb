@@ -25,7 +25,8 @@ Public NotInheritable Class FilterForm
     ''' </summary>
     Private Sub FilterButton_Click(Sender As Object, e As EventArgs) Handles FilterButton.Click
         Dim dbComand As OleDb.OleDbCommand = New OleDb.OleDbCommand
-        Dim Rs As OleDb.OleDbDataReader
+        Dim Rs As OleDb.OleDbDataReader = Nothing
+        Dim dbConnection As OleDb.OleDbConnection = Nothing
         Dim FlexOriginal As c1.win.c1flexgrid.C1FlexGrid
         Dim DatosOriginales As Boolean
         Dim tamFuente As Integer
@@ -39,7 +40,6 @@ Public NotInheritable Class FilterForm
                            "10"), Integer)
 
         Try
-            Dim dbConnection As OleDb.OleDbConnection
             Dim fstyle As c1.win.c1flexgrid.CellStyle
             Dim cPath As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & AppSettings.FifthDatabase & AuthorizationForm.gs_BD_Co_Loc_BD & ";"
 
@@ -94,11 +94,11 @@ Public NotInheritable Class FilterForm
                 Case 12 ' Lista tareas
                     dbComand.CommandText = "Select coEve, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo = 15 AND coStatus = 2 AND ( InStr(coTexto, ?) <> 0 ) AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
                 Case 13 ' Direcciones
-                    dbComand.CommandText = "Select coEve, caTitulo, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo = 2 AND coStatus = 2 AND ( InStr(coTexto, ?) <> 0 ) AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
+                    dbComand.CommandText = "Select coEve, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo = 2 AND coStatus = 2 AND ( InStr(coTexto, ?) <> 0 ) AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
                 Case 14 ' Telefonos
-                    dbComand.CommandText = "Select coEve, caTitulo, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo = 1 AND coStatus = 2 AND ( InStr(coTexto, ?) <> 0 ) AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
+                    dbComand.CommandText = "Select coEve, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo = 1 AND coStatus = 2 AND ( InStr(coTexto, ?) <> 0 ) AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
                 Case 15 ' Cuentas corrientes
-                    dbComand.CommandText = "Select coEve, caTitulo, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo = 14 AND coStatus = 2 AND ( InStr(coTexto, ?) <> 0 ) AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
+                    dbComand.CommandText = "Select coEve, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo = 14 AND coStatus = 2 AND ( InStr(coTexto, ?) <> 0 ) AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
             End Select
 
             ' Jet OLE DB binds parameters by position, not by name. This value fills the single ?
@@ -144,6 +144,9 @@ Public NotInheritable Class FilterForm
             ' grid keeps whatever rows were added before the error.
             MessageBox.Show("No se puede filtrar debido al siguiente error : " & excepcion.Message & String.Empty, AppSettings.ErrorCaption, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If Rs IsNot Nothing Then Rs.Close()
+            If dbConnection IsNot Nothing Then dbConnection.Close()
         End Try
 
     End Sub
@@ -174,7 +177,8 @@ Public NotInheritable Class FilterForm
     ''' </summary>
     Private Sub ShowAllButton_Click(sender As System.Object, e As System.EventArgs) Handles ShowAllButton.Click
         Dim dbComand As OleDb.OleDbCommand = New OleDb.OleDbCommand
-        Dim Rs As OleDb.OleDbDataReader
+        Dim Rs As OleDb.OleDbDataReader = Nothing
+        Dim dbConnection As OleDb.OleDbConnection = Nothing
         Dim FlexOriginal As c1.win.c1flexgrid.C1FlexGrid
         Dim DatosOriginales As Boolean
         Dim tamFuente As Integer
@@ -185,7 +189,6 @@ Public NotInheritable Class FilterForm
                            "10"), Integer)
 
         Try
-            Dim dbConnection As OleDb.OleDbConnection
             Dim fstyle As c1.win.c1flexgrid.CellStyle
             Dim cPath As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & AppSettings.FifthDatabase & AuthorizationForm.gs_BD_Co_Loc_BD & ";"
 
@@ -234,11 +237,11 @@ Public NotInheritable Class FilterForm
                 Case 12 ' lista 
                     dbComand.CommandText = "Select coEve, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo in (15) AND coStatus = 2 AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
                 Case 13 ' direcciones
-                    dbComand.CommandText = "Select coEve, caTitulo, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo in (2) AND coStatus = 2 AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
+                    dbComand.CommandText = "Select coEve, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo in (2) AND coStatus = 2 AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
                 Case 14 ' telefonos
-                    dbComand.CommandText = "Select coEve, caTitulo, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo in (1) AND coStatus = 2 AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
+                    dbComand.CommandText = "Select coEve, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo in (1) AND coStatus = 2 AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
                 Case 15 ' cuentas corrientes
-                    dbComand.CommandText = "Select coEve, caTitulo, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo in (14) AND coStatus = 2 AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
+                    dbComand.CommandText = "Select coEve, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo, coStatus FROM CitaOtros WHERE coTipo in (14) AND coStatus = 2 AND coAgd = " & AppSettings.SeventhDatabase & " ORDER BY coFch, coFchHoraFin"
             End Select
 
             Rs = dbComand.ExecuteReader()
@@ -268,6 +271,9 @@ Public NotInheritable Class FilterForm
         Catch excepcion As Exception
             MessageBox.Show("No se puede filtrar debido al siguiente error : " & excepcion.Message & String.Empty, AppSettings.ErrorCaption, _
                                     MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            If Rs IsNot Nothing Then Rs.Close()
+            If dbConnection IsNot Nothing Then dbConnection.Close()
         End Try
     End Sub
 

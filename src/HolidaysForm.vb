@@ -68,10 +68,10 @@ Public NotInheritable Class HolidaysForm
 
     Private Sub DescargarFestivos(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoUpdateButton.Click
         Dim iSql As New OleDb.OleDbCommand
-        Dim oDrFest As OleDb.OleDbDataReader
-        Dim oCFestivos As OleDb.OleDbConnection
+        Dim oDrFest As OleDb.OleDbDataReader = Nothing
+        Dim oCFestivos As OleDb.OleDbConnection = Nothing
         Dim cFestivosI As New OleDb.OleDbCommand
-        Dim oCFestividadesI As OleDb.OleDbConnection
+        Dim oCFestividadesI As OleDb.OleDbConnection = Nothing
         Dim strFechaI, strFechaF As String
         Dim cLocalidad, cAutonomica, cEstatal As String
         If AutoYearCombo.Text = String.Empty Then
@@ -148,6 +148,7 @@ Public NotInheritable Class HolidaysForm
                                                 " VALUES(#" & strFechaI & "#, ?)"
                                     cFestivosI.Parameters.Clear()
                                     cFestivosI.Parameters.AddWithValue("@festivo", cLocalidad)
+                                    cFestivosI.ExecuteNonQuery()
                                 End If
                             End If
                             If Not IsDBNull(oDrFest("A_FESTCOM2")) Then
@@ -157,6 +158,7 @@ Public NotInheritable Class HolidaysForm
                                                 " VALUES(#" & strFechaI & "#, ?)"
                                     cFestivosI.Parameters.Clear()
                                     cFestivosI.Parameters.AddWithValue("@festivo", cAutonomica)
+                                    cFestivosI.ExecuteNonQuery()
                                 End If
                             End If
                             If Not IsDBNull(oDrFest("A_FESTCOM3")) Then
@@ -166,9 +168,9 @@ Public NotInheritable Class HolidaysForm
                                                 " VALUES(#" & strFechaI & "#, ?)"
                                     cFestivosI.Parameters.Clear()
                                     cFestivosI.Parameters.AddWithValue("@festivo", cEstatal)
+                                    cFestivosI.ExecuteNonQuery()
                                 End If
                             End If
-                            cFestivosI.ExecuteNonQuery()
                         End While
                         MessageBox.Show("Proceso finalizado", ErrorCaption, _
                                        MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -180,6 +182,7 @@ Public NotInheritable Class HolidaysForm
                         Me.Cursor = Cursors.[Default]
                         oDrFest.Close()
                         oCFestividadesI.Close()
+                        oCFestivos.Close()
                         Exit Sub
                     End If
 
@@ -207,6 +210,15 @@ Public NotInheritable Class HolidaysForm
             MessageBox.Show("Existe un problema al descargar los festivos.", ErrorCaption, _
                         MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Cursor = Cursors.[Default]
+            If oDrFest IsNot Nothing AndAlso Not oDrFest.IsClosed Then
+                oDrFest.Close()
+            End If
+            If oCFestividadesI IsNot Nothing Then
+                oCFestividadesI.Close()
+            End If
+            If oCFestivos IsNot Nothing Then
+                oCFestivos.Close()
+            End If
 
         End Try
 
@@ -271,7 +283,7 @@ Public NotInheritable Class HolidaysForm
             Me.Cursor = Cursors.Default
         End Try
         Try
-            If Not oDrFest.IsClosed Then
+            If oDrFest IsNot Nothing AndAlso Not oDrFest.IsClosed Then
                 oDrFest.Close()
             End If
             If Not oCFestivos.State = ConnectionState.Closed Then
@@ -336,7 +348,7 @@ Public NotInheritable Class HolidaysForm
 
         End Try
         Try
-            If Not oDrFest.IsClosed Then
+            If oDrFest IsNot Nothing AndAlso Not oDrFest.IsClosed Then
                 oDrFest.Close()
             End If
             If Not oCFestividades.State = ConnectionState.Closed Then

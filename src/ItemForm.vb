@@ -4,8 +4,8 @@ Public NotInheritable Class ItemForm
     Private _row As Integer
 
     Public Sub LoadData()
-        Dim dr As OleDbDataReader
-        Dim cnn As OleDbConnection
+        Dim dr As OleDbDataReader = Nothing
+        Dim cnn As OleDbConnection = Nothing
         Dim cmd As New OleDbCommand
         Try
             Cursor = Cursors.WaitCursor
@@ -40,6 +40,8 @@ Public NotInheritable Class ItemForm
             MessageBox.Show("Error : " & ex.Message & String.Empty, AppSettings.ErrorCaption, _
                 MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+            If cnn IsNot Nothing AndAlso cnn.State = ConnectionState.Open Then cnn.Close()
             Cursor = Cursors.Default
         End Try
     End Sub

@@ -3,6 +3,9 @@ Option Explicit On
 
 Module LunarCalendar
 
+    ' Lunations added to the one picked for the month passed to ComputePhaseDates.
+    Private LunationOffset As Double
+
     ''' <summary>
     ''' Shows the phase picture and label for AppSettings.LastRunTime. Slots 1-4 of d hold the
     ''' earlier month's phases, 5-8 the current month's and 9-12 the later month's, each as new
@@ -21,7 +24,9 @@ Module LunarCalendar
             If r = 12 Then
                 z = z - 1
             End If
+            LunationOffset = LunationIndex(Month(AppSettings.LastRunTime), Year(AppSettings.LastRunTime)) - 1 - LunationIndex(r, z)
             ComputePhaseDates(d(1), d(2), d(3), d(4), r, z)
+            LunationOffset = 0
             r = Month(AppSettings.LastRunTime)
             ComputePhaseDates(d(5), d(6), d(7), d(8), r, Year(AppSettings.LastRunTime))
             r = Month(DateAdd(ResourceStrings.GetString(-2071559975), 1, AppSettings.LastRunTime))
@@ -29,7 +34,9 @@ Module LunarCalendar
             If r = 1 Then
                 z = z + 1
             End If
+            LunationOffset = LunationIndex(Month(AppSettings.LastRunTime), Year(AppSettings.LastRunTime)) + 1 - LunationIndex(r, z)
             ComputePhaseDates(d(9), d(10), d(11), d(12), r, z)
+            LunationOffset = 0
 
             ' H starts at 5, a value no case below assigns, so H <> 5 later means a bracketing
             ' pair of phases was found.
@@ -149,6 +156,8 @@ ShfaqShenjen:
                 Calendar.hour.Text = String.Empty
             End If
         Catch ex As Exception
+        Finally
+            LunationOffset = 0
         End Try
     End Sub
 
@@ -202,7 +211,7 @@ ShfaqShenjen:
             End If
         End If
         For QT = 0 To 3
-            I = Int((y + (k - 1) / 12 - 1900) * 12.3685 + 0.5)
+            I = LunationIndex(m, y) + LunationOffset
             ' Quarter steps of a lunation: QT 0 new moon, 1 first quarter, 2 full moon, 3 last
             ' quarter.
             I += 0.25 * QT
@@ -306,9 +315,17 @@ ShfaqShenjen:
             sec(QT) = Alpha
 
             While True
-                If hour(QT) = 24 And DD(QT) <= 29 Then
+                If hour(QT) = 24 Then
                     DD(QT) = DD(QT) + 1
                     hour(QT) = 0
+                    If DD(QT) > Date.DaysInMonth(CInt(YY(QT)), CInt(MM(QT))) Then
+                        DD(QT) = 1
+                        MM(QT) = MM(QT) + 1
+                        If MM(QT) > 12 Then
+                            MM(QT) = 1
+                            YY(QT) = YY(QT) + 1
+                        End If
+                    End If
                 End If
                 If min(QT) = 60 Then
                     hour(QT) = hour(QT) + 1
@@ -328,4 +345,8 @@ ShfaqShenjen:
         end1 = CDate(DD(2) & ResourceStrings.GetString(-2071588037) & MM(2) & ResourceStrings.GetString(-2071588037) & YY(2) & ResourceStrings.GetString(-2071588712) & hour(2) & ResourceStrings.GetString(-2071583452) & min(2) & ResourceStrings.GetString(-2071583452) & sec(2))
         end2 = CDate(DD(3) & ResourceStrings.GetString(-2071588037) & MM(3) & ResourceStrings.GetString(-2071588037) & YY(3) & ResourceStrings.GetString(-2071588712) & hour(3) & ResourceStrings.GetString(-2071583452) & min(3) & ResourceStrings.GetString(-2071583452) & sec(3))
     End Sub
+
+    Private Function LunationIndex(ByVal m As Integer, ByVal y As Integer) As Double
+        Return Int((y + (m - 1) / 12 - 1900) * 12.3685 + 0.5)
+    End Function
 End Module

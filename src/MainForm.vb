@@ -100,9 +100,9 @@ Public Class MainForm
                 cboYear.Items.Add(i)
             Next
 
-            ' CLng rounds the OLE date to the nearest whole number, so a time after noon gives the
-            ' next day's number. For example, 40867.75 becomes 40868.
-            AppSettings.LoadEntries(CLng(AppSettings.LastRunTime.ToOADate()))
+            ' The time part is dropped before CLng, so a time after noon still gives the same
+            ' day's number. For example, 20 November 2011 at 18:00 gives 40867.
+            AppSettings.LoadEntries(CLng(AppSettings.LastRunTime.Date.ToOADate()))
             AppSettings.UpdateMainView()
 
             If AppSettings.LicenseKind <> "actualizadp" Then
@@ -279,10 +279,14 @@ Public Class MainForm
             gc = New GregorianCalendar
             ' Reached when the built date does not exist in the chosen month, such as day 31
             ' moving to February. In that case the day is clamped to GetDaysInMonth; for February
-            ' 2011 that is 28. Only LastRunTime changes here; the label, calendar and main view
-            ' are not refreshed.
+            ' 2011 that is 28. The label, calendar and main view are then refreshed with the
+            ' clamped date.
             sFecha = AppSettings.LastRunTime.Year & "/" & cboMes.Text & "/" & gc.GetDaysInMonth(CInt(cboYear.Text), cboMes.SelectedIndex + 1)
             AppSettings.LastRunTime = CDate(sFecha).Date
+            lblDia.Text = CStr(AppSettings.LastRunTime)
+            DbiDate1.Date = AppSettings.LastRunTime
+            DbiDate1.ShowDate = DbiDate1.Date
+            AppSettings.UpdateMainView()
         End Try
 
     End Sub
@@ -311,6 +315,10 @@ Public Class MainForm
             ' becomes day 28.
             sFecha = cboYear.Text & "/" & cboMes.Text & "/" & gc.GetDaysInMonth(CInt(cboYear.Text), cboMes.SelectedIndex + 1)
             AppSettings.LastRunTime = CDate(sFecha).Date
+            lblDia.Text = CStr(AppSettings.LastRunTime)
+            DbiDate1.Date = AppSettings.LastRunTime
+            DbiDate1.ShowDate = DbiDate1.Date
+            AppSettings.UpdateMainView()
         Finally
             Cursor = Cursors.Default
         End Try
@@ -410,12 +418,16 @@ Public Class MainForm
     End Sub
 
     Private Sub lblAvisosVerde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAvisosVerde.Click
-        ' Does nothing when the reminders view's flag is already set. Only the appointments view
+        ' Does nothing when the reminders view's flag is already set. Every other flagged view
         ' is closed first.
         If Not AppSettings.IsReadOnly Then
             Try
                 Cursor = Cursors.WaitCursor
                 If AppSettings.IsAdmin Then MyForms.GetForms.AppointmentsView.Close()
+                If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
+                If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
+                If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
+                If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
 
                 MyForms.GetForms.RemindersView.TopLevel = False
                 MyForms.GetForms.RemindersView.Parent = SplitContainer1.Panel2
@@ -430,12 +442,16 @@ Public Class MainForm
     End Sub
 
     Private Sub lblTareasVerde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTareasVerde.Click
-        ' Does nothing when the appointments view's flag is already set. Only the reminders view
+        ' Does nothing when the appointments view's flag is already set. Every other flagged view
         ' is closed first.
         If Not AppSettings.IsAdmin Then
             Try
                 Cursor = Cursors.WaitCursor
                 If AppSettings.IsReadOnly Then MyForms.GetForms.RemindersView.Close()
+                If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
+                If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
+                If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
+                If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
 
                 MyForms.GetForms.AppointmentsView.TopLevel = False
                 MyForms.GetForms.AppointmentsView.Parent = SplitContainer1.Panel2

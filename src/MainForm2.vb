@@ -294,6 +294,7 @@ Partial Public Class MainForm2
                             ' *************************************************************************************
                             ' Leo el fichero para averiguar la opcion seleccionada
                             diasPrimeraCopia = 0
+                            diasOtrasCopias = 0
                             ' Each record is a length-prefixed string (BinaryReader.ReadString)
                             ' with the destination folder, then seven Int32 flags from Sunday to
                             ' Saturday where 1 means on, then a Double in OLE Automation form. The
@@ -348,6 +349,7 @@ Partial Public Class MainForm2
                         Else
                             ' *************************************************************************************
                             ' Leo el fichero para averiguar la opcion seleccionada
+                            Dim copiaPendiente As Boolean = (diasOtrasCopias > 0)
                             diasOtrasCopias = 0
                             carpeta = lector.ReadString
                             Dim domingo As Boolean = (lector.ReadInt32 = 1)
@@ -379,7 +381,7 @@ Partial Public Class MainForm2
                                 fechaCopia = Format(ahora.Date, CodigoUTF) & Espacio & Format(DateTime.FromOADate(hora), CodigoMARC)
 
                                 If (fechaCopia > Now) Then
-                                    If (diasPrimeraCopia > 0) Then
+                                    If (diasPrimeraCopia > 0 Or copiaPendiente) Then
                                         ' Later records only replace the candidate when they fall
                                         ' earlier, so the earliest pending time of the day wins.
                                         If (fechaCopia < fechaProximaCopia) Then
@@ -395,6 +397,7 @@ Partial Public Class MainForm2
                                 End If
 
                             End If
+                            If copiaPendiente Then diasOtrasCopias += 1
                             ' *************************************************************************************
                         End If
 
@@ -537,6 +540,9 @@ Partial Public Class MainForm2
             End If
             If AppSettings.IsVisible = True Then
                 DivisionNotas.Close()
+            End If
+            If AppSettings.IsReady = True Then
+                CalendarioDos.Close()
             End If
 
             ' The same embedding order as in ShowPanel applies: TopLevel off before Parent.
@@ -690,6 +696,9 @@ Partial Public Class MainForm2
                                 End If
                             End If
 
+                        Else
+                            lector.Close()
+                            DataAccess.CerrarConexion(QueryMode.Citas)
                         End If
 
                         hayCambios = True
@@ -711,6 +720,11 @@ Partial Public Class MainForm2
         Catch ex As Exception
             MessageBox.Show(AgUtils.Error_Otra & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
+
+        If lector IsNot Nothing AndAlso Not lector.IsClosed Then
+            lector.Close()
+            DataAccess.CerrarConexion(QueryMode.Citas)
+        End If
 
         ' This sits outside the Try, so entries handled before an exception are still rescheduled.
         If hayCambios = True Then

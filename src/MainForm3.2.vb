@@ -95,7 +95,7 @@ Partial Public NotInheritable Class MainForm3
     End Sub
 
     Public Sub LoadGridRows(ByVal lId_Agenda As Long)
-        Dim Rs As OleDb.OleDbDataReader
+        Dim Rs As OleDb.OleDbDataReader = Nothing
         ' Leaving one row keeps only the first (header) row, so a reload replaces the rows of the
         ' previous appointment instead of appending to them.
         Me.C1FlexGrid1.Rows.Count = 1
@@ -114,6 +114,8 @@ Partial Public NotInheritable Class MainForm3
             End If
         Catch
 
+        Finally
+            If Rs IsNot Nothing Then Rs.Close()
         End Try
     End Sub
 

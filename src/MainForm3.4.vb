@@ -63,7 +63,7 @@ Partial Public NotInheritable Class MainForm3
         Dim incaricati As String
         Dim nota As String
 
-        Dim conn As OleDbConnection
+        Dim conn As OleDbConnection = Nothing
         Dim cmdci As New OleDbCommand
         ' Created once and added in only one of the two branches per call.
         Dim oledbParameter As New OleDbParameter("@Corpo", OleDbType.LongVarWChar)
@@ -498,6 +498,7 @@ Partial Public NotInheritable Class MainForm3
 
         Finally
 
+            If conn IsNot Nothing Then conn.Close()
             Me.Cursor = Cursors.Default
 
         End Try
@@ -809,6 +810,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Catch ex As Exception
 
+            DataAccess.DataAccess.CloseReadersW(QueryMode.Protocol)
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Finally

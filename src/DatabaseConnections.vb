@@ -86,6 +86,15 @@ Public NotInheritable Class DatabaseConnections
         Return CreateCommand(sql, mode, text).ExecuteNonQuery()
     End Function
 
+    ''' <summary>Runs the statement with values as the values of its ? markers, in order, and returns the number of rows it changed.</summary>
+    Public Function ExecuteWithValues(ByVal sql As String, ByVal mode As QueryMode, ByVal ParamArray values() As Object) As Integer
+        Dim command As OleDbCommand = CreateCommand(sql, mode, Nothing)
+        For Each value As Object In values
+            command.Parameters.AddWithValue("?", value)
+        Next
+        Return command.ExecuteNonQuery()
+    End Function
+
     ''' <summary>The first column of the first row (Nothing without a row, DBNull for an empty field).</summary>
     Public Function GetScalar(ByVal sql As String, ByVal mode As QueryMode, Optional ByVal text As String = Nothing) As Object
         Return CreateCommand(sql, mode, text).ExecuteScalar()

@@ -20,7 +20,9 @@ Partial Public NotInheritable Class MainForm3
             If CStr(C1FlexGrid1(e.Row, 0)) = String.Empty Then
                 ' Every value is spliced into the SQL text with its single quotes doubled, so a
                 ' value with an apostrophe stays inside its literal.
-                If DataAccess.DataAccess.Execute("select * from agenda where NOMBRE = '" & Replace(LabelNine.Text, "'", "''") & "' AND DIRECCION= '" & Replace(CStr(C1FlexGrid1(e.Row, 1)), "'", "''") & "' AND TELEFONO= '" & Replace(CStr(C1FlexGrid1(e.Row, 2)), "'", "''") & "' AND TELEFONO= '" & Replace(CStr(C1FlexGrid1(e.Row, 3)), "'", "''") & "' AND TELEFONO= '" & Replace(CStr(C1FlexGrid1(e.Row, 4)), "'", "''") & "' and CODIGO <>'", QueryMode.Standard, String.Empty) = 1 Then
+                ' A row that is not stored yet is inserted; one already stored is refused below.
+                If DataAccess.DataAccess.GetScalar("select * from agenda where NOMBRE = '" & Replace(LabelNine.Text, "'", "''") & "' AND DIRECCION= '" & Replace(CStr(C1FlexGrid1(e.Row, 1)), "'", "''") & "' AND TELEFONO= '" & Replace(CStr(C1FlexGrid1(e.Row, 2)), "'", "''") & "' AND TELEFONO1= '" & Replace(CStr(C1FlexGrid1(e.Row, 3)), "'", "''") & "' AND TELEFONO2= '" & Replace(CStr(C1FlexGrid1(e.Row, 4)), "'", "''") & "' and CODIGO <>''", QueryMode.Standard) Is Nothing _
+                    AndAlso DataAccess.DataAccess.ExecuteWithValues("insert into agenda (NOMBRE, DIRECCION, TELEFONO, TELEFONO1, TELEFONO2) values (?, ?, ?, ?, ?)", QueryMode.Standard, LabelNine.Text, CStr(C1FlexGrid1(e.Row, 1)), CStr(C1FlexGrid1(e.Row, 2)), CStr(C1FlexGrid1(e.Row, 3)), CStr(C1FlexGrid1(e.Row, 4))) = 1 Then
                     ' Column 0 gets the highest CODIGO now in agenda. From then on the row counts
                     ' as stored, and later saves take the Else branch.
                     C1FlexGrid1(e.Row, 0) = DataAccess.DataAccess.GetScalar("select max(CODIGO) from agenda ", QueryMode.Standard)
@@ -260,7 +262,7 @@ Partial Public NotInheritable Class MainForm3
                     Try
                         ' The row leaves the grid only when the query result is 1. A row without a
                         ' code fails CLng and ends in the Catch, so nothing is removed.
-                        If DataAccess.DataAccess.Execute("Select * from Agenda where Codigo =" & CStr(CLng(C1FlexGrid1(C1FlexGrid1.Row, 0))) & "", QueryMode.Standard, String.Empty) = 1 Then
+                        If DataAccess.DataAccess.Execute("Delete from Agenda where Codigo =" & CStr(CLng(C1FlexGrid1(C1FlexGrid1.Row, 0))) & "", QueryMode.Standard, String.Empty) = 1 Then
                             .RemoveItem(.Row)
                         Else
                             MessageBox.Show("No existe El registro ", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -343,12 +345,13 @@ Partial Public NotInheritable Class MainForm3
                     PrintForm1.Print(Me, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption.FullWindow)
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 End Try
 
                 ' The restore must test the same radio button as the hide step, or the other set
                 ' of controls would be shown instead.
+                chtelf.Visible = True
                 If rdnombretelefono.Checked Then
                     LabelSix.Visible = True
                     NotesBox.Visible = True

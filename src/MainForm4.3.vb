@@ -11,12 +11,13 @@ Partial Public NotInheritable Class MainForm4
     ''' </summary>
     Private Sub PrintReportPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim textLength As Integer
+        Dim fonteNormal As Font = Nothing
+        Dim fonteNegrito As Font = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim rsPonto As OleDb.OleDbDataReader
             Dim colCont As Integer = 0
             Dim rows As Integer
-            Dim fonteNormal As Font
             Dim IsrecX As Integer = 0
             Dim LinhaAtual As Integer
             Dim FlexGridp As C1.Win.C1FlexGrid.C1FlexGrid
@@ -29,7 +30,7 @@ Partial Public NotInheritable Class MainForm4
             fonteNormal = New Font(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071574729), ResourceStrings.GetString(-2071586585)),
                  CSng(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071574726), ResourceStrings.GetString(-2071578714))), FontStyle.Regular)
 
-            Dim fonteNegrito As New Font(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071574729), ResourceStrings.GetString(-2071586585)),
+            fonteNegrito = New Font(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071574729), ResourceStrings.GetString(-2071586585)),
                  CSng(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071574614), ResourceStrings.GetString(-2071574726), ResourceStrings.GetString(-2071578714))), FontStyle.Bold)
 
             Dim dim2 As SizeF
@@ -190,10 +191,10 @@ Partial Public NotInheritable Class MainForm4
                         Dim _cep As String = String.Empty
 
                         If Not IsDBNull(rsPonto.Item(ResourceStrings.GetString(-2071565795))) Then
-                            _cep = CStr(rsPonto.Item(ResourceStrings.GetString(-2071565801))) & ResourceStrings.GetString(-2071588712) & CStr(rsPonto.Item(ResourceStrings.GetString(-2071565795)))
+                            _cep = Convert.ToString(rsPonto.Item(ResourceStrings.GetString(-2071565801))) & ResourceStrings.GetString(-2071588712) & CStr(rsPonto.Item(ResourceStrings.GetString(-2071565795)))
 
                         ElseIf Not IsDBNull(rsPonto.Item(ResourceStrings.GetString(-2071564910))) Then
-                            _cep = CStr(rsPonto.Item(ResourceStrings.GetString(-2071564916))) & ResourceStrings.GetString(-2071588712) & CStr(rsPonto.Item(ResourceStrings.GetString(-2071564910)))
+                            _cep = Convert.ToString(rsPonto.Item(ResourceStrings.GetString(-2071564916))) & ResourceStrings.GetString(-2071588712) & CStr(rsPonto.Item(ResourceStrings.GetString(-2071564910)))
                         End If
                         If _cep <> String.Empty Then
                             textLength = _cep.Length
@@ -245,7 +246,14 @@ Partial Public NotInheritable Class MainForm4
                             ' The connection is closed before leaving, because the loop does not
                             ' finish on this path.
                             Call DataAccess.dbDesconecta(QueryMode.Normal)
-                            e.HasMorePages = True
+                            Dim maisLinhas As Boolean = False
+                            For proxima As Integer = rows + 1 To FlexGridp.Rows.Count - 1
+                                If CBool(FlexGridp.Item(proxima, 2)) Then
+                                    maisLinhas = True
+                                    Exit For
+                                End If
+                            Next proxima
+                            e.HasMorePages = maisLinhas
                             Return
 
                         End If
@@ -268,6 +276,8 @@ Partial Public NotInheritable Class MainForm4
 
         Finally
             Me.Cursor = Cursors.Default
+            If fonteNormal IsNot Nothing Then fonteNormal.Dispose()
+            If fonteNegrito IsNot Nothing Then fonteNegrito.Dispose()
         End Try
     End Sub
 
@@ -342,6 +352,7 @@ IsrecBloco:
             End If
 
         Catch ex As Exception
+            Call DataAccess.dbDesconecta(QueryMode.Normal)
 
             MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 

@@ -92,9 +92,11 @@ Public NotInheritable Class NewEntryForm
 #End Region
 
     Private Sub Catalog_Formatos_Cheques_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Clearing here wipes any values the caller set before the form loaded.
-        Me.txtNombre.Text = String.Empty
-        Me.txtRuta.Text = String.Empty
+        ' In edit mode the values the caller set before the form loaded are kept.
+        If Me.Operation <> "Modificar" Then
+            Me.txtNombre.Text = String.Empty
+            Me.txtRuta.Text = String.Empty
+        End If
 
     End Sub
 

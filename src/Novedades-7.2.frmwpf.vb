@@ -1,7 +1,7 @@
 Public Class NoticeForm
 
     Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpButton.Click
-        System.Windows.Forms.Help.ShowHelp(Me, "ayuda.chm", HelpNavigator.TopicId, "ID519")
+        System.Windows.Forms.Help.ShowHelp(Me, "ayuda.chm", HelpNavigator.TopicId, "519")
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click

@@ -134,11 +134,13 @@ Public NotInheritable Class OptionsForm
                     His = AudioTextBox.Text.LastIndexOf(ResourceStrings.cxg(-2071568292)) + 1
 
                     ' File.Copy throws when the target exists, so any older copy is removed first.
-                    If File.Exists(AppSettings.SixthDatabase & ResourceStrings.cxg(-2071571849) & AudioTextBox.Text.Substring(His)) Then
-                        File.Delete(AppSettings.SixthDatabase & ResourceStrings.cxg(-2071571849) & AudioTextBox.Text.Substring(His))
-                    End If
+                    If String.Compare(Path.GetFullPath(AudioTextBox.Text), Path.GetFullPath(AppSettings.SixthDatabase & ResourceStrings.cxg(-2071571849) & AudioTextBox.Text.Substring(His)), True) <> 0 Then
+                        If File.Exists(AppSettings.SixthDatabase & ResourceStrings.cxg(-2071571849) & AudioTextBox.Text.Substring(His)) Then
+                            File.Delete(AppSettings.SixthDatabase & ResourceStrings.cxg(-2071571849) & AudioTextBox.Text.Substring(His))
+                        End If
 
-                    File.Copy(AudioTextBox.Text, AppSettings.SixthDatabase & ResourceStrings.cxg(-2071571849) & AudioTextBox.Text.Substring(His))
+                        File.Copy(AudioTextBox.Text, AppSettings.SixthDatabase & ResourceStrings.cxg(-2071571849) & AudioTextBox.Text.Substring(His))
+                    End If
                 End If
             End If
 

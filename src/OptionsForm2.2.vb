@@ -132,6 +132,12 @@ Partial Public NotInheritable Class OptionsForm2
                         End If
                     End If
                 Catch ex As Exception
+                    If oDR IsNot Nothing AndAlso oDR.IsClosed = False Then
+                        oDR.Close()
+                    End If
+                    If oConn IsNot Nothing AndAlso oConn.State = ConnectionState.Open Then
+                        oConn.Close()
+                    End If
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.SecondDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSearchActive = False
@@ -192,6 +198,12 @@ Partial Public NotInheritable Class OptionsForm2
                         End If
                     End If
                 Catch ex As Exception
+                    If oDR IsNot Nothing AndAlso oDR.IsClosed = False Then
+                        oDR.Close()
+                    End If
+                    If oConn IsNot Nothing AndAlso oConn.State = ConnectionState.Open Then
+                        oConn.Close()
+                    End If
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.ThirdDatabase = AppSettings.SixthDatabase
                     AppSettings.IsExporting = False
@@ -246,6 +258,12 @@ Partial Public NotInheritable Class OptionsForm2
                         End If
                     End If
                 Catch ex As Exception
+                    If oDR IsNot Nothing AndAlso oDR.IsClosed = False Then
+                        oDR.Close()
+                    End If
+                    If oConn IsNot Nothing AndAlso oConn.State = ConnectionState.Open Then
+                        oConn.Close()
+                    End If
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.FirstDatabase = AppSettings.SixthDatabase
                     AppSettings.IsFormOpen = False
@@ -301,6 +319,12 @@ Partial Public NotInheritable Class OptionsForm2
                         End If
                     End If
                 Catch ex As Exception
+                    If oDR IsNot Nothing AndAlso oDR.IsClosed = False Then
+                        oDR.Close()
+                    End If
+                    If oConn IsNot Nothing AndAlso oConn.State = ConnectionState.Open Then
+                        oConn.Close()
+                    End If
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.FourthDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSaving = False
@@ -361,6 +385,12 @@ Partial Public NotInheritable Class OptionsForm2
                         End If
                     End If
                 Catch ex As Exception
+                    If oDR IsNot Nothing AndAlso oDR.IsClosed = False Then
+                        oDR.Close()
+                    End If
+                    If oConn IsNot Nothing AndAlso oConn.State = ConnectionState.Open Then
+                        oConn.Close()
+                    End If
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.FifthDatabase = AppSettings.SixthDatabase
                     AppSettings.IsBusy = False

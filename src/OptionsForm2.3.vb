@@ -9,18 +9,19 @@ Partial Public NotInheritable Class OptionsForm2
     ''' </summary>
     Private Sub RestoreState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' These are reused for each of the five text files below.
-        Dim stream As System.IO.FileStream
+        Dim stream As System.IO.FileStream = Nothing
         Dim reader As System.IO.BinaryReader
 
         Try
             ' The key is opened writable. CheckBox5 shows only whether the value exists, not what
             ' it contains.
-            Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(ResourceStrings.cxg(-2071540588), True)
+            Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(ResourceStrings.cxg(-2071540588), True)
             If key.GetValue(ResourceStrings.cxg(-2071540544)) Is Nothing Then
                 CheckBox5.Checked = False
             Else
                 CheckBox5.Checked = True
             End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -134,6 +135,8 @@ Partial Public NotInheritable Class OptionsForm2
                 stream.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                If stream IsNot Nothing Then stream.Close()
             End Try
         End If
 
@@ -148,6 +151,8 @@ Partial Public NotInheritable Class OptionsForm2
                 stream.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                If stream IsNot Nothing Then stream.Close()
             End Try
         End If
 
@@ -162,6 +167,8 @@ Partial Public NotInheritable Class OptionsForm2
                 stream.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                If stream IsNot Nothing Then stream.Close()
             End Try
         End If
 
@@ -176,6 +183,8 @@ Partial Public NotInheritable Class OptionsForm2
                 stream.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                If stream IsNot Nothing Then stream.Close()
             End Try
         End If
 
@@ -190,6 +199,8 @@ Partial Public NotInheritable Class OptionsForm2
                 stream.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                If stream IsNot Nothing Then stream.Close()
             End Try
         End If
 

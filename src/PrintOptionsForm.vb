@@ -149,7 +149,7 @@ Public NotInheritable Class PrintOptionsForm
 
 	Private Sub btnAyuda_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAyuda.Click
 		Const lcHelpKey As String = "frmCalendarPrintDialogBox"
-		Help.ShowHelp(Me, Constantes.ArchivoAyuda, HelpNavigator.TopicId, lcHelpKey)
+		Help.ShowHelp(Me, Constantes.ArchivoAyuda, HelpNavigator.KeywordIndex, lcHelpKey)
 	End Sub
 
 End Class

@@ -129,6 +129,7 @@ Friend Module ScheduleHelpers
                 colorCode = -1
             Case 6
                 colorCode = -16256
+            Case 7
                 colorCode = -16192
             Case 8
                 colorCode = -2302756
@@ -439,12 +440,13 @@ Friend Module ScheduleHelpers
                         ' The 1-based position of the returned row goes to
                         ' ScheduleForm.currentIndex. It is left unchanged when no row is returned.
                         MyForms.GetForms.ScheduleForm.currentIndex = rowCount
-                        Return result
+                        Exit While
                     End If
                 End While
             End If
             DataAccess.DataAccess.CloseConnection(QueryMode.Fifth)
         Catch ex As Exception
+            DataAccess.DataAccess.CloseConnection(QueryMode.Fifth)
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
         Return result
@@ -484,11 +486,12 @@ Friend Module ScheduleHelpers
     Public Function CountRecordsBetween(ByVal targetDate As Date) As Integer
         Dim connectionString As String
         Dim command As New OleDb.OleDbCommand
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
+        Dim connection As OleDb.OleDbConnection = Nothing
         Dim count As Integer = 0
         Try
             connectionString = ResourceStrings.GetString(-2071586429) & AppSettings.FirstDatabase & ResourceStrings.GetString(-2071586329)
-            Dim connection As New OleDb.OleDbConnection(connectionString)
+            connection = New OleDb.OleDbConnection(connectionString)
             connection.Open()
             command.Connection = connection
             ' targetDate.Date drops the time, so each inserted value is a whole day serial, such
@@ -503,6 +506,10 @@ Friend Module ScheduleHelpers
                 connection.Close()
             End If
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
+            If connection IsNot Nothing AndAlso connection.State = ConnectionState.Open Then
+                connection.Close()
+            End If
             MessageBox.Show(ResourceStrings.GetString(-2071501079) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
         Return count
@@ -569,6 +576,7 @@ Friend Module ScheduleHelpers
             reader.Close()
             connection.Close()
         Catch ex As Exception
+            If connection IsNot Nothing Then connection.Close()
             MessageBox.Show(ResourceStrings.GetString(-2071501219) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
         Return available

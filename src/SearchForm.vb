@@ -36,15 +36,15 @@ Public NotInheritable Class SearchForm
         Dim strPoblacion As String = IIf((Me.cboCampos.Text = "Poblacion" And Me.txtTexto.Text <> String.Empty), Me.txtTexto.Text.Replace("'", "''"), String.Empty)
         Dim strProvincia As String = IIf((Me.cboCampos.Text = "Provincia" And Me.txtTexto.Text <> String.Empty), Me.txtTexto.Text.Replace("'", "''"), String.Empty)
 
+        'Datareader (Conjunto de datos de consulta de sólo lectura)
+        Dim dr As OleDb.OleDbDataReader = Nothing
+
         Try
 
             ' The wait cursor is reset in Finally, so it comes back even when the query fails.
             Me.Cursor = Cursors.WaitCursor
 
             'Realizar búsqueda
-
-            'Datareader (Conjunto de datos de consulta de sólo lectura)
-            Dim dr As OleDb.OleDbDataReader
 
             'Crear consulta
             'Tipo de contacto...
@@ -274,7 +274,7 @@ Public NotInheritable Class SearchForm
                                     strCampo = CStr(dr("MostrarCampos"))
 
                                     'Cargar campos en el flexgrid
-                                    .AddItem([String].Concat(CStr(CLng(dr("CodContacto"))), vbTab, CStr(dr("Par")), vbTab & vbTab, CStr(dr("Nombres")), " ", CStr(dr("Apellidos")), vbTab, CStr(IIf(strCampo <> "0", CStr(dr(CInt(strCampo.Substring(0, 1)) + 12)), String.Empty)), vbTab, CStr(IIf(strCampo.Substring(1, 1) <> "0", CStr(dr(CInt(strCampo.Substring(1, 1)) + 12)), String.Empty)), vbTab, CStr(IIf(strCampo.Substring(2, 1) <> "0", CStr(dr(CInt(strCampo.Substring(2, 1)) + 12)), String.Empty))))
+                                    .AddItem([String].Concat(CStr(CLng(dr("CodContacto"))), vbTab, CStr(dr("Par")), vbTab & vbTab, CStr(dr("Nombres")), " ", CStr(dr("Apellidos")), vbTab, CStr(If(strCampo.Substring(0, 1) <> "0", CStr(dr(CInt(strCampo.Substring(0, 1)) + 12)), String.Empty)), vbTab, CStr(If(strCampo.Substring(1, 1) <> "0", CStr(dr(CInt(strCampo.Substring(1, 1)) + 12)), String.Empty)), vbTab, CStr(If(strCampo.Substring(2, 1) <> "0", CStr(dr(CInt(strCampo.Substring(2, 1)) + 12)), String.Empty))))
                                 Else
 
                                     'Sin campos adicionales
@@ -291,7 +291,7 @@ Public NotInheritable Class SearchForm
                                     strCampo = CStr(dr("MostrarCampos"))
 
                                     'Cargar campos en el flexgrid
-                                    .AddItem([String].Concat(CStr(CLng(dr("CodContacto"))), vbTab, CStr(dr("Par")), vbTab & vbTab, CStr(dr("Apellidos")), " ", CStr(dr("Nombres")), vbTab, CStr(IIf(strCampo <> "0", CStr(dr(CInt(strCampo.Substring(0, 1)) + 12)), String.Empty)), vbTab, CStr(IIf(strCampo.Substring(1, 1) <> "0", CStr(dr(CInt(strCampo.Substring(1, 1)) + 12)), String.Empty)), vbTab, CStr(IIf(strCampo.Substring(2, 1) <> "0", CStr(dr(CInt(strCampo.Substring(2, 1)) + 12)), String.Empty))))
+                                    .AddItem([String].Concat(CStr(CLng(dr("CodContacto"))), vbTab, CStr(dr("Par")), vbTab & vbTab, CStr(dr("Apellidos")), " ", CStr(dr("Nombres")), vbTab, CStr(If(strCampo.Substring(0, 1) <> "0", CStr(dr(CInt(strCampo.Substring(0, 1)) + 12)), String.Empty)), vbTab, CStr(If(strCampo.Substring(1, 1) <> "0", CStr(dr(CInt(strCampo.Substring(1, 1)) + 12)), String.Empty)), vbTab, CStr(If(strCampo.Substring(2, 1) <> "0", CStr(dr(CInt(strCampo.Substring(2, 1)) + 12)), String.Empty))))
                                 Else
 
                                     'Sin campos adicionales
@@ -310,20 +310,20 @@ Public NotInheritable Class SearchForm
                 .Sort(SortFlags.Ascending, 3) 'El valor 3 indica que es el campo Nombre
             End With
 
-            'Se cierra el ResultSet da datos
-            If dr.IsClosed = False Then
-                ' Only reached when no exception occurred. The reader is closed first, then the
-                ' read-mode connection.
-                dr.Close()
-            End If
-            DataAccess.DataAccess.CloseConnection(QueryMode.Lectura)
-
         Catch ex As Exception
 
             ' Any failure ends here, including a bad MostrarCampos value or a null in a converted
             ' field. Rows already added stay in the grid.
             MessageBox.Show("No se ha podido realizar la consulta." + vbCrLf + ex.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Finally
+
+            'Se cierra el ResultSet da datos
+            If dr IsNot Nothing AndAlso dr.IsClosed = False Then
+                ' Runs whether or not an exception occurred. The reader is closed first, then the
+                ' read-mode connection.
+                dr.Close()
+            End If
+            DataAccess.DataAccess.CloseConnection(QueryMode.Lectura)
 
             'Restauara el cursor
             Me.Cursor = Cursors.Default
@@ -342,11 +342,12 @@ Public NotInheritable Class SearchForm
         Me.Top = 5
 
         'Asignar a los combo los...
+        'Datareader (Conjunto de datos de consulta de sólo lectura)
+        Dim dr As OleDb.OleDbDataReader = Nothing
+
         Try
 
             'Combo de Grupos
-            'Datareader (Conjunto de datos de consulta de sólo lectura)
-            Dim dr As OleDb.OleDbDataReader
 
             Dim cb As ComboBox = Me.cboGrupos
 
@@ -369,6 +370,13 @@ Public NotInheritable Class SearchForm
         Catch ex As Exception
 
             'No hace nada
+        Finally
+
+            'Cerrar el lector y la conexión de lectura
+            If dr IsNot Nothing AndAlso dr.IsClosed = False Then
+                dr.Close()
+            End If
+            DataAccess.DataAccess.CloseConnection(QueryMode.Lectura)
         End Try
     End Sub
 
@@ -430,14 +438,14 @@ Public NotInheritable Class SearchForm
     ''' Picking a group ticks the box, so the check in btnVer_Click applies to it.
     ''' </summary>
     Private Sub cboGrupos_SelectedIndexChanged(ByVal e As Object, ByVal Args As System.EventArgs) Handles cboGrupos.SelectedIndexChanged
-        Me.chbGrupo.Checked = True
+        If Me.cboGrupos.SelectedIndex <> -1 Then Me.chbGrupo.Checked = True
     End Sub
 
     ''' <summary>
     ''' Picking a field ticks the box, so btnVer_Click then requires text.
     ''' </summary>
     Private Sub cboCampos_SelectedIndexChanged(ByVal e As Object, ByVal Args As System.EventArgs) Handles cboCampos.SelectedIndexChanged
-        Me.chbCampo.Checked = True
+        If Me.cboCampos.SelectedIndex <> -1 Then Me.chbCampo.Checked = True
     End Sub
 
     Private Sub btnAyuda_Click(ByVal e As Object, ByVal Args As System.EventArgs) Handles btnAyuda.Click

@@ -32,6 +32,12 @@ Public NotInheritable Class UpdateForm
                 MsgBox("No es posible establecer conexión con el Servidor Web. Verifique su acceso a Internet y la actividad del sitio www.updates.example", MsgBoxStyle.Critical)
 
                 Exit Sub
+            Catch ex As InvalidDeploymentException
+                MessageBox.Show("No es posible verificar la actualización." & vbNewLine & ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            Catch ex As InvalidOperationException
+                MessageBox.Show("No es posible verificar la actualización." & vbNewLine & ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
             End Try
 
             If semáforoUpdate Then

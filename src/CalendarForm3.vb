@@ -24,9 +24,8 @@ Public Class CalendarForm3
             Dim iCant As Integer = 4
             Dim dCind As Double = -1
             ' Last day of the month: the first of the next month minus one day (interval 4 is
-            ' Day). For 15/02/2024 this is "01/3/2024" less one day, so iDay is 29. The string is
-            ' parsed by the current culture, which must read day before month.
-            Dim sFechaIni As String = "01/" & CInt(IIf(Date.FromOADate(DIA).Date.Month = 12, 1, Date.FromOADate(DIA).Date.Month + 1)) & "/" & Date.FromOADate(DIA).Date.Year
+            ' Day). For 15/02/2024 this is 1 March 2024 less one day, so iDay is 29.
+            Dim sFechaIni As Date = New Date(Date.FromOADate(DIA).Date.Year, CInt(IIf(Date.FromOADate(DIA).Date.Month = 12, 1, Date.FromOADate(DIA).Date.Month + 1)), 1)
             Dim dFecha As Date = DateAdd("d", dCind, sFechaIni)
             Dim iDay As Integer = dFecha.Day
             Dim bExist As Boolean
@@ -100,7 +99,7 @@ Public Class CalendarForm3
         IsReady = True
         DbiMonth1.Date = Now.Date
         ' Passes the first of the current month as a serial.
-        Me.LoadAppointments(CDate("01/" & Now.Month & "/" & Now.Year).ToOADate)
+        Me.LoadAppointments(New Date(Now.Year, Now.Month, 1).ToOADate)
     End Sub
 
 
@@ -133,7 +132,7 @@ Public Class CalendarForm3
         MonthSel = e.Month
         YearSel = e.Year
         ' Reloads the highlighted days for the month now shown.
-        Me.LoadAppointments(CDate("01/" & MonthSel & "/" & YearSel).ToOADate)
+        Me.LoadAppointments(New Date(YearSel, MonthSel, 1).ToOADate)
 
     End Sub
 

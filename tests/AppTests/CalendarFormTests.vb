@@ -177,6 +177,34 @@ Public Class CalendarFormTests
     End Sub
 
     <Fact>
+    Public Sub RangeButtonBooksNoDayWhoseRowEnclosesTheWindow()
+        Dim day As Double = Today.AddDays(5).ToOADate
+        Dim count As Func(Of Integer) = Function() CInt(DataAccess.DataAccess.GetScalar("SELECT COUNT(*) FROM Date WHERE [Az.FromTime]=540 AND [Az.ToTime]=600", QueryMode.SecondDatabase))
+        DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & day & ", " & day & ", 480, 720)", QueryMode.SecondDatabase, Nothing)
+        Try
+            Using boxes As New BoxAnswerer(DialogResult.OK)
+                Dim view As CalendarForm = OpenView(boxes, 1)
+                Using New DialogAnswerer(Sub(f)
+                                             Dim d As DateRangeDialog = TryCast(f, DateRangeDialog)
+                                             If d Is Nothing Then Return
+                                             d.StartDateEdit.Value = Today.AddDays(5)
+                                             d.EndDateEdit.Value = Today.AddDays(5)
+                                             d.HoursOption.Checked = True
+                                             d.StartTimeEdit.Text = "09:00"
+                                             d.EndTimeEdit.Text = "10:00"
+                                             d.AcceptButton.PerformClick()
+                                         End Sub)
+                    view.MenuItem29.PerformClick()
+                End Using
+                Assert.Contains(boxes.Texts, Function(t) t.StartsWith("Impossible to add a new event"))
+            End Using
+            Assert.Equal(0, count())
+        Finally
+            DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Date.From]=" & day, QueryMode.SecondDatabase, Nothing)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DeleteDropDownOffersTheSelectedDeleteOnlyWithASelection()
         Using boxes As New BoxAnswerer(DialogResult.OK)
             Dim view As CalendarForm = OpenView(boxes, 1)
@@ -219,6 +247,28 @@ Public Class CalendarFormTests
             Mouse(calendar, MouseButtons.Left, New Point(calendar.Width \ 2, calendar.Height \ 2), "OnMouseDown", "OnMouseUp", "OnMouseDoubleClick")
             Assert.Equal(1, view.ViewMode)
             Assert.True(view.DayViewPanel.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CancellingTheListsPrintDialogOpensNoPrintOptions()
+        Using boxes As New BoxAnswerer(DialogResult.OK)
+            Dim view As CalendarForm = OpenView(boxes, 0)
+            Using dialogs As New DialogAnswerer(Sub(f) f.DialogResult = DialogResult.Cancel)
+                view.PrintButton.PerformClick()
+                Assert.Equal(1, dialogs.Seen.Count)
+                Assert.DoesNotContain(NameOf(PrintOptionsForm), dialogs.Seen)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowButtonShowsTheMainWindowNotAlwaysOnTop()
+        Using boxes As New BoxAnswerer(DialogResult.OK)
+            Dim view As CalendarForm = OpenView(boxes, 0)
+            view.GetToolButton6.PerformClick()
+            Assert.True(MainMDIP.Visible)
+            Assert.False(MainMDIP.TopMost)
         End Using
     End Sub
 End Class

@@ -76,6 +76,17 @@ Public Class DocumentEditorAndEntryFormTests
     End Sub
 
     <Fact>
+    Public Sub SaveButtonOnANoteWithoutASectionSavesNothing()
+        Dim Nota As DocumentEditorForm = OpenNewNote()
+        Nota.editorBox.Text = "Lista de la compra"
+        ' A new note has no section yet (infoLabel is empty): the save has nowhere to go.
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Nota.saveButton.PerformClick())
+        Assert.Empty(boxes)
+        Assert.True(Nota.Modified)
+        Assert.True(Nota.Visible)
+    End Sub
+
+    <Fact>
     Public Sub EditItemsCutPasteCopyAndClearTheText()
         Dim Nota As DocumentEditorForm = OpenNewNote()
         Nota.editorBox.Text = "hola mundo"

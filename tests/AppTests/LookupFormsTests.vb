@@ -289,6 +289,29 @@ Public Class LookupFormsTests
         End Try
     End Sub
 
+    ' Direcciones (index 13) lists its entries with their dates, as the other categories do.
+    <Fact>
+    Public Sub FilterListsAddressesWithTheirDates()
+        RunGate()
+        Dim day As Double = New Date(2024, 5, 10, 9, 0, 0).ToOADate()
+        Db(AuthorizationForm.gs_BD_Co_Loc_BD, "DELETE FROM CitaOtros")
+        Db(AuthorizationForm.gs_BD_Co_Loc_BD, "INSERT INTO CitaOtros (coAgd, coTipo, coStatus, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo) VALUES (?, 2, 2, ?, ?, 'Calle Mayor 1', 0, -16776961, 0)", CLng(AppSettings.SeventhDatabase), day, day)
+        MyForms.GetForms.ContenedorConsulta.Show()
+        MyForms.GetForms.ContenedorConsulta.cboConsulta.SelectedItem = "Direcciones"
+        Dim f As FilterForm = MyForms.GetForms.FilterForm
+        f.Show()
+        Try
+            f.SearchTextBox.Text = "mayor"
+            Assert.Empty(Answering(DialogResult.OK, Sub() Captioned(f, "&Filtrar").PerformClick()))
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.ContenedorConsulta.FlexData
+            Assert.Equal(2, grid.Rows.Count)
+            Assert.Equal({CStr(New Date(2024, 5, 10, 9, 0, 0)), "Calle Mayor 1"}, {CStr(grid(1, 1)), CStr(grid(1, 3))})
+        Finally
+            f.Close()
+            MyForms.GetForms.ContenedorConsulta.Close()
+        End Try
+    End Sub
+
     ' ---- ExportForm (import from an older installation: which files the chosen folder holds) ----
 
     <Fact>

@@ -57,6 +57,46 @@ Public Class MainWindowJobsTests
         End Using
     End Sub
 
+    ' A month without the day shows the clamped day on the label and the calendar.
+    <Fact>
+    Public Sub MonthListShowsTheClampedDay()
+        ShowMainWindow()
+        Dim main As MainForm = MainMDIP
+        Using New BoxAnswerer(DialogResult.OK)
+            ClickDay(main.DbiDate1, New Date(2012, 1, 31))
+            main.cboMes.SelectedIndex = 1
+        End Using
+        Assert.Equal(CStr(New Date(2012, 2, 29)), main.lblDia.Text)
+        Assert.Equal(New Date(2012, 2, 29), main.DbiDate1.Date)
+    End Sub
+
+    ' A year without 29 February shows the clamped day on the label and the calendar.
+    <Fact>
+    Public Sub YearListShowsTheClampedDay()
+        ShowMainWindow()
+        Dim main As MainForm = MainMDIP
+        Using New BoxAnswerer(DialogResult.OK)
+            ClickDay(main.DbiDate1, New Date(2012, 2, 29))
+            main.cboYear.Text = "2013"
+        End Using
+        Assert.Equal(CStr(New Date(2013, 2, 28)), main.lblDia.Text)
+        Assert.Equal(New Date(2013, 2, 28), main.DbiDate1.Date)
+    End Sub
+
+    ' The reminders counter's label embeds the reminders view and closes the view that was open.
+    <Fact>
+    Public Sub RemindersLabelClosesTheOpenView()
+        ShowMainWindow()
+        Dim main As MainForm = MainMDIP
+        Using New BoxAnswerer(DialogResult.OK)
+            main.ToolStripButton1.PerformClick()
+            Dim contacts As Form = MyForms.GetForms.ContactsView
+            Raise(main.lblAvisosVerde, "OnClick", EventArgs.Empty)
+            Assert.True(contacts.IsDisposed)
+            Assert.True(MyForms.GetForms.RemindersView.Visible)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub MenusOpenTheirWindows()
         Assert.Equal(4, ShowMainWindow().Count)

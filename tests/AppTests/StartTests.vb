@@ -46,4 +46,31 @@ Public Class StartTests
         Assert.Equal(CStr(New BinaryReader(File.OpenRead(folder & AuthorizationForm.gs_BD_Sec)).ReadInt64()), AppSettings.SeventhDatabase)
     End Sub
 
+    <Fact>
+    Public Sub AWorkplaceDatabaseThatFailsItsQueryStillLetsTheGateOpenTheMainWindow()
+        RunGate()
+        ' Place 1 set to a folder whose database file is empty, so its query fails.
+        Dim place As String = Path.Combine(Path.GetTempPath(), "t-place-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(place)
+        File.WriteAllBytes(place & AuthorizationForm.gs_BD_Lugar1, New Byte() {})
+        Dim location As String = AppSettings.SixthDatabase & AuthorizationForm.gs_BD_ID_Lugar1
+        Using writer As New BinaryWriter(File.Create(location))
+            writer.Write(place)
+        End Using
+        Try
+            Dim gate As New AuthorizationForm()
+            Dim opens As Boolean
+            Answering(DialogResult.OK, Sub()
+                                           gate.Show()
+                                           opens = gate.tmrTimer1.Enabled
+                                           gate.tmrTimer1.Enabled = False
+                                       End Sub)
+            gate.Close()
+            Assert.True(opens)
+            Assert.Equal(AppSettings.SixthDatabase, AppSettings.FirstDatabase)
+        Finally
+            File.Delete(location)
+        End Try
+    End Sub
+
 End Class

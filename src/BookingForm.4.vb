@@ -112,6 +112,7 @@ Partial Public NotInheritable Class BookingForm
             MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Me.Cursor = Cursors.Default
+            myRTB.Dispose()
         End Try
     End Sub
     Private Sub OnEditorChangedB(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartTimeEdit.TextChanged

@@ -533,6 +533,7 @@ Partial Public NotInheritable Class MainForm3
             Else
                 e.HasMorePages = False
             End If
+            printer.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.cxg(-2071586603) + ex.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

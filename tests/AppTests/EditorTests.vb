@@ -90,6 +90,21 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub NewReminderEditorOnAFirstRunTakesTheDefaultModes()
+        RunGate()
+        ' A first run: no size or modes stored.
+        SaveSetting("OBREREN", "NOTAS", "CX", "465")
+        DeleteSetting("OBREREN", "NOTAS")
+        Dim editor As EntryForm = Nothing
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor = OpenNewReminder())
+        Assert.Empty(boxes)
+        ' The modes the notes options window shows unticked: no text mode, no follow mode.
+        Assert.False(editor.AutoSave)
+        Assert.True(editor.FilterEnabled)
+        editor.Close()
+    End Sub
+
+    <Fact>
     Public Sub ReminderOpensInTheEditorFromItsEntry()
         RunGate()
         Dim start As Date = Today.AddDays(2).AddHours(18).AddMinutes(30)
@@ -138,6 +153,14 @@ Public Class EditorTests
         Assert.Empty(boxes)
         Assert.Equal(1, result)
         Assert.Equal(-1, CInt(DataAccess.DataAccess.GetScalar("SELECT Activo FROM Agenda WHERE ID = " & id, QueryMode.INNER)))
+    End Sub
+
+    <Fact>
+    Public Sub NextEventNoticeFindsALaterReminder()
+        RunGate()
+        NewAgendaEntry("Revisión", Now.AddDays(3), "x")
+        ' What the tray host's next-event notice runs.
+        Assert.Empty(Answering(DialogResult.OK, Sub() AppSettings.VerificarAvisoProximoEvento()))
     End Sub
 
     <Fact>

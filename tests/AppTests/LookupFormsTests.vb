@@ -335,4 +335,24 @@ Public Class LookupFormsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ImportThatCannotReadItsFileDoesNotReportSuccess()
+        RunGate()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "agenda-old-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "AnotPerso.adb"), "")
+        Dim f As ExportForm = FormNames.CopiarDatosExter
+        f.Show()
+        Try
+            f.PathTextBox.Text = folder
+            Raise(f.PathTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            f.AnnotationsCheckBox.Checked = True
+            ' The empty file holds no annotations to read.
+            Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() f.AcceptButton.PerformClick())
+            Assert.Equal({"La importación terminó con errores; algunos datos no se importaron."}, boxes.ToArray())
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class

@@ -148,7 +148,7 @@ Partial Public NotInheritable Class DocumentEditorForm
 
     Private Sub ShowHelpTopic(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles helpMenuItem.Click
 
-        Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), Windows.Forms.HelpNavigator.TopicId, "/WINDOWS/Documentos_Rich.htm")
+        Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), Windows.Forms.HelpNavigator.Topic, "/WINDOWS/Documentos_Rich.htm")
 
     End Sub
 
@@ -238,7 +238,7 @@ Partial Public NotInheritable Class DocumentEditorForm
 
     Private Sub ShowHelpIndex(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles helpButton.Click
 
-        Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), Windows.Forms.HelpNavigator.TopicId, "/WINDOWS/Documentos_Rich.htm")
+        Help.ShowHelp(Me, ResourceStrings.cxg(-2071585152), Windows.Forms.HelpNavigator.Topic, "/WINDOWS/Documentos_Rich.htm")
 
     End Sub
 End Class

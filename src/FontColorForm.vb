@@ -95,7 +95,7 @@ Partial Public NotInheritable Class FontColorForm
     End Sub
 
     Private Sub btnAyuda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAyuda.Click
-        Help.ShowHelp(Me, "AgendaC.chm", HelpNavigator.TopicId, "turytfhfkgm.html#")
+        Help.ShowHelp(Me, "AgendaC.chm", HelpNavigator.Topic, "turytfhfkgm.html#")
     End Sub
 
     ''' <summary>

@@ -148,7 +148,7 @@ doback:
     End Sub
 
     Private Sub ShowHelpTopic(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
-        System.Windows.Forms.Help.ShowHelp(Me, "agendaobreren.chm", HelpNavigator.TopicId, "InfoRubriche")
+        System.Windows.Forms.Help.ShowHelp(Me, "agendaobreren.chm", HelpNavigator.KeywordIndex, "InfoRubriche")
     End Sub
 
     ''' <summary>

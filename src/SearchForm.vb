@@ -449,9 +449,8 @@ Public NotInheritable Class SearchForm
     End Sub
 
     Private Sub btnAyuda_Click(ByVal e As Object, ByVal Args As System.EventArgs) Handles btnAyuda.Click
-        ' Opens the help file at the search-criteria topic, given by id through
-        ' HelpNavigator.TopicId.
-        Help.ShowHelp(Me, "AgendaObreren.chm", HelpNavigator.TopicId, "OPCIONAL-CO_Criterios_Busqueda")
+        ' Opens the help file's index at the search-criteria keyword.
+        Help.ShowHelp(Me, "AgendaObreren.chm", HelpNavigator.KeywordIndex, "OPCIONAL-CO_Criterios_Busqueda")
     End Sub
 
     Public Sub New()

@@ -166,7 +166,7 @@ Public NotInheritable Class UpdateForm
     End Sub
 
     Private Sub btnAyuda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click
-        Help.ShowHelp(Me, "c:\agenda.chm", HelpNavigator.TopicId, "Seguimiento_de_clientes.htm#mantenimiento")
+        Help.ShowHelp(Me, "c:\agenda.chm", HelpNavigator.Topic, "Seguimiento_de_clientes.htm#mantenimiento")
     End Sub
 
 End Class

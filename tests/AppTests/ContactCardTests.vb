@@ -100,9 +100,28 @@ Public Class ContactCardTests
         editor.Text = "Via Roma 1"
         Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() Raise(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
         Assert.Equal("Via Roma 1", grid(1, 1))
-        ' The save's lookup, as given, leaves a quote open: it ends in the program's message.
+        ' The row is stored under the card's name and takes its code.
+        Assert.Empty(boxes)
+        Assert.Equal(CStr(DataAccess.DataAccess.GetScalar("SELECT MAX(CODIGO) FROM agenda WHERE DIRECCION = 'Via Roma 1'", QueryMode.Standard)), CStr(grid(1, 0)))
+    End Sub
+
+    <Fact>
+    Public Sub PhoneBookGridDeletesTheChosenRow()
+        DataAccess.DataAccess.ExecuteCommand("INSERT INTO agenda (NOMBRE, DIRECCION) VALUES ('" & _card.LabelNine.Text & "', 'Via Po 2')", QueryMode.Standard, Nothing)
+        Dim code As Object = DataAccess.DataAccess.GetScalar("SELECT MAX(CODIGO) FROM agenda", QueryMode.Standard)
+        _card.TabControl1.SelectedTab = _card.TabPage4
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = _card.C1FlexGrid1
+        ' A new row and entering the grid enable its buttons; "editar" reloads the card's stored rows.
+        _card.BtnAnadir.PerformClick()
+        Raise(grid, "OnEnter", EventArgs.Empty)
+        _card.BtnEditar.PerformClick()
+        Dim rows As Integer = grid.Rows.Count
+        grid.Row = rows - 1
+        Assert.Equal(CStr(code), CStr(grid(grid.Row, 0)))
+        Dim boxes As List(Of String) = Answering(DialogResult.Yes, Sub() _card.BtnNext.PerformClick())
         Assert.Single(boxes)
-        Assert.StartsWith("Error en ", boxes(0))
+        Assert.Null(DataAccess.DataAccess.GetScalar("SELECT CODIGO FROM agenda WHERE CODIGO = " & CStr(code), QueryMode.Standard))
+        Assert.Equal(rows - 1, grid.Rows.Count)
     End Sub
 
     <Fact>

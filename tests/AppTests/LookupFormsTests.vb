@@ -230,6 +230,42 @@ Public Class LookupFormsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SearchLeavesTheExtraColumnOfAZeroDigitBlank()
+        RunGate()
+        SeedContacts()
+        ' The first digit 0: the first extra column stays blank (the contact has no field 12).
+        Db(AuthorizationForm.gs_BD, "UPDATE Contactos SET MostrarCampos = '035', Campo15 = '600 111 222', Campo17 = 'ana@example.org' WHERE CodContacto = 3")
+        Dim f As SearchForm = MyForms.GetForms.SearchForm
+        f.Show()
+        Try
+            f.optParticulares.Checked = True
+            Assert.Empty(Answering(DialogResult.OK, Sub() f.btnVer.PerformClick()))
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.FG
+            Assert.Equal({"Luis Ruiz", "", "600 111 222", "ana@example.org"}, Cells(grid, 3).Skip(3).Take(4).ToArray())
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SearchWithoutTheGroupOnceItsBoxIsUnticked()
+        RunGate()
+        SeedContacts()
+        Dim f As SearchForm = MyForms.GetForms.SearchForm
+        f.Show()
+        Try
+            f.optParticulares.Checked = True
+            f.cboGrupos.SelectedItem = "Trabajo"
+            ' Unticking the box drops the group: the search runs over all private contacts.
+            f.chbGrupo.Checked = False
+            Assert.Empty(Answering(DialogResult.OK, Sub() f.btnVer.PerformClick()))
+            Assert.Equal(4, MyForms.GetForms.frmMain.FG.Rows.Count)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     ' ---- FilterForm (filters the query results, CitaOtros) ----
 
     Private Shared Sub SeedOtherEntries()

@@ -58,7 +58,7 @@ Partial Public NotInheritable Class BookingForm
     Public ClickedRow As Integer, MatchedRow As Integer, ClickedRow2 As Integer
 
     ''' <summary>
-    ''' Set by the calendar's booking handlers (CalendarForm.9.vb): the chosen day, whether the
+    ''' Set by the calendar's booking handlers (CalendarForm.DayViewBookings.vb): the chosen day, whether the
     ''' user confirmed it, and whether the booking was stopped.
     ''' </summary>
     Public BookingDate As Date
@@ -70,7 +70,7 @@ Partial Public NotInheritable Class BookingForm
     Private ReadOnly EntryCategories As New Dictionary(Of Long, Long)
 
     ''' <summary>
-    ''' The start date and time boxes, as CalendarForm.11.vb asks for them.
+    ''' The start date and time boxes, as CalendarForm.ResultGrid.vb asks for them.
     ''' </summary>
     Friend Function GetDateBox() As C1.Win.C1Input.C1DateEdit
         Return StartDateEdit

@@ -6,7 +6,7 @@
 Public Enum QueryMode
     ' Main database (SixthDatabase).
     Normal
-    ' MainForm3.7 passes 1 where MainForm3.3 passes Main for the same statements.
+    ' MainForm3.Attachments passes 1 where MainForm3.LoadRecord passes Main for the same statements.
     Main
     Standard
     Obreren
@@ -26,7 +26,7 @@ Public Enum QueryMode
     Notas
     Texto
     BotonSi_No
-    ' Place 1 (FirstDatabase): contacts (BookingForm.3) and the protocol register (MainForm3.4).
+    ' Place 1 (FirstDatabase): contacts (BookingForm.FormLoadAndFields) and the protocol register (MainForm3.SaveAndProtocol).
     FirstDatabase
     Protocol
     Lookup

@@ -1,5 +1,5 @@
 -- Place 3 (AuthorizationForm.gs_BD_Auxiliar1 = gs_BD_Lugar3): DatabaseConnections' third connection
--- (ThirdDatabase), the entries and notes (EntryOperations, EntryForm) and CalendarForm2.2's reminders.
+-- (ThirdDatabase), the entries and notes (EntryOperations, EntryForm) and CalendarForm2.Grid's reminders.
 -- Checked by AuthorizationForm at start: cid is the access key (empty: none asked), cAsistente, cAmiento
 -- and cLugar3..5 tell whether place 1..5 is open with its key (AuthorizationForm.gs_OleDb_CTRLSYSTL).
 CREATE TABLE beneficiario (cid TEXT NOT NULL DEFAULT '', cAsistente TEXT NOT NULL DEFAULT '', cAmiento TEXT NOT NULL DEFAULT '',
@@ -15,6 +15,6 @@ CREATE TABLE Agenda (ID INTEGER PRIMARY KEY AUTOINCREMENT, Elem TEXT, Agendado D
 CREATE TABLE NOTAS (AutoInc INTEGER PRIMARY KEY AUTOINCREMENT, inicio DOUBLE, fin DOUBLE, lapdiff INTEGER,
     soloalertas TEXT, anchura INTEGER, altura INTEGER, TEXTO TEXT);
 
--- CalendarForm2.2: reminders of an account.
+-- CalendarForm2.Grid: reminders of an account.
 CREATE TABLE PPagar (ID INTEGER PRIMARY KEY AUTOINCREMENT, MessageData TEXT, LD TEXT, DateData DOUBLE,
     Interval INTEGER NOT NULL DEFAULT 0, Direction INTEGER, CreatorAccount TEXT);

@@ -1,15 +1,15 @@
 -- Place 1 (AuthorizationForm.gs_BD_Contactos = gs_BD_Lugar1): DatabaseConnections' first connection
--- (FirstDatabase), BookingForm.3's contacts and MainForm3.4's protocol register.
+-- (FirstDatabase), BookingForm.FormLoadAndFields's contacts and MainForm3.SaveAndProtocol's protocol register.
 -- Checked by AuthorizationForm at start: cid is the access key (empty: none asked), cAsistente, cAmiento
 -- and cLugar3..5 tell whether place 1..5 is open with its key (AuthorizationForm.gs_OleDb_CTRLSYSTL).
 CREATE TABLE beneficiario (cid TEXT NOT NULL DEFAULT '', cAsistente TEXT NOT NULL DEFAULT '', cAmiento TEXT NOT NULL DEFAULT '',
     cLugar3 TEXT NOT NULL DEFAULT '', cLugar4 TEXT NOT NULL DEFAULT '', cLugar5 TEXT NOT NULL DEFAULT '');
 INSERT INTO beneficiario DEFAULT VALUES;
 
--- BookingForm.3 (QueryMode.Lookup).
+-- BookingForm.FormLoadAndFields (QueryMode.Lookup).
 CREATE TABLE CONTACTS (ID INTEGER PRIMARY KEY AUTOINCREMENT, Client_ID INTEGER, Code TEXT, Contact TEXT, Last_Name TEXT, Department TEXT);
 
--- MainForm3.4 (QueryMode.Protocol): incoming and outgoing mail, numbered by Progressivo; the outgoing
+-- MainForm3.SaveAndProtocol (QueryMode.Protocol): incoming and outgoing mail, numbered by Progressivo; the outgoing
 -- save also sets Oggetto_Uscita, Data_Invio and Protocollo_Uscita.
 CREATE TABLE Entrate (Progressivo INTEGER PRIMARY KEY, Oggetto TEXT, Incaricati TEXT, Nota TEXT, Documento TEXT,
     Mittente TEXT, Destinatario TEXT, Annotazione TEXT, Categoria TEXT, Tipo_Documento TEXT, Classificazione TEXT,
@@ -20,5 +20,5 @@ CREATE TABLE Entrate (Progressivo INTEGER PRIMARY KEY, Oggetto TEXT, Incaricati 
     PEC BOOLEAN, Largh_Pre_Scaden INTEGER, Largh_Pre_Riserv INTEGER, Largh_Pre_Evasio INTEGER, Corpo TEXT, Vocedest TEXT,
     Campo_Extra1 TEXT, Campo_Extra2 TEXT, Oggetto_Uscita TEXT, Data_Invio TEXT, Protocollo_Uscita TEXT);
 
--- MainForm3.4 (QueryMode.Protocol): the recipients listed, after "Nessuno", in the card's two note combos.
+-- MainForm3.SaveAndProtocol (QueryMode.Protocol): the recipients listed, after "Nessuno", in the card's two note combos.
 CREATE TABLE Destinatari (Nessuno TEXT);

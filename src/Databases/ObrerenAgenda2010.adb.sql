@@ -10,7 +10,7 @@ INSERT INTO beneficiario DEFAULT VALUES;
 -- MainForm: today's annotations.
 CREATE TABLE Anotaciones (IdAnotacion INTEGER PRIMARY KEY AUTOINCREMENT, nFch DOUBLE);
 
--- MainForm3.6 (QueryMode.Standard): telephone book and clock.
+-- MainForm3.PhoneGrid (QueryMode.Standard): telephone book and clock.
 CREATE TABLE agenda (CODIGO INTEGER PRIMARY KEY AUTOINCREMENT, NOMBRE TEXT, DIRECCION TEXT, TELEFONO TEXT, TELEFONO1 TEXT, TELEFONO2 TEXT);
 CREATE TABLE reloj (COMIENZO TEXT);
 

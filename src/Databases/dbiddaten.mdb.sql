@@ -6,11 +6,11 @@ CREATE TABLE beneficiario (cid TEXT NOT NULL DEFAULT '', cAsistente TEXT NOT NUL
     cLugar3 TEXT NOT NULL DEFAULT '', cLugar4 TEXT NOT NULL DEFAULT '', cLugar5 TEXT NOT NULL DEFAULT '');
 INSERT INTO beneficiario DEFAULT VALUES;
 
--- CalendarForm.9 (QueryMode.SecondDatabase): day blocks, Date.From/Date.To as date serials, times in minutes.
+-- CalendarForm.DayViewBookings (QueryMode.SecondDatabase): day blocks, Date.From/Date.To as date serials, times in minutes.
 CREATE TABLE [Date] (Id INTEGER PRIMARY KEY AUTOINCREMENT, [Date.From] DOUBLE, [Date.To] DOUBLE, [Az.FromTime] INTEGER,
     [Az.ToTime] INTEGER, Subject TEXT, CalendarState INTEGER NOT NULL DEFAULT 0, AllDayEvent INTEGER NOT NULL DEFAULT 0);
 
--- CalendarForm1c: activities and their repeats.
+-- CalendarForm.Report: activities and their repeats.
 CREATE TABLE New_Activ (ID_NewActiv INTEGER PRIMARY KEY AUTOINCREMENT, Data DOUBLE, Data_Appunt DOUBLE, Data_Fine DOUBLE,
     Ora_Appunt INTEGER, Ora_Fine INTEGER, Descrizione TEXT, ID_Parent INTEGER, Luogo TEXT, Categoria TEXT,
     Completata INTEGER NOT NULL DEFAULT 0, N_Prior INTEGER NOT NULL DEFAULT 0, Segnala_Winapp INTEGER NOT NULL DEFAULT 0,
@@ -19,7 +19,7 @@ CREATE TABLE New_Activ (ID_NewActiv INTEGER PRIMARY KEY AUTOINCREMENT, Data DOUB
 CREATE TABLE Ricorr (ID_Appointmento INTEGER, Data DOUBLE, Data_Modificata DOUBLE, Ora_Inizio INTEGER, Ora_Fine INTEGER,
     Completata INTEGER NOT NULL DEFAULT 0, Priorita INTEGER NOT NULL DEFAULT 0, N_Prior INTEGER NOT NULL DEFAULT 0);
 
--- BookingForm.7 (QueryMode.Write): appointments.
+-- BookingForm.LinkedEntryUpdate (QueryMode.Write): appointments.
 CREATE TABLE CalAppuntamenti (IdAppuntamenti INTEGER PRIMARY KEY AUTOINCREMENT, OggettoAppuntamenti TEXT,
     DaInAppuntamenti DOUBLE, DaOraInAppuntamenti DOUBLE, AInAppuntamenti DOUBLE, AOraInAppuntamenti DOUBLE,
     Cla1Appuntamenti TEXT, Cla2Appuntamenti TEXT, Cla3Appuntamenti TEXT, Cla4Appuntamenti TEXT);

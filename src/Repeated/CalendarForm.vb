@@ -1,6 +1,6 @@
 ' Out of the build (App.vbproj leaves src/Repeated/** out). Moved verbatim from src/CalendarForm.vb:
 ' its second list of the designer's 101 controls, under names that no code uses
-' (CalendarForm.Designer.vb declares and CalendarForm.2.vb creates the same controls; 13 of these clashed, BC31060).
+' (CalendarForm.Designer.vb declares and CalendarForm.Layout.vb creates the same controls; 13 of these clashed, BC31060).
 Partial Public NotInheritable Class CalendarForm
     Inherits System.Windows.Forms.Form
 

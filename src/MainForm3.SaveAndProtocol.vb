@@ -22,7 +22,7 @@ Partial Public NotInheritable Class MainForm3
 
 #Region "Private Constants"
 
-    ' Registry place of the window size: HandleFormLoad reads it and SaveWindowSize (MainForm3.6)
+    ' Registry place of the window size: HandleFormLoad reads it and SaveWindowSize (MainForm3.PhoneGrid)
     ' writes it. The defaults are the designer size, so nothing stored means no change.
     Private Const cstrNomeAgenda As String = "AgendaObreren"
     Private Const cstrSezioneSettings As String = "Contatto"

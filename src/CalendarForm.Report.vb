@@ -4,7 +4,7 @@ Imports C1.Win.C1FlexGrid
 Partial Public NotInheritable Class CalendarForm
     Inherits Form
 
-    ' The marker that tells an RTF note from plain text (the one CalendarForm.4/.7 test for).
+    ' The marker that tells an RTF note from plain text (the one CalendarForm.ScheduleGrid/.DayViewLoad test for).
     Private ctrlString As String = ResourceStrings.GetString(-2071506352)
 
     ''' <summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Messages of the tray host (MainForm2). The texts were not in the first commit: each value
+''' Messages of the tray host (MainForm2). The program's texts for them are not at hand: each value
 ''' spells out its name, reuses the program's own text for the same case, or (where the name
 ''' does not say what it is) is the name itself.
 ''' </summary>

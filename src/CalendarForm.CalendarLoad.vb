@@ -600,7 +600,7 @@ Partial Public Class CalendarForm
             shl = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
             MyForms.GetForms.MainForm.lblContTareas.Text =
        shl.ToString
-            ' A count of zero brings PBToday to the front; any other count brings PBTodo forward.
+            ' A count of zero brings lblTareasRojo to the front; any other count brings lblTareasVerde forward.
             If shl = 0 Then
 
                 MyForms.GetForms.MainForm.lblTareasRojo.BringToFront()

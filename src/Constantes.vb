@@ -13,7 +13,7 @@ Module Constantes
 End Module
 
 ''' <summary>
-''' View shown by the reminders view (CalendarForm2.Vista), read by PrintOptionsForm2.
+''' View shown by the reminders view (CalendarForm2.ViewMode), read by PrintOptionsForm2.
 ''' </summary>
 Public Enum enumVista
     enuVDia = 1

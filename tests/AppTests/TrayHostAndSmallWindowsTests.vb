@@ -1,9 +1,9 @@
-' Small gaps of the main window and the tray host: the what's-new box's counter, the backup schedule
+' Smaller jobs of the main window and the tray host: the what's-new box's counter, the backup schedule
 ' window and the scheduled copy, ImportForm's bloc list and the contact card's recipient lists (the
 ' new menu items are in MainWindowJobsTests).
 Imports Mono.Data.Sqlite
 
-Public Class SmallGapsTests
+Public Class TrayHostAndSmallWindowsTests
     Implements IDisposable
 
     Public Sub New()

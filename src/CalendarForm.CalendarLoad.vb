@@ -24,19 +24,19 @@ Partial Public Class CalendarForm
 
         Dim cmTodo As New OleDbCommand
 
-        Dim shl As Integer
-        Dim hlTodo As OleDbConnection = Nothing
+        Dim todayCount As Integer
+        Dim connection As OleDbConnection = Nothing
         Try
             Cursor = Cursors.WaitCursor
 
             ' Jet OLEDB 4.0 has only a 32-bit provider, so the process must run as 32-bit to open
             ' this connection.
-            Dim kkHl As String = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source=" & _
+            Dim connectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source=" & _
                        AppSettings.SecondDatabase & ResourceStrings.cxg(-2071586557)
 
-            hlTodo = New OleDbConnection(kkHl)
-            hlTodo.Open()
-            cmTodo.Connection = hlTodo
+            connection = New OleDbConnection(connectionString)
+            connection.Open()
+            cmTodo.Connection = connection
 
             CalendarTodo = CalendarView
             ' The view is cleared first so a reload never duplicates items. If a later step
@@ -146,11 +146,11 @@ Partial Public Class CalendarForm
                                         appStore.ContactID = CStr(drTodo.Item(ResourceStrings.cxg(-2071548924)))
                                     Else
 
-                                        Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                        If kql.Length > nbcaraLoad Then
-                                            appStore.Text = kql.Remove(nbcaraLoad)
+                                        Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                        If noteText.Length > nbcaraLoad Then
+                                            appStore.Text = noteText.Remove(nbcaraLoad)
                                         Else
-                                            appStore.Text = kql
+                                            appStore.Text = noteText
                                         End If
 
                                     End If
@@ -158,11 +158,11 @@ Partial Public Class CalendarForm
 
                                     If NotesBox.Text <> String.Empty Then
 
-                                        Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                        If kql.Length > nbcaraLoad Then
-                                            appStore.Text = kql.Remove(nbcaraLoad)
+                                        Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                        If noteText.Length > nbcaraLoad Then
+                                            appStore.Text = noteText.Remove(nbcaraLoad)
                                         Else
-                                            appStore.Text = kql
+                                            appStore.Text = noteText
                                         End If
 
                                     End If
@@ -223,22 +223,22 @@ Partial Public Class CalendarForm
                                             appStore.ContactID = CStr(drTodo.Item(ResourceStrings.cxg(-2071548924)))
                                         Else
 
-                                            Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                            If kql.Length > nbcaraLoad Then
-                                                appStore.Text = kql.Remove(nbcaraLoad)
+                                            Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                            If noteText.Length > nbcaraLoad Then
+                                                appStore.Text = noteText.Remove(nbcaraLoad)
                                             Else
-                                                appStore.Text = kql
+                                                appStore.Text = noteText
                                             End If
 
                                         End If
                                     Else
                                         If NotesBox.Text <> String.Empty Then
 
-                                            Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                            If kql.Length > nbcaraLoad Then
-                                                appStore.Text = kql.Remove(nbcaraLoad)
+                                            Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                            If noteText.Length > nbcaraLoad Then
+                                                appStore.Text = noteText.Remove(nbcaraLoad)
                                             Else
-                                                appStore.Text = kql
+                                                appStore.Text = noteText
                                             End If
 
                                         End If
@@ -291,11 +291,11 @@ Partial Public Class CalendarForm
                                 appStore.ContactID = CStr(drTodo.Item(ResourceStrings.cxg(-2071548924)))
                             Else
 
-                                Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                If kql.Length > nbcaraLoad Then
-                                    appStore.Text = kql.Remove(nbcaraLoad)
+                                Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                If noteText.Length > nbcaraLoad Then
+                                    appStore.Text = noteText.Remove(nbcaraLoad)
                                 Else
-                                    appStore.Text = kql
+                                    appStore.Text = noteText
                                 End If
 
                             End If
@@ -303,11 +303,11 @@ Partial Public Class CalendarForm
 
                             If NotesBox.Text <> String.Empty Then
 
-                                Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                If kql.Length > nbcaraLoad Then
-                                    appStore.Text = kql.Remove(nbcaraLoad)
+                                Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                If noteText.Length > nbcaraLoad Then
+                                    appStore.Text = noteText.Remove(nbcaraLoad)
                                 Else
-                                    appStore.Text = kql
+                                    appStore.Text = noteText
                                 End If
 
                             End If
@@ -368,22 +368,22 @@ Partial Public Class CalendarForm
                                         appStore.ContactID = CStr(drTodo.Item(ResourceStrings.cxg(-2071548924)))
                                     Else
 
-                                        Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                        If kql.Length > nbcaraLoad Then
-                                            appStore.Text = kql.Remove(nbcaraLoad)
+                                        Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                        If noteText.Length > nbcaraLoad Then
+                                            appStore.Text = noteText.Remove(nbcaraLoad)
                                         Else
-                                            appStore.Text = kql
+                                            appStore.Text = noteText
                                         End If
 
                                     End If
                                 Else
                                     If NotesBox.Text <> String.Empty Then
 
-                                        Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                        If kql.Length > nbcaraLoad Then
-                                            appStore.Text = kql.Remove(nbcaraLoad)
+                                        Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                        If noteText.Length > nbcaraLoad Then
+                                            appStore.Text = noteText.Remove(nbcaraLoad)
                                         Else
-                                            appStore.Text = kql
+                                            appStore.Text = noteText
                                         End If
 
                                     End If
@@ -436,22 +436,22 @@ Partial Public Class CalendarForm
                                             appStore.ContactID = CStr(drTodo.Item(ResourceStrings.cxg(-2071548924)))
                                         Else
 
-                                            Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                            If kql.Length > nbcaraLoad Then
-                                                appStore.Text = kql.Remove(nbcaraLoad)
+                                            Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                            If noteText.Length > nbcaraLoad Then
+                                                appStore.Text = noteText.Remove(nbcaraLoad)
                                             Else
-                                                appStore.Text = kql
+                                                appStore.Text = noteText
                                             End If
 
                                         End If
                                     Else
                                         If NotesBox.Text <> String.Empty Then
 
-                                            Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                            If kql.Length > nbcaraLoad Then
-                                                appStore.Text = kql.Remove(nbcaraLoad)
+                                            Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                            If noteText.Length > nbcaraLoad Then
+                                                appStore.Text = noteText.Remove(nbcaraLoad)
                                             Else
-                                                appStore.Text = kql
+                                                appStore.Text = noteText
                                             End If
 
                                         End If
@@ -544,22 +544,22 @@ Partial Public Class CalendarForm
                                     appStore.ContactID = CStr(drTodo.Item(ResourceStrings.cxg(-2071548924)))
                                 Else
 
-                                    Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                    If kql.Length > nbcaraLoad Then
-                                        appStore.Text = kql.Remove(nbcaraLoad)
+                                    Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                    If noteText.Length > nbcaraLoad Then
+                                        appStore.Text = noteText.Remove(nbcaraLoad)
                                     Else
-                                        appStore.Text = kql
+                                        appStore.Text = noteText
                                     End If
 
                                 End If
                             Else
                                 If NotesBox.Text <> String.Empty Then
 
-                                    Dim kql As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
-                                    If kql.Length > nbcaraLoad Then
-                                        appStore.Text = kql.Remove(nbcaraLoad)
+                                    Dim noteText As String = ScheduleHelpers.NormalizeText(NotesBox.Text)
+                                    If noteText.Length > nbcaraLoad Then
+                                        appStore.Text = noteText.Remove(nbcaraLoad)
                                     Else
-                                        appStore.Text = kql
+                                        appStore.Text = noteText
                                     End If
 
                                 End If
@@ -597,11 +597,11 @@ Partial Public Class CalendarForm
 
             ' The count comes from a separate call for LastRunTime's date rather than from the
             ' items built above, so it does not depend on the visible range.
-            shl = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
+            todayCount = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
             MyForms.GetForms.MainForm.lblContTareas.Text =
-       shl.ToString
+       todayCount.ToString
             ' A count of zero brings lblTareasRojo to the front; any other count brings lblTareasVerde forward.
-            If shl = 0 Then
+            If todayCount = 0 Then
 
                 MyForms.GetForms.MainForm.lblTareasRojo.BringToFront()
 
@@ -616,8 +616,8 @@ Partial Public Class CalendarForm
                 drTodo.Close()
             End If
             cmTodo.Dispose()
-            If hlTodo.State <> ConnectionState.Closed Then
-                hlTodo.Close()
+            If connection.State <> ConnectionState.Closed Then
+                connection.Close()
             End If
         Catch ex As Exception
             ' Any failure, including a bad cast on one row, ends the load here with the message.
@@ -630,8 +630,8 @@ Partial Public Class CalendarForm
                 drTodo.Close()
             End If
             cmTodo.Dispose()
-            If hlTodo IsNot Nothing Then
-                hlTodo.Close()
+            If connection IsNot Nothing Then
+                connection.Close()
             End If
 
         End Try

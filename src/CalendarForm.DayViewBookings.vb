@@ -15,8 +15,8 @@ Partial Public NotInheritable Class CalendarForm
                     ' culture's order. For example, a LastRunTime in March of year Y gives 1 March Y.
                     .DeleteAppointment(New Date(Year(AppSettings.LastRunTime), Month(AppSettings.LastRunTime), 1).ToOADate, 1)
                 End With
-            Catch As__Excep1 As Exception
-                MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
                 Cursor = Cursors.Default 'default cursor
             End Try
@@ -31,8 +31,8 @@ Partial Public NotInheritable Class CalendarForm
                     ' "1/1/" reads the same in day-first and month-first order.
                     .DeleteAppointment(CDate("1/1/" & Year(AppSettings.LastRunTime)).ToOADate, 1)
                 End With
-            Catch As__Excep1 As Exception
-                MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
                 Cursor = Cursors.Default 'default cursor
             End Try
@@ -74,8 +74,8 @@ Partial Public NotInheritable Class CalendarForm
 
                 cn.Close()
 
-            Catch As__Excep1 As Exception
-                MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
                 If cm.Connection IsNot Nothing Then cm.Connection.Close()
                 Cursor = Cursors.Default 'default cursor
@@ -110,8 +110,8 @@ Partial Public NotInheritable Class CalendarForm
             ' This uses AppSettings.SelectedIndex, which the bulk delete sets to -1. Any exception
             ' from the lookup is shown in the message box below.
             ScheduleDatabase.LoadRecordForm(DayViewPanel.Appointments(AppSettings.SelectedIndex).Data, 0)
-        Catch As__Excep1 As Exception
-            MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default 'default cursor
         End Try
@@ -130,8 +130,8 @@ Partial Public NotInheritable Class CalendarForm
 
     Private Sub AddDayBooking(ByVal sender As Object, ByVal e As EventArgs) Handles PasteMenuItem.Click
         Dim Data As Double
-        Dim MittDati As OleDbDataReader
-        Dim Recr As Integer
+        Dim reader As OleDbDataReader
+        Dim rowsChanged As Integer
         With DayViewPanel
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -141,8 +141,8 @@ Partial Public NotInheritable Class CalendarForm
                 ' Val(Format(...,'#')) turns the stored date into a whole day number. This lets it
                 ' be compared with Data, the serial of the column's day at midnight. Any row
                 ' starting on that day blocks a whole-day booking.
-                MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase)
-                If MittDati.HasRows Then
+                reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase)
+                If reader.HasRows Then
                     MessageBox.Show("The selected date or time is already taken by another appointment.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                 Else
@@ -150,27 +150,27 @@ Partial Public NotInheritable Class CalendarForm
                     If MessageBox.Show("Add a booking for the whole day " & Date.FromOADate(Data).Date & "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         ' A day counts as covered by a booking that starts on an earlier day and
                         ' ends on or after this one, or by an all-day event on this day.
-                        MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE (Val(Format([Date.From],'#'))<" & Data & " AND Val(Format([Date.To],'#'))>=" & Data & ") OR (Val(Format([Date.From],'#'))=" & Data & " AND [AllDayEvent]=1)", QueryMode.SecondDatabase)
-                        If MittDati.HasRows Then
+                        reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE (Val(Format([Date.From],'#'))<" & Data & " AND Val(Format([Date.To],'#'))>=" & Data & ") OR (Val(Format([Date.From],'#'))=" & Data & " AND [AllDayEvent]=1)", QueryMode.SecondDatabase)
+                        If reader.HasRows Then
                             MessageBox.Show("The selected date is covered by another booking.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                         Else
                             DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                             ' This removes only rows on this day that have no Subject and start
                             ' and end on the same day.
-                            Recr = DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Subject] IS NULL AND Val(Format([Date.From],'#'))=" & Data & " AND Val(Format([Date.To],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase, "")
+                            rowsChanged = DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Subject] IS NULL AND Val(Format([Date.From],'#'))=" & Data & " AND Val(Format([Date.To],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase, "")
                             ' 0 and 1439 are the first and last minute of the day, since 23*60+59
                             ' = 1439.
-                            Recr = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", 0, 1439)", QueryMode.SecondDatabase, "")
-                            If Recr = 1 Then
+                            rowsChanged = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", 0, 1439)", QueryMode.SecondDatabase, "")
+                            If rowsChanged = 1 Then
                                 LoadCustomAreas()
                                 ScheduleDatabase.ValidateClock()
                             End If
                         End If
                     End If
                 End If
-            Catch As__Excep1 As Exception
-                MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
                 Cursor = Cursors.Default 'default cursor
             End Try
@@ -179,8 +179,8 @@ Partial Public NotInheritable Class CalendarForm
 
     Private Sub AddTimedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteMenuItem.Click
         Dim Data As Double
-        Dim MittDati As OleDbDataReader
-        Dim Recr As Integer
+        Dim reader As OleDbDataReader
+        Dim rowsChanged As Integer
         With DayViewPanel
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -194,8 +194,8 @@ Partial Public NotInheritable Class CalendarForm
                 ' A clash is any row on the same day that covers the start minute, covers the end
                 ' minute, spans the whole window, or lies inside it. Any one of these blocks the
                 ' insert, whatever the row's state.
-                MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]<=" & LastVisibleRow & " AND [Az.ToTime]>" & LastVisibleRow & ") OR ([Az.FromTime]<" & EndMinute & " AND [Az.ToTime]>" & EndMinute & ") OR ([Az.FromTime]<" & LastVisibleRow & " AND [Az.ToTime]>" & EndMinute & ") OR ([Az.FromTime]>=" & LastVisibleRow & " AND [Az.ToTime]<=" & EndMinute & "))", QueryMode.SecondDatabase)
-                If MittDati.HasRows Then
+                reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]<=" & LastVisibleRow & " AND [Az.ToTime]>" & LastVisibleRow & ") OR ([Az.FromTime]<" & EndMinute & " AND [Az.ToTime]>" & EndMinute & ") OR ([Az.FromTime]<" & LastVisibleRow & " AND [Az.ToTime]>" & EndMinute & ") OR ([Az.FromTime]>=" & LastVisibleRow & " AND [Az.ToTime]<=" & EndMinute & "))", QueryMode.SecondDatabase)
+                If reader.HasRows Then
                     MessageBox.Show("The selected date or time is already taken by another appointment.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                 Else
@@ -203,14 +203,14 @@ Partial Public NotInheritable Class CalendarForm
                     ' This second pass looks only at rows with CalendarState=1. It matches rows
                     ' that start or end strictly inside the window, or that have exactly the same
                     ' bounds.
-                    MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE [CalendarState]=1 AND Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>" & LastVisibleRow & " AND [Az.FromTime]<" & EndMinute & ") OR ([Az.ToTime]>" & LastVisibleRow & " AND [Az.ToTime]<" & EndMinute & ") OR ([Az.FromTime]=" & LastVisibleRow & " AND [Az.ToTime]=" & EndMinute & "))", QueryMode.SecondDatabase)
-                    If MittDati.HasRows Then
+                    reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE [CalendarState]=1 AND Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>" & LastVisibleRow & " AND [Az.FromTime]<" & EndMinute & ") OR ([Az.ToTime]>" & LastVisibleRow & " AND [Az.ToTime]<" & EndMinute & ") OR ([Az.FromTime]=" & LastVisibleRow & " AND [Az.ToTime]=" & EndMinute & "))", QueryMode.SecondDatabase)
+                    If reader.HasRows Then
                         MessageBox.Show("The selected time is reserved. Choose another time.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                     Else
                         DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
-                        Recr = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", " & LastVisibleRow & ", " & EndMinute & ")", QueryMode.SecondDatabase, "")
-                        If Recr = 1 Then
+                        rowsChanged = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", " & LastVisibleRow & ", " & EndMinute & ")", QueryMode.SecondDatabase, "")
+                        If rowsChanged = 1 Then
                             LoadCustomAreas()
                             ScheduleDatabase.ValidateClock()
                         End If
@@ -221,8 +221,8 @@ Partial Public NotInheritable Class CalendarForm
                 ' in place for the next call.
                 LastVisibleRow = 0
                 EndMinute = 0
-            Catch As__Excep1 As Exception
-                MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
                 Cursor = Cursors.Default 'default cursor
             End Try
@@ -233,22 +233,22 @@ Partial Public NotInheritable Class CalendarForm
         Try
             Dim Minutes As Integer
             Dim Data As Double
-            Dim Recr As Integer
+            Dim rowsChanged As Integer
             Cursor = Cursors.WaitCursor 'wait cursor
             Data = DateAdd(DateInterval.Day, ColumnIndex, DayViewPanel.Date).Date.ToOADate
             Minutes = ClickedDateTime.Hour * 60 + ClickedDateTime.Minute
             ' Every row on that day whose range contains the clicked minute is marked, so more
             ' than one row may change.
-            Recr = DataAccess.DataAccess.ExecuteCommand("UPDATE Date SET [CalendarState]=1 WHERE Val(Format([Date.From],'#'))=" & Data & " AND [Az.FromTime]<=" & Minutes & " AND [Az.ToTime]>" & Minutes & vbNullString, QueryMode.SecondDatabase, "")
-            If Recr > 0 Then
+            rowsChanged = DataAccess.DataAccess.ExecuteCommand("UPDATE Date SET [CalendarState]=1 WHERE Val(Format([Date.From],'#'))=" & Data & " AND [Az.FromTime]<=" & Minutes & " AND [Az.ToTime]>" & Minutes & vbNullString, QueryMode.SecondDatabase, "")
+            If rowsChanged > 0 Then
                 LoadCustomAreas()
             Else
                 MessageBox.Show("No appointment found at the selected time.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
             LastVisibleRow = 0
             EndMinute = 0
-        Catch As__Excep1 As Exception
-            MessageBox.Show("Error while saving the booking: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Error while saving the booking: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default 'default cursor
         End Try
@@ -256,8 +256,8 @@ Partial Public NotInheritable Class CalendarForm
 
     Private Sub AddRangeBookings(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem29.Click
         Dim Data As Double
-        Dim MittDati As OleDbDataReader
-        Dim Recr As Integer
+        Dim reader As OleDbDataReader
+        Dim rowsChanged As Integer
         Dim TotRese As Boolean = False
         If MyForms.GetForms().RangeBookingForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             DayViewPanel.Refresh()
@@ -269,24 +269,24 @@ Partial Public NotInheritable Class CalendarForm
                     ' A window of 0 to 1439 is handled as a whole-day booking. FontSizeStep holds
                     ' the window's end minute here, as the INSERT below shows.
                     If RangeStartMinute = 0 And FontSizeStep = 1439 Then
-                        MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase)
-                        If MittDati.HasRows Then
+                        reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase)
+                        If reader.HasRows Then
                             MessageBox.Show("Appointments already exist on the date " & Date.FromOADate(Data).Date & ".", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                         Else
                             DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
-                            MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE (Val(Format([Date.From],'#'))<" & Data & " AND Val(Format([Date.To],'#'))>=" & Data & ") OR (Val(Format([Date.From],'#'))=" & Data & " AND [AllDayEvent]=1)", QueryMode.SecondDatabase)
+                            reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE (Val(Format([Date.From],'#'))<" & Data & " AND Val(Format([Date.To],'#'))>=" & Data & ") OR (Val(Format([Date.From],'#'))=" & Data & " AND [AllDayEvent]=1)", QueryMode.SecondDatabase)
                             ' A day covered by a longer booking is skipped with no message, unlike
                             ' the case above.
-                            If MittDati.HasRows Then
+                            If reader.HasRows Then
                                 DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                             Else
                                 DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                                 ' This applies the same placeholder cleanup as the single
                                 ' whole-day booking before inserting.
-                                Recr = DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Subject] IS NULL AND Val(Format([Date.From],'#'))=" & Data & " AND Val(Format([Date.To],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase, "")
-                                Recr = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", 0, 1439)", QueryMode.SecondDatabase, "")
-                                If Recr = 1 Then
+                                rowsChanged = DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Subject] IS NULL AND Val(Format([Date.From],'#'))=" & Data & " AND Val(Format([Date.To],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase, "")
+                                rowsChanged = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", 0, 1439)", QueryMode.SecondDatabase, "")
+                                If rowsChanged = 1 Then
                                     TotRese = True
                                 End If
                             End If
@@ -296,8 +296,8 @@ Partial Public NotInheritable Class CalendarForm
                         ' encloses the window.
                         ' For example, with a window of 540 to 600, a row from 570 to 630 clashes
                         ' and a row from 600 to 660 does not.
-                        MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>=" & RangeStartMinute & " AND [Az.FromTime]<" & FontSizeStep & ") OR ([Az.ToTime]>" & RangeStartMinute & " AND [Az.ToTime]<=" & FontSizeStep & ") OR ([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>" & FontSizeStep & "))", QueryMode.SecondDatabase)
-                        If MittDati.HasRows Then
+                        reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>=" & RangeStartMinute & " AND [Az.FromTime]<" & FontSizeStep & ") OR ([Az.ToTime]>" & RangeStartMinute & " AND [Az.ToTime]<=" & FontSizeStep & ") OR ([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>" & FontSizeStep & "))", QueryMode.SecondDatabase)
+                        If reader.HasRows Then
                             MessageBox.Show("Impossible to add a new event on the date " & Date.FromOADate(Data).Date & ".", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                         Else
@@ -305,13 +305,13 @@ Partial Public NotInheritable Class CalendarForm
                             ' This looks only at timed rows that began on an earlier day and run
                             ' into this one. A day is skipped, again with no message, when such a
                             ' row encloses the window or ends exactly at its end.
-                            MittDati = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE [AllDayEvent]=0 AND (Val(Format([Date.From],'#'))<" & Data & " AND Val(Format([Date.To],'#'))>=" & Data & ") AND (([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>=" & FontSizeStep & ") OR ([Az.FromTime]>" & RangeStartMinute & " AND [Az.ToTime]=" & FontSizeStep & "))", QueryMode.SecondDatabase)
-                            If MittDati.HasRows Then
+                            reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE [AllDayEvent]=0 AND (Val(Format([Date.From],'#'))<" & Data & " AND Val(Format([Date.To],'#'))>=" & Data & ") AND (([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>=" & FontSizeStep & ") OR ([Az.FromTime]>" & RangeStartMinute & " AND [Az.ToTime]=" & FontSizeStep & "))", QueryMode.SecondDatabase)
+                            If reader.HasRows Then
                                 DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                             Else
                                 DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
-                                Recr = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", " & RangeStartMinute & ", " & FontSizeStep & ")", QueryMode.SecondDatabase, "")
-                                If Recr = 1 Then
+                                rowsChanged = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", " & RangeStartMinute & ", " & FontSizeStep & ")", QueryMode.SecondDatabase, "")
+                                If rowsChanged = 1 Then
                                     TotRese = True
                                 End If
                             End If
@@ -325,8 +325,8 @@ Partial Public NotInheritable Class CalendarForm
                     ScheduleDatabase.ValidateClock()
                 End If
 
-            Catch As__Excep1 As Exception
-                MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
                 Cursor = Cursors.Default 'default cursor
             End Try
@@ -348,8 +348,8 @@ Partial Public NotInheritable Class CalendarForm
                 Return
             End If
             MessageBox.Show("This appointment could not be updated.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        Catch As__Excep1 As Exception
-            MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default 'default cursor
         End Try
@@ -368,8 +368,8 @@ Partial Public NotInheritable Class CalendarForm
                 Return
             End If
             MessageBox.Show("This appointment could not be updated.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        Catch As__Excep1 As Exception
-            MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default 'default cursor
         End Try
@@ -388,8 +388,8 @@ Partial Public NotInheritable Class CalendarForm
                 Return
             End If
             MessageBox.Show("This appointment could not be updated.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        Catch As__Excep1 As Exception
-            MessageBox.Show("An error occurred: " & As__Excep1.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             Cursor = Cursors.Default 'default cursor
         End Try

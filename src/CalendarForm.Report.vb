@@ -34,9 +34,9 @@ Partial Public NotInheritable Class CalendarForm
         Dim str1 As String
         Dim Tipogg As String
         Dim FontSize As Integer
-        Dim myCmd4 As New OleDbCommand
-        Dim pathjjj As String
-        Dim accessconn11 As OleDbConnection
+        Dim command As New OleDbCommand
+        Dim connectionString As String
+        Dim connection As OleDbConnection
         Dim appoint As String
 
         Dim AppointStartora As String
@@ -52,11 +52,11 @@ Partial Public NotInheritable Class CalendarForm
         ' The saved font size is read as text with "8" as the default. It is turned into an
         ' Integer here, so a value that is not a number fails before the grid is touched.
         FontSize = GetSetting(My.Application.Info.ProductName, "Opzioni", "Fontsize", "8")
-        pathjjj = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source= " & AppSettings.SecondDatabase & " "
-        accessconn11 = New OleDbConnection(pathjjj)
-        accessconn11.Open()
+        connectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source= " & AppSettings.SecondDatabase & " "
+        connection = New OleDbConnection(connectionString)
+        connection.Open()
         Try
-        myCmd4.Connection = accessconn11
+        command.Connection = connection
 
 
         ' The grid's Redraw value is saved before it is switched off below. It is put back at the
@@ -93,7 +93,7 @@ Partial Public NotInheritable Class CalendarForm
         ' Only the header row is kept, which clears the previous report before this one is filled.
         Gridriep.Rows.Count = 1
 
-        With myCmd4
+        With command
 
             ' mode picks the filter: 1 whole period, 2 one user, 3 completed, 4 visible, 5
             ' priority 2, 6 reminder set, 7 not completed, 8 and 14 bookmarked, 9 reserved, 10 the
@@ -215,7 +215,7 @@ Partial Public NotInheritable Class CalendarForm
         ' rows from the recurrence pass further down.
         If mode <> 12 And mode <> 16 Then
 
-            adapterrip = myCmd4.ExecuteReader()
+            adapterrip = command.ExecuteReader()
 
             If adapterrip.HasRows Then
 
@@ -589,7 +589,7 @@ Partial Public NotInheritable Class CalendarForm
         '********* Ciclo Rip *********************
 
 
-        With myCmd4
+        With command
 
             If mode = 1 Then
 
@@ -989,7 +989,7 @@ Partial Public NotInheritable Class CalendarForm
         ' rows read in the first pass. The command text still holds the first query at this point.
         If mode <> 10 And mode <> 13 Then
 
-            adapterrip = myCmd4.ExecuteReader
+            adapterrip = command.ExecuteReader
 
             If adapterrip.HasRows Then
 
@@ -1146,7 +1146,7 @@ Partial Public NotInheritable Class CalendarForm
 
 
 
-            If accessconn11.State <> ConnectionState.Closed Then accessconn11.Close()
+            If connection.State <> ConnectionState.Closed Then connection.Close()
 
         End If
 
@@ -1229,7 +1229,7 @@ Partial Public NotInheritable Class CalendarForm
         Gridriep = Nothing
 
         Finally
-            If accessconn11.State <> ConnectionState.Closed Then accessconn11.Close()
+            If connection.State <> ConnectionState.Closed Then connection.Close()
         End Try
 
     End Sub

@@ -98,17 +98,17 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     Private Sub PrintView(ByVal e As Object, ByVal [as] As EventArgs) Handles PrintButton.Click
         Try
-            Dim dasdasdasd As System.Drawing.Printing.PrintDocument
+            Dim printDocument As System.Drawing.Printing.PrintDocument
             If ViewMode = 0 Then
-                dasdasdasd = GetResultGrid.PrintParameters.PrintDocument
+                printDocument = GetResultGrid.PrintParameters.PrintDocument
                 ' Margins are in hundredths of an inch, so 150 gives a 1.5 inch left margin on the
                 ' landscape page.
-                With dasdasdasd.DefaultPageSettings
+                With printDocument.DefaultPageSettings
                     .Landscape = True
                     .Margins.Left = 150
                 End With
                 GetPrintDialog.Reset()
-                GetPrintDialog.Document = dasdasdasd
+                GetPrintDialog.Document = printDocument
                 GetPrintDialog.AllowSomePages = True
                 ' If the dialog is cancelled, the method leaves without opening the print form
                 ' below.
@@ -116,7 +116,7 @@ Partial Public Class CalendarForm
                     Me.Cursor = Cursors.WaitCursor
                     ' The printer chosen in the dialog is copied onto the grid's document before
                     ' PrintGrid, which shows its own dialog again because of ShowPrintDialog.
-                    dasdasdasd.DefaultPageSettings.PrinterSettings = GetPrintDialog.PrinterSettings
+                    printDocument.DefaultPageSettings.PrinterSettings = GetPrintDialog.PrinterSettings
                     GetResultGrid.PrintParameters.HeaderFont = New System.Drawing.Font(ResourceStrings.GetString(-2071570018), 12, System.Drawing.FontStyle.Bold)
                     GetResultGrid.PrintParameters.FooterFont = New System.Drawing.Font(ResourceStrings.GetString(-2071570004), 8, System.Drawing.FontStyle.Italic)
                     GetResultGrid.PrintGrid(ResourceStrings.GetString(-2071496271), PrintGridFlags.FitToPageWidth Or PrintGridFlags.ShowPrintDialog, ResourceStrings.GetString(-2071496245) & Format(Now, ResourceStrings.GetString(-2071582766)), ResourceStrings.GetString(-2071569948))

@@ -40,10 +40,10 @@ Partial Public NotInheritable Class DocumentEditorForm
         ' The steps run in order, and the first failure skips the rest. A bad height, for example,
         ' leaves the font, colours, option and auto-save at their designer values.
         Try
-            Dim mida_llestra As Integer = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071578734), ResourceStrings.GetString(-2071578714)))
+            Dim fontSize As Integer = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071578734), ResourceStrings.GetString(-2071578714)))
             Me.Width = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071579578), ResourceStrings.GetString(-2071499995)))
             Me.Height = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071579568), ResourceStrings.GetString(-2071499989)))
-            editorBox.Font = New System.Drawing.Font(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071578751), ResourceStrings.GetString(-2071586585)), mida_llestra, System.Drawing.FontStyle.Regular)
+            editorBox.Font = New System.Drawing.Font(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071578751), ResourceStrings.GetString(-2071586585)), fontSize, System.Drawing.FontStyle.Regular)
             ' A stored value equal to its own default means no colour was chosen, so a random
             ' colour is used instead.
             If GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071569546), ResourceStrings.GetString(-2071521069), ResourceStrings.GetString(-2071520918)) = ResourceStrings.GetString(-2071520918) Then

@@ -3,14 +3,14 @@ Imports System.IO
 Public Class EntryForm
     Public IsOpen As Boolean
     Public Resizing As Boolean
-    Dim nChFZ As Integer
+    Dim nextPrintChar As Integer
     Public FilterEnabled As Boolean
     Public AutoSave As Boolean = True
     Public IsDirty As Boolean
 
     Public Sub SaveRecord()
         Dim strExtensio As String
-        Dim objocnBD As OleDb.OleDbCommand = New OleDb.OleDbCommand
+        Dim command As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim ObjConnection As OleDb.OleDbConnection
         Dim intRecords As Integer
         Dim paramBinary As OleDb.OleDbParameter
@@ -28,7 +28,7 @@ Public Class EntryForm
             strExtensio = "Provider=VFPOLEDB;Data Source=" & AppSettings.ThirdDatabase & AuthorizationForm.gs_BD_Lugar3 & ";Collating Sequence=MACHINE"
             ObjConnection = New OleDb.OleDbConnection(strExtensio)
             ObjConnection.Open()
-            objocnBD.Connection = ObjConnection
+            command.Connection = ObjConnection
             CalendarForm2.PrepareRefresh()
             ' The date and time texts are joined and parsed with the current culture; ToOADate
             ' then keeps the day in the integer part and the time of day in the fraction.
@@ -70,16 +70,16 @@ Public Class EntryForm
                 ' With no key in RecordLabel a new row is inserted; otherwise the row whose
                 ' AutoInc equals that key is updated, and a non-numeric key makes CLng throw into
                 ' the Catch below.
-                objocnBD.CommandText = "INSERT INTO NOTAS (inicio, fin, lapdiff, soloalertas, anchura, altura, TEXTO) VALUES (" & _
+                command.CommandText = "INSERT INTO NOTAS (inicio, fin, lapdiff, soloalertas, anchura, altura, TEXTO) VALUES (" & _
                                        Replace(CStr(horaIni), ",", ".") & ", " & _
                                        Replace(CStr(horafin), ",", ".") & "," & CStr(pdiffNotas) & ", ?, " & _
                                        CStr(anchura) & ", " & CStr(altura) & ", ?)"
-                objocnBD.Parameters.Add(paramAlerta)
+                command.Parameters.Add(paramAlerta)
                 paramBinary.Value = BodyText.Text
-                objocnBD.Parameters.Add(paramBinary)
-                intRecords = objocnBD.ExecuteNonQuery
+                command.Parameters.Add(paramBinary)
+                intRecords = command.ExecuteNonQuery
                 If intRecords = 1 Then
-                    objocnBD.Dispose()
+                    command.Dispose()
                 Else
                     MessageBox.Show("No se ha podido grabar las notas en su base de datos?" & vbNewLine &
                                     "Lo sentimos, pero no se actualizo ningun registro", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -93,7 +93,7 @@ Public Class EntryForm
                 ' Parameters are matched by position, not by name: the first ? is soloalertas and
                 ' the second is TEXTO, so the Add calls must stay in that order in both
                 ' statements.
-                objocnBD.CommandText = "UPDATE NOTAS SET inicio = " &
+                command.CommandText = "UPDATE NOTAS SET inicio = " &
                                        Replace(CStr(horaIni), ",", ".") &
                                        ", fin = " &
                                        Replace(CStr(horafin), ",", ".") &
@@ -101,10 +101,10 @@ Public Class EntryForm
                                        ", soloalertas = ?, anchura = " & CStr(anchura) &
                                        ", altura = " & CStr(altura) &
                                        ", TEXTO = ? Where AutoInc = " & CStr(CLng(RecordLabel.Text))
-                objocnBD.Parameters.Add(paramAlerta)
+                command.Parameters.Add(paramAlerta)
                 paramBinary.Value = BodyText.Text
-                objocnBD.Parameters.Add(paramBinary)
-                intRecords = objocnBD.ExecuteNonQuery
+                command.Parameters.Add(paramBinary)
+                intRecords = command.ExecuteNonQuery
                 If intRecords = 1 Then
                     If ObjConnection.State <> ConnectionState.Closed Then
                         ObjConnection.Close()
@@ -120,7 +120,7 @@ Public Class EntryForm
                     Exit Sub
                 End If
             End If
-            objocnBD.Dispose()
+            command.Dispose()
             ObjConnection.Close()
             ' IsDirty is cleared before Me.Close so the FormClosing prompt does not fire for a
             ' note just saved. After a failed write the form stays open and IsDirty is unchanged.
@@ -409,24 +409,24 @@ Public Class EntryForm
     End Sub
 
     ''' <summary>
-    ''' nChFZ is the character position where the next page starts, so it must be zero before each
+    ''' nextPrintChar is the character position where the next page starts, so it must be zero before each
     ''' print job.
     ''' </summary>
     Private Sub DocumentToPrint_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) _
     Handles DocumentToPrint.BeginPrint
-        nChFZ = 0
+        nextPrintChar = 0
     End Sub
 
     ''' <summary>
-    ''' Each page rebuilds the text and prints from nChFZ; the position returned by PrintRichText
+    ''' Each page rebuilds the text and prints from nextPrintChar; the position returned by PrintRichText
     ''' carries over to the next page until it reaches TextLength.
     ''' </summary>
     Private Sub DocumentToPrint_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
     Handles DocumentToPrint.PrintPage
         Dim rtb As New PrintingRichTextBox
         rtb.Text = BodyText.Text
-        nChFZ = rtb.PrintRichText(nChFZ, rtb.TextLength, e)
-        If nChFZ < rtb.TextLength Then
+        nextPrintChar = rtb.PrintRichText(nextPrintChar, rtb.TextLength, e)
+        If nextPrintChar < rtb.TextLength Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False

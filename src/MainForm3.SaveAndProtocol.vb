@@ -43,10 +43,10 @@ Partial Public NotInheritable Class MainForm3
     ' The protocol register is in the place 1 database (AppSettings.FirstDatabase folder), and its
     ' documents in a folder under it.
     Private Const strCnProt As String = AuthorizationForm.gs_OleDb_Jet
-    Private Const Path_Protocollo_xXX As String = AuthorizationForm.gs_BD_Psw_Lugar1
-    Private Const Path_Doc_xXX As String = "/Documenti/"
+    Private Const ProtocolDatabase As String = AuthorizationForm.gs_BD_Psw_Lugar1
+    Private Const DocumentsFolder As String = "/Documenti/"
     ' Separator before the file name in a chosen path.
-    Private ReadOnly strVirgola As String = Path.DirectorySeparatorChar
+    Private ReadOnly PathSeparator As String = Path.DirectorySeparatorChar
     ' Query of the recipients listed in the two note combos.
     Private Const ComboDestinatario As String = "SELECT Nessuno FROM Destinatari ORDER BY Nessuno"
 
@@ -254,7 +254,7 @@ Partial Public NotInheritable Class MainForm3
                         End Select
                     End If
 
-                    Dim cnString As String = strCnProt & AppSettings.FirstDatabase & Path_Protocollo_xXX
+                    Dim cnString As String = strCnProt & AppSettings.FirstDatabase & ProtocolDatabase
 
                     conn = New OleDbConnection(cnString)
                     conn.Open()
@@ -393,7 +393,7 @@ Partial Public NotInheritable Class MainForm3
 
                 If LabelNine.Text <> String.Empty Then
 
-                    Dim cnString As String = strCnProt & AppSettings.FirstDatabase & Path_Protocollo_xXX
+                    Dim cnString As String = strCnProt & AppSettings.FirstDatabase & ProtocolDatabase
 
                     conn = New OleDbConnection(cnString)
                     conn.Open()
@@ -518,9 +518,9 @@ Partial Public NotInheritable Class MainForm3
             Dim txtPath As String = iptxtFileHistory.Text.Trim
             Dim strOrgPath As String = txtPath
 
-            If txtPath.Contains(strVirgola) Then
+            If txtPath.Contains(PathSeparator) Then
 
-                Dim thePosition As Integer = txtPath.LastIndexOf(strVirgola)
+                Dim thePosition As Integer = txtPath.LastIndexOf(PathSeparator)
                 Dim strFileName As String
 
                 If thePosition = txtPath.Length Then
@@ -529,7 +529,7 @@ Partial Public NotInheritable Class MainForm3
 
                 Else
 
-                    ' The file name is the text after the last strVirgola, and the destination
+                    ' The file name is the text after the last PathSeparator, and the destination
                     ' path is built from that name alone.
                     strFileName = txtPath.Substring(thePosition + 1)
                     strOrgPath = strFileName
@@ -537,18 +537,18 @@ Partial Public NotInheritable Class MainForm3
                 End If
 
                 If Not File.Exists(String.Empty & AppSettings.FirstDatabase _
-                    & Path_Doc_xXX & strOrgPath & String.Empty) Then
+                    & DocumentsFolder & strOrgPath & String.Empty) Then
 
                     Dim strSourceFileName As String = iptxtFileHistory.Text
                     File.Copy(strSourceFileName, String.Empty & AppSettings.FirstDatabase _
-                    & Path_Doc_xXX & strOrgPath & String.Empty)
+                    & DocumentsFolder & strOrgPath & String.Empty)
 
                 Else
 
                     Dim myResult As DialogResult = MessageBox.Show( _
                     "Selezionare 'Ok' per sovrascrivere il documento selezionato." & vbCrLf _
                     & "Selezionare 'No' per spostare il documento selezionato in: " _
-                    & Path_Doc_xXX & " rinominandolo." & vbCrLf _
+                    & DocumentsFolder & " rinominandolo." & vbCrLf _
                     & "Selezionare 'Annulla' per annullare.", _
                     AppSettings.ErrorCaption, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 
@@ -563,12 +563,12 @@ Partial Public NotInheritable Class MainForm3
                         ' Yes replaces the existing file. It is deleted first because File.Copy
                         ' without overwrite throws when the target exists.
                         File.Delete(String.Empty & AppSettings.FirstDatabase _
-                       & Path_Doc_xXX & strOrgPath & String.Empty)
+                       & DocumentsFolder & strOrgPath & String.Empty)
 
                         Dim strSourceFileName As String = iptxtFileHistory.Text
 
                         File.Copy(strSourceFileName, String.Empty & AppSettings.FirstDatabase _
-                        & Path_Doc_xXX & strOrgPath & String.Empty)
+                        & DocumentsFolder & strOrgPath & String.Empty)
 
                     End If
 
@@ -581,7 +581,7 @@ Partial Public NotInheritable Class MainForm3
                 ' Without a separator nothing is copied. The text is taken as a name already in
                 ' the documents folder, and a missing file only raises a message.
                 If Not File.Exists(String.Empty & AppSettings.FirstDatabase _
-                    & Path_Doc_xXX & strOrgPath & String.Empty) Then
+                    & DocumentsFolder & strOrgPath & String.Empty) Then
                     MessageBox.Show( _
                     "Il percorso in cui copiare il file selezionato" & vbCrLf _
                     & "non è valido.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

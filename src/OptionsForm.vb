@@ -22,9 +22,9 @@ Public NotInheritable Class OptionsForm
             Next
             ' The stored string is converted to Integer. A non-numeric value throws, and the Catch
             ' below then skips every remaining setting.
-            Dim vVPred As Integer = GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587902), ResourceStrings.cxg(-2071583572), ResourceStrings.cxg(-2071588045))
+            Dim startViewIndex As Integer = GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587902), ResourceStrings.cxg(-2071583572), ResourceStrings.cxg(-2071588045))
             ' There are five items, so a stored index outside -1 to 4 throws.
-            VistaPredComboBox.SelectedIndex = vVPred
+            VistaPredComboBox.SelectedIndex = startViewIndex
             ' On a DropDownList this only takes effect when the stored text matches one of the
             ' listed items.
             VisibleDaysComboBox.Text = GetSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587902), ResourceStrings.cxg(-2071587881), ResourceStrings.cxg(-2071587910))

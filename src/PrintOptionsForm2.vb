@@ -9,33 +9,33 @@ Public NotInheritable Class PrintOptionsForm2
 
 #Region "Funciones privadas"
     Private Sub ConfiguraImpresion()
-        Dim lsST As String
-        Dim lsSSt As String
+        Dim title As String
+        Dim subTitle As String
 
         Try
 
-            lsST = cTitulo
-            lsSSt = cSubTitulo
+            title = cTitulo
+            subTitle = cSubTitulo
 
             'Datos necesarios para imprimir
             If My.Forms.dbo.ViewMode = enumVista.enuVDia Then
                 ' In the day view the hour text is appended to cSubTitulo; the week and month
                 ' views replace the subtitle entirely.
                 If optCompleto.Checked Then
-                    lsSSt = lsSSt & "de " & numDesde.Value & " a " & numHasta.Value & " horas"
+                    subTitle = subTitle & "de " & numDesde.Value & " a " & numHasta.Value & " horas"
                 Else
-                    lsSSt = lsSSt & "Día completo"
+                    subTitle = subTitle & "Día completo"
                 End If
-                My.Forms.dbo.DayView.PrintTitle = lsST
-                My.Forms.dbo.DayView.PrintSubTitle = lsSSt
+                My.Forms.dbo.DayView.PrintTitle = title
+                My.Forms.dbo.DayView.PrintSubTitle = subTitle
             Else
                 If My.Forms.dbo.ViewMode = enumVista.enuVMes Then
-                    lsSSt = "Del " & Format(My.Forms.dbo.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
+                    subTitle = "Del " & Format(My.Forms.dbo.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
                 Else
-                    lsSSt = "Del " & Format(My.Forms.dbo.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
+                    subTitle = "Del " & Format(My.Forms.dbo.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
                 End If
-                My.Forms.dbo.Calendar.PrintPageTitleText = lsST
-                My.Forms.dbo.Calendar.PrintPageSubTitleText = lsSSt
+                My.Forms.dbo.Calendar.PrintPageTitleText = title
+                My.Forms.dbo.Calendar.PrintPageSubTitleText = subTitle
             End If
 
         Catch objErr As System.Exception

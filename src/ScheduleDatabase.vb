@@ -44,7 +44,7 @@ Public Module ScheduleDatabase
     ''' <summary>
     ''' Counts the entries that fall on dtsca. Repeating entries are matched through their next
     ''' occurrence, and ranged entries count when dtsca lies inside their range. On any error it
-    ''' returns 0, because tpsc is only set after both queries finish.
+    ''' returns 0, because result is only set after both queries finish.
     ''' </summary>
     Public Function CountAppointmentsOn(ByVal dtsca As Date) As Integer
         Dim comm_2 As New OleDb.OleDbCommand
@@ -53,12 +53,12 @@ Public Module ScheduleDatabase
         Dim dbo As OleDb.OleDbConnection
         Dim dtini As Date
         Dim cnt As Integer
-        Dim tpsc As Integer
+        Dim result As Integer
         Dim i As Integer
         Dim x As Double
 
         Try
-            tpsc = 0
+            result = 0
             cnt = 0
             con = ResourceStrings.GetString(-2071586429) & AppSettings.SecondDatabase & ResourceStrings.GetString(-2071586557)
             dbo = New OleDb.OleDbConnection(con)
@@ -107,19 +107,19 @@ Public Module ScheduleDatabase
                     Next
                 Loop
             End If
-            tpsc = cnt
+            result = cnt
 
             If Not rs.IsClosed Then rs.Close()
             comm_2.Dispose()
             If dbo.State = ConnectionState.Open Then dbo.Close()
 
         Catch ex As Exception
-            tpsc = 0
+            result = 0
             MessageBox.Show("Errore durante il conteggio degli appuntamenti in scadenza " & ex.Message & vbCrLf, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
 
-        Return tpsc
+        Return result
 
     End Function
 
@@ -196,7 +196,7 @@ Public Module ScheduleDatabase
     ''' message is shown and the form is closed.
     ''' </summary>
     Public Sub LoadRecordForm(ByVal adr As Long, ByVal mintopmost As Integer)
-        Dim fus As New BookingForm
+        Dim editor As New BookingForm
         Dim rs As OleDb.OleDbDataReader
         Dim vi As Integer
         Dim tdate As Date
@@ -207,58 +207,58 @@ Public Module ScheduleDatabase
             rs = DataAccess.DataAccess.OpenReader(ResourceStrings.GetString(-2071513658) & adr, QueryMode.Segnalazioni)
             If rs.HasRows = True Then
                 rs.Read()
-                If mintopmost = 1 Then fus.TopMost = True
-                fus.Show()
+                If mintopmost = 1 Then editor.TopMost = True
+                editor.Show()
 
                 ' A null stored size falls back to the value read with GetSetting.
                 If IsDBNull(rs.Item(ResourceStrings.GetString(-2071579578))) Then
-                    fus.Width = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071579578), ResourceStrings.GetString(-2071514043)))
+                    editor.Width = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071579578), ResourceStrings.GetString(-2071514043)))
                 Else
-                    fus.Width = CInt(rs.Item(ResourceStrings.GetString(-2071579578)))
+                    editor.Width = CInt(rs.Item(ResourceStrings.GetString(-2071579578)))
                 End If
 
                 If IsDBNull(rs.Item(ResourceStrings.GetString(-2071579568))) Then
-                    fus.Height = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071579568), ResourceStrings.GetString(-2071514037)))
+                    editor.Height = CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071579568), ResourceStrings.GetString(-2071514037)))
                 Else
-                    fus.Height = CInt(rs.Item(ResourceStrings.GetString(-2071579568)))
+                    editor.Height = CInt(rs.Item(ResourceStrings.GetString(-2071579568)))
                 End If
 
 
-                fus.SubjectBox.Text = rs.Item(ResourceStrings.GetString(-2071584051)).ToString
+                editor.SubjectBox.Text = rs.Item(ResourceStrings.GetString(-2071584051)).ToString
 
                 If GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071533978), ResourceStrings.GetString(-2071584733)) = ResourceStrings.GetString(-2071584726) Then
-                    fus.StyleCheckBox2.Visible = True
+                    editor.StyleCheckBox2.Visible = True
                 End If
                 ' A stored time of -1 means no time. The date is built at minute 0, and the time
                 ' box below is left unset.
                 tdate = ScheduleHelpers.BuildDateTimeFromParts(rs(ResourceStrings.GetString(-2071588288)), CInt(IIf(CInt(rs(ResourceStrings.GetString(-2071548549))) = -1, 0, CInt(rs(ResourceStrings.GetString(-2071548549))))))
                 tdate1 = ScheduleHelpers.BuildDateTimeFromParts(rs(ResourceStrings.GetString(-2071584044)), CInt(IIf(CInt(rs(ResourceStrings.GetString(-2071487311))) = -1, 0, CInt(rs(ResourceStrings.GetString(-2071487311))))))
 
-                fus.StartDateEdit.Value = tdate.Date
-                fus.EndDateEdit.Value = tdate1.Date
+                editor.StartDateEdit.Value = tdate.Date
+                editor.EndDateEdit.Value = tdate1.Date
 
-                If CInt(rs(ResourceStrings.GetString(-2071548549))) <> -1 Then fus.StartTimeEdit.Value = tdate.TimeOfDay
-                If CInt(rs(ResourceStrings.GetString(-2071548800))) <> -1 Then fus.EndTimeEdit.Value = tdate1.TimeOfDay
+                If CInt(rs(ResourceStrings.GetString(-2071548549))) <> -1 Then editor.StartTimeEdit.Value = tdate.TimeOfDay
+                If CInt(rs(ResourceStrings.GetString(-2071548800))) <> -1 Then editor.EndTimeEdit.Value = tdate1.TimeOfDay
 
                 If CDbl(rs(ResourceStrings.GetString(-2071548924))) > 0 Then
-                    fus.HiddenComboBox1.Text = rs(ResourceStrings.GetString(-2071548924))
-                    fus.ToolButton13.Enabled = True
+                    editor.HiddenComboBox1.Text = rs(ResourceStrings.GetString(-2071548924))
+                    editor.ToolButton13.Enabled = True
 
                 End If
 
 
-                fus.TextEditor.Rtf = rs(ResourceStrings.GetString(-2071588057))
-                If rs(ResourceStrings.GetString(-2071543853)).ToString <> String.Empty Then fus.TextEditor.BackColor = Color.FromArgb(rs(ResourceStrings.GetString(-2071543853)))
+                editor.TextEditor.Rtf = rs(ResourceStrings.GetString(-2071588057))
+                If rs(ResourceStrings.GetString(-2071543853)).ToString <> String.Empty Then editor.TextEditor.BackColor = Color.FromArgb(rs(ResourceStrings.GetString(-2071543853)))
                 ' Stored category values start at 2, so 2 maps to the first list entry.
-                fus.StyleComboBox1.SelectedIndex = CInt(rs(ResourceStrings.GetString(-2071506333))) - 2
+                editor.StyleComboBox1.SelectedIndex = CInt(rs(ResourceStrings.GetString(-2071506333))) - 2
 
                 ' Values outside 0 to 2 leave all three importance buttons unchecked.
                 If CInt(rs(ResourceStrings.GetString(-2071548725))) = 0 Then
-                    fus.ViewRadioButton3.Checked = True
+                    editor.ViewRadioButton3.Checked = True
                 ElseIf CInt(rs(ResourceStrings.GetString(-2071548725))) = 1 Then
-                    fus.ViewRadioButton2.Checked = True
+                    editor.ViewRadioButton2.Checked = True
                 ElseIf CInt(rs(ResourceStrings.GetString(-2071548725))) = 2 Then
-                    fus.ViewRadioButton1.Checked = True
+                    editor.ViewRadioButton1.Checked = True
                 End If
 
 
@@ -268,23 +268,23 @@ Public Module ScheduleDatabase
                     vi = CInt(rs(ResourceStrings.GetString(-2071548706)))
 
                     If vi = 1 Then
-                        fus.StyleComboBox3.SelectedIndex() = 1
+                        editor.StyleComboBox3.SelectedIndex() = 1
                     ElseIf vi = 7 Then
-                        fus.StyleComboBox3.SelectedIndex() = 2
+                        editor.StyleComboBox3.SelectedIndex() = 2
                     ElseIf vi = 30 Then
-                        fus.StyleComboBox3.SelectedIndex() = 3
+                        editor.StyleComboBox3.SelectedIndex() = 3
                     ElseIf vi = 60 Then
-                        fus.StyleComboBox3.SelectedIndex() = 4
+                        editor.StyleComboBox3.SelectedIndex() = 4
                     ElseIf vi = 90 Then
-                        fus.StyleComboBox3.SelectedIndex() = 5
+                        editor.StyleComboBox3.SelectedIndex() = 5
                     ElseIf vi = 180 Then
-                        fus.StyleComboBox3.SelectedIndex() = 6
+                        editor.StyleComboBox3.SelectedIndex() = 6
                     ElseIf vi = 360 Then
-                        fus.StyleComboBox3.SelectedIndex() = 7
+                        editor.StyleComboBox3.SelectedIndex() = 7
                     End If
 
                 Else
-                    fus.StyleComboBox3.SelectedIndex() = 0
+                    editor.StyleComboBox3.SelectedIndex() = 0
                 End If
 
                 ' Offsets below 100 follow the same rule as ScheduleReminders: 0 and negatives are
@@ -294,42 +294,42 @@ Public Module ScheduleDatabase
 
                     vi = CInt(rs(ResourceStrings.GetString(-2071548704)))
                     If vi = 0 Then
-                        fus.StyleComboBox2.SelectedIndex() = 1
+                        editor.StyleComboBox2.SelectedIndex() = 1
                     ElseIf vi = -10 Then
-                        fus.StyleComboBox2.SelectedIndex() = 2
+                        editor.StyleComboBox2.SelectedIndex() = 2
                     ElseIf vi = -30 Then
-                        fus.StyleComboBox2.SelectedIndex() = 3
+                        editor.StyleComboBox2.SelectedIndex() = 3
                     ElseIf vi = -60 Then
-                        fus.StyleComboBox2.SelectedIndex() = 4
+                        editor.StyleComboBox2.SelectedIndex() = 4
                     ElseIf vi = -120 Then
-                        fus.StyleComboBox2.SelectedIndex() = 5
+                        editor.StyleComboBox2.SelectedIndex() = 5
                     ElseIf vi = -180 Then
-                        fus.StyleComboBox2.SelectedIndex() = 6
+                        editor.StyleComboBox2.SelectedIndex() = 6
                     ElseIf vi = 1 Then
-                        fus.StyleComboBox2.SelectedIndex() = 7
+                        editor.StyleComboBox2.SelectedIndex() = 7
                     ElseIf vi = 2 Then
-                        fus.StyleComboBox2.SelectedIndex() = 8
+                        editor.StyleComboBox2.SelectedIndex() = 8
                     ElseIf vi = 3 Then
-                        fus.StyleComboBox2.SelectedIndex() = 9
+                        editor.StyleComboBox2.SelectedIndex() = 9
                     ElseIf vi = 7 Then
-                        fus.StyleComboBox2.SelectedIndex() = 10
+                        editor.StyleComboBox2.SelectedIndex() = 10
                     ElseIf vi = 14 Then
-                        fus.StyleComboBox2.SelectedIndex() = 11
+                        editor.StyleComboBox2.SelectedIndex() = 11
                     ElseIf vi = 30 Then
-                        fus.StyleComboBox2.SelectedIndex() = 12
+                        editor.StyleComboBox2.SelectedIndex() = 12
                     End If
 
                 Else
-                    fus.StyleComboBox2.SelectedIndex() = 0
+                    editor.StyleComboBox2.SelectedIndex() = 0
                 End If
 
-                If rs(ResourceStrings.GetString(-2071548745)) Then fus.StyleCheckBox1.Checked = True
+                If rs(ResourceStrings.GetString(-2071548745)) Then editor.StyleCheckBox1.Checked = True
 
 
                 If Not IsDBNull(rs(ResourceStrings.GetString(-2071583471))) Then
-                    If CStr(rs(ResourceStrings.GetString(-2071583471))) <> String.Empty Then fus.StyleCheckBox2.Checked = True
+                    If CStr(rs(ResourceStrings.GetString(-2071583471))) <> String.Empty Then editor.StyleCheckBox2.Checked = True
                 End If
-                fus.ToolButton4.Enabled = True
+                editor.ToolButton4.Enabled = True
             End If
 
             If Not rs.IsClosed Then rs.Close()
@@ -339,28 +339,28 @@ Public Module ScheduleDatabase
             If rs.HasRows Then
                 ' The leading empty entry goes into both lists together so their indexes stay
                 ' aligned. It is only added when rows exist.
-                fus.SelectionComboBox2.Items.Add(String.Empty)
-                fus.HiddenComboBox3.Items.Add(String.Empty)
+                editor.SelectionComboBox2.Items.Add(String.Empty)
+                editor.HiddenComboBox3.Items.Add(String.Empty)
                 Do While rs.Read()
-                    fus.SelectionComboBox2.Items.Add(rs(ResourceStrings.GetString(-2071588715)).ToString)
-                    fus.HiddenComboBox3.Items.Add(rs(ResourceStrings.GetString(-2071565130)).ToString)
+                    editor.SelectionComboBox2.Items.Add(rs(ResourceStrings.GetString(-2071588715)).ToString)
+                    editor.HiddenComboBox3.Items.Add(rs(ResourceStrings.GetString(-2071565130)).ToString)
                 Loop
             End If
             If Not rs.IsClosed Then rs.Close()
             DataAccess.DataAccess.CloseConnection(QueryMode.Segnalazioni)
 
-            fus.LoadGrid()
+            editor.LoadGrid()
 
-            fus.ToolButton1.Enabled = True
-            fus.TextEditor.Focus()
+            editor.ToolButton1.Enabled = True
+            editor.TextEditor.Focus()
             ' This is set last, so the values loaded above do not count as unsaved edits.
-            fus.IsDirty = False
-            fus.BringToFront()
+            editor.IsDirty = False
+            editor.BringToFront()
 
 
         Catch ex As Exception
             MessageBox.Show("Errore visualizza modifica appuntamento " & ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            fus.Close()
+            editor.Close()
         End Try
     End Sub
 
@@ -370,7 +370,7 @@ Public Module ScheduleDatabase
     ''' list's dirty flag clears in every case.
     ''' </summary>
     Public Sub ValidateAppointmentSlot(ByVal dti As Double, ByVal mintopmost As Integer)
-        Dim aspnt As Integer
+        Dim insertedCount As Integer
         Dim rs As OleDb.OleDbDataReader
         Dim imin, imax As Integer
         Dim chek As Boolean
@@ -389,8 +389,8 @@ Public Module ScheduleDatabase
 
             ' Quotes in the item data are doubled so they stay inside the SQL string literal.
             ' Execute returns the number of affected rows, and 0 means nothing was inserted.
-            aspnt = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071570732) & Replace(CStr(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''") & "','');", QueryMode.Segnalazioni, "")
-            If aspnt = 0 Then
+            insertedCount = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071570732) & Replace(CStr(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''") & "','');", QueryMode.Segnalazioni, "")
+            If insertedCount = 0 Then
                 MessageBox.Show(ResourceStrings.GetString(-2071487279), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 chek = True
@@ -417,8 +417,8 @@ Public Module ScheduleDatabase
                     MessageBox.Show("Nella giornata selezionata esiste già un app che termina alle " & imin & ":" & imax & " e non è possibile inserire un altro appuntamento in questo slot.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Else
-                    aspnt = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486548) & Replace(CStr(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''"), QueryMode.Segnalazioni, "")
-                    If aspnt = 0 Then
+                    insertedCount = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486548) & Replace(CStr(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''"), QueryMode.Segnalazioni, "")
+                    If insertedCount = 0 Then
                         MessageBox.Show(ResourceStrings.GetString(-2071486534) & imin & ":" & imax & ResourceStrings.GetString(-2071546165), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         chek = True
@@ -458,13 +458,13 @@ Public Module ScheduleDatabase
         chk = False
 
         rs = DataAccess.DataAccess.OpenReader(ResourceStrings.GetString(-2071501310) & dti, QueryMode.Segnalazioni)
-        Dim aspnt, imin, imax As Integer
+        Dim insertedCount, imin, imax As Integer
         If Not rs.HasRows Then
             rs.Close()
             DataAccess.DataAccess.CloseConnection(QueryMode.Segnalazioni)
 
-            aspnt = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486478) & idapp & ResourceStrings.GetString(-2071507607), QueryMode.Segnalazioni, "")
-            If aspnt = 0 Then
+            insertedCount = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486478) & idapp & ResourceStrings.GetString(-2071507607), QueryMode.Segnalazioni, "")
+            If insertedCount = 0 Then
                 MessageBox.Show(ResourceStrings.GetString(-2071487279), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 chk = True
@@ -507,9 +507,9 @@ Public Module ScheduleDatabase
                             MessageBox.Show("Nella giornata selezionata esiste già un app che termina alle " & imin & ":" & imax & " e non è possibile inserire un altro appuntamento in questo slot.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                         Else
-                            aspnt = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486548) & ids(i), QueryMode.Segnalazioni, "")
+                            insertedCount = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486548) & ids(i), QueryMode.Segnalazioni, "")
 
-                            If aspnt = 0 Then
+                            If insertedCount = 0 Then
                                 MessageBox.Show(ResourceStrings.GetString(-2071486534) & imin & ":" & imax & ResourceStrings.GetString(-2071546165), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Else
                                 chk = True
@@ -572,7 +572,7 @@ Public Module ScheduleDatabase
 
         Dim rs As OleDb.OleDbDataReader
         Dim dtavviso As Date
-        Dim dcns As Date
+        Dim startTime As Date
         Dim nxt As Double
         Dim dtallarme As Date
         Dim chk As Boolean = False
@@ -584,11 +584,11 @@ Public Module ScheduleDatabase
             Do While rs.Read()
                 Dim rdnt As String = rs(ResourceStrings.GetString(-2071588057))
 
-                dcns = ScheduleHelpers.BuildDateTimeFromParts(rs(ResourceStrings.GetString(-2071588288)), rs(ResourceStrings.GetString(-2071548549)))
+                startTime = ScheduleHelpers.BuildDateTimeFromParts(rs(ResourceStrings.GetString(-2071588288)), rs(ResourceStrings.GetString(-2071548549)))
 
                 ' A Nothing result queues no reminder for this row.
-                If dcns = Nothing Then
-                ElseIf dcns < Now And CInt(rs(ResourceStrings.GetString(-2071548706))) > 0 Then
+                If startTime = Nothing Then
+                ElseIf startTime < Now And CInt(rs(ResourceStrings.GetString(-2071548706))) > 0 Then
                     If CInt(rs(ResourceStrings.GetString(-2071548706))) = 1 Then
                         ' For a daily repeat, the reminder is today at the stored start minute
                         ' plus the offset in minutes. If that time has already passed, it moves to
@@ -602,7 +602,7 @@ Public Module ScheduleDatabase
                             ' The start is shifted by the offset in minutes first. The next
                             ' matching day is then searched from that shifted day, and the shifted
                             ' time of day is kept.
-                            dtallarme = dcns
+                            dtallarme = startTime
                             dtallarme = DateAdd(DateInterval.Minute, CInt(rs(ResourceStrings.GetString(-2071548704))), dtallarme)
                             Dim giorno As Double = dtallarme.Date.ToOADate
                             Dim minuti As Integer = dtallarme.Hour * 60 + dtallarme.Minute
@@ -622,17 +622,17 @@ Public Module ScheduleDatabase
                             End If
                         End If
                     End If
-                ElseIf dcns >= Now Then
+                ElseIf startTime >= Now Then
                     ' A reminder offset of zero or less is in minutes before the start, and a
                     ' positive one is in days before. With a 10:00 start, -30 gives 9:30 that day,
                     ' and 2 gives 10:00 two days earlier.
                     If CInt(rs(ResourceStrings.GetString(-2071548704))) <= 0 Then
-                        dtavviso = dcns
+                        dtavviso = startTime
                         dtavviso = DateAdd(DateInterval.Minute, CInt(rs(ResourceStrings.GetString(-2071548704))), dtavviso)
                         ' Only alerts that are still in the future are queued.
                         If dtavviso > Now Then QueuePendingReminder(dtavviso, CLng(rs(ResourceStrings.GetString(-2071584051))), 1)
                     Else
-                        dtavviso = dcns
+                        dtavviso = startTime
                         dtavviso = DateAdd(DateInterval.Day, -CInt(rs(ResourceStrings.GetString(-2071548704))), dtavviso)
                         If dtavviso > Now Then QueuePendingReminder(dtavviso, CLng(rs(ResourceStrings.GetString(-2071584051))), 1)
                     End If

@@ -135,7 +135,7 @@ Partial Public NotInheritable Class CalendarForm
     End Sub
 
     ' Delete appointment
-    Public Sub DeleteAppointment(ByVal appointmentId As Double, ByVal scope As Integer)
+    Public Sub DeleteAppointment(ByVal dayValue As Double, ByVal scope As Integer)
         Dim command As OleDbCommand
         command = New OleDbCommand
         DayViewPanel.Refresh()
@@ -149,22 +149,22 @@ Partial Public NotInheritable Class CalendarForm
             ' Set delete command text depending on selected scope
             If scope = 0 Then
                 If MessageBox.Show(ResourceStrings.GetString(-2071507986), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    command.CommandText = ResourceStrings.GetString(-2071508324) & CStr(appointmentId) & String.Empty
+                    command.CommandText = ResourceStrings.GetString(-2071508324) & CStr(dayValue) & String.Empty
                 Else
-                    command.CommandText = ResourceStrings.GetString(-2071508324) & CStr(appointmentId) & ResourceStrings.GetString(-2071508283)
+                    command.CommandText = ResourceStrings.GetString(-2071508324) & CStr(dayValue) & ResourceStrings.GetString(-2071508283)
                 End If
             Else
                 If MessageBox.Show(ResourceStrings.GetString(-2071508243), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     If MessageBox.Show(ResourceStrings.GetString(-2071507566), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                        command.CommandText = ResourceStrings.GetString(-2071507648) & CStr(appointmentId) & String.Empty
+                        command.CommandText = ResourceStrings.GetString(-2071507648) & CStr(dayValue) & String.Empty
                     Else
-                        command.CommandText = ResourceStrings.GetString(-2071507648) & CStr(appointmentId) & ResourceStrings.GetString(-2071507607)
+                        command.CommandText = ResourceStrings.GetString(-2071507648) & CStr(dayValue) & ResourceStrings.GetString(-2071507607)
                     End If
                 Else
                     If MessageBox.Show(ResourceStrings.GetString(-2071507566), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                        command.CommandText = ResourceStrings.GetString(-2071507648) & CStr(appointmentId) & ResourceStrings.GetString(-2071570600)
+                        command.CommandText = ResourceStrings.GetString(-2071507648) & CStr(dayValue) & ResourceStrings.GetString(-2071570600)
                     Else
-                        command.CommandText = ResourceStrings.GetString(-2071507648) & CStr(appointmentId) & ResourceStrings.GetString(-2071508283)
+                        command.CommandText = ResourceStrings.GetString(-2071507648) & CStr(dayValue) & ResourceStrings.GetString(-2071508283)
                     End If
                 End If
             End If

@@ -6,7 +6,7 @@ Partial Public NotInheritable Class CalendarForm
     '********************************************************************************************************************************
     '* CONTROLS ON BUTTONS AND MNU EVENTS
     '********************************************************************************************************************************
-    Private Sub RebuildMonthView(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenuItem.Click
+    Private Sub DeleteFromProgramMonth(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenuItem.Click
         If MessageBox.Show("Confirm the operation for the month of " & Format(AppSettings.LastRunTime, "MMMM yyyy") & "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -23,7 +23,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub RebuildYearView(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
+    Private Sub DeleteFromProgramYear(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
         If MessageBox.Show("Confirm the operation for the year " & Format(AppSettings.LastRunTime, "yyyy") & "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor

@@ -433,11 +433,11 @@ Partial Public NotInheritable Class CalendarForm
         grid = Nothing
 
     End Sub
-    Private Sub HandleGridMouseWheel(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem17.Click
+    Private Sub DeleteSelectedEntryFromMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetMenuItem17.Click
         DeleteSelectedEntry(sender, e)
     End Sub
 
-    Private Sub ForwardGridMouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportButton.Click
+    Private Sub ShowInfoWindowFromButton(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportButton.Click
         ShowInfoWindow(sender, e)
     End Sub
 
@@ -452,7 +452,7 @@ Partial Public NotInheritable Class CalendarForm
         e.AllowAdd = True
         SuppressChange = True
     End Sub
-    Private Sub ForwardAppointmentAdd(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewSplitButton.ButtonClick
+    Private Sub ShowOptionsWindowFromSplitButton(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewSplitButton.ButtonClick
         ShowOptionsWindow(sender, e)
     End Sub
 

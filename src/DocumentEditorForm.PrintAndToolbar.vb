@@ -196,7 +196,7 @@ Partial Public NotInheritable Class DocumentEditorForm
         End Try
     End Sub
 
-    Private Sub ForwardDefaultClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveButton.Click
+    Private Sub SaveFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveButton.Click
         OnAutoSaveTick(sender, e)
     End Sub
 
@@ -204,19 +204,19 @@ Partial Public NotInheritable Class DocumentEditorForm
         ShowPrintDialog(sender, e)
     End Sub
 
-    Private Sub ForwardSecondaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles undoButton.Click
+    Private Sub UndoFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles undoButton.Click
         UndoEdit(sender, e)
     End Sub
 
-    Private Sub ForwardTertiaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles redoButton.Click
+    Private Sub RedoFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles redoButton.Click
         RedoEdit(sender, e)
     End Sub
 
-    Private Sub CopySelection2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles copyButton.Click
+    Private Sub CopyFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles copyButton.Click
         Me.editorBox.Copy()
     End Sub
 
-    Private Sub CutSelection2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cutButton.Click
+    Private Sub CutFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cutButton.Click
         Me.editorBox.Cut()
     End Sub
 
@@ -224,15 +224,15 @@ Partial Public NotInheritable Class DocumentEditorForm
         Me.editorBox.Paste()
     End Sub
 
-    Private Sub ForwardPrimaryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fontButton.Click
+    Private Sub ChooseFontFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fontButton.Click
         ChooseFont(sender, e)
     End Sub
 
-    Private Sub ForwardAltClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles textColorButton.Click
+    Private Sub ChooseTextColorFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles textColorButton.Click
         ChooseTextColor(sender, e)
     End Sub
 
-    Private Sub ForwardExtraClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorButton.Click
+    Private Sub EditCustomColorsFromToolbar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorButton.Click
         EditCustomColors(sender, e)
     End Sub
 

@@ -185,12 +185,12 @@ Partial Public NotInheritable Class MainForm4
         End If
     End Sub
 
-    Private Sub OpenTopmostWindowCwa(sender As Object, e As EventArgs) Handles bNuevaInicio.Click
+    Private Sub OpenGridPrintForm(sender As Object, e As EventArgs) Handles bNuevaInicio.Click
         MyForms.GetForms().GridPrintForm.Show()
         MyForms.GetForms().GridPrintForm.TopMost = True
     End Sub
 
-    Private Sub OpenTopmostWindowDau(sender As Object, e As EventArgs) Handles bProfesores.Click
+    Private Sub OpenGridPropertiesForm(sender As Object, e As EventArgs) Handles bProfesores.Click
         MyForms.GetForms().GridPropertiesForm.Show()
         MyForms.GetForms().GridPropertiesForm.TopMost = True
     End Sub
@@ -219,7 +219,7 @@ Partial Public NotInheritable Class MainForm4
         End With
     End Sub
 
-    Private Sub BringDawWindowToFront(sender As Object, e As EventArgs) Handles bActividades.Click
+    Private Sub ShowNewItemsForm(sender As Object, e As EventArgs) Handles bActividades.Click
         MyForms.GetForms().NewItemsForm.Show()
         MyForms.GetForms().NewItemsForm.BringToFront()
     End Sub
@@ -357,7 +357,7 @@ Partial Public NotInheritable Class MainForm4
         End Try
     End Sub
 
-    Private Sub OpenDalWindow(sender As Object, e As EventArgs) Handles bAlumnos.Click
+    Private Sub OpenListForm(sender As Object, e As EventArgs) Handles bAlumnos.Click
         MyForms.GetForms().ListForm.Show()
     End Sub
 

@@ -35,7 +35,7 @@ Partial Public Class MainForm2
     Private Const Alarmas As String = "Opciones"
     Private Const TipoAlarma As String = "SuenaAlarma"
     Private Const AlarmaHabilitada As String = "Si"
-    Private Const Si13 As String = "Si"
+    Private Const AlarmEnabledValue As String = "Si"
     Private Const TipoSonido As String = "FicheroSonido"
     Private Const VentanaCitasAlarmasSonido As String = "Nuevo que toque uno"
     Private Const VentanaCitasAlarmasArchivoSonido As String = ""
@@ -43,71 +43,71 @@ Partial Public Class MainForm2
     Private Const CitaHabilitada As String = "1"
     Private Const TipoSonidoCita As String = "TipoSonido"
     Private Const MenuInicio As String = "MenuInicio"
-    Private Const AccWin As String = "VentanaInicio"
-    Private Const TAccsWin As String = "NuevaTarea"
-    Private Const Visualizar_Tareas As String = "NuevoAviso"
-    Private Const Contactos_tr As String = "NuevoContacto"
-    Private Const Anotaciones_tr As String = "NuevaNota"
-    Private Const Calendario As String = "Citas"
-    Private Const Notas As String = "Avisos"
-    Private Const Fiestas As String = "Contactos"
-    Private Const Mostrar_ActualesTerminado As String = "Anotaciones"
-    Private Const Visualizar_Notas As String = "Notas"
-    Private Const Visualizar_Calendario As String = "Calendario"
+    Private Const StartWindowKey As String = "VentanaInicio"
+    Private Const StartNewTask As String = "NuevaTarea"
+    Private Const StartNewReminder As String = "NuevoAviso"
+    Private Const StartNewContact As String = "NuevoContacto"
+    Private Const StartNewNote As String = "NuevaNota"
+    Private Const StartAppointments As String = "Citas"
+    Private Const StartReminders As String = "Avisos"
+    Private Const StartContacts As String = "Contactos"
+    Private Const StartAnnotations As String = "Anotaciones"
+    Private Const StartNotes As String = "Notas"
+    Private Const StartCalendar As String = "Calendario"
 
     ' Files and folders under SixthDatabase and the backup folder; the places of work are the
     ' databases the gate (AuthorizationForm) opens.
-    Private Const fichFot As String = "Sonidos\"
-    Private Const NumeroFicheros As String = "Sonidos"
-    Private Const UED As String = "Sonidos\"
-    Private Const Fia24 As String = "CopiasProgramadas.dat"
-    Private Const Fia25 As String = "Sonidos\Alarma.wav"
-    Private Const Fia02 As String = AuthorizationForm.gs_BD_Lugar2
-    Private Const Fia03 As String = AuthorizationForm.gs_BD_Lugar2
-    Private Const Fia05 As String = AuthorizationForm.gs_BD_Lugar3
-    Private Const Fia06 As String = AuthorizationForm.gs_BD_Lugar3
-    Private Const Fia08 As String = AuthorizationForm.gs_BD_Lugar1
-    Private Const Fia09 As String = AuthorizationForm.gs_BD_Lugar1
-    Private Const Fia11 As String = "Plantillas"
-    Private Const Fia13 As String = "Plantillas\"
-    Private Const Fia14 As String = "Plantillas"
-    Private Const Fia15 As String = "Plantillas\"
-    Private Const Fia18 As String = AuthorizationForm.gs_BD_Lugar4
-    Private Const Fia19 As String = AuthorizationForm.gs_BD_Lugar4
-    Private Const Fia21 As String = AuthorizationForm.gs_BD_Co_Loc_BD
-    Private Const Fia22 As String = AuthorizationForm.gs_BD_Co_Loc_BD
+    Private Const SoundsFolder As String = "Sonidos\"
+    Private Const CopiedSoundsFolderName As String = "Sonidos"
+    Private Const CopiedSoundsFolder As String = "Sonidos\"
+    Private Const ScheduleFile As String = "CopiasProgramadas.dat"
+    Private Const AlarmSoundFile As String = "Sonidos\Alarma.wav"
+    Private Const Place2File As String = AuthorizationForm.gs_BD_Lugar2
+    Private Const Place2Copy As String = AuthorizationForm.gs_BD_Lugar2
+    Private Const Place3File As String = AuthorizationForm.gs_BD_Lugar3
+    Private Const Place3Copy As String = AuthorizationForm.gs_BD_Lugar3
+    Private Const Place1File As String = AuthorizationForm.gs_BD_Lugar1
+    Private Const Place1Copy As String = AuthorizationForm.gs_BD_Lugar1
+    Private Const CopiedTemplatesFolderName As String = "Plantillas"
+    Private Const CopiedTemplatesFolder As String = "Plantillas\"
+    Private Const TemplatesFolderName As String = "Plantillas"
+    Private Const TemplatesFolder As String = "Plantillas\"
+    Private Const Place4File As String = AuthorizationForm.gs_BD_Lugar4
+    Private Const Place4Copy As String = AuthorizationForm.gs_BD_Lugar4
+    Private Const Place5File As String = AuthorizationForm.gs_BD_Co_Loc_BD
+    Private Const Place5Copy As String = AuthorizationForm.gs_BD_Co_Loc_BD
     Private Const Fichero_Ayuda As String = "Ayuda.chm"
-    Private Const DO_HELP_23 As String = "8002"
+    Private Const HelpTopicId As String = "8002"
 
     ' Texts of the backup summary.
-    Private Const Fia01 As String = "Copia de seguridad realizada: datos principales"
-    Private Const Fia04 As String = ", lugar de trabajo 2"
-    Private Const Fia07 As String = ", lugar de trabajo 3"
-    Private Const Fia10 As String = ", lugar de trabajo 1 y plantillas"
-    Private Const Fia20 As String = ", lugar de trabajo 4"
-    Private Const Fia23 As String = ", lugar de trabajo 5"
+    Private Const SummaryMainData As String = "Copia de seguridad realizada: datos principales"
+    Private Const SummaryPlace2 As String = ", lugar de trabajo 2"
+    Private Const SummaryPlace3 As String = ", lugar de trabajo 3"
+    Private Const SummaryPlace1AndTemplates As String = ", lugar de trabajo 1 y plantillas"
+    Private Const SummaryPlace4 As String = ", lugar de trabajo 4"
+    Private Const SummaryPlace5 As String = ", lugar de trabajo 5"
 
     ' Date and time formats; the copy time is parsed back, so the date part is culture neutral.
-    Private Const CodigoUTF As String = "yyyy-MM-dd"
-    Private Const CodigoMARC As String = "HH:mm:ss"
+    Private Const CopyDateFormat As String = "yyyy-MM-dd"
+    Private Const TimeFormat As String = "HH:mm:ss"
     Private Const Espacio As String = " "
     Private Const HoraRecarga As String = "00:00:00"
     Private Const SeparadorHora As String = ":"
-    Private Const VentanaPrincipalVerde As String = "9:0:0"
+    Private Const NextEventNoticeTime As String = "9:0:0"
     Private Const RemplazoComa As String = ","
     Private Const PuntoRem As String = "."
 
     ' SQL on the reminders (Agenda) and appointments (Registro) tables and the change stamp (reloj).
     Private Const CampoNotificarProximoEvento As String = "UPDATE Registro SET AVISADO = -1 WHERE ID = "
     Private Const CierreConsulta As String = ""
-    Private Const dzcita_E As String = "SELECT Recurrencia, Agendado, Hora FROM Agenda WHERE Agenda.ID = "
-    Private Const dzcita_A As String = "Recurrencia"
-    Private Const dzcita_B As String = "Agendado"
-    Private Const dzcita_D As String = "Hora"
-    Private Const dy15 As String = "UPDATE Agenda SET Activo = -1 WHERE Agenda.ID = "
-    Private Const dy16 As String = "UPDATE Agenda SET Agendado = "
-    Private Const dy17 As String = ", Hora = "
-    Private Const dy18 As String = " WHERE Agenda.ID = "
+    Private Const SelectReminderSchedule As String = "SELECT Recurrencia, Agendado, Hora FROM Agenda WHERE Agenda.ID = "
+    Private Const RecurrenceField As String = "Recurrencia"
+    Private Const ScheduledField As String = "Agendado"
+    Private Const HourField As String = "Hora"
+    Private Const DeactivateReminder As String = "UPDATE Agenda SET Activo = -1 WHERE Agenda.ID = "
+    Private Const UpdateReminderScheduled As String = "UPDATE Agenda SET Agendado = "
+    Private Const SetHour As String = ", Hora = "
+    Private Const WhereReminderId As String = " WHERE Agenda.ID = "
     Private Const ConsultaUltimaFecha As String = "SELECT MAX(COMIENZO) FROM reloj"
 
     ' ----------------------------------------------------------------------
@@ -145,12 +145,12 @@ Partial Public Class MainForm2
             Dim fichero As String = ""
 
             ' The subfolder is created on first use.
-            If Not (System.IO.Directory.Exists(String.Concat(String.Empty, carpetaDestino, NumeroFicheros))) Then
-                System.IO.Directory.CreateDirectory(String.Concat(String.Empty, carpetaDestino, NumeroFicheros))
+            If Not (System.IO.Directory.Exists(String.Concat(String.Empty, carpetaDestino, CopiedSoundsFolderName))) Then
+                System.IO.Directory.CreateDirectory(String.Concat(String.Empty, carpetaDestino, CopiedSoundsFolderName))
             Else
 
-                For Each fichero In Directory.GetFiles(String.Concat(String.Empty, carpetaDestino, NumeroFicheros), "*.adb")
-                    rutaArchivo = String.Concat(String.Empty, carpetaDestino, UED, System.IO.Path.GetFileName(fichero), String.Empty)
+                For Each fichero In Directory.GetFiles(String.Concat(String.Empty, carpetaDestino, CopiedSoundsFolderName), "*.adb")
+                    rutaArchivo = String.Concat(String.Empty, carpetaDestino, CopiedSoundsFolder, System.IO.Path.GetFileName(fichero), String.Empty)
                     System.IO.File.Delete(rutaArchivo)
                 Next
 
@@ -183,55 +183,55 @@ Partial Public Class MainForm2
                 FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, "onomasticas.accdb"), String.Concat(String.Empty, carpetaDestino, "onomasticas.accdb"))
             End If
 
-            ' Directory.GetFiles throws if the fichFot folder is missing. The catch then reports
+            ' Directory.GetFiles throws if the SoundsFolder folder is missing. The catch then reports
             ' Error_Otra, and files already copied stay in the destination.
-            For Each fichero In Directory.GetFiles(String.Concat(String.Empty, AppSettings.SixthDatabase, fichFot), "*.*")
-                rutaArchivo = String.Concat(String.Empty, AppSettings.SixthDatabase, fichFot, System.IO.Path.GetFileName(fichero), String.Empty)
-                FileCopy(rutaArchivo, String.Concat(String.Empty, carpetaDestino, UED, System.IO.Path.GetFileName(fichero), String.Empty))
+            For Each fichero In Directory.GetFiles(String.Concat(String.Empty, AppSettings.SixthDatabase, SoundsFolder), "*.*")
+                rutaArchivo = String.Concat(String.Empty, AppSettings.SixthDatabase, SoundsFolder, System.IO.Path.GetFileName(fichero), String.Empty)
+                FileCopy(rutaArchivo, String.Concat(String.Empty, carpetaDestino, CopiedSoundsFolder, System.IO.Path.GetFileName(fichero), String.Empty))
             Next
 
             ' resumen grows by one piece for each extra database copied below and is shown when
             ' the copy ends.
-            Dim resumen As String = Fia01
+            Dim resumen As String = SummaryMainData
 
             ' Other databases are copied only when their folder setting equals SixthDatabase as a
             ' string. The same folder written differently is skipped.
             If AppSettings.SecondDatabase = AppSettings.SixthDatabase Then
-                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia02), String.Concat(String.Empty, carpetaDestino, Fia03))
-                resumen = String.Concat(resumen, Fia04)
+                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Place2File), String.Concat(String.Empty, carpetaDestino, Place2Copy))
+                resumen = String.Concat(resumen, SummaryPlace2)
             End If
 
             If AppSettings.ThirdDatabase = AppSettings.SixthDatabase Then
-                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia05), String.Concat(String.Empty, carpetaDestino, Fia06))
-                resumen = String.Concat(resumen, Fia07)
+                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Place3File), String.Concat(String.Empty, carpetaDestino, Place3Copy))
+                resumen = String.Concat(resumen, SummaryPlace3)
             End If
 
             If AppSettings.FirstDatabase = AppSettings.SixthDatabase Then
-                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia08), String.Concat(String.Empty, carpetaDestino, Fia09))
-                resumen = String.Concat(resumen, Fia10)
-                If Not (System.IO.Directory.Exists(String.Concat(String.Empty, carpetaDestino, Fia11))) Then
-                    System.IO.Directory.CreateDirectory(String.Concat(String.Empty, carpetaDestino, Fia11))
+                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Place1File), String.Concat(String.Empty, carpetaDestino, Place1Copy))
+                resumen = String.Concat(resumen, SummaryPlace1AndTemplates)
+                If Not (System.IO.Directory.Exists(String.Concat(String.Empty, carpetaDestino, CopiedTemplatesFolderName))) Then
+                    System.IO.Directory.CreateDirectory(String.Concat(String.Empty, carpetaDestino, CopiedTemplatesFolderName))
                 Else
-                    For Each fichero In Directory.GetFiles(String.Concat(String.Empty, carpetaDestino, Fia11), "*.adb")
-                        rutaArchivo = String.Concat(String.Empty, carpetaDestino, Fia13, System.IO.Path.GetFileName(fichero), String.Empty)
+                    For Each fichero In Directory.GetFiles(String.Concat(String.Empty, carpetaDestino, CopiedTemplatesFolderName), "*.adb")
+                        rutaArchivo = String.Concat(String.Empty, carpetaDestino, CopiedTemplatesFolder, System.IO.Path.GetFileName(fichero), String.Empty)
                         System.IO.File.Delete(rutaArchivo)
                     Next
                 End If
 
-                For Each fichero In Directory.GetFiles(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia14), "*.adb")
-                    rutaArchivo = String.Concat(String.Empty, AppSettings.SixthDatabase, Fia15, System.IO.Path.GetFileName(fichero), String.Empty)
-                    FileCopy(rutaArchivo, String.Concat(String.Empty, carpetaDestino, Fia13, System.IO.Path.GetFileName(fichero), String.Empty))
+                For Each fichero In Directory.GetFiles(String.Concat(String.Empty, AppSettings.SixthDatabase, TemplatesFolderName), "*.adb")
+                    rutaArchivo = String.Concat(String.Empty, AppSettings.SixthDatabase, TemplatesFolder, System.IO.Path.GetFileName(fichero), String.Empty)
+                    FileCopy(rutaArchivo, String.Concat(String.Empty, carpetaDestino, CopiedTemplatesFolder, System.IO.Path.GetFileName(fichero), String.Empty))
                 Next
             End If
 
             If AppSettings.FourthDatabase = AppSettings.SixthDatabase Then
-                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia18), String.Concat(String.Empty, carpetaDestino, Fia19))
-                resumen = String.Concat(resumen, Fia20)
+                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Place4File), String.Concat(String.Empty, carpetaDestino, Place4Copy))
+                resumen = String.Concat(resumen, SummaryPlace4)
             End If
 
             If AppSettings.FifthDatabase = AppSettings.SixthDatabase Then
-                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia21), String.Concat(String.Empty, carpetaDestino, Fia22))
-                resumen = String.Concat(resumen, Fia23)
+                FileCopy(String.Concat(String.Empty, AppSettings.SixthDatabase, Place5File), String.Concat(String.Empty, carpetaDestino, Place5Copy))
+                resumen = String.Concat(resumen, SummaryPlace5)
             End If
 
             Temporizador.BodyLabel1.Text = AgUtils.FinBorradoFichero
@@ -268,7 +268,7 @@ Partial Public Class MainForm2
 
         Dim contador As Integer
 
-        If System.IO.File.Exists(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia24)) Then
+        If System.IO.File.Exists(String.Concat(String.Empty, AppSettings.SixthDatabase, ScheduleFile)) Then
 
             Dim lector As BinaryReader
             Dim flujo As IO.FileStream
@@ -276,7 +276,7 @@ Partial Public Class MainForm2
             Dim carpeta As String
             Dim hora As Double
 
-            flujo = New System.IO.FileStream(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia24), FileMode.Open, FileAccess.Read)
+            flujo = New System.IO.FileStream(String.Concat(String.Empty, AppSettings.SixthDatabase, ScheduleFile), FileMode.Open, FileAccess.Read)
             lector = New BinaryReader(flujo)
 
             Try
@@ -330,9 +330,9 @@ Partial Public Class MainForm2
                                 ahora = Now
                                 ' Today's date is joined to the formatted stored value, and the
                                 ' string is converted back to DateTime implicitly. The result
-                                ' therefore depends on CodigoUTF and CodigoMARC parsing under the
+                                ' therefore depends on CopyDateFormat and TimeFormat parsing under the
                                 ' current culture.
-                                fechaCopia = Format(ahora.Date, CodigoUTF) & Espacio & Format(DateTime.FromOADate(hora), CodigoMARC)
+                                fechaCopia = Format(ahora.Date, CopyDateFormat) & Espacio & Format(DateTime.FromOADate(hora), TimeFormat)
 
                                 ' A time already past today is dropped (counter back to 0) rather
                                 ' than run late. For example, a 09:00 copy loaded at 10:00 is not
@@ -378,7 +378,7 @@ Partial Public Class MainForm2
                             If (diasOtrasCopias > 0) Then
 
                                 ahora = Now
-                                fechaCopia = Format(ahora.Date, CodigoUTF) & Espacio & Format(DateTime.FromOADate(hora), CodigoMARC)
+                                fechaCopia = Format(ahora.Date, CopyDateFormat) & Espacio & Format(DateTime.FromOADate(hora), TimeFormat)
 
                                 If (fechaCopia > Now) Then
                                     If (diasPrimeraCopia > 0 Or copiaPendiente) Then
@@ -604,13 +604,13 @@ Partial Public Class MainForm2
                         Timer1.Enabled = False
 
                         ' REPRODUCIR SONIDO, SI ESTA AUTORIZADO PARA ALARMAS
-                        If GetSetting("AgendaObreren", Alarmas, TipoAlarma, AlarmaHabilitada) = Si13 Then
+                        If GetSetting("AgendaObreren", Alarmas, TipoAlarma, AlarmaHabilitada) = AlarmEnabledValue Then
 
                             ' Sonido por defecto o archivo de sonido elegido
                             If GetSetting("AgendaObreren", Alarmas, TipoSonido, VentanaCitasAlarmasSonido) = VentanaCitasAlarmasSonido Then
-                                My.Computer.Audio.Play(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia25), AudioPlayMode.Background)
+                                My.Computer.Audio.Play(String.Concat(String.Empty, AppSettings.SixthDatabase, AlarmSoundFile), AudioPlayMode.Background)
                             Else
-                                My.Computer.Audio.Play(AppSettings.SixthDatabase & fichFot & GetSetting("AgendaObreren", Alarmas, TipoSonido, VentanaCitasAlarmasArchivoSonido), AudioPlayMode.Background)
+                                My.Computer.Audio.Play(AppSettings.SixthDatabase & SoundsFolder & GetSetting("AgendaObreren", Alarmas, TipoSonido, VentanaCitasAlarmasArchivoSonido), AudioPlayMode.Background)
                             End If
                         End If
 
@@ -619,7 +619,7 @@ Partial Public Class MainForm2
                         hayCambios = True
                     ElseIf ScheduleDatabase.PendingKinds(indice) = 2 Then
 
-                        ' Alarms compare their enable setting with Si13, while appointments
+                        ' Alarms compare their enable setting with AlarmEnabledValue, while appointments
                         ' convert it with CInt and expect 1. A non-numeric stored value throws
                         ' here and ends the whole tick.
                         Timer1.Enabled = False
@@ -629,9 +629,9 @@ Partial Public Class MainForm2
 
                             ' Sonido por defecto o archivo de sonido elegido
                             If GetSetting("AgendaObreren", Citas, TipoSonidoCita, VentanaCitasAlarmasSonido) = VentanaCitasAlarmasSonido Then
-                                My.Computer.Audio.Play(String.Concat(String.Empty, AppSettings.SixthDatabase, Fia25), AudioPlayMode.Background)
+                                My.Computer.Audio.Play(String.Concat(String.Empty, AppSettings.SixthDatabase, AlarmSoundFile), AudioPlayMode.Background)
                             Else
-                                My.Computer.Audio.Play(AppSettings.SixthDatabase & fichFot & GetSetting("AgendaObreren", Citas, TipoSonido, VentanaCitasAlarmasArchivoSonido), AudioPlayMode.Background)
+                                My.Computer.Audio.Play(AppSettings.SixthDatabase & SoundsFolder & GetSetting("AgendaObreren", Citas, TipoSonido, VentanaCitasAlarmasArchivoSonido), AudioPlayMode.Background)
                             End If
                         End If
 
@@ -639,16 +639,16 @@ Partial Public Class MainForm2
 
                         ' This reads the repeat type and the start and end as OLE Automation
                         ' doubles.
-                        lector = DataAccess.AbrirLector(dzcita_E & CStr(ScheduleDatabase.PendingIds(indice)) & "", QueryMode.Citas)
+                        lector = DataAccess.AbrirLector(SelectReminderSchedule & CStr(ScheduleDatabase.PendingIds(indice)) & "", QueryMode.Citas)
 
                         ' With no row the entry gets no update, yet hayCambios is still set and
                         ' the schedule is rebuilt.
                         If lector.HasRows Then
 
                             lector.Read()
-                            tipoFecha = CInt(lector(dzcita_A))
-                            inicio = CDbl(lector(dzcita_B))
-                            fin = CDbl(lector(dzcita_D))
+                            tipoFecha = CInt(lector(RecurrenceField))
+                            inicio = CDbl(lector(ScheduledField))
+                            fin = CDbl(lector(HourField))
 
                             ' The reader and its Citas connection are released before the update
                             ' queries below run on the same mode.
@@ -658,9 +658,9 @@ Partial Public Class MainForm2
                             ' VERFICACION CON TIPO DE FECHA ASIGNADO = 0
                             If tipoFecha = 0 Then
 
-                                ' Type 0 takes the dy15 query. Any other type moves both start and
+                                ' Type 0 takes the DeactivateReminder query. Any other type moves both start and
                                 ' end forward with GetNextDueDate.
-                                DataAccess.EjecutarConsulta(dy15 & CStr(ScheduleDatabase.PendingIds(indice)) & "", QueryMode.Citas, String.Empty)
+                                DataAccess.EjecutarConsulta(DeactivateReminder & CStr(ScheduleDatabase.PendingIds(indice)) & "", QueryMode.Citas, String.Empty)
 
                             Else ' COJO LAS FECHAS CORRECTAS
 
@@ -671,7 +671,7 @@ Partial Public Class MainForm2
                                 ' so it is swapped before the value goes into the SQL text. For
                                 ' example, the fraction .75 of an OLE Automation date is 18:00 on
                                 ' that day.
-                                DataAccess.EjecutarConsulta(String.Concat(dy16, Replace(CStr(fechaInicio), RemplazoComa, PuntoRem, 1, -1, CompareMethod.Binary), dy17, Replace(CStr(fechaFin), RemplazoComa, PuntoRem, 1, -1, CompareMethod.Binary), dy18, CStr(ScheduleDatabase.PendingIds(indice)), String.Empty), QueryMode.Citas, String.Empty)
+                                DataAccess.EjecutarConsulta(String.Concat(UpdateReminderScheduled, Replace(CStr(fechaInicio), RemplazoComa, PuntoRem, 1, -1, CompareMethod.Binary), SetHour, Replace(CStr(fechaFin), RemplazoComa, PuntoRem, 1, -1, CompareMethod.Binary), WhereReminderId, CStr(ScheduleDatabase.PendingIds(indice)), String.Empty), QueryMode.Citas, String.Empty)
 
                                 ' The reminders view is reloaded only for repeating appointments and
                                 ' only when it is open (IsReadOnly). ViewMode values other than 0 to
@@ -709,9 +709,9 @@ Partial Public Class MainForm2
             ' *************************************************************
             ' AVISO DEL PROXIMO EVENTO A LA HORA INDICADA
             ' *************************************************************
-            If (Now.Hour & SeparadorHora & Now.Minute & SeparadorHora & Now.Second = VentanaPrincipalVerde) Then
+            If (Now.Hour & SeparadorHora & Now.Minute & SeparadorHora & Now.Second = NextEventNoticeTime) Then
                 ' The time is built without zero padding: 9:05:00 becomes 9, 5 and 0 joined by
-                ' SeparadorHora. VentanaPrincipalVerde must be stored the same way, and it only
+                ' SeparadorHora. NextEventNoticeTime must be stored the same way, and it only
                 ' matches if a tick lands in that second while Timer1 is on.
                 AppSettings.VerificarAvisoProximoEvento()
                 Threading.Thread.Sleep(200)
@@ -1098,30 +1098,30 @@ Partial Public Class MainForm2
             MsgBox("El archivo no existe")
         ElseIf (e.Button = MouseButtons.Left) Then
             ' Only the left button dispatches; the right button opens ContextMenuStrip1 through
-            ' the NotifyIcon. The option comes from the registry, with TAccsWin by default.
+            ' the NotifyIcon. The option comes from the registry, with StartNewTask by default.
             Try
                 Dim opcion As String
                 ' MOSTRAR LA VENTANA ELEGIDA EN LOS AJUSTES
-                opcion = GetSetting("AgendaObreren", MenuInicio, AccWin, TAccsWin)
-                If (opcion = TAccsWin) Then
+                opcion = GetSetting("AgendaObreren", MenuInicio, StartWindowKey, StartNewTask)
+                If (opcion = StartNewTask) Then
                     ToolStripMenuItem3_Click(sender, e)
-                ElseIf (opcion = Visualizar_Tareas) Then
+                ElseIf (opcion = StartNewReminder) Then
                     ToolStripMenuItem2_Click(sender, e)
-                ElseIf (opcion = Contactos_tr) Then
+                ElseIf (opcion = StartNewContact) Then
                     ToolStripMenuItem5_Click(sender, e)
-                ElseIf (opcion = Anotaciones_tr) Then
+                ElseIf (opcion = StartNewNote) Then
                     ToolStripMenuItem1_Click(sender, e)
-                ElseIf (opcion = Calendario) Then
+                ElseIf (opcion = StartAppointments) Then
                     CitasOTareasToolStripMenuItem_Click(sender, e)
-                ElseIf (opcion = Notas) Then
+                ElseIf (opcion = StartReminders) Then
                     AvisosToolStripMenuItem_Click(sender, e)
-                ElseIf (opcion = Fiestas) Then
+                ElseIf (opcion = StartContacts) Then
                     ContactosToolStripMenuItem_Click(sender, e)
-                ElseIf (opcion = Mostrar_ActualesTerminado) Then
+                ElseIf (opcion = StartAnnotations) Then
                     AnotacionesToolStripMenuItem_Click(sender, e)
-                ElseIf (opcion = Visualizar_Notas) Then
+                ElseIf (opcion = StartNotes) Then
                     NotasToolStripMenuItem_Click(sender, e)
-                ElseIf (opcion = Visualizar_Calendario) Then
+                ElseIf (opcion = StartCalendar) Then
                     CalendarioToolStripMenuItem_Click(sender, e)
                 End If
             Catch ex As Exception
@@ -1141,7 +1141,7 @@ Partial Public Class MainForm2
         Try
             ' The reload time is sampled before the backup, because the backup blocks this thread
             ' for at least 11 seconds of sleeps and the reload second would otherwise pass unseen.
-            If Format(Now, CodigoMARC) = HoraRecarga Then
+            If Format(Now, TimeFormat) = HoraRecarga Then
                 recargar = True
             End If
             ' An hourly tick can only hit the exact HoraRecarga text by chance. From hour 23 on
@@ -1216,7 +1216,7 @@ Partial Public Class MainForm2
     End Sub
 
     Private Sub AyudaDelProgramaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AyudaDelProgramaToolStripMenuItem.Click
-        Help.ShowHelp(Me, Fichero_Ayuda, HelpNavigator.TopicId, DO_HELP_23)
+        Help.ShowHelp(Me, Fichero_Ayuda, HelpNavigator.TopicId, HelpTopicId)
     End Sub
 
     Private Sub AcercaDeToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcercaDeToolStripMenuItem1.Click

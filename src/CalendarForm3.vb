@@ -42,19 +42,19 @@ Public Class CalendarForm3
                         Do While .Read
                             ' A serial of zero or less is taken as no date and never marks a day.
                             If CLng(rs.Item("INICIO")) > 0 Then
-                                If CDate(Date.FromOADate(rs.Item("INICIO"))).Date = Date.FromOADate(DIA).AddDays(i - 1) Then
+                                If Date.FromOADate(rs.Item("INICIO")).Date = Date.FromOADate(DIA).AddDays(i - 1) Then
                                     Sentencia &= vbNewLine & CStr(rs.Item("TITULO")) & "   inicio " & CStr(rs.Item("CATEGORIA"))
                                     bExist = True
                                 End If
                             End If
                             If CLng(rs.Item("FIN")) > 0 Then
-                                If CDate(Date.FromOADate(rs.Item("FIN"))).Date = Date.FromOADate(DIA).AddDays(i - 1) Then
+                                If Date.FromOADate(rs.Item("FIN")).Date = Date.FromOADate(DIA).AddDays(i - 1) Then
                                     Sentencia &= vbNewLine & CStr(rs.Item("TITULO")) & "   inicio " & CStr(rs.Item("CATEGORIA"))
                                     bExist = True
                                 End If
                             End If
                             If CLng(rs.Item("INICIO")) > 0 Then
-                                If CDate(Date.FromOADate(rs.Item("INICIO"))).Date = Date.FromOADate(DIA).AddDays(i - 1) Then
+                                If Date.FromOADate(rs.Item("INICIO")).Date = Date.FromOADate(DIA).AddDays(i - 1) Then
                                     Sentencia &= vbNewLine & CStr(rs.Item("TITULO")) & "   inicio " & CStr(rs.Item("CATEGORIA"))
                                     bExist = True
                                 End If

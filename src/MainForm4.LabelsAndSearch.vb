@@ -86,7 +86,7 @@ Partial Public NotInheritable Class MainForm4
                             IsrecX = ColunaInicial
                         Else
                             colCont = colCont + 1
-                            IsrecX = CType(ColunaInicial + IntColuna, Integer)
+                            IsrecX = ColunaInicial + IntColuna
                             LinhaCont = 0
                             If colCont = rec Then
                                 Flag = True
@@ -101,7 +101,7 @@ Partial Public NotInheritable Class MainForm4
                             colCont = colCont + 1
                             ' The third label sits two column distances to the right.
                             ' ColunaInicial 20 with IntColuna 300 gives 620.
-                            IsrecX = CType(ColunaInicial + (2 * IntColuna), Integer)
+                            IsrecX = ColunaInicial + (2 * IntColuna)
                             LinhaCont = 0
                             If colCont = rec Then
                                 Flag = True

@@ -22,11 +22,9 @@ Public NotInheritable Class PrintOptionsForm
 		Else
 
 			If MyForms.GetForms().oPrincipal.ViewMode = 2 Then
-				lcTituloSec = "Semana del " & Format(CDate(MyForms.GetForms().oPrincipal.CalendarView.DateStart.Date), Constantes.DateWeekFormat) & Constantes.dateFormat & Format(CDate(MyForms.GetForms().oPrincipal.CalendarView.DateEnd.Date), Constantes.DateWeekFormat)
-				lcTituloSec += String.Empty
+				lcTituloSec = "Semana del " & Format(MyForms.GetForms().oPrincipal.CalendarView.DateStart.Date, Constantes.DateWeekFormat) & Constantes.dateFormat & Format(MyForms.GetForms().oPrincipal.CalendarView.DateEnd.Date, Constantes.DateWeekFormat)
 			Else
-				lcTituloSec = "Desde " & Format(CDate(MyForms.GetForms().oPrincipal.CalendarView.DateStart.Date), Constantes.DateWeekFormat) & Constantes.dateFormat & Format(CDate(MyForms.GetForms().oPrincipal.CalendarView.DateEnd.Date), Constantes.DateWeekFormat)
-				lcTituloSec += String.Empty
+				lcTituloSec = "Desde " & Format(MyForms.GetForms().oPrincipal.CalendarView.DateStart.Date, Constantes.DateWeekFormat) & Constantes.dateFormat & Format(MyForms.GetForms().oPrincipal.CalendarView.DateEnd.Date, Constantes.DateWeekFormat)
 			End If
 
 			MyForms.GetForms().oPrincipal.CalendarView.PrintPageTitleText = lcTituloPr

@@ -747,7 +747,7 @@ Friend Module ScheduleHelpers
             Select Case period
                 Case 7
                     For offset = 0 To 6
-                        tempDate = CDate(fromDate.Date)
+                        tempDate = fromDate.Date
                         candidate = Date.FromOADate(tempDate.ToOADate + offset)
                         If baseDate.DayOfWeek = candidate.DayOfWeek Then
                             tempDate = fromDate.Date

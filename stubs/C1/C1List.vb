@@ -69,7 +69,7 @@ Namespace C1.Win.C1List
 
         Public Property ComboStyle As ComboStyleEnum
             Get
-                Return CType(If(DropDownStyle = ComboBoxStyle.DropDownList, ComboStyleEnum.DropdownList, If(DropDownStyle = ComboBoxStyle.Simple, ComboStyleEnum.SimpleCombo, ComboStyleEnum.DropdownCombo)), ComboStyleEnum)
+                Return If(DropDownStyle = ComboBoxStyle.DropDownList, ComboStyleEnum.DropdownList, If(DropDownStyle = ComboBoxStyle.Simple, ComboStyleEnum.SimpleCombo, ComboStyleEnum.DropdownCombo))
             End Get
             Set(ByVal value As ComboStyleEnum)
                 DropDownStyle = If(value = ComboStyleEnum.DropdownList, ComboBoxStyle.DropDownList, If(value = ComboStyleEnum.SimpleCombo, ComboBoxStyle.Simple, ComboBoxStyle.DropDown))

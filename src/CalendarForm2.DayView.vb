@@ -13,7 +13,7 @@ Partial Public NotInheritable Class CalendarForm2
     Private Shadows TextChanged As Boolean
 
     Private Sub ShowDayView(ByVal e As Object, ByVal av As System.EventArgs) Handles ToolbarButton10.Click
-        ViewMode = 1
+        ViewMode = enumVista.enuVDia
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), ResourceStrings.GetString(-2071583556), ResourceStrings.GetString(-2071588053))
         SavedDate = Nothing
         Me.GetDayView().Visible = True

@@ -268,7 +268,7 @@ Partial Public NotInheritable Class CalendarForm2
 
         ' This depends on ViewMode as left by the view switch above. Mode 1 also disables
         ' ToolbarButton9 and hides MenuItem6.
-        If ViewMode = 2 Or ViewMode = 3 Then
+        If ViewMode = enumVista.enuVMes Or ViewMode = enumVista.enuVSemana Then
             Me.GetToolbarButton2().Enabled = False
             Me.GetDropDownButton1().Enabled = False
             Me.GetToolbarButton9().Enabled = False
@@ -277,7 +277,7 @@ Partial Public NotInheritable Class CalendarForm2
             Me.GetDropDownButton1().Enabled = True
             Me.GetToolbarButton9().Enabled = True
             Me.GetMenuItem6().Visible = True
-            If ViewMode = 1 Then
+            If ViewMode = enumVista.enuVDia Then
                 Me.GetToolbarButton9().Enabled = False
                 Me.GetMenuItem6().Visible = False
             End If
@@ -385,11 +385,11 @@ Partial Public NotInheritable Class CalendarForm2
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "9")) + 1))
         If ViewMode = 0 Then
             ReloadGrid()
-        ElseIf ViewMode = 1 Then
+        ElseIf ViewMode = enumVista.enuVDia Then
             LoadDayView()
-        ElseIf ViewMode = 2 Then
+        ElseIf ViewMode = enumVista.enuVMes Then
             LoadCalendarRange(60)
-        ElseIf ViewMode = 3 Then
+        ElseIf ViewMode = enumVista.enuVSemana Then
             LoadCalendarRange(25)
         End If
     End Sub
@@ -398,11 +398,11 @@ Partial Public NotInheritable Class CalendarForm2
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), "Styles", "9")) - 1))
         If ViewMode = 0 Then
             ReloadGrid()
-        ElseIf ViewMode = 1 Then
+        ElseIf ViewMode = enumVista.enuVDia Then
             LoadDayView()
-        ElseIf ViewMode = 2 Then
+        ElseIf ViewMode = enumVista.enuVMes Then
             LoadCalendarRange(60)
-        ElseIf ViewMode = 3 Then
+        ElseIf ViewMode = enumVista.enuVSemana Then
             LoadCalendarRange(25)
         End If
     End Sub

@@ -43,7 +43,7 @@ Partial Public NotInheritable Class CalendarForm2
                     End If
                 End If
                 c1FlexGrid1 = Nothing
-            ElseIf Me.ViewMode = 1 Then
+            ElseIf Me.ViewMode = enumVista.enuVDia Then
                 idevento = Me.GetDayView.SelectedAppointment
                 textoMostrar = Messages.Text_Message(25) & Me.GetDayView.Appointments(idevento).Text & Messages.Text_Message(26) & CStr(Me.GetDayView.Appointments(idevento).Start.Date) & Messages.Text_Message(27)
                 If MessageBox.Show(textoMostrar, AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
@@ -153,7 +153,7 @@ Partial Public NotInheritable Class CalendarForm2
             If Me.HoveredRow > 0 Then
                 Call EntryOperations.LoadEntryIntoForm(CLng(Me.Grid(Me.HoveredRow, 6)), 0)
             End If
-        ElseIf Me.ViewMode = 1 Then
+        ElseIf Me.ViewMode = enumVista.enuVDia Then
             ' SelectedAppointment is negative when nothing is selected.
             If Me.GetDayView.SelectedAppointment >= 0 Then
                 Call EntryOperations.LoadEntryIntoForm(CLng(Me.GetDayView.Appointments(Me.GetDayView.SelectedAppointment).Data), 0)
@@ -194,7 +194,7 @@ Partial Public NotInheritable Class CalendarForm2
                 End If
                 pageSettings = Nothing
 
-            ElseIf Me.ViewMode = 2 Or Me.ViewMode = 3 Then
+            ElseIf Me.ViewMode = enumVista.enuVMes Or Me.ViewMode = enumVista.enuVSemana Then
 
                 ' Month and week views print exactly the range the calendar currently shows.
                 Me.GetCalendar.PrintDateStart = Me.GetCalendar.DateStart
@@ -239,7 +239,7 @@ Partial Public NotInheritable Class CalendarForm2
     End Sub
     Private Sub SwitchToMonthView(sender As Object, e As EventArgs) Handles ToolbarButton6.Click
         With Me.GetCalendar
-            Me.ViewMode = 2
+            Me.ViewMode = enumVista.enuVMes
             ' The view mode is persisted as text, "0", "2" or "3", matching ViewMode.
             SaveSetting(Messages.Text_Message(472), Messages.Text_Message(478), Messages.Text_Message(480), "2")
             Me.SavedDate = Nothing
@@ -280,7 +280,7 @@ Partial Public NotInheritable Class CalendarForm2
     End Sub
     Private Sub SwitchToWeekView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarButton7.Click
         With Me.GetCalendar
-            Me.ViewMode = 3
+            Me.ViewMode = enumVista.enuVSemana
             SaveSetting(Messages.Text_Message(472), Messages.Text_Message(478), Messages.Text_Message(480), "3")
             SavedDate = Nothing
             Me.ToolbarButton5.Enabled = True
@@ -454,7 +454,7 @@ Partial Public NotInheritable Class CalendarForm2
                         ' switches pass.
                         If ViewMode = 0 Then
                             ReloadGrid()
-                        ElseIf ViewMode = 2 Then
+                        ElseIf ViewMode = enumVista.enuVMes Then
                             Me.LoadCalendarRange(60)
 
                         Else
@@ -534,9 +534,9 @@ Partial Public NotInheritable Class CalendarForm2
                 Select Case Me.ViewMode
                     Case 0
                         ReloadGrid()
-                    Case 2
+                    Case enumVista.enuVMes
                         Me.LoadCalendarRange(60)
-                    Case 3
+                    Case enumVista.enuVSemana
                         Me.LoadCalendarRange(25)
                 End Select
 

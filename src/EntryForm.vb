@@ -129,11 +129,11 @@ Public Class EntryForm
                 ' Only ViewMode values 0 to 3 refresh a view; any other value refreshes nothing.
                 If CalendarForm2.ViewMode = 0 Then
                     CalendarForm2.ReloadGrid()
-                ElseIf CalendarForm2.ViewMode = 1 Then
+                ElseIf CalendarForm2.ViewMode = enumVista.enuVDia Then
                     CalendarForm2.LoadDayView()
-                ElseIf CalendarForm2.ViewMode = 2 Then
+                ElseIf CalendarForm2.ViewMode = enumVista.enuVMes Then
                     CalendarForm2.LoadCalendarRange(60)
-                ElseIf CalendarForm2.ViewMode = 3 Then
+                ElseIf CalendarForm2.ViewMode = enumVista.enuVSemana Then
                     CalendarForm2.LoadCalendarRange(25)
                 End If
             End If

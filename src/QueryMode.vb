@@ -6,7 +6,6 @@
 Public Enum QueryMode
     ' Main database (SixthDatabase).
     Normal
-    ' MainForm3.Attachments passes 1 where MainForm3.LoadRecord passes Main for the same statements.
     Main
     Standard
     Obreren

@@ -149,15 +149,15 @@ Public NotInheritable Class AlarmSettingsForm
             ' The open view is refreshed only for administrators and when coni is 1, from the
             ' values just saved.
             If AppSettings.IsAdmin = True Then
-                If MyForms.GetForms().Principal.ViewMode = 1 Then
-                    MyForms.GetForms().Principal.DayViewPanel.DisplayColumns = GetSetting("AgendaObreren", "Opciones", "DiasVisibles", "2")
-                    MyForms.GetForms().Principal.DayViewPanel.Days = 7
-                    MyForms.GetForms().Principal.DayViewPanel.MaxAllDayApps = GetSetting("AgendaObreren", "Opciones", "MaxTodoDia", "5")
+                If My.Forms.Principal.ViewMode = 1 Then
+                    My.Forms.Principal.DayViewPanel.DisplayColumns = GetSetting("AgendaObreren", "Opciones", "DiasVisibles", "2")
+                    My.Forms.Principal.DayViewPanel.Days = 7
+                    My.Forms.Principal.DayViewPanel.MaxAllDayApps = GetSetting("AgendaObreren", "Opciones", "MaxTodoDia", "5")
                     ' The view step in minutes is 60 divided by periods per hour, e.g. 4 gives 15
                     ' and 12 gives 5.
-                    MyForms.GetForms().Principal.DayViewPanel.TimeIncrement = 60 / CInt(GetSetting("AgendaObreren", "Opciones", "PeriodosHora", "4"))
-                    MyForms.GetForms().Principal.DayViewPanel.PrimeTimeStart = GetSetting("AgendaObreren", "Opciones", "InicioJornada", "480")
-                    MyForms.GetForms().Principal.DayViewPanel.PrimeTimeEnd = GetSetting("AgendaObreren", "Opciones", "FinJornada", "1200")
+                    My.Forms.Principal.DayViewPanel.TimeIncrement = 60 / CInt(GetSetting("AgendaObreren", "Opciones", "PeriodosHora", "4"))
+                    My.Forms.Principal.DayViewPanel.PrimeTimeStart = GetSetting("AgendaObreren", "Opciones", "InicioJornada", "480")
+                    My.Forms.Principal.DayViewPanel.PrimeTimeEnd = GetSetting("AgendaObreren", "Opciones", "FinJornada", "1200")
                 End If
             End If
         Catch ex As Exception

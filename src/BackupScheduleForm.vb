@@ -48,7 +48,7 @@ Public NotInheritable Class BackupScheduleForm
                 escritor.Write(dtpHora.Value.ToOADate)
             End Using
 
-            MyForms.GetForms.MainForm2.LoadReminderSchedule()
+            My.Forms.MainForm2.LoadReminderSchedule()
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(cMsg6 & ex.Message & "", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

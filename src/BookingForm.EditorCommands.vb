@@ -40,15 +40,15 @@ Partial Public NotInheritable Class BookingForm
                         If AppSettings.IsAdmin Then
                             ' ViewMode values other than 0 to 3 fall through with no action. This runs
                             ' after Me.Close has been called.
-                            Select Case MyForms.GetForms().AppointmentsView.ViewMode
+                            Select Case My.Forms.AppointmentsView.ViewMode
                                 Case 0
-                                    MyForms.GetForms().AppointmentsView.LoadScheduleGrid()
+                                    My.Forms.AppointmentsView.LoadScheduleGrid()
                                 Case 1
-                                    MyForms.GetForms().AppointmentsView.LoadAppointments()
+                                    My.Forms.AppointmentsView.LoadAppointments()
                                 Case 2
-                                    MyForms.GetForms().AppointmentsView.LoadAppointments(60)
+                                    My.Forms.AppointmentsView.LoadAppointments(60)
                                 Case 3
-                                    MyForms.GetForms().AppointmentsView.LoadAppointments(25)
+                                    My.Forms.AppointmentsView.LoadAppointments(25)
                             End Select
                         End If
                     Else
@@ -411,7 +411,7 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     Private Sub OnShowDebugClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton10.Click
-        MyForms.GetForms().dbg().Show()
+        My.Forms.dbg().Show()
     End Sub
     Private Sub OnHideFirstClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NoticePanel.Click
         Me.NoticePanel.Visible = False

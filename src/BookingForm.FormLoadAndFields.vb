@@ -500,10 +500,10 @@ Partial Public NotInheritable Class BookingForm
             Try
                 Me.Cursor = Cursors.WaitCursor
 
-                MyForms.GetForms().LookupForm().txtCode.Text = txtCode.Text
-                MyForms.GetForms().LookupForm().Origin = "Settings"
+                My.Forms.LookupForm().txtCode.Text = txtCode.Text
+                My.Forms.LookupForm().Origin = "Settings"
 
-                If MyForms.GetForms().LookupForm().ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If My.Forms.LookupForm().ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                     ' CLng allows only a whole number into the query text. Non-numeric input
                     ' throws, and the Catch below reports it.

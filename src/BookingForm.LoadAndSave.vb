@@ -239,7 +239,7 @@ Partial Public NotInheritable Class BookingForm
 
             connection.Open()
             cmd.Connection = connection
-            MyForms.GetForms().AppointmentsView.SuspendRefresh()
+            My.Forms.AppointmentsView.SuspendRefresh()
 
 
             If MarkerLabel.Text = String.Empty Then
@@ -395,14 +395,14 @@ Partial Public NotInheritable Class BookingForm
                 ScheduleDatabase.ScheduleReminders()
                 If AppSettings.IsAdmin Then
 
-                    If MyForms.GetForms().AppointmentsView.ViewMode = 0 Then
-                        MyForms.GetForms().AppointmentsView.LoadScheduleGrid()
-                    ElseIf MyForms.GetForms().AppointmentsView.ViewMode = 1 Then
-                        MyForms.GetForms().AppointmentsView.LoadAppointments()
-                    ElseIf MyForms.GetForms().AppointmentsView.ViewMode = 2 Then
-                        MyForms.GetForms().AppointmentsView.LoadAppointments(60)
-                    ElseIf MyForms.GetForms().AppointmentsView.ViewMode = 3 Then
-                        MyForms.GetForms().AppointmentsView.LoadAppointments(25)
+                    If My.Forms.AppointmentsView.ViewMode = 0 Then
+                        My.Forms.AppointmentsView.LoadScheduleGrid()
+                    ElseIf My.Forms.AppointmentsView.ViewMode = 1 Then
+                        My.Forms.AppointmentsView.LoadAppointments()
+                    ElseIf My.Forms.AppointmentsView.ViewMode = 2 Then
+                        My.Forms.AppointmentsView.LoadAppointments(60)
+                    ElseIf My.Forms.AppointmentsView.ViewMode = 3 Then
+                        My.Forms.AppointmentsView.LoadAppointments(25)
                     End If
 
                 End If
@@ -424,12 +424,12 @@ Partial Public NotInheritable Class BookingForm
 
             If AppSettings.IsLoggedIn And AppSettings.IsAdmin = False Then
                 dayCount = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
-                MyForms.GetForms().TodayForm.lblContTareas.Text = dayCount.ToString
+                My.Forms.TodayForm.lblContTareas.Text = dayCount.ToString
 
                 If dayCount = 0 Then
-                    MyForms.GetForms().TodayForm.lblTareasRojo.BringToFront()
+                    My.Forms.TodayForm.lblTareasRojo.BringToFront()
                 Else
-                    MyForms.GetForms().TodayForm.lblTareasVerde.BringToFront()
+                    My.Forms.TodayForm.lblTareasVerde.BringToFront()
                 End If
 
             End If

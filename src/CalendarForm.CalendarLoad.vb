@@ -598,15 +598,15 @@ Partial Public Class CalendarForm
             ' The count comes from a separate call for LastRunTime's date rather than from the
             ' items built above, so it does not depend on the visible range.
             todayCount = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
-            MyForms.GetForms.MainForm.lblContTareas.Text =
+            My.Forms.MainForm.lblContTareas.Text =
        todayCount.ToString
             ' A count of zero brings lblTareasRojo to the front; any other count brings lblTareasVerde forward.
             If todayCount = 0 Then
 
-                MyForms.GetForms.MainForm.lblTareasRojo.BringToFront()
+                My.Forms.MainForm.lblTareasRojo.BringToFront()
 
             Else
-                MyForms.GetForms.MainForm.lblTareasVerde.BringToFront()
+                My.Forms.MainForm.lblTareasVerde.BringToFront()
             End If
 
             CalendarTodo = Nothing

@@ -119,12 +119,12 @@ Partial Public NotInheritable Class CalendarForm
 
     Private Sub ChooseDate(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem24.Click
         ' The booking date is the panel's first day plus ColumnIndex days, with the time dropped.
-        MyForms.GetForms().BookingForm.BookingDate = DateAdd(DateInterval.Day, ColumnIndex, DayViewPanel.Date.Date)
-        If MessageBox.Show("Selected date: " & MyForms.GetForms().BookingForm.BookingDate & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
+        My.Forms.BookingForm.BookingDate = DateAdd(DateInterval.Day, ColumnIndex, DayViewPanel.Date.Date)
+        If MessageBox.Show("Selected date: " & My.Forms.BookingForm.BookingDate & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
             ' DateConfirmed is true only when the user presses OK.
-            MyForms.GetForms().BookingForm.DateConfirmed = True
+            My.Forms.BookingForm.DateConfirmed = True
         Else
-            MyForms.GetForms().BookingForm.DateConfirmed = False
+            My.Forms.BookingForm.DateConfirmed = False
         End If
     End Sub
 
@@ -259,7 +259,7 @@ Partial Public NotInheritable Class CalendarForm
         Dim reader As OleDbDataReader
         Dim rowsChanged As Integer
         Dim TotRese As Boolean = False
-        If MyForms.GetForms().RangeBookingForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If My.Forms.RangeBookingForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             DayViewPanel.Refresh()
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -402,8 +402,8 @@ Partial Public NotInheritable Class CalendarForm
             MessageBox.Show("No appointment is selected.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         ElseIf MessageBox.Show("Do you really want to stop the booking of the selected appointment (" & DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Text & ")?", AppSettings.ErrorCaption, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
             ' Stopping also withdraws any earlier date confirmation.
-            MyForms.GetForms().BookingForm.DateConfirmed = False
-            MyForms.GetForms().BookingForm.BookingStopped = True
+            My.Forms.BookingForm.DateConfirmed = False
+            My.Forms.BookingForm.BookingStopped = True
         End If
     End Sub
 End Class

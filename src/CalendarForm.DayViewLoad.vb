@@ -529,17 +529,17 @@ Partial Public NotInheritable Class CalendarForm
             ' The main-window counter comes from this separate count for the first shown day, not
             ' from the items added above.
             Dim appointmentCount As Integer = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
-            MyForms.GetForms.MainForm.lblContTareas.Text = appointmentCount.ToString
+            My.Forms.MainForm.lblContTareas.Text = appointmentCount.ToString
 
             ' Both indicators sit on the main window, and BringToFront decides which one is seen:
             ' one for a zero count, the other for any other count.
             If appointmentCount = 0 Then
 
-                MyForms.GetForms.MainForm.lblTareasRojo.BringToFront()
+                My.Forms.MainForm.lblTareasRojo.BringToFront()
 
             Else
 
-                MyForms.GetForms.MainForm.lblTareasVerde.BringToFront()
+                My.Forms.MainForm.lblTareasVerde.BringToFront()
 
             End If
 

@@ -7,8 +7,8 @@ Partial Public Class CalendarForm
 
    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
       ' Closing this form also closes the reminder and details forms and stops Timer2.
-      MyForms.GetForms().ReminderForm.Close()
-      MyForms.GetForms().DetailsForm.Close()
+      My.Forms.ReminderForm.Close()
+      My.Forms.DetailsForm.Close()
       GetTimer2().Enabled = False
    End Sub
 

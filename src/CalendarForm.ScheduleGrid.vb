@@ -595,14 +595,14 @@ Partial Public Class CalendarForm
             ' Today's count comes from the database rather than from the grid rows.
             test = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
 
-            MyForms.GetForms().MainForm.lblContTareas.Text = test.ToString()
+            My.Forms.MainForm.lblContTareas.Text = test.ToString()
 
             ' A count of zero brings one indicator to the front, and any other count brings the
             ' other one.
             If test = 0 Then
-                MyForms.GetForms().MainForm.lblTareasRojo.BringToFront()
+                My.Forms.MainForm.lblTareasRojo.BringToFront()
             Else
-                MyForms.GetForms().MainForm.lblTareasVerde.BringToFront()
+                My.Forms.MainForm.lblTareasVerde.BringToFront()
             End If
 
             grilla = Nothing

@@ -17,8 +17,8 @@ Partial Public Class CalendarForm
     ' Mensaje de evento de pasar por encima de una fecha o citas 
     Private Sub ClearDayViewFlags(ByVal e As Object, ByVal [as] As EventArgs) Handles DayViewPanel.MouseLeave
         ' Leaving a date or appointment ends any add or edit in progress and disables saving.
-        MyForms.GetForms.MainForm._pendingRangeSave = False
-        MyForms.GetForms.MainForm._pendingAppointmentClear = False
+        My.Forms.MainForm._pendingRangeSave = False
+        My.Forms.MainForm._pendingAppointmentClear = False
         SaveButton.Enabled = False
     End Sub
 
@@ -29,8 +29,8 @@ Partial Public Class CalendarForm
         ' Clears SuppressChange so the next selection can update SaveButton again, and drops any
         ' add or edit state on the main form.
         SuppressChange = False
-        MyForms.GetForms.MainForm._pendingRangeSave = False
-        MyForms.GetForms.MainForm._pendingAppointmentClear = False
+        My.Forms.MainForm._pendingRangeSave = False
+        My.Forms.MainForm._pendingAppointmentClear = False
         ' The index comes from the event args, not from SelectedAppointment.
         DayViewPanel.Appointments([as].Index).ReadOnly = False
     End Sub
@@ -84,9 +84,9 @@ Partial Public Class CalendarForm
     '-------------------------------------------------------------------------
     'Visualizar Ventana de Buscar
     Private Sub ShowInfoWindow(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem15.Click
-        MyForms.GetForms.SearchForm.Mode = ResourceStrings.GetString(-2071587930)
-        MyForms.GetForms.SearchForm.Show()
-        MyForms.GetForms.SearchForm.TopMost = True
+        My.Forms.SearchForm.Mode = ResourceStrings.GetString(-2071587930)
+        My.Forms.SearchForm.Show()
+        My.Forms.SearchForm.TopMost = True
     End Sub
 
 #End Region
@@ -132,10 +132,10 @@ Partial Public Class CalendarForm
                 ' they are.
                 CalendarView.PrintDateStart = CalendarView.DateStart
                 CalendarView.PrintDateEnd = CalendarView.DateEnd
-                MyForms.GetForms.PrintForm.optParte.Enabled = False
-                MyForms.GetForms.PrintForm.optCompleto.Enabled = False
+                My.Forms.PrintForm.optParte.Enabled = False
+                My.Forms.PrintForm.optCompleto.Enabled = False
             End If
-            MyForms.GetForms.PrintForm.ShowDialog()
+            My.Forms.PrintForm.ShowDialog()
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
                             AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -179,7 +179,7 @@ Partial Public Class CalendarForm
     End Sub
 
     Private Sub ShowOptionsWindow(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem2.Click
-        MyForms.GetForms.OptionsForm.Show()
+        My.Forms.OptionsForm.Show()
     End Sub
 
 #End Region

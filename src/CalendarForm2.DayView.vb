@@ -136,7 +136,7 @@ Partial Public NotInheritable Class CalendarForm2
         End Try
     End Sub
     Private Sub ShowHelp(ByVal e As Object, ByVal av As System.EventArgs) Handles ToolbarButton8.Click
-        MyForms.GetForms().HelpWindow.HelpTopic = ResourceStrings.GetString(-2071584768) : MyForms.GetForms().HelpWindow.Show() : MyForms.GetForms().HelpWindow.TopMost = True
+        My.Forms.HelpWindow.HelpTopic = ResourceStrings.GetString(-2071584768) : My.Forms.HelpWindow.Show() : My.Forms.HelpWindow.TopMost = True
     End Sub
     Private Sub OnAfterTimeSelect(ByVal e As System.Object, ByVal av As AfterTimeSelectEventArgs) Handles DayView.AfterTimeSelect
         SelectionStart = av.Start : SelectionEnd = av.End

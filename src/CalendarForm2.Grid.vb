@@ -164,11 +164,11 @@ Partial Public NotInheritable Class CalendarForm2
                 ' The floating window shows the number of entries on the reference day. A count of
                 ' zero brings the empty indicator to the front.
                 entryCount = EntryOperations.CountEntriesOnDate(AppSettings.LastRunTime.Date)
-                MyForms.GetForms().GetFloatingWindow().lblContAvisos.Text = entryCount.ToString()
+                My.Forms.GetFloatingWindow().lblContAvisos.Text = entryCount.ToString()
                 If entryCount = 0 Then
-                    MyForms.GetForms().GetFloatingWindow().lblAvisosRojo.BringToFront()
+                    My.Forms.GetFloatingWindow().lblAvisosRojo.BringToFront()
                 Else
-                    MyForms.GetForms().GetFloatingWindow().lblAvisosVerde.BringToFront()
+                    My.Forms.GetFloatingWindow().lblAvisosVerde.BringToFront()
                 End If
 
             End With
@@ -213,7 +213,7 @@ Partial Public NotInheritable Class CalendarForm2
 #Region "Control Methods"
 
     Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        MyForms.GetForms().GetPopupForm().Close()
+        My.Forms.GetPopupForm().Close()
         ' The timers are stopped so that neither one fires while the form is closing.
         Me.GetTimer1().Enabled = False
         Me.GetTimer2().Enabled = False

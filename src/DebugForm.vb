@@ -1,5 +1,5 @@
 ''' <summary>
-''' Debug window of the booking editor (MyForms.GetForms.dbg).
+''' Debug window of the booking editor (My.Forms.dbg).
 ''' </summary>
 Public Class DebugForm
 

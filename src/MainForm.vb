@@ -48,17 +48,17 @@ Public Class MainForm
 
         ' Closes the first view whose flag is set; the others are left to their own flags.
         If AppSettings.IsAdmin Then
-            MyForms.GetForms.AppointmentsView.Close()
+            My.Forms.AppointmentsView.Close()
         ElseIf AppSettings.IsReadOnly Then
-            MyForms.GetForms.RemindersView.Close()
+            My.Forms.RemindersView.Close()
         ElseIf AppSettings.IsDirty Then
-            MyForms.GetForms.IncomeView.Close()
+            My.Forms.IncomeView.Close()
         ElseIf AppSettings.IsLocked Then
-            MyForms.GetForms.AnnotationsView.Close()
+            My.Forms.AnnotationsView.Close()
         ElseIf AppSettings.IsVisible Then
-            MyForms.GetForms.ContactsView.Close()
+            My.Forms.ContactsView.Close()
         ElseIf AppSettings.IsReady Then
-            MyForms.GetForms.DiaryView.Close()
+            My.Forms.DiaryView.Close()
         End If
     End Sub
 
@@ -110,7 +110,7 @@ Public Class MainForm
                 ' The what's-new box (NoticeForm) counts its Aceptar under this key.
                 Respuesta = CInt(GetSetting("Agenda de familias", "Novedades", "Contador", "0"))
                 If Respuesta < 2 Then
-                    MyForms.GetForms.WelcomeForm.Show()
+                    My.Forms.WelcomeForm.Show()
                 End If
 
             End If
@@ -126,17 +126,17 @@ Public Class MainForm
         Try
             Cursor = Cursors.WaitCursor
 
-            If AppSettings.IsReadOnly Then MyForms.GetForms.RemindersView.Close()
-            If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
-            If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
-            If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
-            If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
+            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
+            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
+            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
+            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
             ' TopLevel must be False before Parent is assigned; a top-level form cannot be added
             ' as a child control.
-            MyForms.GetForms.AppointmentsView.TopLevel = False
-            MyForms.GetForms.AppointmentsView.Parent = SplitContainer1.Panel2
-            MyForms.GetForms.AppointmentsView.Show()
+            My.Forms.AppointmentsView.TopLevel = False
+            My.Forms.AppointmentsView.Parent = SplitContainer1.Panel2
+            My.Forms.AppointmentsView.Show()
         Catch ex As Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -150,23 +150,23 @@ Public Class MainForm
             ' Setting Normal and then Maximized forces the embedded view to re-maximize to the new
             ' panel size. Assigning Maximized alone would not change anything when the view is
             ' already maximized. Only the first flag found set in this ElseIf chain is refreshed.
-            MyForms.GetForms.AppointmentsView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.AppointmentsView.WindowState = FormWindowState.Maximized
+            My.Forms.AppointmentsView.WindowState = FormWindowState.Normal
+            My.Forms.AppointmentsView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsReadOnly Then
-            MyForms.GetForms.RemindersView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.RemindersView.WindowState = FormWindowState.Maximized
+            My.Forms.RemindersView.WindowState = FormWindowState.Normal
+            My.Forms.RemindersView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsLocked Then
-            MyForms.GetForms.AnnotationsView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.AnnotationsView.WindowState = FormWindowState.Maximized
+            My.Forms.AnnotationsView.WindowState = FormWindowState.Normal
+            My.Forms.AnnotationsView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsDirty Then
-            MyForms.GetForms.IncomeView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.IncomeView.WindowState = FormWindowState.Maximized
+            My.Forms.IncomeView.WindowState = FormWindowState.Normal
+            My.Forms.IncomeView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsVisible Then
-            MyForms.GetForms.ContactsView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.ContactsView.WindowState = FormWindowState.Maximized
+            My.Forms.ContactsView.WindowState = FormWindowState.Normal
+            My.Forms.ContactsView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsReady Then
-            MyForms.GetForms.DiaryView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.DiaryView.WindowState = FormWindowState.Maximized
+            My.Forms.DiaryView.WindowState = FormWindowState.Normal
+            My.Forms.DiaryView.WindowState = FormWindowState.Maximized
         End If
     End Sub
 
@@ -180,23 +180,23 @@ Public Class MainForm
         ' Same Normal-then-Maximized toggle as Resize, so the embedded view follows the new
         ' splitter position.
         If AppSettings.IsAdmin Then
-            MyForms.GetForms.AppointmentsView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.AppointmentsView.WindowState = FormWindowState.Maximized
+            My.Forms.AppointmentsView.WindowState = FormWindowState.Normal
+            My.Forms.AppointmentsView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsReadOnly Then
-            MyForms.GetForms.RemindersView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.RemindersView.WindowState = FormWindowState.Maximized
+            My.Forms.RemindersView.WindowState = FormWindowState.Normal
+            My.Forms.RemindersView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsDirty Then
-            MyForms.GetForms.IncomeView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.IncomeView.WindowState = FormWindowState.Maximized
+            My.Forms.IncomeView.WindowState = FormWindowState.Normal
+            My.Forms.IncomeView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsLocked Then
-            MyForms.GetForms.AnnotationsView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.AnnotationsView.WindowState = FormWindowState.Maximized
+            My.Forms.AnnotationsView.WindowState = FormWindowState.Normal
+            My.Forms.AnnotationsView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsVisible Then
-            MyForms.GetForms.ContactsView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.ContactsView.WindowState = FormWindowState.Maximized
+            My.Forms.ContactsView.WindowState = FormWindowState.Normal
+            My.Forms.ContactsView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsReady Then
-            MyForms.GetForms.DiaryView.WindowState = FormWindowState.Normal
-            MyForms.GetForms.DiaryView.WindowState = FormWindowState.Maximized
+            My.Forms.DiaryView.WindowState = FormWindowState.Normal
+            My.Forms.DiaryView.WindowState = FormWindowState.Maximized
         End If
 
     End Sub
@@ -382,7 +382,7 @@ Public Class MainForm
                 ' This flag is not reset here, so it stays in force for later clicks.
                 If _pendingAppointmentClear = True Then
                     Call ScheduleDatabase.ValidateAppointmentSlot(DbiDate1.Date.ToOADate, 0)
-                    MyForms.GetForms.AppointmentsView.DayViewPanel.SelectedAppointment = -1
+                    My.Forms.AppointmentsView.DayViewPanel.SelectedAppointment = -1
                 End If
             End If
         Catch ex As Exception
@@ -399,17 +399,17 @@ Public Class MainForm
         Try
             Cursor = Cursors.WaitCursor
 
-            If AppSettings.IsAdmin Then MyForms.GetForms.AppointmentsView.Close()
-            If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
-            If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
-            If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
-            If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
+            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
+            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
+            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
             ' Maximized is set before Show, so the reminders view fills the panel from the start.
-            MyForms.GetForms.RemindersView.TopLevel = False
-            MyForms.GetForms.RemindersView.Parent = SplitContainer1.Panel2
-            MyForms.GetForms.RemindersView.WindowState = FormWindowState.Maximized
-            MyForms.GetForms.RemindersView.Show()
+            My.Forms.RemindersView.TopLevel = False
+            My.Forms.RemindersView.Parent = SplitContainer1.Panel2
+            My.Forms.RemindersView.WindowState = FormWindowState.Maximized
+            My.Forms.RemindersView.Show()
         Catch ex As Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -423,16 +423,16 @@ Public Class MainForm
         If Not AppSettings.IsReadOnly Then
             Try
                 Cursor = Cursors.WaitCursor
-                If AppSettings.IsAdmin Then MyForms.GetForms.AppointmentsView.Close()
-                If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
-                If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
-                If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
-                If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
+                If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
+                If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
+                If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
+                If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+                If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
-                MyForms.GetForms.RemindersView.TopLevel = False
-                MyForms.GetForms.RemindersView.Parent = SplitContainer1.Panel2
-                MyForms.GetForms.RemindersView.WindowState = FormWindowState.Maximized
-                MyForms.GetForms.RemindersView.Show()
+                My.Forms.RemindersView.TopLevel = False
+                My.Forms.RemindersView.Parent = SplitContainer1.Panel2
+                My.Forms.RemindersView.WindowState = FormWindowState.Maximized
+                My.Forms.RemindersView.Show()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
@@ -447,16 +447,16 @@ Public Class MainForm
         If Not AppSettings.IsAdmin Then
             Try
                 Cursor = Cursors.WaitCursor
-                If AppSettings.IsReadOnly Then MyForms.GetForms.RemindersView.Close()
-                If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
-                If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
-                If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
-                If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
+                If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
+                If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
+                If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
+                If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+                If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
-                MyForms.GetForms.AppointmentsView.TopLevel = False
-                MyForms.GetForms.AppointmentsView.Parent = SplitContainer1.Panel2
-                MyForms.GetForms.AppointmentsView.WindowState = FormWindowState.Maximized
-                MyForms.GetForms.AppointmentsView.Show()
+                My.Forms.AppointmentsView.TopLevel = False
+                My.Forms.AppointmentsView.Parent = SplitContainer1.Panel2
+                My.Forms.AppointmentsView.WindowState = FormWindowState.Maximized
+                My.Forms.AppointmentsView.Show()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
@@ -469,15 +469,15 @@ Public Class MainForm
     Public Sub ToolStripButton3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Try
             Cursor = Cursors.WaitCursor
-            If AppSettings.IsAdmin Then MyForms.GetForms.AppointmentsView.Close()
-            If AppSettings.IsReadOnly Then MyForms.GetForms.RemindersView.Close()
-            If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
-            If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
-            If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
+            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
+            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
+            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
-            MyForms.GetForms.AnnotationsView.TopLevel = False
-            MyForms.GetForms.AnnotationsView.Parent = SplitContainer1.Panel2
-            MyForms.GetForms.AnnotationsView.Show()
+            My.Forms.AnnotationsView.TopLevel = False
+            My.Forms.AnnotationsView.Parent = SplitContainer1.Panel2
+            My.Forms.AnnotationsView.Show()
         Catch ex As Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -495,7 +495,7 @@ Public Class MainForm
         Dim Grid As C1FlexGrid
         Try
             Cursor = Cursors.WaitCursor
-            Grid = MyForms.GetForms.AnnotationsView.FG
+            Grid = My.Forms.AnnotationsView.FG
             For Each infoA In Grid.Rows
                 ' Row 0 is the grid header. Column 2 is cleared for every data row, then set to 1
                 ' where the id in column 0 matches a record for the current day.
@@ -535,18 +535,18 @@ Public Class MainForm
         Dim pasw As String
         Try
             Cursor = Cursors.WaitCursor
-            If AppSettings.IsAdmin Then MyForms.GetForms.AppointmentsView.Close()
-            If AppSettings.IsReadOnly Then MyForms.GetForms.RemindersView.Close()
-            If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
-            If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
-            If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
+            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
+            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
+            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
             ' When the stored value is empty the dialog is skipped. Otherwise the dialog must
             ' return OK and the text must match exactly.
             pasw = ScheduleHelpers.LoadDatabaseValue()
             If pasw <> "" Then
-                If MyForms.GetForms.PasswordForm.ShowDialog() = DialogResult.OK Then
-                    If MyForms.GetForms.PasswordForm.PasswordBox.Text <> pasw Then
+                If My.Forms.PasswordForm.ShowDialog() = DialogResult.OK Then
+                    If My.Forms.PasswordForm.PasswordBox.Text <> pasw Then
                         MessageBox.Show("La contraseña no es correcta.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Returning here leaves the other views already closed, and nothing is
                         ' shown in the panel. Finally still restores the cursor.
@@ -557,17 +557,17 @@ Public Class MainForm
                 End If
             End If
 
-            MyForms.GetForms.IncomeView.TopLevel = False
-            MyForms.GetForms.IncomeView.Parent = SplitContainer1.Panel2
-            MyForms.GetForms.IncomeView.Show()
+            My.Forms.IncomeView.TopLevel = False
+            My.Forms.IncomeView.Parent = SplitContainer1.Panel2
+            My.Forms.IncomeView.Show()
 
             AppSettings.LoadEntries(AppSettings.LastRunTime.Date.ToOADate)
             ' The lock button reflects whether a stored value exists, not whether the user just
             ' typed it.
             If pasw <> "" Then
-                MyForms.GetForms.IncomeView.LockButton.Checked = True
+                My.Forms.IncomeView.LockButton.Checked = True
             Else
-                MyForms.GetForms.IncomeView.LockButton.Checked = False
+                My.Forms.IncomeView.LockButton.Checked = False
             End If
 
         Catch ex As Exception
@@ -581,14 +581,14 @@ Public Class MainForm
     Public Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Try
             Cursor = Cursors.WaitCursor
-            If AppSettings.IsAdmin Then MyForms.GetForms.AppointmentsView.Close()
-            If AppSettings.IsReadOnly Then MyForms.GetForms.RemindersView.Close()
-            If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
-            If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
-            If AppSettings.IsReady Then MyForms.GetForms.DiaryView.Close()
-            MyForms.GetForms.ContactsView.TopLevel = False
-            MyForms.GetForms.ContactsView.Parent = SplitContainer1.Panel2
-            MyForms.GetForms.ContactsView.Show()
+            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
+            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
+            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
+            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
+            My.Forms.ContactsView.TopLevel = False
+            My.Forms.ContactsView.Parent = SplitContainer1.Panel2
+            My.Forms.ContactsView.Show()
         Catch ex As Exception
             MessageBox.Show("Se ha producido un problema: " + ex.Message + "", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -605,17 +605,17 @@ Public Class MainForm
     Public Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         Try
             Cursor = Cursors.WaitCursor
-            If AppSettings.IsAdmin Then MyForms.GetForms.AppointmentsView.Close()
-            If AppSettings.IsReadOnly Then MyForms.GetForms.RemindersView.Close()
-            If AppSettings.IsLocked Then MyForms.GetForms.AnnotationsView.Close()
-            If AppSettings.IsDirty Then MyForms.GetForms.IncomeView.Close()
-            If AppSettings.IsVisible Then MyForms.GetForms.ContactsView.Close()
-            MyForms.GetForms.DiaryView.TopLevel = False
-            MyForms.GetForms.DiaryView.Parent = SplitContainer1.Panel2
+            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
+            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
+            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
+            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            My.Forms.DiaryView.TopLevel = False
+            My.Forms.DiaryView.Parent = SplitContainer1.Panel2
             ' DiaryView always opens on today's date, not on the day selected in this window.
-            MyForms.GetForms.DiaryView.DbiMonth1.Date = Now.Date
-            MyForms.GetForms.DiaryView.DbiMonth1.ShowDate = Now.Date
-            MyForms.GetForms.DiaryView.Show()
+            My.Forms.DiaryView.DbiMonth1.Date = Now.Date
+            My.Forms.DiaryView.DbiMonth1.ShowDate = Now.Date
+            My.Forms.DiaryView.Show()
         Catch ex As Exception
             MessageBox.Show("Se ha producido un problema: " + ex.Message + "", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -691,31 +691,31 @@ Public Class MainForm
     End Sub
 
     Private Sub OpcionesDelProgramaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpcionesDelProgramaToolStripMenuItem.Click
-        MyForms.GetForms.OptionsForm.Show()
+        My.Forms.OptionsForm.Show()
     End Sub
 
     Private Sub OpcionesDeCitasYAlarmasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpcionesDeCitasYAlarmasToolStripMenuItem.Click
-        MyForms.GetForms.AlarmSettingsForm.Show()
+        My.Forms.AlarmSettingsForm.Show()
     End Sub
 
     Private Sub PreferenciasDelCalendarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreferenciasDelCalendarioToolStripMenuItem.Click
-        MyForms.GetForms.FontColorForm.Show()
+        My.Forms.FontColorForm.Show()
     End Sub
 
     Private Sub LugaresDeTrabajoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LugaresDeTrabajoToolStripMenuItem.Click
-        MyForms.GetForms.OptionsForm2.Show()
+        My.Forms.OptionsForm2.Show()
     End Sub
 
     Private Sub ActualizaciónDelProgramaPorInternetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizaciónDelProgramaPorInternetToolStripMenuItem.Click
-        MyForms.GetForms.UpdateForm.Show()
+        My.Forms.UpdateForm.Show()
     End Sub
 
     Private Sub ActualizaciónDeFiestasOficialesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizaciónDeFiestasOficialesToolStripMenuItem.Click
-        MyForms.GetForms.HolidaysForm.Show()
+        My.Forms.HolidaysForm.Show()
     End Sub
 
     Private Sub ModificarOnomásticasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModificarOnomásticasToolStripMenuItem.Click
-        MyForms.GetForms.NameDaysForm.Show()
+        My.Forms.NameDaysForm.Show()
     End Sub
 
     Private Sub RealizarOProgramarCopiasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RealizarOProgramarCopiasToolStripMenuItem.Click
@@ -724,17 +724,17 @@ Public Class MainForm
     End Sub
 
     Private Sub RestaurarDatosDesdeCopiaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestaurarDatosDesdeCopiaToolStripMenuItem.Click
-        MyForms.GetForms.RestoreForm.Show()
+        My.Forms.RestoreForm.Show()
     End Sub
 
     Private Sub ImportarDatosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportarDatosToolStripMenuItem.Click
-        MyForms.GetForms.ImportForm.Show()
+        My.Forms.ImportForm.Show()
     End Sub
 
     Private Sub LocalizarTextoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocalizarTextoToolStripMenuItem.Click
         ' The filter fills the query window's grid for the kind picked there, so that window is shown too.
-        MyForms.GetForms.ContenedorConsulta.Show()
-        MyForms.GetForms.FilterForm.Show()
+        My.Forms.ContenedorConsulta.Show()
+        My.Forms.FilterForm.Show()
     End Sub
 
     Private Sub AyudaDelProgramaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AyudaDelProgramaToolStripMenuItem.Click
@@ -742,15 +742,15 @@ Public Class MainForm
     End Sub
 
     Private Sub RegistroToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistroToolStripMenuItem.Click
-        MyForms.GetForms.RegistrationForm.Show()
+        My.Forms.RegistrationForm.Show()
     End Sub
 
     Private Sub AcercaDeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcercaDeToolStripMenuItem.Click
-        MyForms.GetForms.AboutForm.Show()
+        My.Forms.AboutForm.Show()
     End Sub
 
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
-        MyForms.GetForms.MainWindow.Close()
+        My.Forms.MainWindow.Close()
     End Sub
 
     ''' <summary>

@@ -91,14 +91,14 @@ Partial Public NotInheritable Class MainForm3
                 End Try
                 '  si tiene 2 apellidos, la longitud debe ser >=6
                 If sNombre.Length >= 6 Then
-                    MyForms.GetForms().NameListForm.ShowDialog()
+                    My.Forms.NameListForm.ShowDialog()
                     ' The result is read from the form after ShowDialog returns. Any answer but OK
                     ' leaves the combo visible and the button text unchanged.
-                    If MyForms.GetForms().NameListForm.DialogResult <> Windows.Forms.DialogResult.OK Then
+                    If My.Forms.NameListForm.DialogResult <> Windows.Forms.DialogResult.OK Then
                         Exit Sub
                     End If
 
-                    txt = MyForms.GetForms().NameListForm.LstNombre.Text     'devuelve la cadena que este seleccionada
+                    txt = My.Forms.NameListForm.LstNombre.Text     'devuelve la cadena que este seleccionada
                     'comparamos si ha hecho clic sobre el mismo nombre que esta o sobre otro
                     If sNombre <> txt Then
                         MessageBox.Show("Por favor, pulse sobre el Nombre de la Persona que Desea activar en el listado", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -282,8 +282,8 @@ Partial Public NotInheritable Class MainForm3
     Private Sub ShowSecondaryForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnBuscaCita.Click
         ' Show is non-modal, and BringToFront raises the form if it is already open behind this
         ' one.
-        MyForms.GetForms().AppointmentsForm.Show()
-        MyForms.GetForms().AppointmentsForm.BringToFront()
+        My.Forms.AppointmentsForm.Show()
+        My.Forms.AppointmentsForm.BringToFront()
     End Sub
 
     Private Sub RefreshGridSafely(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEditar.Click
@@ -525,9 +525,9 @@ Partial Public NotInheritable Class MainForm3
         If BtnReloj.Checked = False Then
 
 
-            MyForms.GetForms().ClockForm.ShowDialog()
-            If MyForms.GetForms().ClockForm.DialogResult = Windows.Forms.DialogResult.OK Then
-                Dim sFecha As String = MyForms.GetForms().ClockForm.dt.Text
+            My.Forms.ClockForm.ShowDialog()
+            If My.Forms.ClockForm.DialogResult = Windows.Forms.DialogResult.OK Then
+                Dim sFecha As String = My.Forms.ClockForm.dt.Text
                 Try
 
                     ' The date text is stored exactly as the dialog shows it, with any single

@@ -192,11 +192,11 @@ doback:
     ''' </summary>
     Private Sub ExportToExcel(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportarPDFToolStripMenuItem.Click
         Try
-            MyForms.GetForms.ExportDialog.ShowDialog()
+            My.Forms.ExportDialog.ShowDialog()
 
-            If MyForms.GetForms.ExportDialog.DialogResult = Windows.Forms.DialogResult.OK Then
+            If My.Forms.ExportDialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 ' VisibleOnly leaves hidden rows and columns out of the file.
-                FG.SaveExcel(MyForms.GetForms.ExportDialog.PathTextBox.Text, FileFlags.VisibleOnly)
+                FG.SaveExcel(My.Forms.ExportDialog.PathTextBox.Text, FileFlags.VisibleOnly)
             End If
 
         Catch ex As Exception

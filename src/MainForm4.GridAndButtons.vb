@@ -143,7 +143,7 @@ Partial Public NotInheritable Class MainForm4
 #Region "Botones"
 
     Private Sub OpenReportsWindow(sender As Object, e As EventArgs) Handles bAlumnosOrden.Click
-        MyForms.GetForms().ReportsForm.Show()
+        My.Forms.ReportsForm.Show()
     End Sub
 
     Private Sub IncrementCounterSetting(sender As Object, e As EventArgs) Handles bNota.Click
@@ -186,13 +186,13 @@ Partial Public NotInheritable Class MainForm4
     End Sub
 
     Private Sub OpenGridPrintForm(sender As Object, e As EventArgs) Handles bNuevaInicio.Click
-        MyForms.GetForms().GridPrintForm.Show()
-        MyForms.GetForms().GridPrintForm.TopMost = True
+        My.Forms.GridPrintForm.Show()
+        My.Forms.GridPrintForm.TopMost = True
     End Sub
 
     Private Sub OpenGridPropertiesForm(sender As Object, e As EventArgs) Handles bProfesores.Click
-        MyForms.GetForms().GridPropertiesForm.Show()
-        MyForms.GetForms().GridPropertiesForm.TopMost = True
+        My.Forms.GridPropertiesForm.Show()
+        My.Forms.GridPropertiesForm.TopMost = True
     End Sub
 
     Private Sub ToggleAllCheckedRows(sender As Object, e As EventArgs) Handles bNovFinDia.Click
@@ -220,8 +220,8 @@ Partial Public NotInheritable Class MainForm4
     End Sub
 
     Private Sub ShowNewItemsForm(sender As Object, e As EventArgs) Handles bActividades.Click
-        MyForms.GetForms().NewItemsForm.Show()
-        MyForms.GetForms().NewItemsForm.BringToFront()
+        My.Forms.NewItemsForm.Show()
+        My.Forms.NewItemsForm.BringToFront()
     End Sub
 
     Private Sub OpenEditForm(sender As Object, e As EventArgs) Handles bNuevo.Click
@@ -358,7 +358,7 @@ Partial Public NotInheritable Class MainForm4
     End Sub
 
     Private Sub OpenListForm(sender As Object, e As EventArgs) Handles bAlumnos.Click
-        MyForms.GetForms().ListForm.Show()
+        My.Forms.ListForm.Show()
     End Sub
 
     Private Sub PrintCheckedRows(sender As Object, e As EventArgs) Handles bGuardar.Click

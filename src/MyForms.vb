@@ -1,23 +1,11 @@
-''' <summary>
-''' MyForms.GetForms (also written MyForms.GetForms()) is My.Forms: each name gives the default
-''' instance of a form. Names that are also class names come from My.Forms itself; the other names
-''' the code uses are the properties added to My.Forms below, each returning the default instance
-''' of the class it stands for.
-''' </summary>
-Module MyForms
-
-    Friend ReadOnly Property GetForms() As Global.My.MyProject.MyForms
-        Get
-            Return Global.My.MyProject.Forms
-        End Get
-    End Property
-
-End Module
-
 Namespace My
 
     Partial Module MyProject
 
+        ''' <summary>
+        ''' Names that My.Forms gives beside the forms' own class names, each returning the default instance
+        ''' of the class it stands for.
+        ''' </summary>
         Partial Class MyForms
 
             ' The embedded views of MainForm, by the AppSettings flag each one sets.

@@ -111,24 +111,24 @@ Partial Public NotInheritable Class OptionsForm2
                         If AppSettings.IsAdmin Then
                             ' Codes 0 and 1 schedule by start-up or day. Codes 2 and 3 pass the
                             ' interval in minutes. With any other code, only the timer is enabled.
-                            Select Case MyForms.GetForms().DocumentsForm.ViewMode
+                            Select Case My.Forms.DocumentsForm.ViewMode
                                 Case 0 '--- Cada arranque
-                                    MyForms.GetForms().DocumentsForm.LoadScheduleGrid()
+                                    My.Forms.DocumentsForm.LoadScheduleGrid()
                                 Case 1 '--- Diariamente
-                                    MyForms.GetForms().DocumentsForm.LoadAppointments()
+                                    My.Forms.DocumentsForm.LoadAppointments()
                                 Case 2 '--- Cada 60 min.
-                                    MyForms.GetForms().DocumentsForm.LoadAppointments(60)
+                                    My.Forms.DocumentsForm.LoadAppointments(60)
                                 Case 3 '--- Cada 25 min.
-                                    MyForms.GetForms().DocumentsForm.LoadAppointments(25)
+                                    My.Forms.DocumentsForm.LoadAppointments(25)
                             End Select
-                            MyForms.GetForms().DocumentsForm.GetTimer2.Enabled = True
+                            My.Forms.DocumentsForm.GetTimer2.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos General correcta", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.SecondDatabase = AppSettings.SixthDatabase
                         AppSettings.IsSearchActive = False
                         If AppSettings.IsAdmin Then
-                            MyForms.GetForms().DocumentsForm.GetTimer2.Enabled = False
+                            My.Forms.DocumentsForm.GetTimer2.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -142,7 +142,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.SecondDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSearchActive = False
                     If AppSettings.IsAdmin Then
-                        MyForms.GetForms().DocumentsForm.GetTimer2.Enabled = False
+                        My.Forms.DocumentsForm.GetTimer2.Enabled = False
                     End If
                 End Try
             End If
@@ -179,22 +179,22 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.IsExporting = True
                         If AppSettings.IsReadOnly Then
                             ' Code 1 has no case here, so for it only the timer is enabled.
-                            Select Case MyForms.GetForms().GSRepForm.ViewMode
+                            Select Case My.Forms.GSRepForm.ViewMode
                                 Case 0 '--- Cada arranque
-                                    MyForms.GetForms().GSRepForm.ReloadGrid()
+                                    My.Forms.GSRepForm.ReloadGrid()
                                 Case 2 '--- Cada 60 min.
-                                    MyForms.GetForms().GSRepForm.LoadCalendarRange(60)
+                                    My.Forms.GSRepForm.LoadCalendarRange(60)
                                 Case 3 '--- Cada 25 min.
-                                    MyForms.GetForms().GSRepForm.LoadCalendarRange(25)
+                                    My.Forms.GSRepForm.LoadCalendarRange(25)
                             End Select
-                            MyForms.GetForms().GSRepForm.Timer2.Enabled = True
+                            My.Forms.GSRepForm.Timer2.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos del programa de GS Reparaciones correcta", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.ThirdDatabase = AppSettings.SixthDatabase
                         AppSettings.IsExporting = False
                         If AppSettings.IsReadOnly Then
-                            MyForms.GetForms().GSRepForm.Timer2.Enabled = False
+                            My.Forms.GSRepForm.Timer2.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -208,7 +208,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.ThirdDatabase = AppSettings.SixthDatabase
                     AppSettings.IsExporting = False
                     If AppSettings.IsReadOnly Then
-                        MyForms.GetForms().GSRepForm.Timer2.Enabled = False
+                        My.Forms.GSRepForm.Timer2.Enabled = False
                     End If
                 End Try
             End If
@@ -245,8 +245,8 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.IsFormOpen = True
                         If AppSettings.IsLocked Then
                             ' Uploads once now, then leaves the timer to repeat it.
-                            MyForms.GetForms().TemplatesForm.LoadGrid()
-                            MyForms.GetForms().TemplatesForm.TimerMinuto.Enabled = True
+                            My.Forms.TemplatesForm.LoadGrid()
+                            My.Forms.TemplatesForm.TimerMinuto.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos de Plantillas del programa de Obreren correcta", AppSettings.ErrorCaption, _
@@ -254,7 +254,7 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.FirstDatabase = AppSettings.SixthDatabase
                         AppSettings.IsFormOpen = False
                         If AppSettings.IsLocked Then
-                            MyForms.GetForms().TemplatesForm.TimerMinuto.Enabled = False
+                            My.Forms.TemplatesForm.TimerMinuto.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -268,7 +268,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.FirstDatabase = AppSettings.SixthDatabase
                     AppSettings.IsFormOpen = False
                     If AppSettings.IsLocked Then
-                        MyForms.GetForms().TemplatesForm.TimerMinuto.Enabled = False
+                        My.Forms.TemplatesForm.TimerMinuto.Enabled = False
                     End If
                 End Try
             End If
@@ -307,7 +307,7 @@ Partial Public NotInheritable Class OptionsForm2
                             ' .Date drops the time of day, so the backup date is stored as a whole
                             ' OLE Automation day number.
                             AppSettings.SetBackUpDate(AppSettings.LastRunTime.Date.ToOADate())
-                            MyForms.GetForms().IncomeView.tiBackUpTimer.Enabled = True
+                            My.Forms.IncomeView.tiBackUpTimer.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos del Foro del programa de Obreren correcta", AppSettings.ErrorCaption, _
@@ -315,7 +315,7 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.FourthDatabase = AppSettings.SixthDatabase
                         AppSettings.IsSaving = False
                         If AppSettings.IsDirty Then
-                            MyForms.GetForms().IncomeView.tiBackUpTimer.Enabled = False
+                            My.Forms.IncomeView.tiBackUpTimer.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -329,7 +329,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.FourthDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSaving = False
                     If AppSettings.IsDirty Then
-                        MyForms.GetForms().IncomeView.tiBackUpTimer.Enabled = False
+                        My.Forms.IncomeView.tiBackUpTimer.Enabled = False
                     End If
                 End Try
             End If
@@ -368,12 +368,12 @@ Partial Public NotInheritable Class OptionsForm2
                             ' Setting the index to 0 and then back fires the selection change
                             ' twice, so the selected item reloads from the new base. When item 0
                             ' is already selected, nothing is reloaded.
-                            If MyForms.GetForms().EventsForm.ComboBox1.SelectedIndex > 0 Then
-                                iIndex = MyForms.GetForms().EventsForm.ComboBox1.SelectedIndex
-                                MyForms.GetForms().EventsForm.ComboBox1.SelectedIndex = 0
-                                MyForms.GetForms().EventsForm.ComboBox1.SelectedIndex = iIndex
+                            If My.Forms.EventsForm.ComboBox1.SelectedIndex > 0 Then
+                                iIndex = My.Forms.EventsForm.ComboBox1.SelectedIndex
+                                My.Forms.EventsForm.ComboBox1.SelectedIndex = 0
+                                My.Forms.EventsForm.ComboBox1.SelectedIndex = iIndex
                             End If
-                            MyForms.GetForms().EventsForm.teEventsTimer.Enabled = True
+                            My.Forms.EventsForm.teEventsTimer.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos de Plantillas del programa de Obreren correcta", AppSettings.ErrorCaption, _
@@ -381,7 +381,7 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.FifthDatabase = AppSettings.SixthDatabase
                         AppSettings.IsBusy = False
                         If AppSettings.IsVisible Then
-                            MyForms.GetForms().EventsForm.teEventsTimer.Enabled = False
+                            My.Forms.EventsForm.teEventsTimer.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -395,7 +395,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.FifthDatabase = AppSettings.SixthDatabase
                     AppSettings.IsBusy = False
                     If AppSettings.IsVisible Then
-                        MyForms.GetForms().EventsForm.teEventsTimer.Enabled = False
+                        My.Forms.EventsForm.teEventsTimer.Enabled = False
                     End If
                 End Try
             End If
@@ -405,27 +405,27 @@ Partial Public NotInheritable Class OptionsForm2
             AppSettings.SecondDatabase = AppSettings.SixthDatabase
             AppSettings.IsSearchActive = False
             If AppSettings.IsAdmin Then
-                MyForms.GetForms().DocumentsForm.GetTimer2.Enabled = False
+                My.Forms.DocumentsForm.GetTimer2.Enabled = False
             End If
             AppSettings.ThirdDatabase = AppSettings.SixthDatabase
             AppSettings.IsExporting = False
             If AppSettings.IsReadOnly Then
-                MyForms.GetForms().GSRepForm.Timer2.Enabled = False
+                My.Forms.GSRepForm.Timer2.Enabled = False
             End If
             AppSettings.FirstDatabase = AppSettings.SixthDatabase
             AppSettings.IsFormOpen = False
             If AppSettings.IsLocked Then
-                MyForms.GetForms().TemplatesForm.TimerMinuto.Enabled = False
+                My.Forms.TemplatesForm.TimerMinuto.Enabled = False
             End If
             AppSettings.FourthDatabase = AppSettings.SixthDatabase
             AppSettings.IsSaving = False
             If AppSettings.IsDirty Then
-                MyForms.GetForms().IncomeView.tiBackUpTimer.Enabled = False
+                My.Forms.IncomeView.tiBackUpTimer.Enabled = False
             End If
             AppSettings.FifthDatabase = AppSettings.SixthDatabase
             AppSettings.IsBusy = False
             If AppSettings.IsVisible Then
-                MyForms.GetForms().EventsForm.teEventsTimer.Enabled = False
+                My.Forms.EventsForm.teEventsTimer.Enabled = False
             End If
         End If
     End Sub

@@ -8,7 +8,7 @@ Public NotInheritable Class PrintOptionsForm
 		Const lcTituloPr As String = ""
 		Dim lcTituloSec As String = Constantes.ImprimirDiasOpcion
 
-		If MyForms.GetForms().oPrincipal.ViewMode = 1 Then
+		If My.Forms.oPrincipal.ViewMode = 1 Then
 
 			If optCompleto.Checked = True Then
 				lcTituloSec &= " desde " & numDesde.Value & " hasta " & numHasta.Value & ""
@@ -16,19 +16,19 @@ Public NotInheritable Class PrintOptionsForm
 				lcTituloSec &= " el día completo"
 			End If
 
-			MyForms.GetForms().oPrincipal.DayViewPanel.PrintTitle = lcTituloPr
-			MyForms.GetForms().oPrincipal.DayViewPanel.PrintSubTitle = lcTituloSec
+			My.Forms.oPrincipal.DayViewPanel.PrintTitle = lcTituloPr
+			My.Forms.oPrincipal.DayViewPanel.PrintSubTitle = lcTituloSec
 
 		Else
 
-			If MyForms.GetForms().oPrincipal.ViewMode = 2 Then
-				lcTituloSec = "Semana del " & Format(MyForms.GetForms().oPrincipal.CalendarView.DateStart.Date, Constantes.DateWeekFormat) & Constantes.dateFormat & Format(MyForms.GetForms().oPrincipal.CalendarView.DateEnd.Date, Constantes.DateWeekFormat)
+			If My.Forms.oPrincipal.ViewMode = 2 Then
+				lcTituloSec = "Semana del " & Format(My.Forms.oPrincipal.CalendarView.DateStart.Date, Constantes.DateWeekFormat) & Constantes.dateFormat & Format(My.Forms.oPrincipal.CalendarView.DateEnd.Date, Constantes.DateWeekFormat)
 			Else
-				lcTituloSec = "Desde " & Format(MyForms.GetForms().oPrincipal.CalendarView.DateStart.Date, Constantes.DateWeekFormat) & Constantes.dateFormat & Format(MyForms.GetForms().oPrincipal.CalendarView.DateEnd.Date, Constantes.DateWeekFormat)
+				lcTituloSec = "Desde " & Format(My.Forms.oPrincipal.CalendarView.DateStart.Date, Constantes.DateWeekFormat) & Constantes.dateFormat & Format(My.Forms.oPrincipal.CalendarView.DateEnd.Date, Constantes.DateWeekFormat)
 			End If
 
-			MyForms.GetForms().oPrincipal.CalendarView.PrintPageTitleText = lcTituloPr
-			MyForms.GetForms().oPrincipal.CalendarView.PrintPageSubTitleText = lcTituloSec
+			My.Forms.oPrincipal.CalendarView.PrintPageTitleText = lcTituloPr
+			My.Forms.oPrincipal.CalendarView.PrintPageSubTitleText = lcTituloSec
 		End If
 
 	End Sub
@@ -60,34 +60,34 @@ Public NotInheritable Class PrintOptionsForm
 
 			Me.Cursor = Cursors.WaitCursor
 
-			If MyForms.GetForms().oPrincipal.ViewMode = 1 Then
+			If My.Forms.oPrincipal.ViewMode = 1 Then
 
-				MyForms.GetForms().oPrincipal.DayViewPanel.PrintDisplayColumns = Convert.ToInt32(numDias.Value)
+				My.Forms.oPrincipal.DayViewPanel.PrintDisplayColumns = Convert.ToInt32(numDias.Value)
 				' The DayView takes minutes from midnight. For example, 8 to 17 gives 480 to 1020,
 				' and an end of 24 gives 1440.
-				MyForms.GetForms().oPrincipal.DayViewPanel.PrintTimeStart = Convert.ToInt32(numDesde.Value) * 60
-				MyForms.GetForms().oPrincipal.DayViewPanel.PrintTimeEnd = Convert.ToInt32(numHasta.Value) * 60
+				My.Forms.oPrincipal.DayViewPanel.PrintTimeStart = Convert.ToInt32(numDesde.Value) * 60
+				My.Forms.oPrincipal.DayViewPanel.PrintTimeEnd = Convert.ToInt32(numHasta.Value) * 60
 
 				' Subtitles are set before Print or PrintPreview so the output includes them.
 				cargoMensajePrinvcipal()
 
 				If sender Is btnImprimir Then
-					MyForms.GetForms().oPrincipal.DayViewPanel.Print()
+					My.Forms.oPrincipal.DayViewPanel.Print()
 				Else
-					MyForms.GetForms().oPrincipal.DayViewPanel.PrintPreview()
+					My.Forms.oPrincipal.DayViewPanel.PrintPreview()
 				End If
 
-			ElseIf MyForms.GetForms().oPrincipal.ViewMode = 2 _
-			Or MyForms.GetForms().oPrincipal.ViewMode = 3 Then
+			ElseIf My.Forms.oPrincipal.ViewMode = 2 _
+			Or My.Forms.oPrincipal.ViewMode = 3 Then
 
 				Dim pSetting As New System.Drawing.Printing.PrinterSettings
 
 				cargoMensajePrinvcipal()
 
 				If sender Is btnImprimir Then
-					MyForms.GetForms().oPrincipal.CalendarView.Print()
+					My.Forms.oPrincipal.CalendarView.Print()
 				Else
-					MyForms.GetForms().oPrincipal.CalendarView.PrintPreview()
+					My.Forms.oPrincipal.CalendarView.PrintPreview()
 				End If
 
 			End If
@@ -127,7 +127,7 @@ Public NotInheritable Class PrintOptionsForm
 			numHasta.Enabled = False
 			numDias.Enabled = False
 
-			MyForms.GetForms().oPrincipal.DayViewPanel.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.Completo
+			My.Forms.oPrincipal.DayViewPanel.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.Completo
 
 		Else
 
@@ -140,7 +140,7 @@ Public NotInheritable Class PrintOptionsForm
 
 			numDesde.Focus()
 
-			MyForms.GetForms().oPrincipal.DayViewPanel.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.Parte
+			My.Forms.oPrincipal.DayViewPanel.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.Parte
 
 		End If
 	End Sub

@@ -379,8 +379,8 @@ Public Module ScheduleDatabase
 
         ' The start and end are minutes since midnight of the selected calendar item. For example,
         ' 9:30 gives 9 * 60 + 30 = 570.
-        Dim CntMinIni As Integer = CInt((MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Start.Hour * 60)) + MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Start.Minute
-        Dim CntMinFine As Integer = (CInt(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).End.Hour * 60)) + MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).End.Minute
+        Dim CntMinIni As Integer = CInt((My.Forms.Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Start.Hour * 60)) + My.Forms.Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Start.Minute
+        Dim CntMinFine As Integer = (CInt(My.Forms.Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).End.Hour * 60)) + My.Forms.Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).End.Minute
 
         rs = DataAccess.DataAccess.OpenReader(ResourceStrings.GetString(-2071501310) & dti, QueryMode.Segnalazioni)
         If Not rs.HasRows Then
@@ -389,7 +389,7 @@ Public Module ScheduleDatabase
 
             ' Quotes in the item data are doubled so they stay inside the SQL string literal.
             ' Execute returns the number of affected rows, and 0 means nothing was inserted.
-            insertedCount = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071570732) & Replace(CStr(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''") & "','');", QueryMode.Segnalazioni, "")
+            insertedCount = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071570732) & Replace(CStr(My.Forms.Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''") & "','');", QueryMode.Segnalazioni, "")
             If insertedCount = 0 Then
                 MessageBox.Show(ResourceStrings.GetString(-2071487279), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
@@ -417,7 +417,7 @@ Public Module ScheduleDatabase
                     MessageBox.Show("Nella giornata selezionata esiste già un app che termina alle " & imin & ":" & imax & " e non è possibile inserire un altro appuntamento in questo slot.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Else
-                    insertedCount = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486548) & Replace(CStr(MyForms.GetForms().Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''"), QueryMode.Segnalazioni, "")
+                    insertedCount = DataAccess.DataAccess.Execute(ResourceStrings.GetString(-2071508053) & dti & ResourceStrings.GetString(-2071579290) & dti & ResourceStrings.GetString(-2071486548) & Replace(CStr(My.Forms.Agenda.DayViewPanel.Appointments.Item(AppSettings.InvalidIndex).Data), "'", "''"), QueryMode.Segnalazioni, "")
                     If insertedCount = 0 Then
                         MessageBox.Show(ResourceStrings.GetString(-2071486534) & imin & ":" & imax & ResourceStrings.GetString(-2071546165), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
@@ -431,15 +431,15 @@ Public Module ScheduleDatabase
         End If
         If chek Then
             ' The agenda view is refreshed here only when dti is the LastRunTime day.
-            If dti = AppSettings.LastRunTime.Date.ToOADate Then MyForms.GetForms().Agenda.aggiorna()
+            If dti = AppSettings.LastRunTime.Date.ToOADate Then My.Forms.Agenda.aggiorna()
             ScheduleReminders()
             ValidateClock()
         End If
 
         AppSettings.InvalidIndex = -1
-        MyForms.GetForms().AppointmentList.IsDirty = False
+        My.Forms.AppointmentList.IsDirty = False
 
-        If mintopmost = 1 Then MyForms.GetForms().Agenda.aggiorna()
+        If mintopmost = 1 Then My.Forms.Agenda.aggiorna()
 
     End Sub
 
@@ -524,7 +524,7 @@ Public Module ScheduleDatabase
 
         If chk Then
             If dti = AppSettings.LastRunTime.Date.ToOADate Then
-                MyForms.GetForms().Agenda.aggiorna()
+                My.Forms.Agenda.aggiorna()
             End If
             ScheduleReminders()
             ValidateClock()
@@ -550,7 +550,7 @@ Public Module ScheduleDatabase
             End If
 
             ' Only admins record this time on the agenda form.
-            If AppSettings.IsAdmin Then MyForms.GetForms().Agenda.LastReadValue = ora_int
+            If AppSettings.IsAdmin Then My.Forms.Agenda.LastReadValue = ora_int
 
         Catch ex As Exception
 
@@ -562,7 +562,7 @@ Public Module ScheduleDatabase
 
     Public Sub ScheduleReminders()
         ' The alarm timer stays off unless at least one entry is queued below.
-        MyForms.GetForms().Reminders.Timer1.Enabled = False
+        My.Forms.Reminders.Timer1.Enabled = False
 
         ' ReDim to 0 leaves one slot. PendingCount, not the array length, tells how many entries
         ' are valid.
@@ -660,12 +660,12 @@ Public Module ScheduleDatabase
         ' was read and the app is read-only. ViewMode 1 and any other value leave the view as it
         ' is.
         If chk AndAlso AppSettings.IsReadOnly Then
-            If MyForms.GetForms().AlarmClock.ViewMode = 0 Then
-                MyForms.GetForms().AlarmClock.ReloadGrid()
-            ElseIf MyForms.GetForms().AlarmClock.ViewMode = 2 Then
-                MyForms.GetForms().AlarmClock.LoadCalendarRange(60)
-            ElseIf MyForms.GetForms().AlarmClock.ViewMode = 3 Then
-                MyForms.GetForms().AlarmClock.LoadCalendarRange(25)
+            If My.Forms.AlarmClock.ViewMode = 0 Then
+                My.Forms.AlarmClock.ReloadGrid()
+            ElseIf My.Forms.AlarmClock.ViewMode = 2 Then
+                My.Forms.AlarmClock.LoadCalendarRange(60)
+            ElseIf My.Forms.AlarmClock.ViewMode = 3 Then
+                My.Forms.AlarmClock.LoadCalendarRange(25)
             End If
 
         End If
@@ -673,7 +673,7 @@ Public Module ScheduleDatabase
         If Not rs.IsClosed Then rs.Close()
         DataAccess.DataAccess.CloseConnection(QueryMode.Scadenze)
 
-        If PendingCount > 0 Then MyForms.GetForms().Reminders.Timer1.Enabled = True
+        If PendingCount > 0 Then My.Forms.Reminders.Timer1.Enabled = True
 
     End Sub
 

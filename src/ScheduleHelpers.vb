@@ -439,7 +439,7 @@ Friend Module ScheduleHelpers
                         result = reader(ResourceStrings.GetString(-2071584051))
                         ' The 1-based position of the returned row goes to
                         ' ScheduleForm.currentIndex. It is left unchanged when no row is returned.
-                        MyForms.GetForms.ScheduleForm.currentIndex = rowCount
+                        My.Forms.ScheduleForm.currentIndex = rowCount
                         Exit While
                     End If
                 End While
@@ -1086,7 +1086,7 @@ Friend Module ScheduleHelpers
         dayCount = DateDiff(DateInterval.Day, monthStart, DateAdd(DateInterval.Month, 1, monthStart), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         ' DayOfWeek runs from 0 for Sunday to 6 for Saturday.
         dayOfWeekValue = monthStart.DayOfWeek
-        If MyForms.GetForms.CalendarForm.CalendarView.FirstDayOfWeek = DayOfWeek.Monday Then
+        If My.Forms.CalendarForm.CalendarView.FirstDayOfWeek = DayOfWeek.Monday Then
             Select Case dayCount
                 Case 27
                     If dayOfWeekValue = 1 Or dayOfWeekValue = 2 Then

@@ -71,7 +71,7 @@ Public NotInheritable Class SearchForm
             ' tab-separated: code, Par, an empty column, the display name in column 3, then up to
             ' three extra fields (Empresa, Direccion and Poblacion for companies). The final sort
             ' on column 3 orders by the displayed name, not by the Nombre column used in ORDER BY.
-            With MyForms.GetForms().frmMain().FG()
+            With My.Forms.frmMain().FG()
 
                 'Quitar la lista de búsqueda...
                 .Rows.Count = 1

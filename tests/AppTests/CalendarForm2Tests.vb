@@ -23,7 +23,7 @@ Public Class CalendarForm2Tests
         MainMDIP.Show()
         MainMDIP.ToolStripButton4.PerformClick()
         Application.DoEvents()
-        Return MyForms.GetForms.RemindersView
+        Return My.Forms.RemindersView
     End Function
 
     ' The grid as ReloadGrid fills it: check, flag, date, time, repeat, text, reminder id.
@@ -285,7 +285,7 @@ Public Class CalendarForm2Tests
         Using New BoxAnswerer(DialogResult.OK)
             Dim view As CalendarForm2 = OpenFromToolbar()
             view.MenuItem12.PerformClick()
-            Assert.True(MyForms.GetForms.frmSearch.Visible)
+            Assert.True(My.Forms.frmSearch.Visible)
         End Using
     End Sub
 
@@ -339,11 +339,11 @@ Public Class CalendarForm2Tests
         Using New BoxAnswerer(DialogResult.OK)
             Dim view As CalendarForm2 = OpenFromToolbar()
             view.ToolbarButton3.PerformClick()
-            Assert.True(MyForms.GetForms.frmFrameZoomModal.Visible)
-            Assert.Equal("#477", MyForms.GetForms.frmFrameZoomModal.cadena_ser)
+            Assert.True(My.Forms.frmFrameZoomModal.Visible)
+            Assert.Equal("#477", My.Forms.frmFrameZoomModal.cadena_ser)
             view.ToolbarButton8.PerformClick()
-            Assert.True(MyForms.GetForms.HelpWindow.Visible)
-            Assert.Equal(view.Text, MyForms.GetForms.HelpWindow.HelpTopic)
+            Assert.True(My.Forms.HelpWindow.Visible)
+            Assert.Equal(view.Text, My.Forms.HelpWindow.HelpTopic)
         End Using
     End Sub
 

@@ -34,7 +34,7 @@ Public Class CalendarFormTests
         ShowMainWindow()
         MainMDIP.ToolStripButton5.PerformClick()
         boxes.Texts.Clear()
-        Return MyForms.GetForms.AppointmentsView
+        Return My.Forms.AppointmentsView
     End Function
 
     ' What the control does for the user's mouse.

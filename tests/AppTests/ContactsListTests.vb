@@ -22,7 +22,7 @@ Public Class ContactsListTests
             MainMDIP.ToolStripButton3.PerformClick()
             _openingBoxes.AddRange(boxes.Texts)
         End Using
-        _list = MyForms.GetForms.AnnotationsView
+        _list = My.Forms.AnnotationsView
         _openingRows = _list.FG.Rows.Count
         _list.FG.Rows.Count = 1
         For Each row As String() In {New String() {"11", "P", "0", "Alonso, Ana"}, New String() {"12", "P", "0", "Martín, Luis"}, New String() {"13", "E", "0", "Moreno, Eva"}, New String() {"14", "P", "0", "Ruiz, Pablo"}}
@@ -202,7 +202,7 @@ Public Class ContactsListTests
     <Fact>
     Public Sub PageLayoutOpensFromItsButtonsAndKeepsItsValues()
         _list.bNuevaInicio.PerformClick()
-        Dim layout As PageLayoutForm = MyForms.GetForms.GridPrintForm
+        Dim layout As PageLayoutForm = My.Forms.GridPrintForm
         Assert.True(layout.Visible)
         Assert.True(layout.TopMost)
         layout.txtMargenIzq.Value = 12
@@ -210,7 +210,7 @@ Public Class ContactsListTests
         layout.btnAceptar.PerformClick()
         Assert.False(layout.Visible)
         _list.bProfesores.PerformClick()
-        layout = MyForms.GetForms.GridPropertiesForm
+        layout = My.Forms.GridPropertiesForm
         Assert.True(layout.Visible)
         Assert.Equal(12, CInt(layout.txtMargenIzq.Value))
         Assert.Equal(60, CInt(layout.txtAnchoEt.Value))
@@ -289,9 +289,9 @@ Public Class ContactsListTests
         _list.bAlumnosOrden.PerformClick()
         _list.bAlumnos.PerformClick()
         _list.bActividades.PerformClick()
-        Assert.True(MyForms.GetForms.ReportsForm.Visible)
-        Assert.True(MyForms.GetForms.ListForm.Visible)
-        Assert.True(MyForms.GetForms.NewItemsForm.Visible)
+        Assert.True(My.Forms.ReportsForm.Visible)
+        Assert.True(My.Forms.ListForm.Visible)
+        Assert.True(My.Forms.NewItemsForm.Visible)
     End Sub
 
     <Fact>

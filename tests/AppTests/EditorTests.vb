@@ -226,7 +226,7 @@ Public Class EditorTests
     <Fact>
     Public Sub DateRangeIsHandedToTheAppointmentsView()
         RunGate()
-        Dim dialog As DateRangeDialog = MyForms.GetForms().RangeBookingForm
+        Dim dialog As DateRangeDialog = My.Forms.RangeBookingForm
         dialog.Show()
         dialog.StartDateEdit.Value = Today
         dialog.EndDateEdit.Value = Today.AddDays(3)
@@ -247,7 +247,7 @@ Public Class EditorTests
     <Fact>
     Public Sub WholeDayRangeCoversEveryMinute()
         RunGate()
-        Dim dialog As DateRangeDialog = MyForms.GetForms().RangeBookingForm
+        Dim dialog As DateRangeDialog = My.Forms.RangeBookingForm
         dialog.Show()
         dialog.StartDateEdit.Value = Today
         dialog.EndDateEdit.Value = Today

@@ -64,7 +64,7 @@ Public Class HolidaysDownloadTests
 
     ' Chooses the year in the form's automatic update and presses "Actualizar"; the boxes are answered.
     Private Shared Function Download(ByVal year As Integer, ByVal answer As DialogResult) As List(Of String)
-        Dim f As HolidaysForm = MyForms.GetForms.HolidaysForm
+        Dim f As HolidaysForm = My.Forms.HolidaysForm
         f.Show()
         Try
             f.AutoUpdateOption.Checked = True
@@ -131,8 +131,8 @@ Public Class HolidaysDownloadTests
 
     <Fact>
     Public Sub UpdateSearchEndsInItsOwnMessage()
-        MyForms.GetForms.UpdateForm.Show()
-        Dim update As UpdateForm = MyForms.GetForms.UpdateForm
+        My.Forms.UpdateForm.Show()
+        Dim update As UpdateForm = My.Forms.UpdateForm
         Try
             Using boxes As New BoxAnswerer(DialogResult.OK)
                 update.StartButton.PerformClick()

@@ -38,7 +38,7 @@ Public Class LookupFormsTests
     <Fact>
     Public Sub HolidaysModeOptionsEnableTheirOwnControls()
         RunGate()
-        Dim f As HolidaysForm = MyForms.GetForms.HolidaysForm
+        Dim f As HolidaysForm = My.Forms.HolidaysForm
         f.Show()
         Try
             Assert.True(f.AutoUpdateButton.Enabled)
@@ -58,7 +58,7 @@ Public Class LookupFormsTests
     Public Sub HolidaysListTheChosenYearOnly()
         RunGate()
         Dim id As Long = SeedHolidays()
-        Dim f As HolidaysForm = MyForms.GetForms.HolidaysForm
+        Dim f As HolidaysForm = My.Forms.HolidaysForm
         f.Show()
         Try
             f.ManualOption.Checked = True
@@ -78,7 +78,7 @@ Public Class LookupFormsTests
     Public Sub HolidaysModifyTheDoubleClickedHoliday()
         RunGate()
         Dim id As Long = SeedHolidays()
-        Dim f As HolidaysForm = MyForms.GetForms.HolidaysForm
+        Dim f As HolidaysForm = My.Forms.HolidaysForm
         f.Show()
         Try
             f.ManualOption.Checked = True
@@ -116,7 +116,7 @@ Public Class LookupFormsTests
     Public Sub NameDaysListTheSaintOfEachDate()
         RunGate()
         SeedSaints()
-        Dim f As ItemForm = MyForms.GetForms.NameDaysForm
+        Dim f As ItemForm = My.Forms.NameDaysForm
         f.Show()
         Try
             Assert.Equal(3, f.C1FG1.Rows.Count)
@@ -131,7 +131,7 @@ Public Class LookupFormsTests
     Public Sub NameDaysDoubleClickedRowFillsTheEditFields()
         RunGate()
         SeedSaints()
-        Dim f As ItemForm = MyForms.GetForms.NameDaysForm
+        Dim f As ItemForm = My.Forms.NameDaysForm
         f.Show()
         Try
             Dim y As Integer = 0
@@ -165,7 +165,7 @@ Public Class LookupFormsTests
     Public Sub SearchOpensWithTheGroupsToChooseFrom()
         RunGate()
         SeedContacts()
-        Dim f As SearchForm = MyForms.GetForms.SearchForm
+        Dim f As SearchForm = My.Forms.SearchForm
         f.Show()
         Try
             Assert.Equal({"Amigos", "Trabajo"}, f.cboGrupos.Items.Cast(Of String)().ToArray())
@@ -178,7 +178,7 @@ Public Class LookupFormsTests
     Public Sub SearchPrivateContactsByNameWithinAGroup()
         RunGate()
         SeedContacts()
-        Dim f As SearchForm = MyForms.GetForms.SearchForm
+        Dim f As SearchForm = My.Forms.SearchForm
         f.Show()
         Try
             f.cboGrupos.SelectedItem = "Amigos"
@@ -186,7 +186,7 @@ Public Class LookupFormsTests
             f.txtTexto.Text = "an"
             f.optParticulares.Checked = True
             f.btnVer.PerformClick()
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.FG
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.frmMain.FG
             Assert.Equal(2, grid.Rows.Count)
             Assert.Equal({"1", "True", "", "Ana López"}, Cells(grid, 1).Take(4).ToArray())
         Finally
@@ -198,12 +198,12 @@ Public Class LookupFormsTests
     Public Sub SearchCompaniesShowsTheirCompanyAddressAndTown()
         RunGate()
         SeedContacts()
-        Dim f As SearchForm = MyForms.GetForms.SearchForm
+        Dim f As SearchForm = My.Forms.SearchForm
         f.Show()
         Try
             f.optEmpresas.Checked = True
             f.btnVer.PerformClick()
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.FG
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.frmMain.FG
             Assert.Equal(2, grid.Rows.Count)
             Assert.Equal({"4", "False", "", "Bar Sol", "Bar Sol SL", "Calle Mayor 1", "Vigo"}, Cells(grid, 1).Take(7).ToArray())
         Finally
@@ -217,12 +217,12 @@ Public Class LookupFormsTests
         SeedContacts()
         ' MostrarCampos: one digit per extra column; digit d shows field d + 12, 0 leaves it blank.
         Db(AuthorizationForm.gs_BD, "UPDATE Contactos SET MostrarCampos = '305', Campo12 = 'c12', Campo13 = 'c13', Campo15 = '600 111 222', Campo17 = 'ana@example.org' WHERE CodContacto = 3")
-        Dim f As SearchForm = MyForms.GetForms.SearchForm
+        Dim f As SearchForm = My.Forms.SearchForm
         f.Show()
         Try
             f.optParticulares.Checked = True
             f.btnVer.PerformClick()
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.FG
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.frmMain.FG
             Assert.Equal({"Ana López", "Andrés Gil", "Luis Ruiz"}, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, 3))).ToArray())
             Assert.Equal({"Luis Ruiz", "600 111 222", "", "ana@example.org"}, Cells(grid, 3).Skip(3).Take(4).ToArray())
         Finally
@@ -236,12 +236,12 @@ Public Class LookupFormsTests
         SeedContacts()
         ' The first digit 0: the first extra column stays blank (the contact has no field 12).
         Db(AuthorizationForm.gs_BD, "UPDATE Contactos SET MostrarCampos = '035', Campo15 = '600 111 222', Campo17 = 'ana@example.org' WHERE CodContacto = 3")
-        Dim f As SearchForm = MyForms.GetForms.SearchForm
+        Dim f As SearchForm = My.Forms.SearchForm
         f.Show()
         Try
             f.optParticulares.Checked = True
             Assert.Empty(Answering(DialogResult.OK, Sub() f.btnVer.PerformClick()))
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.frmMain.FG
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.frmMain.FG
             Assert.Equal({"Luis Ruiz", "", "600 111 222", "ana@example.org"}, Cells(grid, 3).Skip(3).Take(4).ToArray())
         Finally
             f.Close()
@@ -252,7 +252,7 @@ Public Class LookupFormsTests
     Public Sub SearchWithoutTheGroupOnceItsBoxIsUnticked()
         RunGate()
         SeedContacts()
-        Dim f As SearchForm = MyForms.GetForms.SearchForm
+        Dim f As SearchForm = My.Forms.SearchForm
         f.Show()
         Try
             f.optParticulares.Checked = True
@@ -260,7 +260,7 @@ Public Class LookupFormsTests
             ' Unticking the box drops the group: the search runs over all private contacts.
             f.chbGrupo.Checked = False
             Assert.Empty(Answering(DialogResult.OK, Sub() f.btnVer.PerformClick()))
-            Assert.Equal(4, MyForms.GetForms.frmMain.FG.Rows.Count)
+            Assert.Equal(4, My.Forms.frmMain.FG.Rows.Count)
         Finally
             f.Close()
         End Try
@@ -282,10 +282,10 @@ Public Class LookupFormsTests
 
     ' The query window with Tareas chosen and the filter window over it, as the user has them.
     Private Shared Function OpenFilterOnTasks() As FilterForm
-        MyForms.GetForms.ContenedorConsulta.Show()
-        MyForms.GetForms.ContenedorConsulta.cboConsulta.SelectedItem = "Tareas"
-        MyForms.GetForms.FilterForm.Show()
-        Return MyForms.GetForms.FilterForm
+        My.Forms.ContenedorConsulta.Show()
+        My.Forms.ContenedorConsulta.cboConsulta.SelectedItem = "Tareas"
+        My.Forms.FilterForm.Show()
+        Return My.Forms.FilterForm
     End Function
 
     Private Shared Function Captioned(ByVal form As Form, ByVal caption As String) As Button
@@ -300,12 +300,12 @@ Public Class LookupFormsTests
         Try
             f.SearchTextBox.Text = " dentista "
             Captioned(f, "&Filtrar").PerformClick()
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.ContenedorConsulta.FlexData
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ContenedorConsulta.FlexData
             Assert.Equal(2, grid.Rows.Count)
             Assert.Equal({"", CStr(New Date(2024, 5, 10, 9, 0, 0)), CStr(New Date(2024, 5, 10, 15, 0, 0)), "Cita con el DENTISTA", "0", "-16776961", "0", "2"}, Cells(grid, 1).Take(8).ToArray())
         Finally
             f.Close()
-            MyForms.GetForms.ContenedorConsulta.Close()
+            My.Forms.ContenedorConsulta.Close()
         End Try
     End Sub
 
@@ -317,11 +317,11 @@ Public Class LookupFormsTests
         Try
             f.SearchTextBox.Text = "dentista"
             Captioned(f, "&Todos").PerformClick()
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.ContenedorConsulta.FlexData
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ContenedorConsulta.FlexData
             Assert.Equal({"Cita con el DENTISTA", "Comprar pan"}, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, 3))).ToArray())
         Finally
             f.Close()
-            MyForms.GetForms.ContenedorConsulta.Close()
+            My.Forms.ContenedorConsulta.Close()
         End Try
     End Sub
 
@@ -332,19 +332,19 @@ Public Class LookupFormsTests
         Dim day As Double = New Date(2024, 5, 10, 9, 0, 0).ToOADate()
         Db(AuthorizationForm.gs_BD_Co_Loc_BD, "DELETE FROM CitaOtros")
         Db(AuthorizationForm.gs_BD_Co_Loc_BD, "INSERT INTO CitaOtros (coAgd, coTipo, coStatus, coFch, coFchHoraFin, coTexto, coNeto, coBloc, coColo) VALUES (?, 2, 2, ?, ?, 'Calle Mayor 1', 0, -16776961, 0)", CLng(AppSettings.SeventhDatabase), day, day)
-        MyForms.GetForms.ContenedorConsulta.Show()
-        MyForms.GetForms.ContenedorConsulta.cboConsulta.SelectedItem = "Direcciones"
-        Dim f As FilterForm = MyForms.GetForms.FilterForm
+        My.Forms.ContenedorConsulta.Show()
+        My.Forms.ContenedorConsulta.cboConsulta.SelectedItem = "Direcciones"
+        Dim f As FilterForm = My.Forms.FilterForm
         f.Show()
         Try
             f.SearchTextBox.Text = "mayor"
             Assert.Empty(Answering(DialogResult.OK, Sub() Captioned(f, "&Filtrar").PerformClick()))
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = MyForms.GetForms.ContenedorConsulta.FlexData
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = My.Forms.ContenedorConsulta.FlexData
             Assert.Equal(2, grid.Rows.Count)
             Assert.Equal({CStr(New Date(2024, 5, 10, 9, 0, 0)), "Calle Mayor 1"}, {CStr(grid(1, 1)), CStr(grid(1, 3))})
         Finally
             f.Close()
-            MyForms.GetForms.ContenedorConsulta.Close()
+            My.Forms.ContenedorConsulta.Close()
         End Try
     End Sub
 

@@ -22,7 +22,7 @@ Public Class MainWindowJobsTests
         Assert.Equal(4, ShowMainWindow().Count)
         Dim main As MainForm = MainMDIP
         Dim buttons As ToolStripButton() = {main.ToolStripButton3, main.ToolStripButton2, main.ToolStripButton1, main.ToolStripButton6, main.ToolStripButton4}
-        Dim views As Func(Of Form)() = {Function() MyForms.GetForms.AnnotationsView, Function() MyForms.GetForms.IncomeView, Function() MyForms.GetForms.ContactsView, Function() MyForms.GetForms.DiaryView, Function() MyForms.GetForms.RemindersView}
+        Dim views As Func(Of Form)() = {Function() My.Forms.AnnotationsView, Function() My.Forms.IncomeView, Function() My.Forms.ContactsView, Function() My.Forms.DiaryView, Function() My.Forms.RemindersView}
         Dim previous As Form = Nothing
         Using New BoxAnswerer(DialogResult.OK)
             For i As Integer = 0 To buttons.Length - 1
@@ -90,10 +90,10 @@ Public Class MainWindowJobsTests
         Dim main As MainForm = MainMDIP
         Using New BoxAnswerer(DialogResult.OK)
             main.ToolStripButton1.PerformClick()
-            Dim contacts As Form = MyForms.GetForms.ContactsView
+            Dim contacts As Form = My.Forms.ContactsView
             Raise(main.lblAvisosVerde, "OnClick", EventArgs.Empty)
             Assert.True(contacts.IsDisposed)
-            Assert.True(MyForms.GetForms.RemindersView.Visible)
+            Assert.True(My.Forms.RemindersView.Visible)
         End Using
     End Sub
 
@@ -111,7 +111,7 @@ Public Class MainWindowJobsTests
             Next
         End Using
         ' The filter fills the query window, which comes up with it.
-        Assert.True(MyForms.GetForms.ContenedorConsulta.Visible)
+        Assert.True(My.Forms.ContenedorConsulta.Visible)
     End Sub
 
     <Fact>
@@ -148,7 +148,7 @@ Public Class MainWindowJobsTests
         Using New BoxAnswerer(DialogResult.OK)
             main.ToolStripButton6.PerformClick()
         End Using
-        Dim view As Form = MyForms.GetForms.DiaryView
+        Dim view As Form = My.Forms.DiaryView
         Application.DoEvents()
         ' What the screen shows at the view's left margin: the view's own background, not the grey MDI client area.
         Dim point As Drawing.Point = view.PointToScreen(New Drawing.Point(10, view.ClientSize.Height \ 2))
@@ -165,11 +165,11 @@ Public Class MainWindowJobsTests
             host.AgendaToolStripMenuItem.PerformClick()
             Assert.True(MainMDIP.Visible)
             host.ContactosToolStripMenuItem.PerformClick()
-            Dim contacts As Form = MyForms.GetForms.AnnotationsView
+            Dim contacts As Form = My.Forms.AnnotationsView
             Assert.Same(MainMDIP.SplitContainer1.Panel2, contacts.Parent)
             host.CalendarioToolStripMenuItem.PerformClick()
-            Assert.Same(MainMDIP.SplitContainer1.Panel2, MyForms.GetForms.DiaryView.Parent)
-            Assert.True(MyForms.GetForms.DiaryView.Visible)
+            Assert.Same(MainMDIP.SplitContainer1.Panel2, My.Forms.DiaryView.Parent)
+            Assert.True(My.Forms.DiaryView.Visible)
             Assert.True(contacts.IsDisposed)
         End Using
         host.Dispose()
@@ -191,7 +191,7 @@ Public Class MainWindowJobsTests
         Dim original As Byte() = File.ReadAllBytes(data)
         Dim backup As String = MakeBackup()
         Try
-            Dim restore As BackupForm = MyForms.GetForms.RestoreForm
+            Dim restore As BackupForm = My.Forms.RestoreForm
             restore.Show()
             restore.txtRuta.Text = backup
             Using boxes As New BoxAnswerer(DialogResult.No)
@@ -216,8 +216,8 @@ Public Class MainWindowJobsTests
 
     <Fact>
     Public Sub RegistrationWithTheNetworkClosedRegistersNothing()
-        MyForms.GetForms.RegistrationForm.Show()
-        Dim registration As ActivationForm = MyForms.GetForms.RegistrationForm
+        My.Forms.RegistrationForm.Show()
+        Dim registration As ActivationForm = My.Forms.RegistrationForm
         registration.NameTextBox.Text = "Ana Pérez"
         registration.Block1TextBox.Text = "AB12C"
         registration.Block2TextBox.Text = "DE34F"

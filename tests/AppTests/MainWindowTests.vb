@@ -56,7 +56,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub TrayHostLoadShowsTheGateAndExitClosesIt()
         RunGate()
-        Dim host As MainForm2 = MyForms.GetForms.MainForm2
+        Dim host As MainForm2 = My.Forms.MainForm2
         host.Show()
         Assert.True(MarquesinaPrincipal.Visible)
         Assert.True(MarquesinaPrincipal.tmrTimer1.Enabled)
@@ -133,14 +133,14 @@ Public Class MainWindowTests
     <Fact>
     Public Sub UpdateAtStartOptionIsSavedAndReadBack()
         RunGate()
-        MyForms.GetForms.UpdateForm.Show()
-        Dim update As UpdateForm = MyForms.GetForms.UpdateForm
+        My.Forms.UpdateForm.Show()
+        Dim update As UpdateForm = My.Forms.UpdateForm
         Assert.True(update.PermissionCheckBox.Checked)
         update.PermissionCheckBox.Checked = False
         update.CancelButton.PerformClick()
         Assert.Equal("NO", GetSetting("AgendaObreren", "Programa", "Actualiz", ""))
-        MyForms.GetForms.UpdateForm.Show()
-        Assert.False(MyForms.GetForms.UpdateForm.PermissionCheckBox.Checked)
+        My.Forms.UpdateForm.Show()
+        Assert.False(My.Forms.UpdateForm.PermissionCheckBox.Checked)
     End Sub
 
     <Fact>
@@ -161,8 +161,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AboutShowsTheVersionAndNoLicenseeForAnEvaluationCopy()
         RunGate()
-        MyForms.GetForms.AboutForm.Show()
-        Dim about As AboutForm = MyForms.GetForms.AboutForm
+        My.Forms.AboutForm.Show()
+        Dim about As AboutForm = My.Forms.AboutForm
         Assert.Contains(Application.ProductVersion, about.VersionLabel.Text)
         Assert.DoesNotContain("Cliente:", about.LicenseeLabel.Text)
         about.OkButton.PerformClick()
@@ -172,8 +172,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub RegistrationWindowTakesTheKeyInCapitalsAndCancelRegistersNothing()
         RunGate()
-        MyForms.GetForms.RegistrationForm.Show()
-        Dim registration As ActivationForm = MyForms.GetForms.RegistrationForm
+        My.Forms.RegistrationForm.Show()
+        Dim registration As ActivationForm = My.Forms.RegistrationForm
         registration.Block1TextBox.Text = "ab12c"
         Assert.Equal("AB12C", registration.Block1TextBox.Text)
         registration.CancelButton.PerformClick()

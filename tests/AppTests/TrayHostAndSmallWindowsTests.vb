@@ -27,12 +27,12 @@ Public Class TrayHostAndSmallWindowsTests
         SaveSetting("Agenda de familias", "Novedades", "Contador", "0")
         Try
             ShowMainWindow()
-            Assert.True(MyForms.GetForms.WelcomeForm.Visible)
-            MyForms.GetForms.WelcomeForm.OkButton.PerformClick()
+            Assert.True(My.Forms.WelcomeForm.Visible)
+            My.Forms.WelcomeForm.OkButton.PerformClick()
             Assert.Equal("1", GetSetting("Agenda de familias", "Novedades", "Contador", ""))
             ' The main window shows it while fewer than two Aceptar have been counted.
             Assert.True(NextStartShowsTheNews())
-            MyForms.GetForms.WelcomeForm.OkButton.PerformClick()
+            My.Forms.WelcomeForm.OkButton.PerformClick()
             Assert.False(NextStartShowsTheNews())
         Finally
             DeleteSetting("Agenda de familias")
@@ -52,7 +52,7 @@ Public Class TrayHostAndSmallWindowsTests
     <Fact>
     Public Sub ScheduleWindowWritesTheFileTheTrayHostReads()
         Dim file As String = AppSettings.SixthDatabase & "CopiasProgramadas.dat"
-        Dim host As MainForm2 = MyForms.GetForms.MainForm2
+        Dim host As MainForm2 = My.Forms.MainForm2
         Try
             ' Every day but today: Timer2 comes on and checks hourly.
             Dim f As BackupScheduleForm = ScheduleWindow(host)
@@ -83,7 +83,7 @@ Public Class TrayHostAndSmallWindowsTests
 
     <Fact>
     Public Sub ScheduleWithoutAFolderIsNotWritten()
-        Dim host As MainForm2 = MyForms.GetForms.MainForm2
+        Dim host As MainForm2 = My.Forms.MainForm2
         Try
             Dim f As BackupScheduleForm = ScheduleWindow(host)
             f.chkLunes.Checked = True
@@ -114,7 +114,7 @@ Public Class TrayHostAndSmallWindowsTests
             ShowMainWindow()
             Dim main As MainForm = MainMDIP
             main.ImportarDatosToolStripMenuItem.PerformClick()
-            Dim import As ImportForm = MyForms.GetForms.ImportForm
+            Dim import As ImportForm = My.Forms.ImportForm
             Using boxes As New BoxAnswerer(DialogResult.OK)
                 import.txtRuta.Text = backup
                 Assert.Equal(0, boxes.Shown)
@@ -157,7 +157,7 @@ Public Class TrayHostAndSmallWindowsTests
     Public Sub ScheduledCopyRunsToItsEnd()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "t-copy-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        Dim host As MainForm2 = MyForms.GetForms.MainForm2
+        Dim host As MainForm2 = My.Forms.MainForm2
         Try
             Dim f As BackupScheduleForm = ScheduleWindow(host)
             f.txtRuta.Text = folder

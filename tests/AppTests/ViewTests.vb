@@ -13,14 +13,14 @@ Public Class ViewTests
 
     Public Sub New()
         RunGate()
-        _main = MyForms.GetForms.MainForm
+        _main = My.Forms.MainForm
         For Each sql As String In {"DELETE FROM Registro", "DELETE FROM FechasTareas", "DELETE FROM Anotaciones"}
             DataAccess.DataAccess.ExecuteCommand(sql, QueryMode.Texto, Nothing)
         Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In {MyForms.GetForms.DiaryView, MyForms.GetForms.RemindersView, MyForms.GetForms.ContactsView, MyForms.GetForms.IncomeView}
+        For Each f As Form In {My.Forms.DiaryView, My.Forms.RemindersView, My.Forms.ContactsView, My.Forms.IncomeView}
             f.Close()
             f.Dispose()
         Next
@@ -45,7 +45,7 @@ Public Class ViewTests
     <Fact>
     Public Sub MonthViewerOpensOnTodayAndMarksTheDaysWithTasks()
         AddTask(1, FirstOfMonth.AddDays(9), FirstOfMonth.AddDays(9), "Dentista")
-        Dim diary As CalendarForm3 = MyForms.GetForms.DiaryView
+        Dim diary As CalendarForm3 = My.Forms.DiaryView
         diary.Show()
         Assert.True(AppSettings.IsReady)
         Assert.Equal(Today, diary.DbiMonth1.Date)
@@ -60,7 +60,7 @@ Public Class ViewTests
         ' The same day number one month later and one year later.
         AddTask(1, FirstOfMonth.AddMonths(1).AddDays(10), FirstOfMonth.AddMonths(1).AddDays(10), "Revisión")
         AddTask(2, FirstOfMonth.AddYears(1).AddDays(12), FirstOfMonth.AddYears(1).AddDays(12), "Seguro")
-        Dim diary As CalendarForm3 = MyForms.GetForms.DiaryView
+        Dim diary As CalendarForm3 = My.Forms.DiaryView
         diary.Show()
         Assert.Empty(MarkedDays(diary.DbiMonth1))
     End Sub
@@ -68,7 +68,7 @@ Public Class ViewTests
     <Fact>
     Public Sub MonthViewerPageButtonShowsTheNextMonthWithItsTasks()
         AddTask(1, FirstOfMonth.AddMonths(1).AddDays(10), FirstOfMonth.AddMonths(1).AddDays(10), "Revisión")
-        Dim diary As CalendarForm3 = MyForms.GetForms.DiaryView
+        Dim diary As CalendarForm3 = My.Forms.DiaryView
         diary.Show()
         Raise(diary.DbiMonth1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, diary.DbiMonth1.ClientSize.Width - 5, 5, 0))
         Assert.Equal(FirstOfMonth.AddMonths(1), diary.DbiMonth1.ShowDate)
@@ -77,7 +77,7 @@ Public Class ViewTests
 
     <Fact>
     Public Sub MonthViewerGoToTodayReturnsToTheCurrentMonth()
-        Dim diary As CalendarForm3 = MyForms.GetForms.DiaryView
+        Dim diary As CalendarForm3 = My.Forms.DiaryView
         diary.Show()
         diary.DbiMonth1.ShowDate = FirstOfMonth.AddMonths(-3)
         diary.mnuIrAlDíaDeHoy.PerformClick()
@@ -87,13 +87,13 @@ Public Class ViewTests
 
     <Fact>
     Public Sub OpeningTheMonthViewerClosesTheNotesViewAndEmbedsTheViewer()
-        Dim notes As NotesForm = MyForms.GetForms.ContactsView
+        Dim notes As NotesForm = My.Forms.ContactsView
         notes.Show()
         Assert.True(AppSettings.IsVisible)
         _main.ToolStripButton6_Click(_main.ToolStripButton6, EventArgs.Empty)
         Assert.False(AppSettings.IsVisible)
         Assert.True(notes.IsDisposed)
-        Dim diary As CalendarForm3 = MyForms.GetForms.DiaryView
+        Dim diary As CalendarForm3 = My.Forms.DiaryView
         Assert.False(diary.TopLevel)
         Assert.Same(_main.SplitContainer1.Panel2, diary.Parent)
         Assert.Equal(Today, diary.DbiMonth1.Date)
@@ -105,7 +105,7 @@ Public Class ViewTests
         Using New BoxAnswerer(DialogResult.OK)
             _main.ToolStripButton4_Click(_main.ToolStripButton4, EventArgs.Empty)
         End Using
-        Dim reminders As CalendarForm2 = MyForms.GetForms.RemindersView
+        Dim reminders As CalendarForm2 = My.Forms.RemindersView
         Assert.False(reminders.TopLevel)
         Assert.Same(_main.SplitContainer1.Panel2, reminders.Parent)
         Assert.Equal(FormWindowState.Maximized, reminders.WindowState)
@@ -114,7 +114,7 @@ Public Class ViewTests
     <Fact>
     Public Sub NotesViewOpensInTheMainPanelWithFifteenSections()
         _main.ToolStripButton1_Click(_main.ToolStripButton1, EventArgs.Empty)
-        Dim notes As NotesForm = MyForms.GetForms.ContactsView
+        Dim notes As NotesForm = My.Forms.ContactsView
         Assert.False(notes.TopLevel)
         Assert.Same(_main.SplitContainer1.Panel2, notes.Parent)
         ' Index 0 is empty; sections 1 to 15 follow.
@@ -128,7 +128,7 @@ Public Class ViewTests
         Dim day As Date = Today.AddDays(1)
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Anotaciones (IdAnotacion, nFch) VALUES (7, " & Today.ToOADate() & ")", QueryMode.Texto, Nothing)
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Anotaciones (IdAnotacion, nFch) VALUES (8, " & day.ToOADate() & ")", QueryMode.Texto, Nothing)
-        Dim annotations As AnnotationsForm = MyForms.GetForms.IncomeView
+        Dim annotations As AnnotationsForm = My.Forms.IncomeView
         annotations.Show()
         Assert.True(AppSettings.IsDirty)
         AppSettings.LastRunTime = Today

@@ -24,7 +24,7 @@ Public Class WorkplacesTests
     Private Shared Function OpenWithWorkplaceOn() As OptionsForm2
         ShowMainWindow()
         Answering(DialogResult.OK, Sub() MainMDIP.LugaresDeTrabajoToolStripMenuItem.PerformClick())
-        Dim f As OptionsForm2 = MyForms.GetForms.OptionsForm2
+        Dim f As OptionsForm2 = My.Forms.OptionsForm2
         f.TabControl1.SelectedTab = f.TabPage3
         f.RadioButton56.PerformClick()
         f.RadioButton54.PerformClick()

@@ -33,7 +33,7 @@ Partial Public NotInheritable Class BookingForm
                     ' CLng throws on non-numeric text, and the Catch below reports it. Only a
                     ' result of exactly 1 goes on to the reminders and closes the form; any other
                     ' value shows the information message.
-                    If DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071516787) + CStr(CLng(Me.MarkerLabel.Text)) + String.Empty, QueryMode.Obreren, String.Empty) = 1 Then
+                    If DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071516787) + CStr(CLng(Me.MarkerLabel.Text)) + String.Empty, QueryMode.Obreren, String.Empty) = 1 Then
                         ScheduleDatabase.ValidateClock()
                         ScheduleDatabase.ScheduleReminders()
                         Me.Close()
@@ -283,7 +283,7 @@ Partial Public NotInheritable Class BookingForm
                 Dim AnexoInfo As System.Diagnostics.Process
 
                 'Obtem LinkId de acordo com o anexo selecionada
-                sPathCompleto = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553690) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Obreren)
+                sPathCompleto = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071553690) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Obreren)
                 ' The stored path is started with its associated application only if the file
                 ' still exists. Otherwise the user is offered the removal of the link record.
                 If System.IO.File.Exists(sPathCompleto) Then
@@ -295,7 +295,7 @@ Partial Public NotInheritable Class BookingForm
                     AnexoInfo.Start()
                 Else
                     If MessageBox.Show(ResourceStrings.cxg(-2071553912), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                        iLinkId = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Agenda, String.Empty)
+                        iLinkId = DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Agenda, String.Empty)
 
                         ' A result of 1 removes the selected entry from both lists, keeping them
                         ' aligned, and then clears the selection in each.
@@ -328,7 +328,7 @@ Partial Public NotInheritable Class BookingForm
                     Me.Cursor = Cursors.WaitCursor
 
                     'Obtem LinkId de acordo com a anexo selecionada
-                    iLinkId = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Obreren, String.Empty)
+                    iLinkId = DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071553839) & CStr(CLng(Me.HiddenComboBox3.Text)) & String.Empty, QueryMode.Obreren, String.Empty)
 
                     ' Only a result of 1 clears and reloads the lists from the folder's remaining
                     ' links. When the reader has no rows, both lists stay empty.
@@ -338,7 +338,7 @@ Partial Public NotInheritable Class BookingForm
                         Me.SelectionComboBox2.Items.Clear()
 
                         'Verificando se relacionamento Link-Pasta esta vazio
-                        drLink = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) & CStr(CLng(Me.MarkerLabel.Text)) & String.Empty, QueryMode.Obreren)
+                        drLink = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) & CStr(CLng(Me.MarkerLabel.Text)) & String.Empty, QueryMode.Obreren)
 
                         If drLink.HasRows = True Then
                             ' A leading blank entry is added to both lists so that an index still
@@ -357,7 +357,7 @@ Partial Public NotInheritable Class BookingForm
                             End If
 
                             'Fecha conexao OleDb
-                            DataAccess.DataAccess.czf(QueryMode.Obreren)
+                            DataAccess.DataAccess.CloseReader(QueryMode.Obreren)
                         End If
                     Else
                         MessageBox.Show(ResourceStrings.cxg(-2071554006), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

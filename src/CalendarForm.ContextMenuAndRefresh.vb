@@ -32,7 +32,7 @@ Partial Public NotInheritable Class CalendarForm
         Try
             Me.Cursor = Cursors.WaitCursor
             If CLng(DayViewPanel().Appointments(DayViewPanel().SelectedAppointment).ContactID) > 0 Then
-                Dim sLib As String = DataAccess.ct(ResourceStrings.cxg(-2071496677) & DayViewPanel().Appointments(DayViewPanel().SelectedAppointment).ContactID & "", QueryMode.Text)
+                Dim sLib As String = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071496677) & DayViewPanel().Appointments(DayViewPanel().SelectedAppointment).ContactID & "", QueryMode.Text)
 
                 dlg.Show()
                 dlg.LoadRecord(CLng(DayViewPanel().Appointments(DayViewPanel().SelectedAppointment).ContactID), sLib)
@@ -55,7 +55,7 @@ Partial Public NotInheritable Class CalendarForm
 
         Try
             Dim dCurrSec As Double
-            dCurrSec = DataAccess.czi(ResourceStrings.cxg(-2071577878), QueryMode.Numeric)
+            dCurrSec = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071577878), QueryMode.Numeric)
             ' Reload only when the value read is above the last one, so an equal or lower value
             ' leaves the view as is; LastReadValue only ever grows here.
             If dCurrSec > LastReadValue Then

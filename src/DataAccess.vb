@@ -8,22 +8,6 @@ Module DataAccess
 
     Public DataAccess As DatabaseConnections
 
-    Public Function ct(ByVal sql As String, ByVal mode As QueryMode) As Object
-        Return DataAccess.ct(sql, mode)
-    End Function
-
-    Public Function ct(ByVal sql As String, ByVal mode As QueryMode, ByVal text As String) As Integer
-        Return DataAccess.ct(sql, mode, text)
-    End Function
-
-    Public Function czg(ByVal sql As String, ByVal mode As QueryMode) As Object
-        Return DataAccess.GetScalar(sql, mode)
-    End Function
-
-    Public Function czi(ByVal sql As String, ByVal mode As QueryMode) As Object
-        Return DataAccess.czi(sql, mode)
-    End Function
-
     Public Function ObtenerValor(ByVal sql As String, ByVal mode As QueryMode) As Object
         Return DataAccess.GetScalar(sql, mode)
     End Function
@@ -36,10 +20,6 @@ Module DataAccess
         DataAccess.ExecuteCommand(sql, mode, text)
     End Sub
 
-    Public Function czj(ByVal sql As String, ByVal mode As QueryMode) As OleDbDataReader
-        Return DataAccess.czj(sql, mode)
-    End Function
-
     Public Function AbrirLector(ByVal sql As String, ByVal mode As QueryMode) As OleDbDataReader
         Return DataAccess.OpenReader(sql, mode)
     End Function
@@ -51,10 +31,6 @@ Module DataAccess
     Public Function DesconectarDataReader(ByVal sql As String, ByVal mode As QueryMode) As OleDbDataReader
         Return DataAccess.OpenReader(sql, mode)
     End Function
-
-    Public Sub czf(ByVal mode As QueryMode)
-        DataAccess.czf(mode)
-    End Sub
 
     Public Sub CerrarConexion(ByVal mode As QueryMode)
         DataAccess.CloseConnection(mode)

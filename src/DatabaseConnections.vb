@@ -126,10 +126,6 @@ Public NotInheritable Class DatabaseConnections
         Return OpenReader(sql, mode)
     End Function
 
-    Public Function czj(ByVal sql As String, ByVal mode As QueryMode) As OleDbDataReader
-        Return OpenReader(sql, mode)
-    End Function
-
     Public Function Ejecuta_Universal_Select(ByVal sql As String, ByVal mode As QueryMode) As OleDbDataReader
         Return OpenReader(sql, mode)
     End Function
@@ -147,10 +143,6 @@ Public NotInheritable Class DatabaseConnections
     End Sub
 
     Public Sub CloseReadersW(ByVal mode As QueryMode)
-        CloseReader(mode)
-    End Sub
-
-    Public Sub czf(ByVal mode As QueryMode)
         CloseReader(mode)
     End Sub
 
@@ -174,14 +166,6 @@ Public NotInheritable Class DatabaseConnections
     End Function
 
     Public Function ExecuteQuery(ByVal sql As String, ByVal mode As QueryMode, ByVal text As String) As Integer
-        Return ExecuteCommand(sql, mode, text)
-    End Function
-
-    Public Function ct(ByVal sql As String, ByVal mode As QueryMode) As Object
-        Return GetScalar(sql, mode)
-    End Function
-
-    Public Function ct(ByVal sql As String, ByVal mode As QueryMode, ByVal text As String) As Integer
         Return ExecuteCommand(sql, mode, text)
     End Function
 
@@ -217,10 +201,6 @@ Public NotInheritable Class DatabaseConnections
 
     Public Function RunCommand(ByVal sql As String, ByVal mode As QueryMode, ByVal text As String) As Integer
         Return ExecuteCommand(sql, mode, text)
-    End Function
-
-    Public Function czi(ByVal sql As String, ByVal mode As QueryMode) As Object
-        Return GetScalar(sql, mode)
     End Function
 
     Public Function GetValue(ByVal sql As String, ByVal mode As QueryMode, Optional ByVal text As String = Nothing) As Object

@@ -39,35 +39,35 @@ Partial Public NotInheritable Class DocumentEditorForm
         Try
             Select Case iTipo
                 Case 1
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071498747) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071498747) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 2
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071498698) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071498698) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 3
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071498649) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071498649) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 4
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071497848) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071497848) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 5
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071497799) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071497799) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 6
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071497750) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071497750) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 7
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071497957) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071497957) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 8
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071497908) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071497908) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 9
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071497859) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071497859) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 10
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071498066) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071498066) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 11
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071498018) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071498018) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 12
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071498226) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071498226) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 13
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071498178) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071498178) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 14
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071498130) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071498130) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
                 Case 15
-                    dblPoints = DataAccess.DataAccess.czi(ResourceStrings.cxg(-2071497314) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
+                    dblPoints = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071497314) & sIdOferta & ResourceStrings.cxg(-2071547274), QueryMode.cGetSingleValue)
             End Select
             If dblPuntos = dblPoints Then
                 CheckConfigValue = False

@@ -131,7 +131,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            If DataAccess.czg(ResourceStrings.cxg(-2071549056) & CStr(rs(ResourceStrings.cxg(-2071565334))) & ResourceStrings.cxg(-2071547274), QueryMode.Contacts) = -1 Then DataAccess.ct(ResourceStrings.cxg(-2071546722) & CStr(rs(ResourceStrings.cxg(-2071565334))) & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
+                            If DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071549056) & CStr(rs(ResourceStrings.cxg(-2071565334))) & ResourceStrings.cxg(-2071547274), QueryMode.Contacts) = -1 Then DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071546722) & CStr(rs(ResourceStrings.cxg(-2071565334))) & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
                         Catch
                             hayErrores = True
                         End Try
@@ -223,11 +223,11 @@ Public Class ExportForm
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071564979))) Then Campo26 = CStr(rs(ResourceStrings.cxg(-2071564979))).Trim()
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071564955))) Then Campo27 = CStr(rs(ResourceStrings.cxg(-2071564955))).Trim()
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071564931))) Then Observaciones = CStr(rs(ResourceStrings.cxg(-2071564931))).Trim()
-                            DataAccess.ct(ResourceStrings.cxg(-2071548937) & CStr(rs(ResourceStrings.cxg(-2071555212))) & ResourceStrings.cxg(-2071589049) & Codigo & ResourceStrings.cxg(-2071589049) & Contacto & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548937) & CStr(rs(ResourceStrings.cxg(-2071555212))) & ResourceStrings.cxg(-2071589049) & Codigo & ResourceStrings.cxg(-2071589049) & Contacto & _
                                           ResourceStrings.cxg(-2071583811) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579368), QueryMode.Contacts, String.Empty)
-                            CodCont = DataAccess.czg(ResourceStrings.cxg(-2071565249), QueryMode.Contacts)
+                            CodCont = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071565249), QueryMode.Contacts)
                             If CStr(rs(ResourceStrings.cxg(-2071555212))) = ResourceStrings.cxg(-2071584012) Then
-                                DataAccess.ct(ResourceStrings.cxg(-2071549122) & NombCont & ResourceStrings.cxg(-2071564317) & Empresa & ResourceStrings.cxg(-2071564301) & Campo05 & _
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549122) & NombCont & ResourceStrings.cxg(-2071564317) & Empresa & ResourceStrings.cxg(-2071564301) & Campo05 & _
                                               ResourceStrings.cxg(-2071564542) & Campo06 & ResourceStrings.cxg(-2071564525) & Campo07 & ResourceStrings.cxg(-2071564499) & Campo08 & _
                                               ResourceStrings.cxg(-2071564486) & Campo09 & ResourceStrings.cxg(-2071564469) & Campo10 & ResourceStrings.cxg(-2071564443) & Campo11 & _
                                               ResourceStrings.cxg(-2071564430) & Campo12 & ResourceStrings.cxg(-2071564671) & Campo13 & ResourceStrings.cxg(-2071564656) & Campo14 & _
@@ -237,28 +237,28 @@ Public Class ExportForm
                                               ResourceStrings.cxg(-2071564726) & Campo24 & ResourceStrings.cxg(-2071568307) & Campo25 & ResourceStrings.cxg(-2071568043) & Campo26 & _
                                               ResourceStrings.cxg(-2071568028) & Campo27 & ResourceStrings.cxg(-2071546878) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
                                 If Not IsDBNull(rs(ResourceStrings.cxg(-2071588494))) Then
-                                    DataAccess.ct(ResourceStrings.cxg(-2071549093) & Texto1 & ResourceStrings.cxg(-2071549308) & CDate(rs(ResourceStrings.cxg(-2071588494))).Date.ToOADate & _
+                                    DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549093) & Texto1 & ResourceStrings.cxg(-2071549308) & CDate(rs(ResourceStrings.cxg(-2071588494))).Date.ToOADate & _
                                                   ResourceStrings.cxg(-2071567913) & CBool(rs(ResourceStrings.cxg(-2071564811))) & ResourceStrings.cxg(-2071568114) & CInt(rs(ResourceStrings.cxg(-2071588731))) & _
                                                   ResourceStrings.cxg(-2071549294) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
                                 End If
                                 If Not IsDBNull(rs(ResourceStrings.cxg(-2071588858))) Then
-                                    DataAccess.ct(ResourceStrings.cxg(-2071549280) & Texto2 & ResourceStrings.cxg(-2071549239) & CDate(rs(ResourceStrings.cxg(-2071588858))).Date.ToOADate & _
+                                    DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549280) & Texto2 & ResourceStrings.cxg(-2071549239) & CDate(rs(ResourceStrings.cxg(-2071588858))).Date.ToOADate & _
                                                   ResourceStrings.cxg(-2071567900) & CBool(rs(ResourceStrings.cxg(-2071565035))) & ResourceStrings.cxg(-2071568101) & CInt(rs(ResourceStrings.cxg(-2071588855))) & _
                                                   ResourceStrings.cxg(-2071549294) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
                                 End If
                                 If Not IsDBNull(rs(ResourceStrings.cxg(-2071588776))) Then
-                                    DataAccess.ct(ResourceStrings.cxg(-2071549209) & Texto3 & ResourceStrings.cxg(-2071549440) & CDate(rs(ResourceStrings.cxg(-2071588776))).Date.ToOADate & _
+                                    DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549209) & Texto3 & ResourceStrings.cxg(-2071549440) & CDate(rs(ResourceStrings.cxg(-2071588776))).Date.ToOADate & _
                                                   ResourceStrings.cxg(-2071567887) & CBool(rs(ResourceStrings.cxg(-2071565019))) & ResourceStrings.cxg(-2071568088) & CInt(rs(ResourceStrings.cxg(-2071588757))) & _
                                                   ResourceStrings.cxg(-2071549294) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
                                 End If
-                                If Observaciones <> String.Empty Then DataAccess.ct(ResourceStrings.cxg(-2071549410) & CodCont & String.Empty, QueryMode.Contacts, Observaciones)
+                                If Observaciones <> String.Empty Then DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549410) & CodCont & String.Empty, QueryMode.Contacts, Observaciones)
                             Else
-                                DataAccess.ct(ResourceStrings.cxg(-2071549122) & NombCont & ResourceStrings.cxg(-2071564301) & Campo05 & ResourceStrings.cxg(-2071564542) & Campo06 & _
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549122) & NombCont & ResourceStrings.cxg(-2071564301) & Campo05 & ResourceStrings.cxg(-2071564542) & Campo06 & _
                                               ResourceStrings.cxg(-2071549359) & Campo07 & ResourceStrings.cxg(-2071564782) & Campo08 & ResourceStrings.cxg(-2071564753) & Campo09 & _
                                               ResourceStrings.cxg(-2071564752) & Campo10 & ResourceStrings.cxg(-2071564726) & Campo11 & ResourceStrings.cxg(-2071564625) & Campo12 & _
                                               ResourceStrings.cxg(-2071564610) & Campo13 & ResourceStrings.cxg(-2071564595) & Campo14 & ResourceStrings.cxg(-2071568307) & Campo25 & _
                                               ResourceStrings.cxg(-2071568043) & Campo26 & ResourceStrings.cxg(-2071568028) & Campo27 & ResourceStrings.cxg(-2071546878) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
-                                If Observaciones <> String.Empty Then DataAccess.ct(ResourceStrings.cxg(-2071549410) & CodCont & String.Empty, QueryMode.Contacts, Observaciones)
+                                If Observaciones <> String.Empty Then DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549410) & CodCont & String.Empty, QueryMode.Contacts, Observaciones)
                                 Try
                                     cmd1.Connection = dbM
                                     cmd1.CommandText = ResourceStrings.cxg(-2071549333) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty
@@ -274,7 +274,7 @@ Public Class ExportForm
                                                 If Not IsDBNull(rs1(ResourceStrings.cxg(-2071565673))) Then Detalle2 = CStr(rs1(ResourceStrings.cxg(-2071565673)))
                                                 If Not IsDBNull(rs1(ResourceStrings.cxg(-2071565669))) Then Detalle3 = CStr(rs1(ResourceStrings.cxg(-2071565669)))
                                                 If Not IsDBNull(rs1(ResourceStrings.cxg(-2071565664))) Then Detalle4 = CStr(rs1(ResourceStrings.cxg(-2071565664)))
-                                                DataAccess.ct(ResourceStrings.cxg(-2071567102) & CodCont & ResourceStrings.cxg(-2071579377) & Detalle1 & ResourceStrings.cxg(-2071548525) & Detalle2 & _
+                                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071567102) & CodCont & ResourceStrings.cxg(-2071579377) & Detalle1 & ResourceStrings.cxg(-2071548525) & Detalle2 & _
                                                               ResourceStrings.cxg(-2071548525) & Detalle3 & ResourceStrings.cxg(-2071548525) & Detalle4 & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
                                             Catch
                                                 hayErrores = True
@@ -315,15 +315,15 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071548463) & CLng(CStr(rs(ResourceStrings.cxg(-2071584051)))) & ResourceStrings.cxg(-2071548562) & CInt(rs(ResourceStrings.cxg(-2071548549))) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548463) & CLng(CStr(rs(ResourceStrings.cxg(-2071584051)))) & ResourceStrings.cxg(-2071548562) & CInt(rs(ResourceStrings.cxg(-2071548549))) & _
                                           ResourceStrings.cxg(-2071579168) & CInt(rs(ResourceStrings.cxg(-2071548800))) & ResourceStrings.cxg(-2071579168) & (CLng(rs(ResourceStrings.cxg(-2071588288))) + 2) & _
                                           ResourceStrings.cxg(-2071579168) & (CLng(rs(ResourceStrings.cxg(-2071588288))) + 2) & ResourceStrings.cxg(-2071548779) & CBool(rs(ResourceStrings.cxg(-2071548745))) & _
                                           ResourceStrings.cxg(-2071548729) & CInt(rs(ResourceStrings.cxg(-2071548725))) & ResourceStrings.cxg(-2071579168) & CInt(rs(ResourceStrings.cxg(-2071548706))) & _
                                           ResourceStrings.cxg(-2071579168) & CInt(rs(ResourceStrings.cxg(-2071548704))) & ResourceStrings.cxg(-2071579168) & CByte(rs(ResourceStrings.cxg(-2071548685))) & _
                                           ResourceStrings.cxg(-2071579368), QueryMode.Appointments, CStr(rs(ResourceStrings.cxg(-2071588057))))
                             If CDbl(rs(ResourceStrings.cxg(-2071548924))) > 0 Then
-                                CodCont = DataAccess.czg(ResourceStrings.cxg(-2071548909) & CDbl(rs(ResourceStrings.cxg(-2071548924))) & String.Empty, QueryMode.Contacts)
-                                DataAccess.ct(ResourceStrings.cxg(-2071548861) & CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548817) & CodCont & _
+                                CodCont = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071548909) & CDbl(rs(ResourceStrings.cxg(-2071548924))) & String.Empty, QueryMode.Contacts)
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548861) & CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548817) & CodCont & _
                                               ResourceStrings.cxg(-2071548806) & CStr(rs(ResourceStrings.cxg(-2071555212))) & ResourceStrings.cxg(-2071548019) & CLng(CStr(rs(ResourceStrings.cxg(-2071584051)))) & String.Empty, QueryMode.Appointments, String.Empty)
                             End If
                         Catch
@@ -347,7 +347,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071547973) & (CLng(rs(ResourceStrings.cxg(-2071547909))) + 2) & ResourceStrings.cxg(-2071579168) & (CLng(rs(ResourceStrings.cxg(-2071548160))) + 2) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071547973) & (CLng(rs(ResourceStrings.cxg(-2071547909))) + 2) & ResourceStrings.cxg(-2071579168) & (CLng(rs(ResourceStrings.cxg(-2071548160))) + 2) & _
                                           ResourceStrings.cxg(-2071579168) & CInt(rs(ResourceStrings.cxg(-2071548139))) & ResourceStrings.cxg(-2071579168) & CInt(rs(ResourceStrings.cxg(-2071548135))) & _
                                           ResourceStrings.cxg(-2071579368), QueryMode.Appointments, String.Empty)
                         Catch
@@ -377,11 +377,11 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            resultado = DataAccess.czi(ResourceStrings.cxg(-2071577149) & CLng(rs(ResourceStrings.cxg(-2071588288))) & String.Empty, QueryMode.Annotations)
+                            resultado = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071577149) & CLng(rs(ResourceStrings.cxg(-2071588288))) & String.Empty, QueryMode.Annotations)
                             If resultado = -1 Then
-                                DataAccess.ct(ResourceStrings.cxg(-2071577098) & CLng(rs(ResourceStrings.cxg(-2071588288))) & ResourceStrings.cxg(-2071577312), QueryMode.Annotations, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071577098) & CLng(rs(ResourceStrings.cxg(-2071588288))) & ResourceStrings.cxg(-2071577312), QueryMode.Annotations, CStr(rs(ResourceStrings.cxg(-2071588057))))
                             Else
-                                DataAccess.ct(ResourceStrings.cxg(-2071577239) & CLng(rs(ResourceStrings.cxg(-2071588288))) & String.Empty, QueryMode.Annotations, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071577239) & CLng(rs(ResourceStrings.cxg(-2071588288))) & String.Empty, QueryMode.Annotations, CStr(rs(ResourceStrings.cxg(-2071588057))))
                             End If
                         Catch
                             hayErrores = True
@@ -411,10 +411,10 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071588715))) AndAlso CStr(rs(ResourceStrings.cxg(-2071588715))) <> String.Empty Then
-                                DataAccess.ct(ResourceStrings.cxg(-2071548250) & CStr(rs(ResourceStrings.cxg(-2071588715))) & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548250) & CStr(rs(ResourceStrings.cxg(-2071588715))) & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
                             End If
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071548204))) AndAlso CStr(rs(ResourceStrings.cxg(-2071548204))) <> String.Empty Then
-                                DataAccess.ct(ResourceStrings.cxg(-2071548200) & CStr(rs(ResourceStrings.cxg(-2071548204))) & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548200) & CStr(rs(ResourceStrings.cxg(-2071548204))) & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
                             End If
                         Catch
                             hayErrores = True
@@ -436,7 +436,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071548386) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548386) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -460,7 +460,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071551567) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551567) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -484,7 +484,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071551690) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551690) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -508,7 +508,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071551829) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551829) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -532,7 +532,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071551968) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551968) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -556,7 +556,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071551067) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551067) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -580,7 +580,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071551206) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551206) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -604,7 +604,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071551329) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551329) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -628,7 +628,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071551468) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551468) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -652,7 +652,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071550584) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550584) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -676,7 +676,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071550709) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550709) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -700,7 +700,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071550834) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550834) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -724,7 +724,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071550975) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550975) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -748,7 +748,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071550076) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550076) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
@@ -772,7 +772,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            DataAccess.ct(ResourceStrings.cxg(-2071550201) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550201) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
                                           CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))

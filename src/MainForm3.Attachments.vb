@@ -14,7 +14,7 @@ Partial Public NotInheritable Class MainForm3
             If My.Forms.dbr().ShowDialog() = DialogResult.OK Then
                 ' CLng throws on non-numeric text, which ends in the Catch below with nothing
                 ' changed.
-                Dim dr As System.Data.OleDb.OleDbDataReader = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + ResourceStrings.cxg(-2071565461), QueryMode.Main)
+                Dim dr As System.Data.OleDb.OleDbDataReader = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + ResourceStrings.cxg(-2071565461), QueryMode.Main)
                 ' When the query returns no rows, both lists keep their earlier items.
                 If dr.HasRows = True Then
                     FileNameComboBox1.Items.Clear()
@@ -31,7 +31,7 @@ Partial Public NotInheritable Class MainForm3
                         dr.Close()
                     End If
                     ' This runs only after the reader has been closed.
-                    DataAccess.DataAccess.czf(QueryMode.Main)
+                    DataAccess.DataAccess.CloseReader(QueryMode.Main)
                 End If
             End If
         Catch ex As Exception
@@ -61,7 +61,7 @@ Partial Public NotInheritable Class MainForm3
             Dim locstr As String
             Dim vari As Integer
             Try
-                locstr = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553690) + CStr(CLng(FileIdComboBox1.Text)) + String.Empty, QueryMode.Main)
+                locstr = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071553690) + CStr(CLng(FileIdComboBox1.Text)) + String.Empty, QueryMode.Main)
                 If System.IO.File.Exists(locstr) = True Then
                     Dim myProcess As New System.Diagnostics.Process()
                     myProcess.StartInfo.FileName = locstr
@@ -73,7 +73,7 @@ Partial Public NotInheritable Class MainForm3
                     ' A missing file can drop its record. The command text is the same one the
                     ' delete handler uses, and the lists change only when it returns exactly 1.
                     If (MessageBox.Show(ResourceStrings.cxg(-2071553912), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)) = DialogResult.Yes Then
-                        vari = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox1.Text)) + String.Empty, QueryMode.Main, String.Empty)
+                        vari = DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox1.Text)) + String.Empty, QueryMode.Main, String.Empty)
                         If vari = 1 Then
                             ' Both lists lose their matching item before the indexes reset, so
                             ' they stay aligned.
@@ -96,7 +96,7 @@ Partial Public NotInheritable Class MainForm3
                 Try
                     Dim dr2 As System.Data.OleDb.OleDbDataReader
                     Dim vari As Integer
-                    vari = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox1.Text)) + String.Empty, QueryMode.Main, String.Empty)
+                    vari = DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox1.Text)) + String.Empty, QueryMode.Main, String.Empty)
                     If vari = 1 Then
                         ' The lists are cleared before the reload, so if the reload throws or
                         ' finds no rows they stay empty, without the blank entry.
@@ -104,7 +104,7 @@ Partial Public NotInheritable Class MainForm3
                         FileNameComboBox1.Items.Clear()
                         ' Unlike the reload in LoadRecordsOnSearch, this command has no closing
                         ' string after the id.
-                        dr2 = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + String.Empty, QueryMode.Main)
+                        dr2 = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + String.Empty, QueryMode.Main)
                         If dr2.HasRows = True Then
                             FileNameComboBox1.Items.Add(String.Empty)
                             FileIdComboBox1.Items.Add(String.Empty)
@@ -115,7 +115,7 @@ Partial Public NotInheritable Class MainForm3
                             If dr2.IsClosed = False Then
                                 dr2.Close()
                             End If
-                            DataAccess.DataAccess.czf(QueryMode.Main)
+                            DataAccess.DataAccess.CloseReader(QueryMode.Main)
                         End If
                     Else
                         ' Any result other than 1 leaves both lists untouched.
@@ -155,7 +155,7 @@ Partial Public NotInheritable Class MainForm3
             My.Forms.dbr().Label10.Text = LabelNine.Text
             My.Forms.dbr.Operation = ResourceStrings.cxg(-2071569626)
             If My.Forms.dbr().ShowDialog() = DialogResult.OK Then
-                Dim dr As OleDb.OleDbDataReader = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + ResourceStrings.cxg(-2071565461), QueryMode.Main)
+                Dim dr As OleDb.OleDbDataReader = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + ResourceStrings.cxg(-2071565461), QueryMode.Main)
                 If dr.HasRows = True Then
                     FileNameComboBox2.Items.Clear()
                     FileIdComboBox2.Items.Clear()
@@ -168,7 +168,7 @@ Partial Public NotInheritable Class MainForm3
                     If dr.IsClosed = False Then
                         dr.Close()
                     End If
-                    DataAccess.DataAccess.czf(QueryMode.Main)
+                    DataAccess.DataAccess.CloseReader(QueryMode.Main)
                 End If
             End If
         Catch ex As Exception
@@ -182,7 +182,7 @@ Partial Public NotInheritable Class MainForm3
             If FileNameComboBox2.Text <> String.Empty Then
                 Dim locstr As String
                 Dim vari As Integer
-                locstr = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553690) + CStr(CLng(FileIdComboBox2.Text)) + String.Empty, QueryMode.Main)
+                locstr = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071553690) + CStr(CLng(FileIdComboBox2.Text)) + String.Empty, QueryMode.Main)
                 If System.IO.File.Exists(locstr) = True Then
                     Dim myProcess As New System.Diagnostics.Process()
                     myProcess.StartInfo.FileName = locstr
@@ -190,7 +190,7 @@ Partial Public NotInheritable Class MainForm3
                     myProcess.Start()
                 Else
                     If (MessageBox.Show(ResourceStrings.cxg(-2071553912), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)) = DialogResult.Yes Then
-                        vari = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox2.Text)) + String.Empty, QueryMode.Main, String.Empty)
+                        vari = DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox2.Text)) + String.Empty, QueryMode.Main, String.Empty)
                         If vari = 1 Then
                             FileIdComboBox2.Items.Remove(FileIdComboBox2.SelectedItem)
                             FileNameComboBox2.Items.Remove(FileNameComboBox2.SelectedItem)
@@ -215,11 +215,11 @@ Partial Public NotInheritable Class MainForm3
                 Try
                     Dim dr2 As OleDb.OleDbDataReader
                     Dim vari As Integer
-                    vari = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox2.Text)) + String.Empty, QueryMode.Main, String.Empty)
+                    vari = DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox2.Text)) + String.Empty, QueryMode.Main, String.Empty)
                     If vari = 1 Then
                         FileIdComboBox2.Items.Clear()
                         FileNameComboBox2.Items.Clear()
-                        dr2 = DataAccess.DataAccess.czj(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + String.Empty, QueryMode.Main)
+                        dr2 = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + String.Empty, QueryMode.Main)
                         If dr2.HasRows = True Then
                             FileNameComboBox2.Items.Add(String.Empty)
                             FileIdComboBox2.Items.Add(String.Empty)
@@ -230,7 +230,7 @@ Partial Public NotInheritable Class MainForm3
                             If dr2.IsClosed = False Then
                                 dr2.Close()
                             End If
-                            DataAccess.DataAccess.czf(QueryMode.Main)
+                            DataAccess.DataAccess.CloseReader(QueryMode.Main)
                         End If
                     Else
                         MessageBox.Show(ResourceStrings.cxg(-2071554006), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -258,7 +258,7 @@ Partial Public NotInheritable Class MainForm3
                 Try
                     ' If reading the stored value fails, the panel stays visible instead of hiding
                     ' without a check.
-                    com = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071565125), QueryMode.Main)
+                    com = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071565125), QueryMode.Main)
                 Catch ex As Exception
                     MessageBox.Show(ResourceStrings.cxg(-2071586603) + ex.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub

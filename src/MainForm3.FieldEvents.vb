@@ -626,7 +626,7 @@ Partial Public NotInheritable Class MainForm3
         Try
             ' The query result replaces the default value. If the query fails, the handler ends
             ' without changing the button's state.
-            patron = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071565125), QueryMode.Scalar)
+            patron = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071565125), QueryMode.Scalar)
 
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.cxg(-2071586603) + ex.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -669,7 +669,7 @@ Partial Public NotInheritable Class MainForm3
                 Try
                     ' CLng throws on text that is not a number, and the Catch below reports it.
                     ' Only a scalar result of 1 counts as a successful delete.
-                    If DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071566957) + CStr(CLng(LabelNine.Text)) + String.Empty, QueryMode.Scalar, String.Empty) = 1 Then
+                    If DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071566957) + CStr(CLng(LabelNine.Text)) + String.Empty, QueryMode.Scalar, String.Empty) = 1 Then
 
                         AppSettings.ez()
                         If AppSettings.IsLocked Then

@@ -26,7 +26,7 @@ Partial Public NotInheritable Class MainForm3
                 Me.HolderRadio.Enabled = False
                 Me.SubstituteRadio.Enabled = False
 
-                adSqlLegajo = DataAccess.czj(ResourceStrings.cxg(-2071565643) & recordNumber & String.Empty, QueryMode.Main)
+                adSqlLegajo = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565643) & recordNumber & String.Empty, QueryMode.Main)
 
                 ' With no matching row, the form keeps its current contents and only the reader is
                 ' closed.
@@ -423,7 +423,7 @@ EsLunes:
                 Me.HolderRadio.Enabled = False
                 Me.SubstituteRadio.Enabled = False
 
-                adSqlLegajo = DataAccess.czj(ResourceStrings.cxg(-2071565643) & recordNumber & String.Empty, QueryMode.Main)
+                adSqlLegajo = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565643) & recordNumber & String.Empty, QueryMode.Main)
 
                 If adSqlLegajo.HasRows Then
 
@@ -552,7 +552,7 @@ EsLunes:
 
             ' This second query lists the leaves tied to this record and fills one pair of name
             ' and reason lists.
-            adSqlLegajo = DataAccess.czj(ResourceStrings.cxg(-2071565169) & recordNumber & ResourceStrings.cxg(-2071565461), QueryMode.Main)
+            adSqlLegajo = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) & recordNumber & ResourceStrings.cxg(-2071565461), QueryMode.Main)
 
             If adSqlLegajo.HasRows Then
 
@@ -599,7 +599,7 @@ EsLunes:
 
             End If
 
-            DataAccess.czf(QueryMode.Main)
+            DataAccess.DataAccess.CloseReader(QueryMode.Main)
 
             ' This is reset only when the load succeeds. An exception skips it.
             AppSettings.IsDebugMode = False
@@ -620,7 +620,7 @@ EsLunes:
 
         Try
 
-            LicenciaParaTodos = DataAccess.ct(ResourceStrings.cxg(-2071565125), QueryMode.Main)
+            LicenciaParaTodos = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071565125), QueryMode.Main)
 
         Catch ex As Exception
 

@@ -301,7 +301,7 @@ Partial Public NotInheritable Class MainForm3
     ''' </summary>
     Private Sub RefreshGrid(ByVal estado As String)
         Dim fila As Integer = C1FlexGrid1.Row
-        Dim dr As System.Data.OleDb.OleDbDataReader = DataAccess.DataAccess.czj("select CODIGO, DIRECCION, TELEFONO, TELEFONO1, TELEFONO2, NOMBRE from agenda order by CODIGO", QueryMode.Standard)
+        Dim dr As System.Data.OleDb.OleDbDataReader = DataAccess.DataAccess.OpenReader("select CODIGO, DIRECCION, TELEFONO, TELEFONO1, TELEFONO2, NOMBRE from agenda order by CODIGO", QueryMode.Standard)
         C1FlexGrid1.Rows.Count = 1
         Do While dr.Read
             If dr("NOMBRE").ToString = LabelNine.Text Then
@@ -309,7 +309,7 @@ Partial Public NotInheritable Class MainForm3
             End If
         Loop
         dr.Close()
-        DataAccess.DataAccess.czf(QueryMode.Standard)
+        DataAccess.DataAccess.CloseReader(QueryMode.Standard)
         If estado = "editado" AndAlso fila < C1FlexGrid1.Rows.Count Then C1FlexGrid1.Row = fila
     End Sub
 

@@ -113,7 +113,7 @@ Partial Public NotInheritable Class OptionsForm2
         End Try
 
         Try
-            TextBox73.Text = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071532540), QueryMode.FirstDatabase)
+            TextBox73.Text = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071532540), QueryMode.FirstDatabase)
             ' TextBox71 copies TextBox73. If the lookup throws, neither box is changed.
             TextBox71.Text = TextBox73.Text
         Catch ex As Exception
@@ -207,11 +207,11 @@ Partial Public NotInheritable Class OptionsForm2
         Try
             ' All five lookups share one Try, so a failure stops the remaining ones. Earlier
             ' combos keep their values and later ones are left as they were.
-            ComboBox63.Text = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071532888), QueryMode.SecondDatabase)
-            ComboBox62.Text = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071533032), QueryMode.ThirdDatabase)
-            ComboBox61.Text = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071532152), QueryMode.FirstDatabase)
-            ComboBox60.Text = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071532242), QueryMode.FourthDatabase)
-            ComboBox59.Text = DataAccess.DataAccess.ct(ResourceStrings.cxg(-2071532391), QueryMode.FifthDatabase)
+            ComboBox63.Text = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071532888), QueryMode.SecondDatabase)
+            ComboBox62.Text = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071533032), QueryMode.ThirdDatabase)
+            ComboBox61.Text = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071532152), QueryMode.FirstDatabase)
+            ComboBox60.Text = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071532242), QueryMode.FourthDatabase)
+            ComboBox59.Text = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071532391), QueryMode.FifthDatabase)
         Catch ex As Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

@@ -411,7 +411,7 @@ Partial Public NotInheritable Class BookingForm
     End Sub
 
     Private Sub OnShowDebugClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton10.Click
-        My.Forms.dbg().Show()
+        My.Forms.DebugForm.Show()
     End Sub
     Private Sub OnHideFirstClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NoticePanel.Click
         Me.NoticePanel.Visible = False

@@ -424,12 +424,12 @@ Partial Public NotInheritable Class BookingForm
 
             If AppSettings.IsLoggedIn And AppSettings.IsAdmin = False Then
                 dayCount = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
-                My.Forms.TodayForm.lblContTareas.Text = dayCount.ToString
+                My.Forms.MainForm.lblContTareas.Text = dayCount.ToString
 
                 If dayCount = 0 Then
-                    My.Forms.TodayForm.lblTareasRojo.BringToFront()
+                    My.Forms.MainForm.lblTareasRojo.BringToFront()
                 Else
-                    My.Forms.TodayForm.lblTareasVerde.BringToFront()
+                    My.Forms.MainForm.lblTareasVerde.BringToFront()
                 End If
 
             End If

@@ -164,11 +164,11 @@ Partial Public NotInheritable Class CalendarForm2
                 ' The floating window shows the number of entries on the reference day. A count of
                 ' zero brings the empty indicator to the front.
                 entryCount = EntryOperations.CountEntriesOnDate(AppSettings.LastRunTime.Date)
-                My.Forms.GetFloatingWindow().lblContAvisos.Text = entryCount.ToString()
+                My.Forms.MainForm.lblContAvisos.Text = entryCount.ToString()
                 If entryCount = 0 Then
-                    My.Forms.GetFloatingWindow().lblAvisosRojo.BringToFront()
+                    My.Forms.MainForm.lblAvisosRojo.BringToFront()
                 Else
-                    My.Forms.GetFloatingWindow().lblAvisosVerde.BringToFront()
+                    My.Forms.MainForm.lblAvisosVerde.BringToFront()
                 End If
 
             End With

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Debug window of the booking editor (My.Forms.dbg).
+''' Debug window of the booking editor (My.Forms.DebugForm).
 ''' </summary>
 Public Class DebugForm
 

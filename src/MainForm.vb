@@ -52,11 +52,11 @@ Public Class MainForm
         ElseIf AppSettings.IsReadOnly Then
             My.Forms.RemindersView.Close()
         ElseIf AppSettings.IsDirty Then
-            My.Forms.IncomeView.Close()
+            My.Forms.AnnotationsForm.Close()
         ElseIf AppSettings.IsLocked Then
-            My.Forms.AnnotationsView.Close()
+            My.Forms.MainForm4.Close()
         ElseIf AppSettings.IsVisible Then
-            My.Forms.ContactsView.Close()
+            My.Forms.NotesForm.Close()
         ElseIf AppSettings.IsReady Then
             My.Forms.DiaryView.Close()
         End If
@@ -127,9 +127,9 @@ Public Class MainForm
             Cursor = Cursors.WaitCursor
 
             If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
-            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
-            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
+            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
             If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
             ' TopLevel must be False before Parent is assigned; a top-level form cannot be added
@@ -156,14 +156,14 @@ Public Class MainForm
             My.Forms.RemindersView.WindowState = FormWindowState.Normal
             My.Forms.RemindersView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsLocked Then
-            My.Forms.AnnotationsView.WindowState = FormWindowState.Normal
-            My.Forms.AnnotationsView.WindowState = FormWindowState.Maximized
+            My.Forms.MainForm4.WindowState = FormWindowState.Normal
+            My.Forms.MainForm4.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsDirty Then
-            My.Forms.IncomeView.WindowState = FormWindowState.Normal
-            My.Forms.IncomeView.WindowState = FormWindowState.Maximized
+            My.Forms.AnnotationsForm.WindowState = FormWindowState.Normal
+            My.Forms.AnnotationsForm.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsVisible Then
-            My.Forms.ContactsView.WindowState = FormWindowState.Normal
-            My.Forms.ContactsView.WindowState = FormWindowState.Maximized
+            My.Forms.NotesForm.WindowState = FormWindowState.Normal
+            My.Forms.NotesForm.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsReady Then
             My.Forms.DiaryView.WindowState = FormWindowState.Normal
             My.Forms.DiaryView.WindowState = FormWindowState.Maximized
@@ -186,14 +186,14 @@ Public Class MainForm
             My.Forms.RemindersView.WindowState = FormWindowState.Normal
             My.Forms.RemindersView.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsDirty Then
-            My.Forms.IncomeView.WindowState = FormWindowState.Normal
-            My.Forms.IncomeView.WindowState = FormWindowState.Maximized
+            My.Forms.AnnotationsForm.WindowState = FormWindowState.Normal
+            My.Forms.AnnotationsForm.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsLocked Then
-            My.Forms.AnnotationsView.WindowState = FormWindowState.Normal
-            My.Forms.AnnotationsView.WindowState = FormWindowState.Maximized
+            My.Forms.MainForm4.WindowState = FormWindowState.Normal
+            My.Forms.MainForm4.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsVisible Then
-            My.Forms.ContactsView.WindowState = FormWindowState.Normal
-            My.Forms.ContactsView.WindowState = FormWindowState.Maximized
+            My.Forms.NotesForm.WindowState = FormWindowState.Normal
+            My.Forms.NotesForm.WindowState = FormWindowState.Maximized
         ElseIf AppSettings.IsReady Then
             My.Forms.DiaryView.WindowState = FormWindowState.Normal
             My.Forms.DiaryView.WindowState = FormWindowState.Maximized
@@ -400,9 +400,9 @@ Public Class MainForm
             Cursor = Cursors.WaitCursor
 
             If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
-            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
-            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
-            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
+            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
             If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
             ' Maximized is set before Show, so the reminders view fills the panel from the start.
@@ -424,9 +424,9 @@ Public Class MainForm
             Try
                 Cursor = Cursors.WaitCursor
                 If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
-                If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
-                If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
-                If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+                If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
+                If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
+                If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
                 If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
                 My.Forms.RemindersView.TopLevel = False
@@ -448,9 +448,9 @@ Public Class MainForm
             Try
                 Cursor = Cursors.WaitCursor
                 If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-                If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
-                If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
-                If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+                If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
+                If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
+                If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
                 If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
                 My.Forms.AppointmentsView.TopLevel = False
@@ -471,13 +471,13 @@ Public Class MainForm
             Cursor = Cursors.WaitCursor
             If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
             If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
-            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
             If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
-            My.Forms.AnnotationsView.TopLevel = False
-            My.Forms.AnnotationsView.Parent = SplitContainer1.Panel2
-            My.Forms.AnnotationsView.Show()
+            My.Forms.MainForm4.TopLevel = False
+            My.Forms.MainForm4.Parent = SplitContainer1.Panel2
+            My.Forms.MainForm4.Show()
         Catch ex As Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -495,7 +495,7 @@ Public Class MainForm
         Dim Grid As C1FlexGrid
         Try
             Cursor = Cursors.WaitCursor
-            Grid = My.Forms.AnnotationsView.FG
+            Grid = My.Forms.MainForm4.FG
             For Each infoA In Grid.Rows
                 ' Row 0 is the grid header. Column 2 is cleared for every data row, then set to 1
                 ' where the id in column 0 matches a record for the current day.
@@ -537,8 +537,8 @@ Public Class MainForm
             Cursor = Cursors.WaitCursor
             If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
             If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
-            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
+            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
             If AppSettings.IsReady Then My.Forms.DiaryView.Close()
 
             ' When the stored value is empty the dialog is skipped. Otherwise the dialog must
@@ -557,17 +557,17 @@ Public Class MainForm
                 End If
             End If
 
-            My.Forms.IncomeView.TopLevel = False
-            My.Forms.IncomeView.Parent = SplitContainer1.Panel2
-            My.Forms.IncomeView.Show()
+            My.Forms.AnnotationsForm.TopLevel = False
+            My.Forms.AnnotationsForm.Parent = SplitContainer1.Panel2
+            My.Forms.AnnotationsForm.Show()
 
             AppSettings.LoadEntries(AppSettings.LastRunTime.Date.ToOADate)
             ' The lock button reflects whether a stored value exists, not whether the user just
             ' typed it.
             If pasw <> "" Then
-                My.Forms.IncomeView.LockButton.Checked = True
+                My.Forms.AnnotationsForm.LockButton.Checked = True
             Else
-                My.Forms.IncomeView.LockButton.Checked = False
+                My.Forms.AnnotationsForm.LockButton.Checked = False
             End If
 
         Catch ex As Exception
@@ -583,12 +583,12 @@ Public Class MainForm
             Cursor = Cursors.WaitCursor
             If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
             If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
-            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
+            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
+            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
             If AppSettings.IsReady Then My.Forms.DiaryView.Close()
-            My.Forms.ContactsView.TopLevel = False
-            My.Forms.ContactsView.Parent = SplitContainer1.Panel2
-            My.Forms.ContactsView.Show()
+            My.Forms.NotesForm.TopLevel = False
+            My.Forms.NotesForm.Parent = SplitContainer1.Panel2
+            My.Forms.NotesForm.Show()
         Catch ex As Exception
             MessageBox.Show("Se ha producido un problema: " + ex.Message + "", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -607,9 +607,9 @@ Public Class MainForm
             Cursor = Cursors.WaitCursor
             If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
             If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsLocked Then My.Forms.AnnotationsView.Close()
-            If AppSettings.IsDirty Then My.Forms.IncomeView.Close()
-            If AppSettings.IsVisible Then My.Forms.ContactsView.Close()
+            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
+            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
             My.Forms.DiaryView.TopLevel = False
             My.Forms.DiaryView.Parent = SplitContainer1.Panel2
             ' DiaryView always opens on today's date, not on the day selected in this window.
@@ -750,7 +750,7 @@ Public Class MainForm
     End Sub
 
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
-        My.Forms.MainWindow.Close()
+        My.Forms.MainForm2.Close()
     End Sub
 
     ''' <summary>

@@ -9,9 +9,9 @@ Partial Public NotInheritable Class MainForm3
         Try
             ' The value goes into dbr's control before the dialog opens. Only an OK result reloads
             ' the list.
-            My.Forms.dbr().Label10.Text = LabelNine.Text
-            My.Forms.dbr.Operation = ResourceStrings.cxg(-2071569626)
-            If My.Forms.dbr().ShowDialog() = DialogResult.OK Then
+            My.Forms.NewEntryForm.Label10.Text = LabelNine.Text
+            My.Forms.NewEntryForm.Operation = ResourceStrings.cxg(-2071569626)
+            If My.Forms.NewEntryForm.ShowDialog() = DialogResult.OK Then
                 ' CLng throws on non-numeric text, which ends in the Catch below with nothing
                 ' changed.
                 Dim dr As System.Data.OleDb.OleDbDataReader = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + ResourceStrings.cxg(-2071565461), QueryMode.Main)
@@ -152,9 +152,9 @@ Partial Public NotInheritable Class MainForm3
             Return
         End If
         Try
-            My.Forms.dbr().Label10.Text = LabelNine.Text
-            My.Forms.dbr.Operation = ResourceStrings.cxg(-2071569626)
-            If My.Forms.dbr().ShowDialog() = DialogResult.OK Then
+            My.Forms.NewEntryForm.Label10.Text = LabelNine.Text
+            My.Forms.NewEntryForm.Operation = ResourceStrings.cxg(-2071569626)
+            If My.Forms.NewEntryForm.ShowDialog() = DialogResult.OK Then
                 Dim dr As OleDb.OleDbDataReader = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) + CStr(CLng(LabelNine.Text)) + ResourceStrings.cxg(-2071565461), QueryMode.Main)
                 If dr.HasRows = True Then
                     FileNameComboBox2.Items.Clear()
@@ -266,10 +266,10 @@ Partial Public NotInheritable Class MainForm3
                 ' A stored value shorter than 6 characters skips the prompt, so the panel hides at
                 ' once.
                 If com.Length >= 6 Then
-                    My.Forms.daj.ShowDialog()
+                    My.Forms.PasswordForm.ShowDialog()
                     ' Cancelling the prompt counts as a refusal and the panel stays open.
-                    If My.Forms.daj().DialogResult = DialogResult.OK Then
-                        locstr = My.Forms.daj.PasswordBox.Text
+                    If My.Forms.PasswordForm.DialogResult = DialogResult.OK Then
+                        locstr = My.Forms.PasswordForm.PasswordBox.Text
                         If com <> locstr Then
                             MessageBox.Show(ResourceStrings.cxg(-2071567141), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Exit Sub

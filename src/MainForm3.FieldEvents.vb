@@ -673,7 +673,7 @@ Partial Public NotInheritable Class MainForm3
 
                         AppSettings.ez()
                         If AppSettings.IsLocked Then
-                            My.Forms.dan.LoadGrid()
+                            My.Forms.MainForm4.LoadGrid()
                         End If
                     Else
                         MessageBox.Show(ResourceStrings.cxg(-2071583108), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -21,52 +21,9 @@ Namespace My
                 End Get
             End Property
 
-            Public ReadOnly Property IncomeView() As AnnotationsForm
-                Get
-                    Return Me.AnnotationsForm
-                End Get
-            End Property
-
-            Public ReadOnly Property AnnotationsView() As MainForm4
-                Get
-                    Return Me.MainForm4
-                End Get
-            End Property
-
-            Public ReadOnly Property ContactsView() As NotesForm
-                Get
-                    Return Me.NotesForm
-                End Get
-            End Property
-
             Public ReadOnly Property DiaryView() As CalendarForm3
                 Get
                     Return Me.CalendarForm3
-                End Get
-            End Property
-
-            ' The main window and the tray host.
-            Public ReadOnly Property MainWindow() As MainForm2
-                Get
-                    Return Me.MainForm2
-                End Get
-            End Property
-
-            Public ReadOnly Property Reminders() As MainForm2
-                Get
-                    Return Me.MainForm2
-                End Get
-            End Property
-
-            Public ReadOnly Property TodayForm() As MainForm
-                Get
-                    Return Me.MainForm
-                End Get
-            End Property
-
-            Public ReadOnly Property GetFloatingWindow() As MainForm
-                Get
-                    Return Me.MainForm
                 End Get
             End Property
 
@@ -114,12 +71,6 @@ Namespace My
                 End Get
             End Property
 
-            Public ReadOnly Property dbo() As CalendarForm2
-                Get
-                    Return Me.CalendarForm2
-                End Get
-            End Property
-
             ' The contacts list view (MainForm4) under other names.
             Public ReadOnly Property TemplatesForm() As MainForm4
                 Get
@@ -128,12 +79,6 @@ Namespace My
             End Property
 
             Public ReadOnly Property frmMain() As MainForm4
-                Get
-                    Return Me.MainForm4
-                End Get
-            End Property
-
-            Public ReadOnly Property dan() As MainForm4
                 Get
                     Return Me.MainForm4
                 End Get
@@ -207,12 +152,6 @@ Namespace My
                 End Get
             End Property
 
-            Public ReadOnly Property dbr() As NewEntryForm
-                Get
-                    Return Me.NewEntryForm
-                End Get
-            End Property
-
             Public ReadOnly Property ScheduleForm() As SearchForm2
                 Get
                     Return Me.SearchForm2
@@ -240,12 +179,6 @@ Namespace My
             Public ReadOnly Property GridPropertiesForm() As PageLayoutForm
                 Get
                     Return Me.PageLayoutForm
-                End Get
-            End Property
-
-            Public ReadOnly Property daj() As PasswordForm
-                Get
-                    Return Me.PasswordForm
                 End Get
             End Property
 
@@ -283,12 +216,6 @@ Namespace My
             Public ReadOnly Property ContenedorConsulta() As QueryResultsForm
                 Get
                     Return Me.QueryResultsForm
-                End Get
-            End Property
-
-            Public ReadOnly Property dbg() As DebugForm
-                Get
-                    Return Me.DebugForm
                 End Get
             End Property
 

@@ -307,7 +307,7 @@ Partial Public NotInheritable Class OptionsForm2
                             ' .Date drops the time of day, so the backup date is stored as a whole
                             ' OLE Automation day number.
                             AppSettings.SetBackUpDate(AppSettings.LastRunTime.Date.ToOADate())
-                            My.Forms.IncomeView.tiBackUpTimer.Enabled = True
+                            My.Forms.AnnotationsForm.tiBackUpTimer.Enabled = True
                         End If
                     Else
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos del Foro del programa de Obreren correcta", AppSettings.ErrorCaption, _
@@ -315,7 +315,7 @@ Partial Public NotInheritable Class OptionsForm2
                         AppSettings.FourthDatabase = AppSettings.SixthDatabase
                         AppSettings.IsSaving = False
                         If AppSettings.IsDirty Then
-                            My.Forms.IncomeView.tiBackUpTimer.Enabled = False
+                            My.Forms.AnnotationsForm.tiBackUpTimer.Enabled = False
                         End If
                     End If
                 Catch ex As Exception
@@ -329,7 +329,7 @@ Partial Public NotInheritable Class OptionsForm2
                     AppSettings.FourthDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSaving = False
                     If AppSettings.IsDirty Then
-                        My.Forms.IncomeView.tiBackUpTimer.Enabled = False
+                        My.Forms.AnnotationsForm.tiBackUpTimer.Enabled = False
                     End If
                 End Try
             End If
@@ -420,7 +420,7 @@ Partial Public NotInheritable Class OptionsForm2
             AppSettings.FourthDatabase = AppSettings.SixthDatabase
             AppSettings.IsSaving = False
             If AppSettings.IsDirty Then
-                My.Forms.IncomeView.tiBackUpTimer.Enabled = False
+                My.Forms.AnnotationsForm.tiBackUpTimer.Enabled = False
             End If
             AppSettings.FifthDatabase = AppSettings.SixthDatabase
             AppSettings.IsBusy = False

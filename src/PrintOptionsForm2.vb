@@ -18,7 +18,7 @@ Public NotInheritable Class PrintOptionsForm2
             subTitle = cSubTitulo
 
             'Datos necesarios para imprimir
-            If My.Forms.dbo.ViewMode = enumVista.enuVDia Then
+            If My.Forms.CalendarForm2.ViewMode = enumVista.enuVDia Then
                 ' In the day view the hour text is appended to cSubTitulo; the week and month
                 ' views replace the subtitle entirely.
                 If optCompleto.Checked Then
@@ -26,16 +26,16 @@ Public NotInheritable Class PrintOptionsForm2
                 Else
                     subTitle = subTitle & "Día completo"
                 End If
-                My.Forms.dbo.DayView.PrintTitle = title
-                My.Forms.dbo.DayView.PrintSubTitle = subTitle
+                My.Forms.CalendarForm2.DayView.PrintTitle = title
+                My.Forms.CalendarForm2.DayView.PrintSubTitle = subTitle
             Else
-                If My.Forms.dbo.ViewMode = enumVista.enuVMes Then
-                    subTitle = "Del " & Format(My.Forms.dbo.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
+                If My.Forms.CalendarForm2.ViewMode = enumVista.enuVMes Then
+                    subTitle = "Del " & Format(My.Forms.CalendarForm2.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.CalendarForm2.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
                 Else
-                    subTitle = "Del " & Format(My.Forms.dbo.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.dbo.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
+                    subTitle = "Del " & Format(My.Forms.CalendarForm2.Calendar.DateStart.Date, "dd/MMM/yyyy") & " al " & Format(My.Forms.CalendarForm2.Calendar.DateEnd.Date, "dd/MMM/yyyy") & String.Empty
                 End If
-                My.Forms.dbo.Calendar.PrintPageTitleText = title
-                My.Forms.dbo.Calendar.PrintPageSubTitleText = subTitle
+                My.Forms.CalendarForm2.Calendar.PrintPageTitleText = title
+                My.Forms.CalendarForm2.Calendar.PrintPageSubTitleText = subTitle
             End If
 
         Catch objErr As System.Exception
@@ -75,15 +75,15 @@ Public NotInheritable Class PrintOptionsForm2
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click, btnPrevia.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            If My.Forms.dbo.ViewMode = enumVista.enuVDia Then
+            If My.Forms.CalendarForm2.ViewMode = enumVista.enuVDia Then
                 'Establece qué se va a imprimir
-                My.Forms.dbo.DayView.PrintDisplayColumns = CInt(numDias.Value)
+                My.Forms.CalendarForm2.DayView.PrintDisplayColumns = CInt(numDias.Value)
 
                 'Datos para la impresión
-                My.Forms.dbo.DayView.PrintTimeStart = CInt(numDesde.Value) * 60
+                My.Forms.CalendarForm2.DayView.PrintTimeStart = CInt(numDesde.Value) * 60
                 ' Hours become minutes from midnight, e.g. 8 to 17 gives 480 to 1020, and 24 gives
                 ' 1440.
-                My.Forms.dbo.DayView.PrintTimeEnd = CInt(numHasta.Value) * 60
+                My.Forms.CalendarForm2.DayView.PrintTimeEnd = CInt(numHasta.Value) * 60
 
                 ' Titles are set before Print or PrintPreview so the output carries the current
                 ' values.
@@ -91,20 +91,20 @@ Public NotInheritable Class PrintOptionsForm2
                 ' One handler serves both buttons; the sender decides between printing and
                 ' preview.
                 If sender Is btnImprimir Then
-                    My.Forms.dbo.DayView.Print()
+                    My.Forms.CalendarForm2.DayView.Print()
                 Else
-                    My.Forms.dbo.DayView.PrintPreview()
+                    My.Forms.CalendarForm2.DayView.PrintPreview()
                 End If
 
             Else
-                If My.Forms.dbo.ViewMode = enumVista.enuVMes Or My.Forms.dbo.ViewMode = enumVista.enuVSemana Then
+                If My.Forms.CalendarForm2.ViewMode = enumVista.enuVMes Or My.Forms.CalendarForm2.ViewMode = enumVista.enuVSemana Then
                     Dim lps As New Printing.PrinterSettings
                     ConfiguraImpresion()
 
                     If sender Is btnImprimir Then
-                        My.Forms.dbo.Calendar.Print()
+                        My.Forms.CalendarForm2.Calendar.Print()
                     Else
-                        My.Forms.dbo.Calendar.PrintPreview()
+                        My.Forms.CalendarForm2.Calendar.PrintPreview()
                     End If
                 End If
 
@@ -141,7 +141,7 @@ Public NotInheritable Class PrintOptionsForm2
             numDesde.Enabled = False
             numHasta.Enabled = False
             numDias.Enabled = False
-            My.Forms.dbo.DayView.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.enuTP_Daily
+            My.Forms.CalendarForm2.DayView.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.enuTP_Daily
         Else
             lblDesde.Enabled = True
             lblHasta.Enabled = True
@@ -151,7 +151,7 @@ Public NotInheritable Class PrintOptionsForm2
             numDias.Enabled = True
 
             numDesde.Focus()
-            My.Forms.dbo.DayView.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.enuTP_Partial
+            My.Forms.CalendarForm2.DayView.PrintReportType = Dbi.WinControl.DayView.enumPrintReportType.enuTP_Partial
         End If
 
     End Sub

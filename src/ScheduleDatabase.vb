@@ -562,7 +562,7 @@ Public Module ScheduleDatabase
 
     Public Sub ScheduleReminders()
         ' The alarm timer stays off unless at least one entry is queued below.
-        My.Forms.Reminders.Timer1.Enabled = False
+        My.Forms.MainForm2.Timer1.Enabled = False
 
         ' ReDim to 0 leaves one slot. PendingCount, not the array length, tells how many entries
         ' are valid.
@@ -673,7 +673,7 @@ Public Module ScheduleDatabase
         If Not rs.IsClosed Then rs.Close()
         DataAccess.DataAccess.CloseConnection(QueryMode.Scadenze)
 
-        If PendingCount > 0 Then My.Forms.Reminders.Timer1.Enabled = True
+        If PendingCount > 0 Then My.Forms.MainForm2.Timer1.Enabled = True
 
     End Sub
 

@@ -22,7 +22,7 @@ Public Class ContactsListTests
             MainMDIP.ToolStripButton3.PerformClick()
             _openingBoxes.AddRange(boxes.Texts)
         End Using
-        _list = My.Forms.AnnotationsView
+        _list = My.Forms.MainForm4
         _openingRows = _list.FG.Rows.Count
         _list.FG.Rows.Count = 1
         For Each row As String() In {New String() {"11", "P", "0", "Alonso, Ana"}, New String() {"12", "P", "0", "Martín, Luis"}, New String() {"13", "E", "0", "Moreno, Eva"}, New String() {"14", "P", "0", "Ruiz, Pablo"}}

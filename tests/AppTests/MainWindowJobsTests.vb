@@ -22,7 +22,7 @@ Public Class MainWindowJobsTests
         Assert.Equal(4, ShowMainWindow().Count)
         Dim main As MainForm = MainMDIP
         Dim buttons As ToolStripButton() = {main.ToolStripButton3, main.ToolStripButton2, main.ToolStripButton1, main.ToolStripButton6, main.ToolStripButton4}
-        Dim views As Func(Of Form)() = {Function() My.Forms.AnnotationsView, Function() My.Forms.IncomeView, Function() My.Forms.ContactsView, Function() My.Forms.DiaryView, Function() My.Forms.RemindersView}
+        Dim views As Func(Of Form)() = {Function() My.Forms.MainForm4, Function() My.Forms.AnnotationsForm, Function() My.Forms.NotesForm, Function() My.Forms.DiaryView, Function() My.Forms.RemindersView}
         Dim previous As Form = Nothing
         Using New BoxAnswerer(DialogResult.OK)
             For i As Integer = 0 To buttons.Length - 1
@@ -90,7 +90,7 @@ Public Class MainWindowJobsTests
         Dim main As MainForm = MainMDIP
         Using New BoxAnswerer(DialogResult.OK)
             main.ToolStripButton1.PerformClick()
-            Dim contacts As Form = My.Forms.ContactsView
+            Dim contacts As Form = My.Forms.NotesForm
             Raise(main.lblAvisosVerde, "OnClick", EventArgs.Empty)
             Assert.True(contacts.IsDisposed)
             Assert.True(My.Forms.RemindersView.Visible)
@@ -165,7 +165,7 @@ Public Class MainWindowJobsTests
             host.AgendaToolStripMenuItem.PerformClick()
             Assert.True(MainMDIP.Visible)
             host.ContactosToolStripMenuItem.PerformClick()
-            Dim contacts As Form = My.Forms.AnnotationsView
+            Dim contacts As Form = My.Forms.MainForm4
             Assert.Same(MainMDIP.SplitContainer1.Panel2, contacts.Parent)
             host.CalendarioToolStripMenuItem.PerformClick()
             Assert.Same(MainMDIP.SplitContainer1.Panel2, My.Forms.DiaryView.Parent)

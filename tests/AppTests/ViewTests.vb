@@ -20,7 +20,7 @@ Public Class ViewTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In {My.Forms.DiaryView, My.Forms.RemindersView, My.Forms.ContactsView, My.Forms.IncomeView}
+        For Each f As Form In {My.Forms.DiaryView, My.Forms.RemindersView, My.Forms.NotesForm, My.Forms.AnnotationsForm}
             f.Close()
             f.Dispose()
         Next
@@ -87,7 +87,7 @@ Public Class ViewTests
 
     <Fact>
     Public Sub OpeningTheMonthViewerClosesTheNotesViewAndEmbedsTheViewer()
-        Dim notes As NotesForm = My.Forms.ContactsView
+        Dim notes As NotesForm = My.Forms.NotesForm
         notes.Show()
         Assert.True(AppSettings.IsVisible)
         _main.ToolStripButton6_Click(_main.ToolStripButton6, EventArgs.Empty)
@@ -114,7 +114,7 @@ Public Class ViewTests
     <Fact>
     Public Sub NotesViewOpensInTheMainPanelWithFifteenSections()
         _main.ToolStripButton1_Click(_main.ToolStripButton1, EventArgs.Empty)
-        Dim notes As NotesForm = My.Forms.ContactsView
+        Dim notes As NotesForm = My.Forms.NotesForm
         Assert.False(notes.TopLevel)
         Assert.Same(_main.SplitContainer1.Panel2, notes.Parent)
         ' Index 0 is empty; sections 1 to 15 follow.
@@ -128,7 +128,7 @@ Public Class ViewTests
         Dim day As Date = Today.AddDays(1)
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Anotaciones (IdAnotacion, nFch) VALUES (7, " & Today.ToOADate() & ")", QueryMode.Texto, Nothing)
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Anotaciones (IdAnotacion, nFch) VALUES (8, " & day.ToOADate() & ")", QueryMode.Texto, Nothing)
-        Dim annotations As AnnotationsForm = My.Forms.IncomeView
+        Dim annotations As AnnotationsForm = My.Forms.AnnotationsForm
         annotations.Show()
         Assert.True(AppSettings.IsDirty)
         AppSettings.LastRunTime = Today

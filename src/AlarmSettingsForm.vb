@@ -148,7 +148,7 @@ Public NotInheritable Class AlarmSettingsForm
             SaveSetting("AgendaObreren", "Opciones", "ColorFichas", ColorArgb)
             ' The open view is refreshed only for administrators and when coni is 1, from the
             ' values just saved.
-            If AppSettings.IsAdmin = True Then
+            If AppSettings.IsAppointmentsViewOpen = True Then
                 If My.Forms.Principal.ViewMode = 1 Then
                     My.Forms.Principal.DayViewPanel.DisplayColumns = GetSetting("AgendaObreren", "Opciones", "DiasVisibles", "2")
                     My.Forms.Principal.DayViewPanel.Days = 7

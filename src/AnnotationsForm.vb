@@ -1,16 +1,16 @@
 ''' <summary>
-''' The password-protected annotations view that MainForm (IncomeView) and MainForm2
-''' (VentanaAnotaciones) embed. IsDirty is set while it is open. LockButton is checked when an
+''' The password-protected annotations view that MainForm and MainForm2
+''' (VentanaAnotaciones) embed. IsAnnotationsViewOpen is set while it is open. LockButton is checked when an
 ''' access password is stored. AppSettings.LoadEntries fills EntriesGrid with the day's rows.
 ''' </summary>
 Public Class AnnotationsForm
 
     Private Sub AnnotationsForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        AppSettings.IsDirty = False
+        AppSettings.IsAnnotationsViewOpen = False
     End Sub
 
     Private Sub AnnotationsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        AppSettings.IsDirty = True
+        AppSettings.IsAnnotationsViewOpen = True
     End Sub
 
     ''' <summary>

@@ -27,29 +27,29 @@ Module AppSettings
     Public DateTimeFormat As System.Globalization.DateTimeFormatInfo = System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat
     Public ErrorCaption As String = "Agenda de Vencimientos "
     Public IsLoggedIn As Boolean
-    Public IsAdmin As Boolean
-    Public IsReadOnly As Boolean
-    Public IsLocked As Boolean
-    Public IsDirty As Boolean
-    Public IsVisible As Boolean
-    Public IsReady As Boolean
+    Public IsAppointmentsViewOpen As Boolean
+    Public IsRemindersViewOpen As Boolean
+    Public IsContactsListOpen As Boolean
+    Public IsAnnotationsViewOpen As Boolean
+    Public IsNotesViewOpen As Boolean
+    Public IsDiaryViewOpen As Boolean
     Public SelectedIndex As Integer
     Public InvalidIndex As Integer = -1
 
     Public CurrentUser As String
-    Public IsDebugMode As Boolean
+    Public IsContactCardChanged As Boolean
 
     ''' <summary>
-    ''' Loads into the annotations view (IncomeView / VentanaAnotaciones, flag IsDirty) the entries of
+    ''' Loads into the annotations view (AnnotationsForm / VentanaAnotaciones, flag IsAnnotationsViewOpen) the entries of
     ''' the day fecha (a whole OLE Automation day number) or of the days desde to hasta. Nothing is
     ''' loaded while that view is closed.
     ''' </summary>
     Public Sub LoadEntries(ByVal fecha As Double)
-        If IsDirty Then My.Forms.AnnotationsForm.LoadEntries(fecha, fecha)
+        If IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.LoadEntries(fecha, fecha)
     End Sub
 
     Public Sub LoadEntries(ByVal desde As Date, ByVal hasta As Date)
-        If IsDirty Then My.Forms.AnnotationsForm.LoadEntries(desde.Date.ToOADate, hasta.Date.ToOADate)
+        If IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.LoadEntries(desde.Date.ToOADate, hasta.Date.ToOADate)
     End Sub
 
     ' MainForm2 and OptionsForm2 load the annotations view under these names.

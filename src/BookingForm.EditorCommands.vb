@@ -37,7 +37,7 @@ Partial Public NotInheritable Class BookingForm
                         ScheduleDatabase.ValidateClock()
                         ScheduleDatabase.ScheduleReminders()
                         Me.Close()
-                        If AppSettings.IsAdmin Then
+                        If AppSettings.IsAppointmentsViewOpen Then
                             ' ViewMode values other than 0 to 3 fall through with no action. This runs
                             ' after Me.Close has been called.
                             Select Case My.Forms.AppointmentsView.ViewMode

@@ -393,7 +393,7 @@ Partial Public NotInheritable Class BookingForm
 
                 ScheduleDatabase.ValidateClock()
                 ScheduleDatabase.ScheduleReminders()
-                If AppSettings.IsAdmin Then
+                If AppSettings.IsAppointmentsViewOpen Then
 
                     If My.Forms.AppointmentsView.ViewMode = 0 Then
                         My.Forms.AppointmentsView.LoadScheduleGrid()
@@ -422,7 +422,7 @@ Partial Public NotInheritable Class BookingForm
                 Exit Sub
             End If
 
-            If AppSettings.IsLoggedIn And AppSettings.IsAdmin = False Then
+            If AppSettings.IsLoggedIn And AppSettings.IsAppointmentsViewOpen = False Then
                 dayCount = ScheduleDatabase.CountAppointmentsOn(AppSettings.LastRunTime.Date)
                 My.Forms.MainForm.lblContTareas.Text = dayCount.ToString
 

@@ -2,7 +2,7 @@ Partial Public Class CalendarForm
    Inherits System.Windows.Forms.Form
 
    Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-      AppSettings.IsAdmin = False
+      AppSettings.IsAppointmentsViewOpen = False
    End Sub
 
    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -13,8 +13,8 @@ Partial Public Class CalendarForm
    End Sub
 
    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-      ' IsAdmin stays true while this form is open and is cleared in OnFormClosed.
-      AppSettings.IsAdmin = True
+      ' IsAppointmentsViewOpen stays true while this form is open and is cleared in OnFormClosed.
+      AppSettings.IsAppointmentsViewOpen = True
       With GetResultGrid()
          ' Each style is added to the grid by name. GridStyle only keeps the last one added. The
          ' font size setting goes through CInt, so a non-numeric value throws and stops the load.

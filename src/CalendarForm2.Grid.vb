@@ -204,8 +204,8 @@ Partial Public NotInheritable Class CalendarForm2
 
 #Region "Personal Methods"
     Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' This undoes the IsReadOnly = True set in OnFormLoad.
-        AppSettings.IsReadOnly = False
+        ' This undoes the IsRemindersViewOpen = True set in OnFormLoad.
+        AppSettings.IsRemindersViewOpen = False
     End Sub
 
 #End Region
@@ -221,7 +221,7 @@ Partial Public NotInheritable Class CalendarForm2
 
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        AppSettings.IsReadOnly = True
+        AppSettings.IsRemindersViewOpen = True
         With Me.GetGrid()
             ' ReloadGrid looks these styles up by name, so the names must stay the same in both
             ' places.

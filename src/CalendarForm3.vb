@@ -92,11 +92,11 @@ Public Class CalendarForm3
 
 
     Private Sub CalendarForm3_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        IsReady = False
+        IsDiaryViewOpen = False
     End Sub
 
     Private Sub CalendarForm3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        IsReady = True
+        IsDiaryViewOpen = True
         DbiMonth1.Date = Now.Date
         ' Passes the first of the current month as a serial.
         Me.LoadAppointments(New Date(Now.Year, Now.Month, 1).ToOADate)

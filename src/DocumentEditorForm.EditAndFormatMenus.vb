@@ -278,7 +278,7 @@ Partial Public NotInheritable Class DocumentEditorForm
                 If codi = 0 Then
                     MessageBox.Show(ResourceStrings.GetString(-2071499600), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 Else
-                    If AppSettings.IsVisible Then
+                    If AppSettings.IsNotesViewOpen Then
                         ' Assigning the index it already has raises no SelectedIndexChanged, so
                         ' the combo is moved to 0 and back to make the agenda reload the group
                         ' just written.

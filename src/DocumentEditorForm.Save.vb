@@ -418,7 +418,7 @@ Partial Public Class DocumentEditorForm
             Else
                 Modified = False
 
-                If AppSettings.IsVisible = True Then
+                If AppSettings.IsNotesViewOpen = True Then
                     If My.Forms.NotesForm.ComboBox1.SelectedIndex = e Then
                         TopMost = True
                         My.Forms.NotesForm.ForceReload = True

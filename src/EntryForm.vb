@@ -125,7 +125,7 @@ Public Class EntryForm
             ' IsDirty is cleared before Me.Close so the FormClosing prompt does not fire for a
             ' note just saved. After a failed write the form stays open and IsDirty is unchanged.
             IsDirty = False
-            If AppSettings.IsReadOnly Then
+            If AppSettings.IsRemindersViewOpen Then
                 ' Only ViewMode values 0 to 3 refresh a view; any other value refreshes nothing.
                 If CalendarForm2.ViewMode = 0 Then
                     CalendarForm2.ReloadGrid()
@@ -142,7 +142,7 @@ Public Class EntryForm
             IsOpen = False
             Me.Close()
             ' This still runs after Me.Close, because Close does not end the method.
-            If AppSettings.IsLoggedIn And Not AppSettings.IsReadOnly Then
+            If AppSettings.IsLoggedIn And Not AppSettings.IsRemindersViewOpen Then
                 Dim itemCol As Integer
                 itemCol = EntryOperations.CountEntriesOnDate(AppSettings.LastRunTime.Date)
                 Visualizados_Eventos.lblContAvisos.Text = itemCol.ToString

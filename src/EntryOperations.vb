@@ -31,7 +31,7 @@ Module EntryOperations
                 Exit Sub
             End If
             ' The lookup moment is recorded for the calendar only in read-only mode.
-            If AppSettings.IsReadOnly Then CalendarForm2.LastRefreshed = dFecha
+            If AppSettings.IsRemindersViewOpen Then CalendarForm2.LastRefreshed = dFecha
         Catch excepc As Exception
             MessageBox.Show(My.Resources.ResMensajes.Str34_I_LOCALIZAR_EL_SIGUIENTE + excepc.Message + String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End Try
@@ -54,7 +54,7 @@ Module EntryOperations
 
                 ' Views and reminders are refreshed only when exactly one row changed; ViewMode
                 ' values outside 0 to 3 reload nothing.
-                If AppSettings.IsReadOnly Then
+                If AppSettings.IsRemindersViewOpen Then
                     'Aqui me monto aqui el proceso de actualizacion de la mini agenda
                     If CalendarForm2.ViewMode = 0 Then
                         CalendarForm2.ReloadGrid()

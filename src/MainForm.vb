@@ -4,9 +4,9 @@ Imports C1.Win.C1FlexGrid
 
 ''' <summary>
 ''' Main window. Six views are embedded in SplitContainer1.Panel2, and each view is closed only when
-''' its AppSettings flag is set: IsAdmin for AppointmentsView, IsReadOnly for RemindersView, IsDirty
-''' for IncomeView, IsLocked for AnnotationsView, IsVisible for ContactsView and IsReady for
-''' DiaryView. Each opener closes every other flagged view before showing its own.
+''' its AppSettings flag is set: IsAppointmentsViewOpen for CalendarForm, IsRemindersViewOpen for
+''' CalendarForm2, IsAnnotationsViewOpen for AnnotationsForm, IsContactsListOpen for MainForm4,
+''' IsNotesViewOpen for NotesForm and IsDiaryViewOpen for CalendarForm3. Each opener closes every other flagged view before showing its own.
 ''' </summary>
 Public Class MainForm
 
@@ -47,17 +47,17 @@ Public Class MainForm
         End If
 
         ' Closes the first view whose flag is set; the others are left to their own flags.
-        If AppSettings.IsAdmin Then
+        If AppSettings.IsAppointmentsViewOpen Then
             My.Forms.AppointmentsView.Close()
-        ElseIf AppSettings.IsReadOnly Then
+        ElseIf AppSettings.IsRemindersViewOpen Then
             My.Forms.RemindersView.Close()
-        ElseIf AppSettings.IsDirty Then
+        ElseIf AppSettings.IsAnnotationsViewOpen Then
             My.Forms.AnnotationsForm.Close()
-        ElseIf AppSettings.IsLocked Then
+        ElseIf AppSettings.IsContactsListOpen Then
             My.Forms.MainForm4.Close()
-        ElseIf AppSettings.IsVisible Then
+        ElseIf AppSettings.IsNotesViewOpen Then
             My.Forms.NotesForm.Close()
-        ElseIf AppSettings.IsReady Then
+        ElseIf AppSettings.IsDiaryViewOpen Then
             My.Forms.DiaryView.Close()
         End If
     End Sub
@@ -126,11 +126,11 @@ Public Class MainForm
         Try
             Cursor = Cursors.WaitCursor
 
-            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
-            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
-            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
-            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
+            If AppSettings.IsRemindersViewOpen Then My.Forms.RemindersView.Close()
+            If AppSettings.IsContactsListOpen Then My.Forms.MainForm4.Close()
+            If AppSettings.IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsNotesViewOpen Then My.Forms.NotesForm.Close()
+            If AppSettings.IsDiaryViewOpen Then My.Forms.DiaryView.Close()
 
             ' TopLevel must be False before Parent is assigned; a top-level form cannot be added
             ' as a child control.
@@ -146,25 +146,25 @@ Public Class MainForm
 
     Private Sub MainForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         'ajustar ventana cuando cambie de tamaño
-        If AppSettings.IsAdmin Then
+        If AppSettings.IsAppointmentsViewOpen Then
             ' Setting Normal and then Maximized forces the embedded view to re-maximize to the new
             ' panel size. Assigning Maximized alone would not change anything when the view is
             ' already maximized. Only the first flag found set in this ElseIf chain is refreshed.
             My.Forms.AppointmentsView.WindowState = FormWindowState.Normal
             My.Forms.AppointmentsView.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsReadOnly Then
+        ElseIf AppSettings.IsRemindersViewOpen Then
             My.Forms.RemindersView.WindowState = FormWindowState.Normal
             My.Forms.RemindersView.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsLocked Then
+        ElseIf AppSettings.IsContactsListOpen Then
             My.Forms.MainForm4.WindowState = FormWindowState.Normal
             My.Forms.MainForm4.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsDirty Then
+        ElseIf AppSettings.IsAnnotationsViewOpen Then
             My.Forms.AnnotationsForm.WindowState = FormWindowState.Normal
             My.Forms.AnnotationsForm.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsVisible Then
+        ElseIf AppSettings.IsNotesViewOpen Then
             My.Forms.NotesForm.WindowState = FormWindowState.Normal
             My.Forms.NotesForm.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsReady Then
+        ElseIf AppSettings.IsDiaryViewOpen Then
             My.Forms.DiaryView.WindowState = FormWindowState.Normal
             My.Forms.DiaryView.WindowState = FormWindowState.Maximized
         End If
@@ -179,22 +179,22 @@ Public Class MainForm
     Private Sub SplitContainer1_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles SplitContainer1.SplitterMoved
         ' Same Normal-then-Maximized toggle as Resize, so the embedded view follows the new
         ' splitter position.
-        If AppSettings.IsAdmin Then
+        If AppSettings.IsAppointmentsViewOpen Then
             My.Forms.AppointmentsView.WindowState = FormWindowState.Normal
             My.Forms.AppointmentsView.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsReadOnly Then
+        ElseIf AppSettings.IsRemindersViewOpen Then
             My.Forms.RemindersView.WindowState = FormWindowState.Normal
             My.Forms.RemindersView.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsDirty Then
+        ElseIf AppSettings.IsAnnotationsViewOpen Then
             My.Forms.AnnotationsForm.WindowState = FormWindowState.Normal
             My.Forms.AnnotationsForm.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsLocked Then
+        ElseIf AppSettings.IsContactsListOpen Then
             My.Forms.MainForm4.WindowState = FormWindowState.Normal
             My.Forms.MainForm4.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsVisible Then
+        ElseIf AppSettings.IsNotesViewOpen Then
             My.Forms.NotesForm.WindowState = FormWindowState.Normal
             My.Forms.NotesForm.WindowState = FormWindowState.Maximized
-        ElseIf AppSettings.IsReady Then
+        ElseIf AppSettings.IsDiaryViewOpen Then
             My.Forms.DiaryView.WindowState = FormWindowState.Normal
             My.Forms.DiaryView.WindowState = FormWindowState.Maximized
         End If
@@ -399,11 +399,11 @@ Public Class MainForm
         Try
             Cursor = Cursors.WaitCursor
 
-            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
-            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
-            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
-            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
-            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
+            If AppSettings.IsAppointmentsViewOpen Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsContactsListOpen Then My.Forms.MainForm4.Close()
+            If AppSettings.IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsNotesViewOpen Then My.Forms.NotesForm.Close()
+            If AppSettings.IsDiaryViewOpen Then My.Forms.DiaryView.Close()
 
             ' Maximized is set before Show, so the reminders view fills the panel from the start.
             My.Forms.RemindersView.TopLevel = False
@@ -420,14 +420,14 @@ Public Class MainForm
     Private Sub lblAvisosVerde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAvisosVerde.Click
         ' Does nothing when the reminders view's flag is already set. Every other flagged view
         ' is closed first.
-        If Not AppSettings.IsReadOnly Then
+        If Not AppSettings.IsRemindersViewOpen Then
             Try
                 Cursor = Cursors.WaitCursor
-                If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
-                If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
-                If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
-                If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
-                If AppSettings.IsReady Then My.Forms.DiaryView.Close()
+                If AppSettings.IsAppointmentsViewOpen Then My.Forms.AppointmentsView.Close()
+                If AppSettings.IsContactsListOpen Then My.Forms.MainForm4.Close()
+                If AppSettings.IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.Close()
+                If AppSettings.IsNotesViewOpen Then My.Forms.NotesForm.Close()
+                If AppSettings.IsDiaryViewOpen Then My.Forms.DiaryView.Close()
 
                 My.Forms.RemindersView.TopLevel = False
                 My.Forms.RemindersView.Parent = SplitContainer1.Panel2
@@ -444,14 +444,14 @@ Public Class MainForm
     Private Sub lblTareasVerde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTareasVerde.Click
         ' Does nothing when the appointments view's flag is already set. Every other flagged view
         ' is closed first.
-        If Not AppSettings.IsAdmin Then
+        If Not AppSettings.IsAppointmentsViewOpen Then
             Try
                 Cursor = Cursors.WaitCursor
-                If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-                If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
-                If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
-                If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
-                If AppSettings.IsReady Then My.Forms.DiaryView.Close()
+                If AppSettings.IsRemindersViewOpen Then My.Forms.RemindersView.Close()
+                If AppSettings.IsContactsListOpen Then My.Forms.MainForm4.Close()
+                If AppSettings.IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.Close()
+                If AppSettings.IsNotesViewOpen Then My.Forms.NotesForm.Close()
+                If AppSettings.IsDiaryViewOpen Then My.Forms.DiaryView.Close()
 
                 My.Forms.AppointmentsView.TopLevel = False
                 My.Forms.AppointmentsView.Parent = SplitContainer1.Panel2
@@ -469,11 +469,11 @@ Public Class MainForm
     Public Sub ToolStripButton3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Try
             Cursor = Cursors.WaitCursor
-            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
-            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
-            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
-            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
+            If AppSettings.IsAppointmentsViewOpen Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsRemindersViewOpen Then My.Forms.RemindersView.Close()
+            If AppSettings.IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsNotesViewOpen Then My.Forms.NotesForm.Close()
+            If AppSettings.IsDiaryViewOpen Then My.Forms.DiaryView.Close()
 
             My.Forms.MainForm4.TopLevel = False
             My.Forms.MainForm4.Parent = SplitContainer1.Panel2
@@ -535,11 +535,11 @@ Public Class MainForm
         Dim pasw As String
         Try
             Cursor = Cursors.WaitCursor
-            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
-            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
-            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
-            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
+            If AppSettings.IsAppointmentsViewOpen Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsRemindersViewOpen Then My.Forms.RemindersView.Close()
+            If AppSettings.IsContactsListOpen Then My.Forms.MainForm4.Close()
+            If AppSettings.IsNotesViewOpen Then My.Forms.NotesForm.Close()
+            If AppSettings.IsDiaryViewOpen Then My.Forms.DiaryView.Close()
 
             ' When the stored value is empty the dialog is skipped. Otherwise the dialog must
             ' return OK and the text must match exactly.
@@ -581,11 +581,11 @@ Public Class MainForm
     Public Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Try
             Cursor = Cursors.WaitCursor
-            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
-            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
-            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
-            If AppSettings.IsReady Then My.Forms.DiaryView.Close()
+            If AppSettings.IsAppointmentsViewOpen Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsRemindersViewOpen Then My.Forms.RemindersView.Close()
+            If AppSettings.IsContactsListOpen Then My.Forms.MainForm4.Close()
+            If AppSettings.IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsDiaryViewOpen Then My.Forms.DiaryView.Close()
             My.Forms.NotesForm.TopLevel = False
             My.Forms.NotesForm.Parent = SplitContainer1.Panel2
             My.Forms.NotesForm.Show()
@@ -605,11 +605,11 @@ Public Class MainForm
     Public Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         Try
             Cursor = Cursors.WaitCursor
-            If AppSettings.IsAdmin Then My.Forms.AppointmentsView.Close()
-            If AppSettings.IsReadOnly Then My.Forms.RemindersView.Close()
-            If AppSettings.IsLocked Then My.Forms.MainForm4.Close()
-            If AppSettings.IsDirty Then My.Forms.AnnotationsForm.Close()
-            If AppSettings.IsVisible Then My.Forms.NotesForm.Close()
+            If AppSettings.IsAppointmentsViewOpen Then My.Forms.AppointmentsView.Close()
+            If AppSettings.IsRemindersViewOpen Then My.Forms.RemindersView.Close()
+            If AppSettings.IsContactsListOpen Then My.Forms.MainForm4.Close()
+            If AppSettings.IsAnnotationsViewOpen Then My.Forms.AnnotationsForm.Close()
+            If AppSettings.IsNotesViewOpen Then My.Forms.NotesForm.Close()
             My.Forms.DiaryView.TopLevel = False
             My.Forms.DiaryView.Parent = SplitContainer1.Panel2
             ' DiaryView always opens on today's date, not on the day selected in this window.

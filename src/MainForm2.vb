@@ -437,23 +437,21 @@ Partial Public Class MainForm2
 
             VentanaPrincipal.Show()
 
-            ' The flag names don't match the panels: IsAdmin goes with VentanaCitas, IsReadOnly
-            ' with FormularioAvisos, IsLocked with VentanaContactos, IsDirty with
-            ' VentanaAnotaciones, IsReady with CalendarioDos and IsVisible with DivisionNotas.
-            ' Every panel handler closes all others but its own target with this same pairing.
-            If AppSettings.IsAdmin = True Then
+            ' Each flag tells whether its panel's form is open. Every panel handler closes all
+            ' others but its own target.
+            If AppSettings.IsAppointmentsViewOpen = True Then
                 VentanaCitas.Close()
             End If
-            If AppSettings.IsReadOnly = True Then
+            If AppSettings.IsRemindersViewOpen = True Then
                 FormularioAvisos.Close()
             End If
-            If AppSettings.IsLocked = True Then
+            If AppSettings.IsContactsListOpen = True Then
                 VentanaContactos.Close()
             End If
-            If AppSettings.IsDirty = True Then
+            If AppSettings.IsAnnotationsViewOpen = True Then
                 VentanaAnotaciones.Close()
             End If
-            If AppSettings.IsReady = True Then
+            If AppSettings.IsDiaryViewOpen = True Then
                 CalendarioDos.Close()
             End If
 
@@ -529,19 +527,19 @@ Partial Public Class MainForm2
             Me.Cursor = Cursors.WaitCursor
 
             VentanaPrincipal.Show()
-            If AppSettings.IsReadOnly = True Then
+            If AppSettings.IsRemindersViewOpen = True Then
                 FormularioAvisos.Close()
             End If
-            If AppSettings.IsLocked = True Then
+            If AppSettings.IsContactsListOpen = True Then
                 VentanaContactos.Close()
             End If
-            If AppSettings.IsDirty = True Then
+            If AppSettings.IsAnnotationsViewOpen = True Then
                 VentanaAnotaciones.Close()
             End If
-            If AppSettings.IsVisible = True Then
+            If AppSettings.IsNotesViewOpen = True Then
                 DivisionNotas.Close()
             End If
-            If AppSettings.IsReady = True Then
+            If AppSettings.IsDiaryViewOpen = True Then
                 CalendarioDos.Close()
             End If
 
@@ -674,9 +672,9 @@ Partial Public Class MainForm2
                                 DataAccess.EjecutarConsulta(String.Concat(UpdateReminderScheduled, Replace(CStr(fechaInicio), RemplazoComa, PuntoRem, 1, -1, CompareMethod.Binary), SetHour, Replace(CStr(fechaFin), RemplazoComa, PuntoRem, 1, -1, CompareMethod.Binary), WhereReminderId, CStr(ScheduleDatabase.PendingIds(indice)), String.Empty), QueryMode.Citas, String.Empty)
 
                                 ' The reminders view is reloaded only for repeating appointments and
-                                ' only when it is open (IsReadOnly). ViewMode values other than 0 to
+                                ' only when it is open (IsRemindersViewOpen). ViewMode values other than 0 to
                                 ' 3 reload nothing.
-                                If (AppSettings.IsReadOnly = True) Then
+                                If (AppSettings.IsRemindersViewOpen = True) Then
 
                                     ' -------------------------------------------------------------------------------------
                                     ' *** ALARMA COLOR INVERTIDO
@@ -761,19 +759,19 @@ Partial Public Class MainForm2
             Me.Cursor = Cursors.WaitCursor
 
             VentanaPrincipal.Show()
-            If AppSettings.IsAdmin = True Then
+            If AppSettings.IsAppointmentsViewOpen = True Then
                 VentanaCitas.Close()
             End If
-            If AppSettings.IsLocked = True Then
+            If AppSettings.IsContactsListOpen = True Then
                 VentanaContactos.Close()
             End If
-            If AppSettings.IsDirty = True Then
+            If AppSettings.IsAnnotationsViewOpen = True Then
                 VentanaAnotaciones.Close()
             End If
-            If AppSettings.IsVisible = True Then
+            If AppSettings.IsNotesViewOpen = True Then
                 DivisionNotas.Close()
             End If
-            If AppSettings.IsReady = True Then
+            If AppSettings.IsDiaryViewOpen = True Then
                 CalendarioDos.Close()
             End If
 
@@ -797,19 +795,19 @@ Partial Public Class MainForm2
             Me.Cursor = Cursors.WaitCursor
 
             VentanaPrincipal.Show()
-            If AppSettings.IsAdmin = True Then
+            If AppSettings.IsAppointmentsViewOpen = True Then
                 VentanaCitas.Close()
             End If
-            If AppSettings.IsReadOnly = True Then
+            If AppSettings.IsRemindersViewOpen = True Then
                 FormularioAvisos.Close()
             End If
-            If AppSettings.IsDirty = True Then
+            If AppSettings.IsAnnotationsViewOpen = True Then
                 VentanaAnotaciones.Close()
             End If
-            If AppSettings.IsVisible = True Then
+            If AppSettings.IsNotesViewOpen = True Then
                 DivisionNotas.Close()
             End If
-            If AppSettings.IsReady = True Then
+            If AppSettings.IsDiaryViewOpen = True Then
                 CalendarioDos.Close()
             End If
             VentanaContactos.TopLevel = False
@@ -837,19 +835,19 @@ Partial Public Class MainForm2
             Me.Cursor = Cursors.WaitCursor
             VentanaPrincipal.Show()
 
-            If AppSettings.IsAdmin = True Then
+            If AppSettings.IsAppointmentsViewOpen = True Then
                 VentanaCitas.Close()
             End If
-            If AppSettings.IsReadOnly = True Then
+            If AppSettings.IsRemindersViewOpen = True Then
                 FormularioAvisos.Close()
             End If
-            If AppSettings.IsLocked = True Then
+            If AppSettings.IsContactsListOpen = True Then
                 VentanaContactos.Close()
             End If
-            If AppSettings.IsVisible = True Then
+            If AppSettings.IsNotesViewOpen = True Then
                 DivisionNotas.Close()
             End If
-            If AppSettings.IsReady = True Then
+            If AppSettings.IsDiaryViewOpen = True Then
                 CalendarioDos.Close()
             End If
 
@@ -898,19 +896,19 @@ Partial Public Class MainForm2
             Me.Cursor = Cursors.WaitCursor
 
             VentanaPrincipal.Show()
-            If AppSettings.IsAdmin = True Then
+            If AppSettings.IsAppointmentsViewOpen = True Then
                 VentanaCitas.Close()
             End If
-            If AppSettings.IsReadOnly = True Then
+            If AppSettings.IsRemindersViewOpen = True Then
                 FormularioAvisos.Close()
             End If
-            If AppSettings.IsLocked = True Then
+            If AppSettings.IsContactsListOpen = True Then
                 VentanaContactos.Close()
             End If
-            If AppSettings.IsDirty = True Then
+            If AppSettings.IsAnnotationsViewOpen = True Then
                 VentanaAnotaciones.Close()
             End If
-            If AppSettings.IsReady = True Then
+            If AppSettings.IsDiaryViewOpen = True Then
                 CalendarioDos.Close()
             End If
 
@@ -1051,19 +1049,19 @@ Partial Public Class MainForm2
             Me.Cursor = Cursors.WaitCursor
 
             VentanaPrincipal.Show()
-            If AppSettings.IsAdmin = True Then
+            If AppSettings.IsAppointmentsViewOpen = True Then
                 VentanaCitas.Close()
             End If
-            If AppSettings.IsReadOnly = True Then
+            If AppSettings.IsRemindersViewOpen = True Then
                 FormularioAvisos.Close()
             End If
-            If AppSettings.IsLocked = True Then
+            If AppSettings.IsContactsListOpen = True Then
                 VentanaContactos.Close()
             End If
-            If AppSettings.IsDirty = True Then
+            If AppSettings.IsAnnotationsViewOpen = True Then
                 VentanaAnotaciones.Close()
             End If
-            If AppSettings.IsVisible = True Then
+            If AppSettings.IsNotesViewOpen = True Then
                 DivisionNotas.Close()
             End If
 

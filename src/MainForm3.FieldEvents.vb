@@ -34,7 +34,7 @@ Partial Public NotInheritable Class MainForm3
                 PictureBoxThree.Image = ImageList.Images(1)
             End If
             ' Every edit handler on this form sets this same flag to mark the record as changed.
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
         Catch
 
         End Try
@@ -47,7 +47,7 @@ Partial Public NotInheritable Class MainForm3
             Else
                 PictureBoxFour.Image = ImageList.Images(1)
             End If
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
         Catch
 
         End Try
@@ -228,7 +228,7 @@ Partial Public NotInheritable Class MainForm3
             Else
                 LabelOne.BackColor = Color.White
             End If
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
         Catch
 
         End Try
@@ -263,7 +263,7 @@ Partial Public NotInheritable Class MainForm3
             Else
                 SecondFieldLabel.BackColor = Color.White
             End If
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
         Catch
 
         End Try
@@ -299,7 +299,7 @@ Partial Public NotInheritable Class MainForm3
             Else
                 ThirdFieldLabel.BackColor = Color.White
             End If
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
         Catch
 
         End Try
@@ -335,7 +335,7 @@ Partial Public NotInheritable Class MainForm3
             Else
                 LabelTen.BackColor = Color.White
             End If
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
         Catch
 
         End Try
@@ -371,7 +371,7 @@ Partial Public NotInheritable Class MainForm3
             Else
                 LabelSeven.BackColor = Color.White
             End If
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
         Catch
 
         End Try
@@ -542,83 +542,83 @@ Partial Public NotInheritable Class MainForm3
         End Try
     End Sub
     Private Sub MarkDirtyFlag01(ByVal sender As Object, ByVal e As EventArgs) Handles txtAdditional1.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag02(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxTwo.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag03(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxThree.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag04(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate1.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag05(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate3.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag06(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate2.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag07(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxSeven.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag08(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxEight.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag09(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxNine.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag10(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxTen.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag11(ByVal sender As Object, ByVal e As EventArgs) Handles GradeBox.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag12(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox1.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag13(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox2.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag14(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox3.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag15(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox4.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag16(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox5.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag17(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox6.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag18(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox7.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag19(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox8.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkDirtyFlag20(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox9.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub ValidateKeyLength(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TabPage5.MouseDown
@@ -642,7 +642,7 @@ Partial Public NotInheritable Class MainForm3
     End Sub
 
     Private Sub MarkDirtyFlag21(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox10.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub IncrementUsageCount(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemEleven.Click
@@ -672,7 +672,7 @@ Partial Public NotInheritable Class MainForm3
                     If DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071566957) + CStr(CLng(LabelNine.Text)) + String.Empty, QueryMode.Scalar, String.Empty) = 1 Then
 
                         AppSettings.ez()
-                        If AppSettings.IsLocked Then
+                        If AppSettings.IsContactsListOpen Then
                             My.Forms.MainForm4.LoadGrid()
                         End If
                     Else

@@ -602,7 +602,7 @@ EsLunes:
             DataAccess.DataAccess.CloseReader(QueryMode.Main)
 
             ' This is reset only when the load succeeds. An exception skips it.
-            AppSettings.IsDebugMode = False
+            AppSettings.IsContactCardChanged = False
 
         Catch ex As Exception
 

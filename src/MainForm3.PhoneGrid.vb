@@ -147,12 +147,12 @@ Partial Public NotInheritable Class MainForm3
     End Sub
 
     Private Sub MarkModified01(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox11.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
 
     Private Sub MarkModified02(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox12.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub RefreshSavedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -161,63 +161,63 @@ Partial Public NotInheritable Class MainForm3
 
 
     Private Sub MarkModified03(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox13.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified04(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox14.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified05(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox15.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified06(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox16.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified07(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExercisesBox.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified08(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddressBox.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified09(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReasonBox.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified10(ByVal sender As Object, ByVal e As System.EventArgs) Handles LastNameBox2.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified11(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstNameBox2.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified12(ByVal sender As Object, ByVal e As System.EventArgs) Handles PercentageBox2.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified13(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox1.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified14(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox2.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified15(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox3.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified16(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox4.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified17(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox5.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub ToggleConfirmButton(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabPage4.MouseDown
@@ -239,19 +239,19 @@ Partial Public NotInheritable Class MainForm3
 
 
     Private Sub MarkModified18(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox6.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified19(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox7.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified20(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox8.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
 
     Private Sub MarkModified21(ByVal sender As Object, ByVal e As System.EventArgs) Handles iptxtFileHistory.TextChanged
-        AppSettings.IsDebugMode = True
+        AppSettings.IsContactCardChanged = True
     End Sub
     Private Sub DeleteSelectedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnNext.Click
         With C1FlexGrid1

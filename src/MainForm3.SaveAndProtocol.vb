@@ -357,10 +357,10 @@ Partial Public NotInheritable Class MainForm3
                             conn.Close()
                         End If
 
-                        ' IsDebugMode acts as the unsaved-changes flag: HandleFormClosing asks for
+                        ' IsContactCardChanged is the unsaved-changes flag: HandleFormClosing asks for
                         ' confirmation while it is True, so it is cleared only after a successful
                         ' update.
-                        AppSettings.IsDebugMode = False
+                        AppSettings.IsContactCardChanged = False
 
                         MessageBox.Show("Documento salvato con successo e chiuso.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -454,7 +454,7 @@ Partial Public NotInheritable Class MainForm3
                             conn.Close()
                         End If
 
-                        AppSettings.IsDebugMode = False
+                        AppSettings.IsContactCardChanged = False
                         Application.DoEvents()
 
                         MessageBox.Show("Documento salvato con successo e chiuso.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -487,7 +487,7 @@ Partial Public NotInheritable Class MainForm3
 
             AppSettings.mySet()
 
-            If AppSettings.IsLocked Then
+            If AppSettings.IsContactsListOpen Then
                 My.Forms.AgendaDraggerForm.LoadGrid()
             End If
 
@@ -675,7 +675,7 @@ Partial Public NotInheritable Class MainForm3
 
                 ' Reached only when the first four checks stay within two marks; marks the form as
                 ' having unsaved changes.
-                AppSettings.IsDebugMode = True
+                AppSettings.IsContactCardChanged = True
 
             End If
 
@@ -694,7 +694,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Answering No cancels the close and keeps the form open with its edits. Yes closes
         ' without saving.
-        If AppSettings.IsDebugMode Then
+        If AppSettings.IsContactCardChanged Then
             Dim Resp As DialogResult = MessageBox.Show(MessageNonSalvato, _
                 AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If Resp = Windows.Forms.DialogResult.No Then
@@ -806,7 +806,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
             PictureBoxFour.Image = ImageList.Images(0)
 
             ' Cleared last so the values set during loading do not count as unsaved changes.
-            AppSettings.IsDebugMode = False
+            AppSettings.IsContactCardChanged = False
 
         Catch ex As Exception
 
@@ -845,7 +845,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
             End If
 
             ' Any date change marks the form as having unsaved changes.
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
 
         Catch
 
@@ -870,7 +870,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
             End If
 
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
 
         Catch
 
@@ -895,7 +895,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
             End If
 
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
 
         Catch
 
@@ -921,7 +921,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
             End If
 
-            AppSettings.IsDebugMode = True
+            AppSettings.IsContactCardChanged = True
 
         Catch
 

@@ -71,7 +71,7 @@ Partial Public NotInheritable Class MainForm4
 
     Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Me.FormClosed, Me.FormClosing, MyBase.Load
 
-        AppSettings.IsLocked = True
+        AppSettings.IsContactsListOpen = True
 
         ' The header row is made 4/3 of the grid's minimum row height, e.g. MinSize 18 gives 18 /
         ' 3 * 4 = 24.

@@ -41,7 +41,7 @@ Public Class ModifyDateForm
                     Case "1"
                         DataAccess.DataAccess.EjecutaSQL("EXECUTE sp_AgendaGenerarAgenda " & datfecha.ToOADate & ", 1, '" & Label4.Text & "", QueryMode.NonQuery, "")
                 End Select
-                AppSettings.IsDebugMode = True
+                AppSettings.IsContactCardChanged = True
                 Me.Close()
             End If
         Catch ex As Exception

@@ -154,7 +154,7 @@ Public NotInheritable Class OptionsForm
                 SaveSetting(ResourceStrings.cxg(-2071585107), ResourceStrings.cxg(-2071587902), ResourceStrings.cxg(-2071570681), AudioTextBox.Text.Substring(His))
             End If
 
-            If AppSettings.IsReadOnly Then
+            If AppSettings.IsRemindersViewOpen Then
                 frmMain.DayView.Date = AppSettings.LastRunTime
                 ' Start plus 6 days gives a seven-day range, both ends included.
                 frmMain.DayView.DateEnd = DateAdd(DateInterval.Day, 6, AppSettings.LastRunTime)

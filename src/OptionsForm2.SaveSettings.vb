@@ -107,8 +107,8 @@ Partial Public NotInheritable Class OptionsForm2
                         myFile.Close()
                         AppSettings.SecondDatabase = TextBox53.Text
                         AppSettings.IsSearchActive = True
-                        ' The refresh timer is touched only when IsAdmin is set.
-                        If AppSettings.IsAdmin Then
+                        ' The refresh timer is touched only when IsAppointmentsViewOpen is set.
+                        If AppSettings.IsAppointmentsViewOpen Then
                             ' Codes 0 and 1 schedule by start-up or day. Codes 2 and 3 pass the
                             ' interval in minutes. With any other code, only the timer is enabled.
                             Select Case My.Forms.DocumentsForm.ViewMode
@@ -127,7 +127,7 @@ Partial Public NotInheritable Class OptionsForm2
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos General correcta", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.SecondDatabase = AppSettings.SixthDatabase
                         AppSettings.IsSearchActive = False
-                        If AppSettings.IsAdmin Then
+                        If AppSettings.IsAppointmentsViewOpen Then
                             My.Forms.DocumentsForm.GetTimer2.Enabled = False
                         End If
                     End If
@@ -141,7 +141,7 @@ Partial Public NotInheritable Class OptionsForm2
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.SecondDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSearchActive = False
-                    If AppSettings.IsAdmin Then
+                    If AppSettings.IsAppointmentsViewOpen Then
                         My.Forms.DocumentsForm.GetTimer2.Enabled = False
                     End If
                 End Try
@@ -177,7 +177,7 @@ Partial Public NotInheritable Class OptionsForm2
                         myFile.Close()
                         AppSettings.ThirdDatabase = TextBox48.Text
                         AppSettings.IsExporting = True
-                        If AppSettings.IsReadOnly Then
+                        If AppSettings.IsRemindersViewOpen Then
                             ' Code 1 has no case here, so for it only the timer is enabled.
                             Select Case My.Forms.GSRepForm.ViewMode
                                 Case 0 '--- Cada arranque
@@ -193,7 +193,7 @@ Partial Public NotInheritable Class OptionsForm2
                         MessageBox.Show("La ruta indicada no contiene la Base de Datos del programa de GS Reparaciones correcta", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.ThirdDatabase = AppSettings.SixthDatabase
                         AppSettings.IsExporting = False
-                        If AppSettings.IsReadOnly Then
+                        If AppSettings.IsRemindersViewOpen Then
                             My.Forms.GSRepForm.Timer2.Enabled = False
                         End If
                     End If
@@ -207,7 +207,7 @@ Partial Public NotInheritable Class OptionsForm2
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.ThirdDatabase = AppSettings.SixthDatabase
                     AppSettings.IsExporting = False
-                    If AppSettings.IsReadOnly Then
+                    If AppSettings.IsRemindersViewOpen Then
                         My.Forms.GSRepForm.Timer2.Enabled = False
                     End If
                 End Try
@@ -216,7 +216,7 @@ Partial Public NotInheritable Class OptionsForm2
                 Try
                     SQLQuery = "SELECT MAX(NumSerie) AS NumSerie FROM Empresa"
                     ' Same check against the DBPlantillas subfolder. The template form is touched
-                    ' only when IsLocked is set.
+                    ' only when IsContactsListOpen is set.
                     ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & TextBox43.Text & "\DBPlantillas\obreren.mdb;Persist Security Info=False"
                     oConn = New OleDbConnection(ConnectionString)
                     oConn.Open()
@@ -243,7 +243,7 @@ Partial Public NotInheritable Class OptionsForm2
                         myFile.Close()
                         AppSettings.FirstDatabase = TextBox43.Text
                         AppSettings.IsFormOpen = True
-                        If AppSettings.IsLocked Then
+                        If AppSettings.IsContactsListOpen Then
                             ' Uploads once now, then leaves the timer to repeat it.
                             My.Forms.TemplatesForm.LoadGrid()
                             My.Forms.TemplatesForm.TimerMinuto.Enabled = True
@@ -253,7 +253,7 @@ Partial Public NotInheritable Class OptionsForm2
                                 MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.FirstDatabase = AppSettings.SixthDatabase
                         AppSettings.IsFormOpen = False
-                        If AppSettings.IsLocked Then
+                        If AppSettings.IsContactsListOpen Then
                             My.Forms.TemplatesForm.TimerMinuto.Enabled = False
                         End If
                     End If
@@ -267,7 +267,7 @@ Partial Public NotInheritable Class OptionsForm2
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.FirstDatabase = AppSettings.SixthDatabase
                     AppSettings.IsFormOpen = False
-                    If AppSettings.IsLocked Then
+                    If AppSettings.IsContactsListOpen Then
                         My.Forms.TemplatesForm.TimerMinuto.Enabled = False
                     End If
                 End Try
@@ -303,7 +303,7 @@ Partial Public NotInheritable Class OptionsForm2
                         myFile.Close()
                         AppSettings.FourthDatabase = TextBox38.Text
                         AppSettings.IsSaving = True
-                        If AppSettings.IsDirty Then
+                        If AppSettings.IsAnnotationsViewOpen Then
                             ' .Date drops the time of day, so the backup date is stored as a whole
                             ' OLE Automation day number.
                             AppSettings.SetBackUpDate(AppSettings.LastRunTime.Date.ToOADate())
@@ -314,7 +314,7 @@ Partial Public NotInheritable Class OptionsForm2
                                 MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.FourthDatabase = AppSettings.SixthDatabase
                         AppSettings.IsSaving = False
-                        If AppSettings.IsDirty Then
+                        If AppSettings.IsAnnotationsViewOpen Then
                             My.Forms.AnnotationsForm.tiBackUpTimer.Enabled = False
                         End If
                     End If
@@ -328,7 +328,7 @@ Partial Public NotInheritable Class OptionsForm2
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.FourthDatabase = AppSettings.SixthDatabase
                     AppSettings.IsSaving = False
-                    If AppSettings.IsDirty Then
+                    If AppSettings.IsAnnotationsViewOpen Then
                         My.Forms.AnnotationsForm.tiBackUpTimer.Enabled = False
                     End If
                 End Try
@@ -337,7 +337,7 @@ Partial Public NotInheritable Class OptionsForm2
                 Try
                     SQLQuery = "SELECT MAX(NumSerie) AS NumSerie FROM Empresa"
                     ' Same check against the DBMTO subfolder. The events form is touched only when
-                    ' IsVisible is set.
+                    ' IsNotesViewOpen is set.
                     ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & TextBox33.Text & "\DBMTO\obreren.mdb;Persist Security Info=False"
                     oConn = New OleDbConnection(ConnectionString)
                     oConn.Open()
@@ -364,7 +364,7 @@ Partial Public NotInheritable Class OptionsForm2
                         myFile.Close()
                         AppSettings.FifthDatabase = TextBox33.Text
                         AppSettings.IsBusy = True
-                        If AppSettings.IsVisible Then
+                        If AppSettings.IsNotesViewOpen Then
                             ' Setting the index to 0 and then back fires the selection change
                             ' twice, so the selected item reloads from the new base. When item 0
                             ' is already selected, nothing is reloaded.
@@ -380,7 +380,7 @@ Partial Public NotInheritable Class OptionsForm2
                                 MessageBoxButtons.OK, MessageBoxIcon.Information)
                         AppSettings.FifthDatabase = AppSettings.SixthDatabase
                         AppSettings.IsBusy = False
-                        If AppSettings.IsVisible Then
+                        If AppSettings.IsNotesViewOpen Then
                             My.Forms.EventsForm.teEventsTimer.Enabled = False
                         End If
                     End If
@@ -394,7 +394,7 @@ Partial Public NotInheritable Class OptionsForm2
                     MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     AppSettings.FifthDatabase = AppSettings.SixthDatabase
                     AppSettings.IsBusy = False
-                    If AppSettings.IsVisible Then
+                    If AppSettings.IsNotesViewOpen Then
                         My.Forms.EventsForm.teEventsTimer.Enabled = False
                     End If
                 End Try
@@ -404,27 +404,27 @@ Partial Public NotInheritable Class OptionsForm2
             ' not rewritten, so the locations stay local.
             AppSettings.SecondDatabase = AppSettings.SixthDatabase
             AppSettings.IsSearchActive = False
-            If AppSettings.IsAdmin Then
+            If AppSettings.IsAppointmentsViewOpen Then
                 My.Forms.DocumentsForm.GetTimer2.Enabled = False
             End If
             AppSettings.ThirdDatabase = AppSettings.SixthDatabase
             AppSettings.IsExporting = False
-            If AppSettings.IsReadOnly Then
+            If AppSettings.IsRemindersViewOpen Then
                 My.Forms.GSRepForm.Timer2.Enabled = False
             End If
             AppSettings.FirstDatabase = AppSettings.SixthDatabase
             AppSettings.IsFormOpen = False
-            If AppSettings.IsLocked Then
+            If AppSettings.IsContactsListOpen Then
                 My.Forms.TemplatesForm.TimerMinuto.Enabled = False
             End If
             AppSettings.FourthDatabase = AppSettings.SixthDatabase
             AppSettings.IsSaving = False
-            If AppSettings.IsDirty Then
+            If AppSettings.IsAnnotationsViewOpen Then
                 My.Forms.AnnotationsForm.tiBackUpTimer.Enabled = False
             End If
             AppSettings.FifthDatabase = AppSettings.SixthDatabase
             AppSettings.IsBusy = False
-            If AppSettings.IsVisible Then
+            If AppSettings.IsNotesViewOpen Then
                 My.Forms.EventsForm.teEventsTimer.Enabled = False
             End If
         End If

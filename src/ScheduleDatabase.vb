@@ -550,7 +550,7 @@ Public Module ScheduleDatabase
             End If
 
             ' Only admins record this time on the agenda form.
-            If AppSettings.IsAdmin Then My.Forms.Agenda.LastReadValue = ora_int
+            If AppSettings.IsAppointmentsViewOpen Then My.Forms.Agenda.LastReadValue = ora_int
 
         Catch ex As Exception
 
@@ -659,7 +659,7 @@ Public Module ScheduleDatabase
         ' chk is set only by deadline rows, so the view is reloaded only when at least one deadline
         ' was read and the app is read-only. ViewMode 1 and any other value leave the view as it
         ' is.
-        If chk AndAlso AppSettings.IsReadOnly Then
+        If chk AndAlso AppSettings.IsRemindersViewOpen Then
             If My.Forms.AlarmClock.ViewMode = 0 Then
                 My.Forms.AlarmClock.ReloadGrid()
             ElseIf My.Forms.AlarmClock.ViewMode = 2 Then

@@ -42,7 +42,7 @@ Public Class CalendarForm2Tests
     Public Sub OpensFromTheToolbarSetsReadOnlyAndAnotherViewClosesIt()
         Using boxes As New BoxAnswerer(DialogResult.OK)
             Dim view As CalendarForm2 = OpenFromToolbar()
-            Assert.True(AppSettings.IsReadOnly)
+            Assert.True(AppSettings.IsRemindersViewOpen)
             Assert.Same(MainMDIP.SplitContainer1.Panel2, view.Parent)
             Assert.True(view.Visible)
             ' Load lists the reminders in the grid through the hidden connection: its own message.
@@ -52,7 +52,7 @@ Public Class CalendarForm2Tests
             Assert.True(view.DayView.Visible)
             MainMDIP.ToolStripButton6.PerformClick()
             Assert.True(view.IsDisposed)
-            Assert.False(AppSettings.IsReadOnly)
+            Assert.False(AppSettings.IsRemindersViewOpen)
         End Using
     End Sub
 

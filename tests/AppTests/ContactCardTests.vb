@@ -22,16 +22,16 @@ Public Class ContactCardTests
     ' Each test leaves no window open and no change mark behind.
     Public Sub Dispose() Implements IDisposable.Dispose
         CloseOpenForms(DialogResult.Yes)
-        AppSettings.IsDebugMode = False
+        AppSettings.IsContactCardChanged = False
     End Sub
 
     <Fact>
     Public Sub EditsMarkTheCardChangedAndClosingAsksFirst()
         ' The Load would clear the mark last, had the hidden font size not stopped it first.
-        AppSettings.IsDebugMode = False
+        AppSettings.IsContactCardChanged = False
         _card.GradeBox.Text = "Rossi"
-        Assert.True(AppSettings.IsDebugMode)
-        AppSettings.IsDebugMode = False
+        Assert.True(AppSettings.IsContactCardChanged)
+        AppSettings.IsContactCardChanged = False
         _card.SecondDetailBox1.Text = "Bianchi"
         Dim boxes As List(Of String) = Answering(DialogResult.No, Sub() _card.ToolStripButtonTwo.PerformClick())
         Assert.Equal({"Documento non salvato. Chiudere senza salvare?"}, boxes.ToArray())
@@ -47,14 +47,14 @@ Public Class ContactCardTests
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Entrate (Progressivo) VALUES (" & number & ")", QueryMode.Protocol, Nothing)
         _card.LabelNine.Text = CStr(number)
         ' No contacts view is open, whose list the save would reload (an earlier test may leave its flag).
-        AppSettings.IsLocked = False
+        AppSettings.IsContactsListOpen = False
         _card.cmbDestinataUscita.Text = "Comune di Roma"
         _card.txtAnnotazioneUscita.Text = "Richiesta certificato"
         _card.TextBoxSeven.Text = "15/12/2026"
         _card.cmbclassificazioneUscita.Text = "P-17"
         Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() _card.SplitButton.PerformButtonClick())
         Assert.Equal({"Documento salvato con successo e chiuso."}, boxes.ToArray())
-        Assert.False(AppSettings.IsDebugMode)
+        Assert.False(AppSettings.IsContactCardChanged)
         Using reader = DataAccess.DataAccess.OpenReader("SELECT Oggetto, Oggetto_Uscita, Data_Invio, Protocollo_Uscita FROM Entrate WHERE Progressivo = " & number, QueryMode.Protocol)
             Assert.True(reader.Read())
             Assert.Equal({"Comune di Roma", "Richiesta certificato", "15/12/2026", "P-17"}, {CStr(reader(0)), CStr(reader(1)), CStr(reader(2)), CStr(reader(3))})

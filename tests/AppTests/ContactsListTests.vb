@@ -1,4 +1,4 @@
-' The contacts list (AnnotationsView = MainForm4), opened as a user opens it: the main window's
+' The contacts list (MainForm4), opened as a user opens it: the main window's
 ' "Perfiles" button (ToolStripButton3). The list's own query is hidden, so opening it ends in the
 ' program's message and leaves the grid empty; each test then puts in the grid what the query would
 ' (id, type, tick, name) and uses the list's buttons, menus and grid. OptionsForm2's dependent options

@@ -219,7 +219,7 @@ Public Class EditorTests
         Assert.Equal({ResourceStrings.cxg(-2071567501)}, boxes.ToArray())
         Assert.False(Contacto.ContentPanel.Enabled)
         Assert.Equal(before, DataFolderState())
-        AppSettings.IsDebugMode = False
+        AppSettings.IsContactCardChanged = False
         Contacto.Close()
     End Sub
 

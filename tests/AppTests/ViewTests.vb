@@ -1,9 +1,8 @@
 ' The views the main window embeds in SplitContainer1.Panel2: the month viewer (DiaryView =
-' CalendarForm3), the reminders view (RemindersView = CalendarForm2), the notes view (ContactsView =
-' NotesForm), the annotations view (IncomeView = AnnotationsForm) and the contacts list
-' (AnnotationsView = MainForm4). The main window itself is not shown here: its Load counts the day's
-' appointments through hidden SQL and shows a box. A view's own Load runs only once it is shown, so
-' the tests that need it show the view on its own.
+' CalendarForm3), the reminders view (RemindersView = CalendarForm2), the notes view (NotesForm), the
+' annotations view (AnnotationsForm) and the contacts list (MainForm4). The main window itself is not
+' shown here: its Load counts the day's appointments through hidden SQL and shows a box. A view's own
+' Load runs only once it is shown, so the tests that need it show the view on its own.
 Imports System.Reflection
 
 Public Class ViewTests
@@ -47,12 +46,12 @@ Public Class ViewTests
         AddTask(1, FirstOfMonth.AddDays(9), FirstOfMonth.AddDays(9), "Dentista")
         Dim diary As CalendarForm3 = My.Forms.DiaryView
         diary.Show()
-        Assert.True(AppSettings.IsReady)
+        Assert.True(AppSettings.IsDiaryViewOpen)
         Assert.Equal(Today, diary.DbiMonth1.Date)
         Assert.Contains(FirstOfMonth.AddDays(9), MarkedDays(diary.DbiMonth1))
         Assert.Contains("Dentista", diary.DbiMonth1.DayFormats(0).Text)
         diary.Close()
-        Assert.False(AppSettings.IsReady)
+        Assert.False(AppSettings.IsDiaryViewOpen)
     End Sub
 
     <Fact>
@@ -89,9 +88,9 @@ Public Class ViewTests
     Public Sub OpeningTheMonthViewerClosesTheNotesViewAndEmbedsTheViewer()
         Dim notes As NotesForm = My.Forms.NotesForm
         notes.Show()
-        Assert.True(AppSettings.IsVisible)
+        Assert.True(AppSettings.IsNotesViewOpen)
         _main.ToolStripButton6_Click(_main.ToolStripButton6, EventArgs.Empty)
-        Assert.False(AppSettings.IsVisible)
+        Assert.False(AppSettings.IsNotesViewOpen)
         Assert.True(notes.IsDisposed)
         Dim diary As CalendarForm3 = My.Forms.DiaryView
         Assert.False(diary.TopLevel)
@@ -130,7 +129,7 @@ Public Class ViewTests
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Anotaciones (IdAnotacion, nFch) VALUES (8, " & day.ToOADate() & ")", QueryMode.Texto, Nothing)
         Dim annotations As AnnotationsForm = My.Forms.AnnotationsForm
         annotations.Show()
-        Assert.True(AppSettings.IsDirty)
+        Assert.True(AppSettings.IsAnnotationsViewOpen)
         AppSettings.LastRunTime = Today
         ' The main window's "next day" button.
         GetType(MainForm).GetMethod("cmdAdelante_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(_main, New Object() {_main.cmdAdelante, EventArgs.Empty})
@@ -138,7 +137,7 @@ Public Class ViewTests
         Assert.Equal(1, annotations.EntriesGrid.Rows.Count)
         Assert.Equal(8L, CLng(annotations.EntriesGrid.Rows(0).Cells("IdAnotacion").Value))
         annotations.Close()
-        Assert.False(AppSettings.IsDirty)
+        Assert.False(AppSettings.IsAnnotationsViewOpen)
     End Sub
 
     <Fact>

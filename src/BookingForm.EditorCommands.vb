@@ -127,10 +127,10 @@ Partial Public NotInheritable Class BookingForm
     Private Sub OnEditorChangedD(ByVal sender As Object, ByVal e As System.EventArgs) Handles EndTimeEdit.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnKeyDownSend(ByVal e As Object, ByVal e2 As KeyEventArgs) Handles TextEditor.KeyDown
-        If e2.KeyCode = Keys.Enter AndAlso e2.Control Then
+    Private Sub OnKeyDownSend(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextEditor.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso e.Control Then
             If MessageBox.Show(ResourceStrings.cxg(-2071579105), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                SaveRecord(e, e2)
+                SaveRecord(sender, e)
             End If
         End If
     End Sub

@@ -6,14 +6,14 @@ Partial Public NotInheritable Class BookingForm
 
 #Region "Mostrar Datos"
 
-    Private Sub LoadSelectedRow(ByVal e As Object, ByVal e1 As System.EventArgs) Handles BookingGrid.DoubleClick
+    Private Sub LoadSelectedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles BookingGrid.DoubleClick
         Dim items As String
         Dim pos, sepPos As Integer
         Try
             Cursor = Cursors.WaitCursor
             ' Reset runs before the row check, so the form is cleared even when no data row is
             ' picked.
-            ResetForm(e, e1)
+            ResetForm(sender, e)
             With BookingGrid
                 ' Rows 0 and 1 are never loaded. Data starts at row 2, as in the search loops
                 ' below.
@@ -111,7 +111,7 @@ Partial Public NotInheritable Class BookingForm
 
 #Region "AutoDropDown"
 
-    Private Sub ConfigureColumn5Dropdown(ByVal e As Object, ByVal e1 As System.ComponentModel.CancelEventArgs) Handles EntryCombo3.BeforeOpen
+    Private Sub ConfigureColumn5Dropdown(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles EntryCombo3.BeforeOpen
         EntryCombo3.AutoDropDown = True
         ' The column is 1.6 times the control width and the drop-down 5 wider, e.g. width 100
         ' gives 160 and 165.
@@ -119,19 +119,19 @@ Partial Public NotInheritable Class BookingForm
         EntryCombo3.DropDownWidth = EntryCombo3.ColumnWidth + 5
     End Sub
 
-    Private Sub ConfigureColumn4Dropdown(ByVal e As Object, ByVal e1 As System.ComponentModel.CancelEventArgs) Handles EntryCombo4.BeforeOpen
+    Private Sub ConfigureColumn4Dropdown(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles EntryCombo4.BeforeOpen
         EntryCombo4.AutoDropDown = True
         EntryCombo4.ColumnWidth = 1.6 * EntryCombo4.Width
         EntryCombo4.DropDownWidth = EntryCombo4.ColumnWidth + 5
     End Sub
 
-    Private Sub ConfigureColumn6Dropdown(ByVal e As Object, ByVal e1 As System.ComponentModel.CancelEventArgs) Handles EntryCombo2.BeforeOpen
+    Private Sub ConfigureColumn6Dropdown(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles EntryCombo2.BeforeOpen
         EntryCombo2.AutoDropDown = True
         EntryCombo2.ColumnWidth = 1.6 * EntryCombo2.Width
         EntryCombo2.DropDownWidth = EntryCombo2.ColumnWidth + 5
     End Sub
 
-    Private Sub ConfigureColumn7Dropdown(ByVal e As Object, ByVal e1 As System.ComponentModel.CancelEventArgs) Handles EntryCombo1.BeforeOpen
+    Private Sub ConfigureColumn7Dropdown(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles EntryCombo1.BeforeOpen
         EntryCombo1.AutoDropDown = True
         EntryCombo1.ColumnWidth = 1.6 * EntryCombo1.Width
         EntryCombo1.DropDownWidth = EntryCombo1.ColumnWidth + 5
@@ -141,7 +141,7 @@ Partial Public NotInheritable Class BookingForm
 
 #Region "Botones"
 
-    Private Sub AddToColumn6List(ByVal e As Object, ByVal e1 As EventArgs) Handles GridButton7.Click
+    Private Sub AddToColumn6List(ByVal sender As Object, ByVal e As EventArgs) Handles GridButton7.Click
         Try
             With BookingGrid
                 ' Rows 0 and 1 hold no data, so a count of 2 means no other record exists to link.
@@ -180,7 +180,7 @@ Partial Public NotInheritable Class BookingForm
         End Try
     End Sub
 
-    Private Sub AddToColumn5List(ByVal e As Object, ByVal e1 As EventArgs) Handles GridButton9.Click
+    Private Sub AddToColumn5List(ByVal sender As Object, ByVal e As EventArgs) Handles GridButton9.Click
         Try
             With BookingGrid
                 If .Rows.Count = 2 Then
@@ -210,7 +210,7 @@ Partial Public NotInheritable Class BookingForm
         End Try
     End Sub
 
-    Private Sub AddToColumn4List(ByVal e As Object, ByVal e1 As EventArgs) Handles GridButton11.Click
+    Private Sub AddToColumn4List(ByVal sender As Object, ByVal e As EventArgs) Handles GridButton11.Click
         Try
             With BookingGrid
                 If .Rows.Count = 2 Then
@@ -239,7 +239,7 @@ Partial Public NotInheritable Class BookingForm
         End Try
     End Sub
 
-    Private Sub AddToColumn7List(ByVal e As Object, ByVal e1 As EventArgs) Handles GridButton5.Click
+    Private Sub AddToColumn7List(ByVal sender As Object, ByVal e As EventArgs) Handles GridButton5.Click
         Try
             With BookingGrid
                 If .Rows.Count = 2 Then
@@ -272,7 +272,7 @@ Partial Public NotInheritable Class BookingForm
 
 #Region "Drop Down"
 
-    Private Sub FindRowForColumn4Item(ByVal e As Object, ByVal e1 As System.EventArgs) Handles EntryCombo4.SelectedIndexChanged
+    Private Sub FindRowForColumn4Item(ByVal sender As Object, ByVal e As System.EventArgs) Handles EntryCombo4.SelectedIndexChanged
         Try
             With BookingGrid
                 Dim row As Integer = 2
@@ -288,7 +288,7 @@ Partial Public NotInheritable Class BookingForm
         End Try
     End Sub
 
-    Private Sub FindRowForColumn5Item(ByVal e As Object, ByVal e1 As System.EventArgs) Handles EntryCombo3.SelectedIndexChanged
+    Private Sub FindRowForColumn5Item(ByVal sender As Object, ByVal e As System.EventArgs) Handles EntryCombo3.SelectedIndexChanged
         Try
             With BookingGrid
                 Dim row As Integer = 2
@@ -301,7 +301,7 @@ Partial Public NotInheritable Class BookingForm
         End Try
     End Sub
 
-    Private Sub FindRowForColumn6Item(ByVal e As Object, ByVal e1 As System.EventArgs) Handles EntryCombo2.SelectedIndexChanged
+    Private Sub FindRowForColumn6Item(ByVal sender As Object, ByVal e As System.EventArgs) Handles EntryCombo2.SelectedIndexChanged
         Try
             With BookingGrid
                 Dim row As Integer = 2
@@ -314,7 +314,7 @@ Partial Public NotInheritable Class BookingForm
         End Try
     End Sub
 
-    Private Sub FindRowForColumn7Item(ByVal e As Object, ByVal e1 As System.EventArgs) Handles EntryCombo1.SelectedIndexChanged
+    Private Sub FindRowForColumn7Item(ByVal sender As Object, ByVal e As System.EventArgs) Handles EntryCombo1.SelectedIndexChanged
         Try
             With BookingGrid
                 Dim row As Integer = 2

@@ -183,7 +183,7 @@ Partial Public NotInheritable Class CalendarForm
         ' The selection is cleared before reloading so the view does not point at a deleted row.
         ' This also runs when the delete failed.
         AppSettings.SelectedIndex = -1
-        FirstVisibleRow = -1
+        SelectedAppointmentIndex = -1
         ' Reload
         If ViewMode = 0 Then
             LoadScheduleGrid()

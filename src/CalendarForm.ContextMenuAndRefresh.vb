@@ -108,9 +108,9 @@ Partial Public NotInheritable Class CalendarForm
     End Sub
 
     Private Sub SaveTimeSelection(ByVal eventSender As System.Object, ByVal eventArgs As Dbi.WinControl.DayView.AfterTimeSelectEventArgs) Handles DayViewPanel.AfterTimeSelect
-        LastVisibleRow = eventArgs.Start
-        EndMinute = eventArgs.End
-        CompletedCount = eventArgs.Column
+        SelectionStartMinute = eventArgs.Start
+        SelectionEndMinute = eventArgs.End
+        SelectedColumn = eventArgs.Column
 
     End Sub
 

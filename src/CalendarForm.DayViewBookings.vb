@@ -187,14 +187,14 @@ Partial Public NotInheritable Class CalendarForm
                 Data = DateAdd(DateInterval.Day, ColumnIndex, .Date).Date.ToOADate
                 ' When no range was chosen beforehand (both zero), a 15-minute slot starts at the
                 ' clicked time. For example, a click at 9:30 gives 570 to 585.
-                If LastVisibleRow = 0 And EndMinute = 0 Then
-                    LastVisibleRow = ClickedDateTime.Hour * 60 + ClickedDateTime.Minute
-                    EndMinute = LastVisibleRow + 15
+                If SelectionStartMinute = 0 And SelectionEndMinute = 0 Then
+                    SelectionStartMinute = ClickedDateTime.Hour * 60 + ClickedDateTime.Minute
+                    SelectionEndMinute = SelectionStartMinute + 15
                 End If
                 ' A clash is any row on the same day that covers the start minute, covers the end
                 ' minute, spans the whole window, or lies inside it. Any one of these blocks the
                 ' insert, whatever the row's state.
-                reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]<=" & LastVisibleRow & " AND [Az.ToTime]>" & LastVisibleRow & ") OR ([Az.FromTime]<" & EndMinute & " AND [Az.ToTime]>" & EndMinute & ") OR ([Az.FromTime]<" & LastVisibleRow & " AND [Az.ToTime]>" & EndMinute & ") OR ([Az.FromTime]>=" & LastVisibleRow & " AND [Az.ToTime]<=" & EndMinute & "))", QueryMode.SecondDatabase)
+                reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]<=" & SelectionStartMinute & " AND [Az.ToTime]>" & SelectionStartMinute & ") OR ([Az.FromTime]<" & SelectionEndMinute & " AND [Az.ToTime]>" & SelectionEndMinute & ") OR ([Az.FromTime]<" & SelectionStartMinute & " AND [Az.ToTime]>" & SelectionEndMinute & ") OR ([Az.FromTime]>=" & SelectionStartMinute & " AND [Az.ToTime]<=" & SelectionEndMinute & "))", QueryMode.SecondDatabase)
                 If reader.HasRows Then
                     MessageBox.Show("The selected date or time is already taken by another appointment.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
@@ -203,13 +203,13 @@ Partial Public NotInheritable Class CalendarForm
                     ' This second pass looks only at rows with CalendarState=1. It matches rows
                     ' that start or end strictly inside the window, or that have exactly the same
                     ' bounds.
-                    reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE [CalendarState]=1 AND Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>" & LastVisibleRow & " AND [Az.FromTime]<" & EndMinute & ") OR ([Az.ToTime]>" & LastVisibleRow & " AND [Az.ToTime]<" & EndMinute & ") OR ([Az.FromTime]=" & LastVisibleRow & " AND [Az.ToTime]=" & EndMinute & "))", QueryMode.SecondDatabase)
+                    reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE [CalendarState]=1 AND Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>" & SelectionStartMinute & " AND [Az.FromTime]<" & SelectionEndMinute & ") OR ([Az.ToTime]>" & SelectionStartMinute & " AND [Az.ToTime]<" & SelectionEndMinute & ") OR ([Az.FromTime]=" & SelectionStartMinute & " AND [Az.ToTime]=" & SelectionEndMinute & "))", QueryMode.SecondDatabase)
                     If reader.HasRows Then
                         MessageBox.Show("The selected time is reserved. Choose another time.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                     Else
                         DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
-                        rowsChanged = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", " & LastVisibleRow & ", " & EndMinute & ")", QueryMode.SecondDatabase, "")
+                        rowsChanged = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", " & SelectionStartMinute & ", " & SelectionEndMinute & ")", QueryMode.SecondDatabase, "")
                         If rowsChanged = 1 Then
                             LoadCustomAreas()
                             ScheduleDatabase.ValidateClock()
@@ -219,8 +219,8 @@ Partial Public NotInheritable Class CalendarForm
                 ' Clearing both values makes the next call fall back to the clicked-time default.
                 ' This runs only when no exception is raised, so an exception leaves the old range
                 ' in place for the next call.
-                LastVisibleRow = 0
-                EndMinute = 0
+                SelectionStartMinute = 0
+                SelectionEndMinute = 0
             Catch ex As Exception
                 MessageBox.Show("An error occurred: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Finally
@@ -245,8 +245,8 @@ Partial Public NotInheritable Class CalendarForm
             Else
                 MessageBox.Show("No appointment found at the selected time.", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
-            LastVisibleRow = 0
-            EndMinute = 0
+            SelectionStartMinute = 0
+            SelectionEndMinute = 0
         Catch ex As Exception
             MessageBox.Show("Error while saving the booking: " & ex.Message & vbNullString, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
@@ -266,9 +266,8 @@ Partial Public NotInheritable Class CalendarForm
                 ' The loop steps one day at a time and includes both ends. When RangeEndDate is
                 ' before RangeStartDate, no day is processed.
                 For Data = RangeStartDate To RangeEndDate
-                    ' A window of 0 to 1439 is handled as a whole-day booking. FontSizeStep holds
-                    ' the window's end minute here, as the INSERT below shows.
-                    If RangeStartMinute = 0 And FontSizeStep = 1439 Then
+                    ' A window of 0 to 1439 is handled as a whole-day booking.
+                    If RangeStartMinute = 0 And RangeEndMinute = 1439 Then
                         reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & vbNullString, QueryMode.SecondDatabase)
                         If reader.HasRows Then
                             MessageBox.Show("Appointments already exist on the date " & Date.FromOADate(Data).Date & ".", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -296,7 +295,7 @@ Partial Public NotInheritable Class CalendarForm
                         ' encloses the window.
                         ' For example, with a window of 540 to 600, a row from 570 to 630 clashes
                         ' and a row from 600 to 660 does not.
-                        reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>=" & RangeStartMinute & " AND [Az.FromTime]<" & FontSizeStep & ") OR ([Az.ToTime]>" & RangeStartMinute & " AND [Az.ToTime]<=" & FontSizeStep & ") OR ([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>" & FontSizeStep & "))", QueryMode.SecondDatabase)
+                        reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE Val(Format([Date.From],'#'))=" & Data & " AND (([Az.FromTime]>=" & RangeStartMinute & " AND [Az.FromTime]<" & RangeEndMinute & ") OR ([Az.ToTime]>" & RangeStartMinute & " AND [Az.ToTime]<=" & RangeEndMinute & ") OR ([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>" & RangeEndMinute & "))", QueryMode.SecondDatabase)
                         If reader.HasRows Then
                             MessageBox.Show("Impossible to add a new event on the date " & Date.FromOADate(Data).Date & ".", AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
@@ -305,12 +304,12 @@ Partial Public NotInheritable Class CalendarForm
                             ' This looks only at timed rows that began on an earlier day and run
                             ' into this one. A day is skipped, again with no message, when such a
                             ' row encloses the window or ends exactly at its end.
-                            reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE [AllDayEvent]=0 AND (Val(Format([Date.From],'#'))<" & Data & " AND Val(Format([Date.To],'#'))>=" & Data & ") AND (([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>=" & FontSizeStep & ") OR ([Az.FromTime]>" & RangeStartMinute & " AND [Az.ToTime]=" & FontSizeStep & "))", QueryMode.SecondDatabase)
+                            reader = DataAccess.DataAccess.OpenReader("SELECT * FROM Date WHERE [AllDayEvent]=0 AND (Val(Format([Date.From],'#'))<" & Data & " AND Val(Format([Date.To],'#'))>=" & Data & ") AND (([Az.FromTime]<" & RangeStartMinute & " AND [Az.ToTime]>=" & RangeEndMinute & ") OR ([Az.FromTime]>" & RangeStartMinute & " AND [Az.ToTime]=" & RangeEndMinute & "))", QueryMode.SecondDatabase)
                             If reader.HasRows Then
                                 DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
                             Else
                                 DataAccess.DataAccess.CloseReader(QueryMode.SecondDatabase)
-                                rowsChanged = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", " & RangeStartMinute & ", " & FontSizeStep & ")", QueryMode.SecondDatabase, "")
+                                rowsChanged = DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & Data & ", " & Data & ", " & RangeStartMinute & ", " & RangeEndMinute & ")", QueryMode.SecondDatabase, "")
                                 If rowsChanged = 1 Then
                                     TotRese = True
                                 End If

@@ -116,9 +116,9 @@ Partial Public Class CalendarForm
          editor.Show()
 
          ' The day is ColumnIndex days after the panel's first date, so panel date 3 March with
-         ' ColumnIndex 2 gives 5 March. LastVisibleRow and EndMinute supply the time parts.
-         slotStart = ScheduleHelpers.BuildDateTimeFromParts(DateAdd(DateInterval.Day, ColumnIndex, Me.DayViewPanel.Date).Date.ToOADate(), LastVisibleRow)
-         slotEnd = ScheduleHelpers.BuildDateTimeFromParts(DateAdd(DateInterval.Day, ColumnIndex, Me.DayViewPanel.Date).Date.ToOADate(), EndMinute)
+         ' ColumnIndex 2 gives 5 March. SelectionStartMinute and SelectionEndMinute supply the time parts.
+         slotStart = ScheduleHelpers.BuildDateTimeFromParts(DateAdd(DateInterval.Day, ColumnIndex, Me.DayViewPanel.Date).Date.ToOADate(), SelectionStartMinute)
+         slotEnd = ScheduleHelpers.BuildDateTimeFromParts(DateAdd(DateInterval.Day, ColumnIndex, Me.DayViewPanel.Date).Date.ToOADate(), SelectionEndMinute)
 
          editor.StartDateEdit.Value = ClickedDateTime.Date
          editor.EndDateEdit.Value = ClickedDateTime.Date

@@ -8,9 +8,7 @@ Partial Public NotInheritable Class CalendarForm
         Dim appointmentId As Long
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            ' FirstVisibleRow is used as an index into the calendar's Appointments, not as a grid
-            ' row.
-            With CalendarView().Appointments(FirstVisibleRow)
+            With CalendarView().Appointments(SelectedAppointmentIndex)
                 appointmentId = .Data
             End With
 
@@ -27,7 +25,7 @@ Partial Public NotInheritable Class CalendarForm
                 End If
                 ScheduleDatabase.ValidateClock()
                 ' It is reset only after a successful update. A failed update keeps the old index.
-                FirstVisibleRow = -1
+                SelectedAppointmentIndex = -1
             Else
                 MessageBox.Show(ResourceStrings.GetString(-2071583988), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
@@ -43,7 +41,7 @@ Partial Public NotInheritable Class CalendarForm
         Dim appointmentId As Long
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            With CalendarView().Appointments(FirstVisibleRow)
+            With CalendarView().Appointments(SelectedAppointmentIndex)
                 appointmentId = .Data
             End With
 
@@ -57,7 +55,7 @@ Partial Public NotInheritable Class CalendarForm
                     LoadAppointments(25)
                 End If
                 ScheduleDatabase.ValidateClock()
-                FirstVisibleRow = -1
+                SelectedAppointmentIndex = -1
             Else
                 MessageBox.Show(ResourceStrings.GetString(-2071583988), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
@@ -538,10 +536,10 @@ Partial Public NotInheritable Class CalendarForm
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
             ' ContactID 0 means no linked contact, so nothing opens.
-            If CLng(calendar.Appointments(FirstVisibleRow).ContactID) <> 0 Then
-                contactName = CStr(DataAccess.DataAccess.RunQuery(ResourceStrings.GetString(-2071496677) & calendar.Appointments(FirstVisibleRow).ContactID & "", QueryMode.Scalar))
+            If CLng(calendar.Appointments(SelectedAppointmentIndex).ContactID) <> 0 Then
+                contactName = CStr(DataAccess.DataAccess.RunQuery(ResourceStrings.GetString(-2071496677) & calendar.Appointments(SelectedAppointmentIndex).ContactID & "", QueryMode.Scalar))
                 contactForm.Show()
-                contactForm.LoadRecord(calendar.Appointments(FirstVisibleRow).ContactID, contactName)
+                contactForm.LoadRecord(calendar.Appointments(SelectedAppointmentIndex).ContactID, contactName)
             End If
         Catch ex As System.Exception
             MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)

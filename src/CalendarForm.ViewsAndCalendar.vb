@@ -15,7 +15,7 @@ Partial Public Class CalendarForm
 #Region "Controles del DayView"
 
     ' Mensaje de evento de pasar por encima de una fecha o citas 
-    Private Sub ClearDayViewFlags(ByVal e As Object, ByVal [as] As EventArgs) Handles DayViewPanel.MouseLeave
+    Private Sub ClearDayViewFlags(ByVal sender As Object, ByVal e As EventArgs) Handles DayViewPanel.MouseLeave
         ' Leaving a date or appointment ends any add or edit in progress and disables saving.
         My.Forms.MainForm._pendingRangeSave = False
         My.Forms.MainForm._pendingAppointmentClear = False
@@ -25,20 +25,20 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------
     'Evento de la fecha seleccionada
     '--------------------------------------------------------
-    Private Sub OnAppointmentLeftClick(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AppointmentLeftClickEventArgs) Handles DayViewPanel.AppointmentLeftClick
+    Private Sub OnAppointmentLeftClick(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AppointmentLeftClickEventArgs) Handles DayViewPanel.AppointmentLeftClick
         ' Clears SuppressChange so the next selection can update SaveButton again, and drops any
         ' add or edit state on the main form.
         SuppressChange = False
         My.Forms.MainForm._pendingRangeSave = False
         My.Forms.MainForm._pendingAppointmentClear = False
         ' The index comes from the event args, not from SelectedAppointment.
-        DayViewPanel.Appointments([as].Index).ReadOnly = False
+        DayViewPanel.Appointments(e.Index).ReadOnly = False
     End Sub
 
     ''' <summary>
     ''' After a Yes this deletes the appointments of the AppSettings.LastRunTime day, not EditDate.
     ''' </summary>
-    Private Sub ConfirmGoToDay(ByVal e As Object, ByVal [as] As EventArgs) Handles ToolsMenuItem.Click
+    Private Sub ConfirmGoToDay(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenuItem.Click
         Select Case MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(AppSettings.LastRunTime, ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), _
                                     AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case DialogResult.Yes
@@ -61,7 +61,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------
     'Evento al mover el mouse fuera de la cita 
     '------------------------------------------------------------------
-    Private Sub UpdateEditButtons(ByVal e As Object, ByVal [as] As EventArgs) Handles ViewDropDownButton.DropDownOpening
+    Private Sub UpdateEditButtons(ByVal sender As Object, ByVal e As EventArgs) Handles ViewDropDownButton.DropDownOpening
         If ViewMode = 0 Then
             ' A RowSel of 0 counts as no selection, so zoom needs a row below the first one. Modes
             ' 2 and 3 leave ZoomMenuItem unchanged.
@@ -83,7 +83,7 @@ Partial Public Class CalendarForm
 
     '-------------------------------------------------------------------------
     'Visualizar Ventana de Buscar
-    Private Sub ShowInfoWindow(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem15.Click
+    Private Sub ShowInfoWindow(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem15.Click
         My.Forms.SearchForm.Mode = ResourceStrings.GetString(-2071587930)
         My.Forms.SearchForm.Show()
         My.Forms.SearchForm.TopMost = True
@@ -96,7 +96,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Tiempos de impresión
     '--------------------------------------------------------------------------------------------------
-    Private Sub PrintView(ByVal e As Object, ByVal [as] As EventArgs) Handles PrintButton.Click
+    Private Sub PrintView(ByVal sender As Object, ByVal e As EventArgs) Handles PrintButton.Click
         Try
             Dim printDocument As System.Drawing.Printing.PrintDocument
             If ViewMode = 0 Then
@@ -152,7 +152,7 @@ Partial Public Class CalendarForm
     '----------------------------------------------------------------------------------
     'Evento al seleccionar
     '----------------------------------------------------------------------------------
-    Private Sub OnAfterAppointmentSelect(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AfterAppointmentSelectEventArgs) Handles DayViewPanel.AfterAppointmentSelect
+    Private Sub OnAfterAppointmentSelect(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AfterAppointmentSelectEventArgs) Handles DayViewPanel.AfterAppointmentSelect
 
         ' The appointment becomes editable on selection regardless of SuppressChange.
         DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).ReadOnly = False
@@ -174,11 +174,11 @@ Partial Public Class CalendarForm
     '----------------------------------------------------------------------------------
     'Evento al deseleccionar
     '----------------------------------------------------------------------------------
-    Private Sub OnAfterAppointmentUnselect(ByVal e As Object, ByVal [as] As Dbi.WinControl.DayView.AfterAppointmentUnSelectEventArgs) Handles DayViewPanel.AfterAppointmentUnSelect
+    Private Sub OnAfterAppointmentUnselect(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AfterAppointmentUnSelectEventArgs) Handles DayViewPanel.AfterAppointmentUnSelect
         SaveButton.Enabled = False
     End Sub
 
-    Private Sub ShowOptionsWindow(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem2.Click
+    Private Sub ShowOptionsWindow(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem2.Click
         My.Forms.OptionsForm.Show()
     End Sub
 
@@ -188,7 +188,7 @@ Partial Public Class CalendarForm
 
     '-------------------------------------------------------------------------
     'Boton de Subir 1 día 
-    Private Sub ShowNextPeriod(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem0.Click
+    Private Sub ShowNextPeriod(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem0.Click
         'Sumar 1 dia a la fecha en la que estamos posicionados 
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))) + 1))
 
@@ -211,7 +211,7 @@ Partial Public Class CalendarForm
 
     '-------------------------------------------------------------------------
     'Boton de bajar un día
-    Private Sub ShowPreviousPeriod(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem1.Click
+    Private Sub ShowPreviousPeriod(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem1.Click
         'Bajar 1 día a la fecha en la que estamos posicionados 
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), CStr(CInt(GetSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587930), ResourceStrings.GetString(-2071583922), ResourceStrings.GetString(-2071578714))) - 1))
 
@@ -231,7 +231,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Visualiza la vista de agenda
     '--------------------------------------------------------------------------------------------------
-    Private Sub SwitchToDayView(ByVal e As Object, ByVal [as] As EventArgs) Handles GetToolButton2.Click
+    Private Sub SwitchToDayView(ByVal sender As Object, ByVal e As EventArgs) Handles GetToolButton2.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Resetting EditDate means a later OpenDateEntry gets the default Date until the
@@ -279,7 +279,7 @@ Partial Public Class CalendarForm
         End Try
     End Sub
 
-    Private Sub SwitchToMonthView(ByVal e As Object, ByVal [as] As EventArgs) Handles GetToolButton3.Click
+    Private Sub SwitchToMonthView(ByVal sender As Object, ByVal e As EventArgs) Handles GetToolButton3.Click
         Dim lx_ocalendario As dbiCalendar
 
         lx_ocalendario = CalendarView
@@ -318,7 +318,7 @@ Partial Public Class CalendarForm
         lx_ocalendario = Nothing
     End Sub
 
-    Private Sub SwitchToCompactView(ByVal e As Object, ByVal [as] As EventArgs) Handles GetToolButton4.Click
+    Private Sub SwitchToCompactView(ByVal sender As Object, ByVal e As EventArgs) Handles GetToolButton4.Click
         Dim lx_ocalendario As dbiCalendar
 
         Try
@@ -359,7 +359,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Metodo que visualiza el ToolTip de una cita (appointment)
     '--------------------------------------------------------------------------------------------------
-    Private Sub ShowAppointmentTooltip(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.AppointmentItemEventArgs) Handles CalendarView.AppointmentItemMouseEnter
+    Private Sub ShowAppointmentTooltip(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.AppointmentItemEventArgs) Handles CalendarView.AppointmentItemMouseEnter
         Dim lx_popup As String
         Try
             ' The timer is stopped while both tooltips are cleared and restarted after Show, so
@@ -370,9 +370,9 @@ Partial Public Class CalendarForm
             SetToolTip1.Hide(CalendarView)
             SetToolTip2.RemoveAll()
             SetToolTip2.Hide(CalendarView)
-            SetToolTip1.ToolTipTitle = [as].AppointmentItem.Text
-            lx_popup = ResourceStrings.GetString(-2071496228) & [as].AppointmentItem.Start.ToString(ResourceStrings.GetString(-2071569924))
-            lx_popup = lx_popup & ResourceStrings.GetString(-2071496210) & [as].AppointmentItem.End.ToString(ResourceStrings.GetString(-2071569924))
+            SetToolTip1.ToolTipTitle = e.AppointmentItem.Text
+            lx_popup = ResourceStrings.GetString(-2071496228) & e.AppointmentItem.Start.ToString(ResourceStrings.GetString(-2071569924))
+            lx_popup = lx_popup & ResourceStrings.GetString(-2071496210) & e.AppointmentItem.End.ToString(ResourceStrings.GetString(-2071569924))
             SetToolTip1.Show(lx_popup, CalendarView)
             GetTimer1.Enabled = True
         Catch ex As Exception
@@ -388,14 +388,14 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Editar una cita del calendario 
     '--------------------------------------------------------------------------------------------------
-    Private Sub OnAppointmentDoubleClick(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.AppointmentItemEventArgs) Handles CalendarView.AppointmentItemDoubleClick
+    Private Sub OnAppointmentDoubleClick(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.AppointmentItemEventArgs) Handles CalendarView.AppointmentItemDoubleClick
         _isAppointmentClickBusy = True
 
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Data is the same value the delete handlers append to their commands, converted to
             ' Long here.
-            ScheduleDatabase.LoadRecordForm(CLng([as].AppointmentItem.Data), 0)
+            ScheduleDatabase.LoadRecordForm(CLng(e.AppointmentItem.Data), 0)
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
                             AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -408,7 +408,7 @@ Partial Public Class CalendarForm
     '--------------------------------------------------------------------------------------------------
     'Mostrar las citas del día seleccionado
     '--------------------------------------------------------------------------------------------------
-    Private Sub ShowDayTooltip(ByVal e As Object, ByVal [as] As Dbi.WinControl.Calendar.ArrowIndicatorClickEventArgs) Handles CalendarView.ArrowIndicatorClick
+    Private Sub ShowDayTooltip(ByVal sender As Object, ByVal e As Dbi.WinControl.Calendar.ArrowIndicatorClickEventArgs) Handles CalendarView.ArrowIndicatorClick
         Dim lx_popup As String = String.Empty
 
         Dim lx_appt As dbiAppointmentItem
@@ -429,23 +429,23 @@ Partial Public Class CalendarForm
                 ' An appointment belongs to the day if it starts on it, ends on it or spans it.
                 ' lx_multileft is True only when the appointment starts and ends on that day, and
                 ' that picks the first time format below.
-                If lx_appt.Start.Date = [as].Date Then
+                If lx_appt.Start.Date = e.Date Then
 
                     lx_mult = True
-                    If lx_appt.End.Date = [as].Date Then
+                    If lx_appt.End.Date = e.Date Then
                         lx_multileft = True
                     Else
                         lx_multileft = False
                     End If
                 Else
-                    If lx_appt.End.Date = [as].Date Then
+                    If lx_appt.End.Date = e.Date Then
 
                         lx_mult = True
                         lx_multileft = False
                     Else
                         ' An appointment from Monday 22:00 to Wednesday 02:00 matches Tuesday only
                         ' through this branch, and uses the second format.
-                        If lx_appt.Start.Date < [as].Date And lx_appt.End.Date > [as].Date Then
+                        If lx_appt.Start.Date < e.Date And lx_appt.End.Date > e.Date Then
 
                             lx_mult = True
                             lx_multileft = False
@@ -470,7 +470,7 @@ Partial Public Class CalendarForm
                 End If
             Next lx_appt
             ' If no appointment matches, lx_popup is still empty when shown.
-            SetToolTip2.ToolTipTitle = ResourceStrings.GetString(-2071496433) & [as].Date.ToLongDateString
+            SetToolTip2.ToolTipTitle = ResourceStrings.GetString(-2071496433) & e.Date.ToLongDateString
             SetToolTip2.Show(lx_popup, CalendarView)
             GetTimer1.Enabled = True
         Catch ex As Exception
@@ -487,7 +487,7 @@ Partial Public Class CalendarForm
     ''--------------------------------------------------------------------------------------------------
     'Quitar ToolTip que esta apareciendo por el Evento MouseLeave
     '--------------------------------------------------------------------------------------------------
-    Private Sub HideTooltips(ByVal e As Object, ByVal [as] As EventArgs) Handles CalendarView.MouseLeave, GetTimer1.Tick
+    Private Sub HideTooltips(ByVal sender As Object, ByVal e As EventArgs) Handles CalendarView.MouseLeave, GetTimer1.Tick
         ' Uses the same clearing sequence that starts both tooltip handlers.
         GetTimer1.Enabled = False
         SetToolTip1.RemoveAll()
@@ -498,7 +498,7 @@ Partial Public Class CalendarForm
 
     ''--------------------------------------------------------------------------------------------------
     'Agregar una cita en la fecha seleccionada del calendario
-    Private Sub OpenDateEntry(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem3.Click
+    Private Sub OpenDateEntry(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem3.Click
         Dim lx_agregarcitas As BookingForm
         lx_agregarcitas = New BookingForm
         Try
@@ -525,38 +525,38 @@ Partial Public Class CalendarForm
 #Region "Clicks Derechos Calendario"
     '============================================
     'Evento para visualizar le menu del calendario
-    Private Sub HandleCalendarMouseDown(ByVal e As Object, ByVal [as] As MouseEventArgs) Handles CalendarView.MouseDown
+    Private Sub HandleCalendarMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CalendarView.MouseDown
         Dim lx_calendario As dbiCalendar
 
         Try
             lx_calendario = CalendarView
             ' A negative index means the click missed every appointment.
-            FirstVisibleRow = lx_calendario.AppointmentAt([as].X, [as].Y)
+            SelectedAppointmentIndex = lx_calendario.AppointmentAt(e.X, e.Y)
             'Dia seleccionado
-            EditDate = lx_calendario.DateAt([as].X, [as].Y).Date
-            ' If the click gives the default Date, the menu is not set up. FirstVisibleRow has
+            EditDate = lx_calendario.DateAt(e.X, e.Y).Date
+            ' If the click gives the default Date, the menu is not set up. SelectedAppointmentIndex has
             ' already been updated by then.
             If EditDate = Nothing Then
                 Exit Sub
             End If
             'BOTON DERECHO
-            If [as].Button = MouseButtons.Right Then
+            If e.Button = MouseButtons.Right Then
                 'click derecho sobre una cita (appointment)
-                If FirstVisibleRow >= 0 Then
+                If SelectedAppointmentIndex >= 0 Then
                     SetContextMenu1.Items(ResourceStrings.GetString(-2071504626)).Enabled = True '**agregar Cita
                     ' Editing is offered only for appointments with a ContactID, the same rule
                     ' that enables SaveButton in the day view.
-                    If lx_calendario.Appointments(FirstVisibleRow).ContactID <> String.Empty Then
+                    If lx_calendario.Appointments(SelectedAppointmentIndex).ContactID <> String.Empty Then
                         SetContextMenu1.Items(ResourceStrings.GetString(-2071504585)).Enabled = True '**Editar Cita
                     Else
                         SetContextMenu1.Items(ResourceStrings.GetString(-2071504585)).Enabled = False '**Editar Cita
                     End If
                     SetContextMenu1.Items(ResourceStrings.GetString(-2071504561)).Enabled = True '**Eliminar Cita
                     SetContextMenu1.Items(ResourceStrings.GetString(-2071504705)).Enabled = True '**Enviar correo
-                    AppSettings.CurrentUser = lx_calendario.Appointments(FirstVisibleRow).Text
+                    AppSettings.CurrentUser = lx_calendario.Appointments(SelectedAppointmentIndex).Text
                 Else 'click derecho sobre un dia sin cita (appointment)
                     ' On an empty day all four items are disabled, including adding. Only a right
-                    ' click changes the menu, while any button updates FirstVisibleRow and
+                    ' click changes the menu, while any button updates SelectedAppointmentIndex and
                     ' EditDate.
                     SetContextMenu1.Items(ResourceStrings.GetString(-2071504626)).Enabled = False '**agregar Cita
                     SetContextMenu1.Items(ResourceStrings.GetString(-2071504585)).Enabled = False '**Editar Cita
@@ -573,11 +573,11 @@ Partial Public Class CalendarForm
 
     ''--------------------------------------------------------------------------------------------------
     'Mostrar contacto de la cita
-    Private Sub OpenSelectedAppointment2(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem4.Click
+    Private Sub OpenSelectedAppointment2(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem4.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             ' Uses the index from the last mouse down rather than a fresh hit test.
-            ScheduleDatabase.LoadRecordForm(CLng(CalendarView.Appointments(FirstVisibleRow).Data), 0)
+            ScheduleDatabase.LoadRecordForm(CLng(CalendarView.Appointments(SelectedAppointmentIndex).Data), 0)
         Catch ex As Exception
             MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & "", _
                             AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -589,20 +589,20 @@ Partial Public Class CalendarForm
     ''--------------------------------------------------------------------------------------------------
     'Borrar la cita seleccionada del calendario
     '-----------------------------------------------------------------------------------------------
-    Private Sub DeleteSelectedAppointment(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem6.Click
+    Private Sub DeleteSelectedAppointment(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem6.Click
         Dim lx_calendario As dbiCalendar
 
         lx_calendario = CalendarView
         ' Nothing happens when the last mouse down missed every appointment.
-        If FirstVisibleRow >= 0 Then
-            Select Case MessageBox.Show(ResourceStrings.GetString(-2071496401) & lx_calendario.Appointments(FirstVisibleRow).Text & ResourceStrings.GetString(-2071566447), _
+        If SelectedAppointmentIndex >= 0 Then
+            Select Case MessageBox.Show(ResourceStrings.GetString(-2071496401) & lx_calendario.Appointments(SelectedAppointmentIndex).Text & ResourceStrings.GetString(-2071566447), _
                               AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 Case DialogResult.Yes
                     Try
                         Me.Cursor = Cursors.WaitCursor
                         ' Success means exactly one affected row. Any other count shows the
-                        ' failure message and leaves FirstVisibleRow as it was.
-                        If DataAccess.DataAccess.ExecuteCommand(ResourceStrings.GetString(-2071516787) & CStr(CLng(lx_calendario.Appointments(FirstVisibleRow).Data)) & "", QueryMode.Execute, "") = 1 Then
+                        ' failure message and leaves SelectedAppointmentIndex as it was.
+                        If DataAccess.DataAccess.ExecuteCommand(ResourceStrings.GetString(-2071516787) & CStr(CLng(lx_calendario.Appointments(SelectedAppointmentIndex).Data)) & "", QueryMode.Execute, "") = 1 Then
                             ' Every view other than 2 reloads with 25 here, including the day and
                             ' grid views.
                             If ViewMode = 2 Then
@@ -610,9 +610,9 @@ Partial Public Class CalendarForm
                             Else
                                 LoadAppointments(25)
                             End If
-                            ' FirstVisibleRow is reset after the reload so the old index is not
+                            ' SelectedAppointmentIndex is reset after the reload so the old index is not
                             ' reused. Reminders are rescheduled before the clock is validated.
-                            FirstVisibleRow = -1
+                            SelectedAppointmentIndex = -1
                             ScheduleDatabase.ScheduleReminders()
                             ScheduleDatabase.ValidateClock()
                         Else
@@ -635,7 +635,7 @@ Partial Public Class CalendarForm
 
 
     'Borrar todas las citas del día seleccionado  
-    Private Sub CreateAppointmentOnDate(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem7.Click
+    Private Sub CreateAppointmentOnDate(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click
         Select Case MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(EditDate, ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), _
                                         AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case DialogResult.Yes
@@ -657,14 +657,14 @@ Partial Public Class CalendarForm
 
     ''--------------------------------------------------------------------------------------------------
     'Borra cita individual seleccionada del calendario
-    Private Sub DeleteAppointmentByData(ByVal e As Object, ByVal [as] As EventArgs) Handles GetMenuItem9.Click
+    Private Sub DeleteAppointmentByData(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem9.Click
         Dim lx_calendar_id As Long
 
         Try
             Me.Cursor = Cursors.WaitCursor
-            ' Uses FirstVisibleRow from the last calendar mouse down. Data is converted to Long
+            ' Uses SelectedAppointmentIndex from the last calendar mouse down. Data is converted to Long
             ' before it goes into the command text.
-            lx_calendar_id = CalendarView.Appointments(FirstVisibleRow).Data
+            lx_calendar_id = CalendarView.Appointments(SelectedAppointmentIndex).Data
             ' Uses the same one-row success rule as DeleteSelectedAppointment, with its own
             ' command and message.
             If DataAccess.DataAccess.ExecuteCommand(ResourceStrings.GetString(-2071509313) & CStr(lx_calendar_id) & "", QueryMode.Execute, "") = 1 Then
@@ -676,7 +676,7 @@ Partial Public Class CalendarForm
                     LoadAppointments(25)
                 End If
                 ScheduleDatabase.ValidateClock()
-                FirstVisibleRow = -1
+                SelectedAppointmentIndex = -1
             Else
                 MessageBox.Show(ResourceStrings.GetString(-2071583988), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If

@@ -11,12 +11,12 @@ Partial Public NotInheritable Class CalendarForm
     ''' </summary>
     Public ColumnIndex As Integer
     Public ViewMode As Integer
-    Public FirstVisibleRow As Integer
-    Public LastVisibleRow As Integer
-    Public EndMinute As Integer
-    Public CompletedCount As Integer
+    Public SelectedAppointmentIndex As Integer
+    Public SelectionStartMinute As Integer
+    Public SelectionEndMinute As Integer
+    Public SelectedColumn As Integer
     Public RangeStartMinute As Integer
-    Public FontSizeStep As Integer
+    Public RangeEndMinute As Integer
     Public RangeStartDate As Double
     Public RangeEndDate As Double
     ''' <summary>

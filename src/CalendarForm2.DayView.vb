@@ -12,7 +12,7 @@ Partial Public NotInheritable Class CalendarForm2
     ''' </summary>
     Private Shadows TextChanged As Boolean
 
-    Private Sub ShowDayView(ByVal e As Object, ByVal av As System.EventArgs) Handles ToolbarButton10.Click
+    Private Sub ShowDayView(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolbarButton10.Click
         ViewMode = enumVista.enuVDia
         SaveSetting(ResourceStrings.GetString(-2071585107), ResourceStrings.GetString(-2071587902), ResourceStrings.GetString(-2071583556), ResourceStrings.GetString(-2071588053))
         SavedDate = Nothing
@@ -32,59 +32,59 @@ Partial Public NotInheritable Class CalendarForm2
         End With
         Call LoadDayView()
     End Sub
-    Private Sub OnAfterAppointmentChange(ByVal e As System.Object, ByVal av As AfterAppointmentChangeEventArgs) Handles DayView.AfterAppointmentChange
+    Private Sub OnAfterAppointmentChange(ByVal sender As System.Object, ByVal e As AfterAppointmentChangeEventArgs) Handles DayView.AfterAppointmentChange
         AppointmentMoved = True
     End Sub
-    Private Sub OnAppointmentDoubleClick(ByVal e As System.Object, ByVal av As AppointmentDoubleClickEventArgs) Handles DayView.AppointmentDoubleClick
+    Private Sub OnAppointmentDoubleClick(ByVal sender As System.Object, ByVal e As AppointmentDoubleClickEventArgs) Handles DayView.AppointmentDoubleClick
         ' This uses the index stored by OnDayViewMouseClick, not the event arguments.
         EntryOperations.LoadEntryIntoForm(CLng(Me.GetDayView().Appointments(SelectedAppointmentIndex).Data), 0)
         ' Setting -1 clears the selection after the entry is loaded.
         Me.GetDayView().SelectedAppointment = -1
     End Sub
-    Private Sub OnAppointmentLeftClick(ByVal e As System.Object, ByVal av As AppointmentLeftClickEventArgs) Handles DayView.AppointmentLeftClick
+    Private Sub OnAppointmentLeftClick(ByVal sender As System.Object, ByVal e As AppointmentLeftClickEventArgs) Handles DayView.AppointmentLeftClick
         IsAdding = False
         Try
-            ' Exceptions here are ignored, for example when av.Index has no matching appointment.
-            Me.GetDayView().Appointments(av.Index).ReadOnly = False
+            ' Exceptions here are ignored, for example when e.Index has no matching appointment.
+            Me.GetDayView().Appointments(e.Index).ReadOnly = False
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub OnAppointmentTextChange(ByVal e As System.Object, ByVal av As AppointmentTextChangeEventArgs) Handles DayView.AppointmentTextChange
+    Private Sub OnAppointmentTextChange(ByVal sender As System.Object, ByVal e As AppointmentTextChangeEventArgs) Handles DayView.AppointmentTextChange
         TextChanged = True
         Try
-            If Not IsNothing(av.Appointment) Then
+            If Not IsNothing(e.Appointment) Then
                 ' Appointments whose Data is 0 are saved with mode 1 once their text is longer
                 ' than one character. All others are saved with mode 0 on every text change.
-                If av.Appointment.Data = 0 Then
-                    If av.Appointment.Text.Length > 1 Then
-                        SaveAppointment(av.Index, 1)
+                If e.Appointment.Data = 0 Then
+                    If e.Appointment.Text.Length > 1 Then
+                        SaveAppointment(e.Index, 1)
                     End If
                 Else
-                    SaveAppointment(av.Index, 0)
+                    SaveAppointment(e.Index, 0)
                 End If
             End If
         Catch : MessageBox.Show(ResourceStrings.GetString(-2071570218), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End Try
     End Sub
-    Private Sub OnBeforeAppointmentAdd(ByVal e As System.Object, ByVal av As BeforeAppointmentAddEventArgs) Handles DayView.BeforeAppointmentAdd
+    Private Sub OnBeforeAppointmentAdd(ByVal sender As System.Object, ByVal e As BeforeAppointmentAddEventArgs) Handles DayView.BeforeAppointmentAdd
         IsAdding = True
     End Sub
-    Private Sub OnBeforeAppointmentChange(ByVal e As System.Object, ByVal av As BeforeAppointmentChangeEventArgs) Handles DayView.BeforeAppointmentChange
+    Private Sub OnBeforeAppointmentChange(ByVal sender As System.Object, ByVal e As BeforeAppointmentChangeEventArgs) Handles DayView.BeforeAppointmentChange
         ' The change is saved only when no add is under way, the text has not been edited, and a
         ' move has been flagged.
         If Not IsAdding And Not TextChanged And AppointmentMoved Then
-            av.AllowChange = True
-            SaveAppointment(av.Index, 0)
+            e.AllowChange = True
+            SaveAppointment(e.Index, 0)
         End If
     End Sub
-    Private Sub OnDayViewMouseClick(ByVal e As Object, ByVal av As MouseEventArgs) Handles DayView.MouseClick
+    Private Sub OnDayViewMouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DayView.MouseClick
         With Me.GetDayView()
             ' A negative index means no appointment was hit, and the menu handlers check for this
             ' with >= 0.
-            SelectedAppointmentIndex = .AppointmentAt(av.X, av.Y)
-            ClickedDateTime = .DateTimeAt(av.X, av.Y)
+            SelectedAppointmentIndex = .AppointmentAt(e.X, e.Y)
+            ClickedDateTime = .DateTimeAt(e.X, e.Y)
 
-            If av.Button = MouseButtons.Right Then
+            If e.Button = MouseButtons.Right Then
                 If SelectedAppointmentIndex >= 0 Then
                     Me.GetOpenItem().Enabled = True
                     Me.GetDeleteItem().Enabled = True
@@ -95,7 +95,7 @@ Partial Public NotInheritable Class CalendarForm2
             End If
         End With
     End Sub
-    Private Sub OpenNewAppointment2(ByVal e As Object, ByVal av As System.EventArgs) Handles NewItem.Click
+    Private Sub OpenNewAppointment2(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewItem.Click
         Dim ap As EntryForm = New EntryForm
         ' The form is shown before it is filled, and any failure while filling it is ignored,
         ' leaving the form open.
@@ -108,10 +108,10 @@ Partial Public NotInheritable Class CalendarForm2
             ap.BodyText.Focus()
         Catch : End Try
     End Sub
-    Private Sub OpenSelectedAppointment(ByVal e As Object, ByVal av As System.EventArgs) Handles OpenItem.Click
+    Private Sub OpenSelectedAppointment(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenItem.Click
         If SelectedAppointmentIndex >= 0 Then EntryOperations.LoadEntryIntoForm(CLng(Me.GetDayView().Appointments(SelectedAppointmentIndex).Data), 0)
     End Sub
-    Private Sub DeleteSelectedAppointment2(ByVal e As Object, ByVal av As System.EventArgs) Handles DeleteItem.Click
+    Private Sub DeleteSelectedAppointment2(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             If SelectedAppointmentIndex >= 0 Then
@@ -135,34 +135,34 @@ Partial Public NotInheritable Class CalendarForm2
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub ShowHelp(ByVal e As Object, ByVal av As System.EventArgs) Handles ToolbarButton8.Click
+    Private Sub ShowHelp(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolbarButton8.Click
         My.Forms.HelpWindow.HelpTopic = ResourceStrings.GetString(-2071584768) : My.Forms.HelpWindow.Show() : My.Forms.HelpWindow.TopMost = True
     End Sub
-    Private Sub OnAfterTimeSelect(ByVal e As System.Object, ByVal av As AfterTimeSelectEventArgs) Handles DayView.AfterTimeSelect
-        SelectionStart = av.Start : SelectionEnd = av.End
+    Private Sub OnAfterTimeSelect(ByVal sender As System.Object, ByVal e As AfterTimeSelectEventArgs) Handles DayView.AfterTimeSelect
+        SelectionStart = e.Start : SelectionEnd = e.End
     End Sub
-    Private Sub OnFormShown(ByVal e As Object, ByVal av As System.EventArgs) Handles Me.Shown
+    Private Sub OnFormShown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' SkipLoad suppresses one load and is then reset, so only the next Shown event is skipped.
-        If Not SkipLoad Then ShowDayView(e, av)
+        If Not SkipLoad Then ShowDayView(sender, e)
         SkipLoad = False
     End Sub
-    Private Sub HideTooltips(ByVal e As Object, ByVal av As System.EventArgs) Handles Timer1.Tick
+    Private Sub HideTooltips(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Timer1 is stopped before both tooltips are cleared and hidden from the calendar.
         Me.GetTimer1().Enabled = False
         Me.GetToolTip1().RemoveAll() : Me.GetToolTip1().Hide(Me.GetCalendar())
         Me.GetToolTip2().RemoveAll() : Me.GetToolTip2().Hide(Me.GetCalendar())
     End Sub
-    Private Sub OnGridMouseWheel(ByVal e As Object, ByVal av As MouseEventArgs) Handles Grid.MouseWheel
+    Private Sub OnGridMouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Grid.MouseWheel
         With Me.GetGrid()
-            Dim ap As Integer = av.Delta
+            Dim ap As Integer = e.Delta
             ' Each wheel event moves the grid by exactly one row, whatever the size of Delta. A
             ' negative Delta scrolls down.
             If ap < 0 Then .TopRow += 1
             If ap > 0 Then .TopRow -= 1
         End With
     End Sub
-    Private Sub OnReservedEventOne(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub OnReservedEventOne(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
-    Private Sub OnReservedEventTwo(ByVal e As Object, ByVal av As System.EventArgs)
+    Private Sub OnReservedEventTwo(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 End Class

@@ -335,7 +335,7 @@ Public NotInheritable Class SearchForm
     ''' Places the dialog at the top-left and fills cboGrupos from the Grupos table. Any error is
     ''' swallowed, leaving the list empty or partly filled, and then no group can be chosen.
     ''' </summary>
-    Private Sub Buscar_Load(ByVal e As Object, ByVal Args As System.EventArgs) Handles MyBase.Load
+    Private Sub Buscar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Colocar la ventana en la esquina superior izquierda
         Me.Left = 5
@@ -380,7 +380,7 @@ Public NotInheritable Class SearchForm
         End Try
     End Sub
 
-    Private Sub btnSalir_Click(ByVal e As Object, ByVal Args As System.EventArgs) Handles btnSalir.Click
+    Private Sub btnSalir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub
 
@@ -390,7 +390,7 @@ Public NotInheritable Class SearchForm
     ''' reads cboCampos and txtTexto, but with no field selected the combo text is empty and no word
     ''' filter applies.
     ''' </summary>
-    Private Sub btnVer_Click(ByVal e As Object, ByVal Args As System.EventArgs) Handles btnVer.Click
+    Private Sub btnVer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVer.Click
 
         'Realizar la búsqueda según criterio
         If Me.chbGrupo.Checked = True And Me.cboGrupos.SelectedIndex = -1 Then
@@ -423,32 +423,32 @@ Public NotInheritable Class SearchForm
     ''' Unticking clears the selection, so RunSearch reads empty group text and drops the group
     ''' filter.
     ''' </summary>
-    Private Sub chbGrupo_CheckedChanged(ByVal e As Object, ByVal Args As System.EventArgs) Handles chbGrupo.CheckedChanged
+    Private Sub chbGrupo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbGrupo.CheckedChanged
         If Me.chbGrupo.Checked = False Then Me.cboGrupos.SelectedIndex = -1
     End Sub
 
     ''' <summary>
     ''' Unticking clears the field, so cboCampos.Text is empty and every word variable stays empty.
     ''' </summary>
-    Private Sub chbCampo_CheckedChanged(ByVal e As Object, ByVal Args As System.EventArgs) Handles chbCampo.CheckedChanged
+    Private Sub chbCampo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbCampo.CheckedChanged
         If Me.chbCampo.Checked = False Then Me.cboCampos.SelectedIndex = -1
     End Sub
 
     ''' <summary>
     ''' Picking a group ticks the box, so the check in btnVer_Click applies to it.
     ''' </summary>
-    Private Sub cboGrupos_SelectedIndexChanged(ByVal e As Object, ByVal Args As System.EventArgs) Handles cboGrupos.SelectedIndexChanged
+    Private Sub cboGrupos_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboGrupos.SelectedIndexChanged
         If Me.cboGrupos.SelectedIndex <> -1 Then Me.chbGrupo.Checked = True
     End Sub
 
     ''' <summary>
     ''' Picking a field ticks the box, so btnVer_Click then requires text.
     ''' </summary>
-    Private Sub cboCampos_SelectedIndexChanged(ByVal e As Object, ByVal Args As System.EventArgs) Handles cboCampos.SelectedIndexChanged
+    Private Sub cboCampos_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCampos.SelectedIndexChanged
         If Me.cboCampos.SelectedIndex <> -1 Then Me.chbCampo.Checked = True
     End Sub
 
-    Private Sub btnAyuda_Click(ByVal e As Object, ByVal Args As System.EventArgs) Handles btnAyuda.Click
+    Private Sub btnAyuda_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAyuda.Click
         ' Opens the help file's index at the search-criteria keyword.
         Help.ShowHelp(Me, "AgendaObreren.chm", HelpNavigator.KeywordIndex, "OPCIONAL-CO_Criterios_Busqueda")
     End Sub

@@ -240,7 +240,7 @@ Public Class EditorTests
         Assert.Equal(Today.ToOADate, view.RangeStartDate)
         Assert.Equal(Today.AddDays(3).ToOADate, view.RangeEndDate)
         Assert.Equal(9 * 60 + 30, view.RangeStartMinute)
-        Assert.Equal(11 * 60, view.FontSizeStep)
+        Assert.Equal(11 * 60, view.RangeEndMinute)
         dialog.Close()
     End Sub
 
@@ -258,7 +258,7 @@ Public Class EditorTests
         Assert.Empty(boxes)
         Assert.True(dialog.DaysOption.Checked)
         Assert.Equal(0, FormNames.wWelvaren.RangeStartMinute)
-        Assert.Equal(1439, FormNames.wWelvaren.FontSizeStep)
+        Assert.Equal(1439, FormNames.wWelvaren.RangeEndMinute)
         dialog.Close()
     End Sub
 

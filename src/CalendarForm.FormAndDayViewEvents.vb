@@ -1,11 +1,11 @@
 Partial Public Class CalendarForm
    Inherits System.Windows.Forms.Form
 
-   Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+   Private Sub HandleFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
       AppSettings.IsAppointmentsViewOpen = False
    End Sub
 
-   Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+   Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
       ' Closing this form also closes the reminder and details forms and stops Timer2.
       My.Forms.ReminderForm.Close()
       My.Forms.DetailsForm.Close()
@@ -13,7 +13,7 @@ Partial Public Class CalendarForm
    End Sub
 
    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-      ' IsAppointmentsViewOpen stays true while this form is open and is cleared in OnFormClosed.
+      ' IsAppointmentsViewOpen stays true while this form is open and is cleared in HandleFormClosed.
       AppSettings.IsAppointmentsViewOpen = True
       With GetResultGrid()
          ' Each style is added to the grid by name. GridStyle only keeps the last one added. The

@@ -203,7 +203,7 @@ Partial Public NotInheritable Class CalendarForm2
 #End Region
 
 #Region "Personal Methods"
-    Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub HandleFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' This undoes the IsRemindersViewOpen = True set in OnFormLoad.
         AppSettings.IsRemindersViewOpen = False
     End Sub
@@ -212,7 +212,7 @@ Partial Public NotInheritable Class CalendarForm2
 
 #Region "Control Methods"
 
-    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         My.Forms.GetPopupForm().Close()
         ' The timers are stopped so that neither one fires while the form is closing.
         Me.GetTimer1().Enabled = False

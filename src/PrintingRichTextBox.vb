@@ -9,22 +9,22 @@ Public NotInheritable Class PrintingRichTextBox
 	Inherits RichTextBox
 
 	<StructLayout(LayoutKind.Sequential)> _
-	Private Structure Offset
-		Public X As Int32
-		Public Y As Int32
+	Private Structure CHARRANGE
+		Public cpMin As Int32
+		Public cpMax As Int32
 	End Structure
 
 	<StructLayout(LayoutKind.Sequential)> _
-	Private Structure PrintInfo
-		Public Hdc As IntPtr
-		Public HdcCopy As IntPtr
-		Public MarginBounds As TwipsRect
-		Public PageBounds As TwipsRect
-		Public Origin As Offset
+	Private Structure FORMATRANGE
+		Public hdc As IntPtr
+		Public hdcTarget As IntPtr
+		Public rc As RECT
+		Public rcPage As RECT
+		Public chrg As CHARRANGE
 	End Structure
 
 	<StructLayout(LayoutKind.Sequential)> _
-	Private Structure TwipsRect
+	Private Structure RECT
 		Public Left As Int32
 		Public Top As Int32
 		Public Right As Int32
@@ -47,12 +47,12 @@ Public NotInheritable Class PrintingRichTextBox
 	Public Function PrintRichText(ByVal charFrom As Int32, ByVal charTo As Int32, ByVal e As System.Drawing.Printing.PrintPageEventArgs) As Int32
 
 		'Indicate character from to character to 
-		Dim charRange As Offset = New Offset()
-		charRange.X = charFrom
-		charRange.Y = charTo
+		Dim charRange As CHARRANGE = New CHARRANGE()
+		charRange.cpMin = charFrom
+		charRange.cpMax = charTo
 
 		'Calculate the area to render and print 
-		Dim rectToPrint As TwipsRect = New TwipsRect()
+		Dim rectToPrint As RECT = New RECT()
 		' Hundredths of an inch times 14.4 give twips, e.g. a 100 margin becomes 1440.
 		rectToPrint.Top = CInt(e.MarginBounds.Top * anInch)
 		rectToPrint.Bottom = CInt(e.MarginBounds.Bottom * anInch)
@@ -60,7 +60,7 @@ Public NotInheritable Class PrintingRichTextBox
 		rectToPrint.Right = CInt(e.MarginBounds.Right * anInch)
 
 		'Calculate the size of the page 
-		Dim rectPage As TwipsRect = New TwipsRect()
+		Dim rectPage As RECT = New RECT()
 		rectPage.Top = CInt(e.PageBounds.Top * anInch)
 		rectPage.Bottom = CInt(e.PageBounds.Bottom * anInch)
 		rectPage.Left = CInt(e.PageBounds.Left * anInch)
@@ -69,12 +69,12 @@ Public NotInheritable Class PrintingRichTextBox
 		' This handle must be released before the Graphics object is used again.
 		Dim hdc As IntPtr = e.Graphics.GetHdc()
 
-		Dim fmtRange As PrintInfo = New PrintInfo()
-		fmtRange.Origin = charRange
-		fmtRange.Hdc = hdc                   'Use the same DC for measuring and rendering
-		fmtRange.HdcCopy = hdc               'Point at printer hDC
-		fmtRange.MarginBounds = rectToPrint  'Indicate the area on page to print
-		fmtRange.PageBounds = rectPage       'Indicate size of page
+		Dim fmtRange As FORMATRANGE = New FORMATRANGE()
+		fmtRange.chrg = charRange
+		fmtRange.hdc = hdc                   'Use the same DC for measuring and rendering
+		fmtRange.hdcTarget = hdc               'Point at printer hDC
+		fmtRange.rc = rectToPrint  'Indicate the area on page to print
+		fmtRange.rcPage = rectPage       'Indicate size of page
 
 		Dim res As IntPtr = IntPtr.Zero
 		Dim wpar As IntPtr = IntPtr.Zero

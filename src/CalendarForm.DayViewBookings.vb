@@ -6,7 +6,7 @@ Partial Public NotInheritable Class CalendarForm
     '********************************************************************************************************************************
     '* CONTROLS ON BUTTONS AND MNU EVENTS
     '********************************************************************************************************************************
-    Private Sub DeleteFromProgramMonth(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenuItem.Click
+    Private Sub DeleteFromProgramMonth(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteFromProgramMonthMenuItem.Click
         If MessageBox.Show("Confirm the operation for the month of " & Format(AppSettings.LastRunTime, "MMMM yyyy") & "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -23,7 +23,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub DeleteFromProgramYear(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
+    Private Sub DeleteFromProgramYear(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteFromProgramYearMenuItem.Click
         If MessageBox.Show("Confirm the operation for the year " & Format(AppSettings.LastRunTime, "yyyy") & "?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Try
                 Cursor = Cursors.WaitCursor 'wait cursor
@@ -39,7 +39,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub DeleteAppointment(ByVal sender As Object, ByVal e As EventArgs) Handles ContactMenuItem.Click
+    Private Sub DeleteAppointment(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteAppointmentMenuItem.Click
         Dim cm As New OleDbCommand
 
         If MessageBox.Show("Would you like to really delete all appointments?", AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -100,11 +100,11 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub OnDeleteAppointmentClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem28.Click
+    Private Sub OnDeleteAppointmentClick(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteAppointmentSubmenuItem.Click
         DeleteAppointment(sender, e)
     End Sub
 
-    Private Sub OpenSelectedAppointment(ByVal sender As Object, ByVal e As EventArgs) Handles NewMenuItem.Click
+    Private Sub OpenSelectedAppointment(ByVal sender As Object, ByVal e As EventArgs) Handles OpenSelectedAppointmentMenuItem.Click
         Try
             Cursor = Cursors.WaitCursor 'wait cursor
             ' This uses AppSettings.SelectedIndex, which the bulk delete sets to -1. Any exception
@@ -128,7 +128,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub AddDayBooking(ByVal sender As Object, ByVal e As EventArgs) Handles PasteMenuItem.Click
+    Private Sub AddDayBooking(ByVal sender As Object, ByVal e As EventArgs) Handles AddDayBookingMenuItem.Click
         Dim Data As Double
         Dim reader As OleDbDataReader
         Dim rowsChanged As Integer
@@ -177,7 +177,7 @@ Partial Public NotInheritable Class CalendarForm
         End With
     End Sub
 
-    Private Sub AddTimedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteMenuItem.Click
+    Private Sub AddTimedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles AddTimedBookingMenuItem.Click
         Dim Data As Double
         Dim reader As OleDbDataReader
         Dim rowsChanged As Integer
@@ -229,7 +229,7 @@ Partial Public NotInheritable Class CalendarForm
         End With
     End Sub
 
-    Private Sub AddSlotBooking(ByVal sender As Object, ByVal e As EventArgs) Handles ReportMenuItem.Click
+    Private Sub AddSlotBooking(ByVal sender As Object, ByVal e As EventArgs) Handles AddSlotBookingMenuItem.Click
         Try
             Dim Minutes As Integer
             Dim Data As Double
@@ -254,7 +254,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub AddRangeBookings(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem29.Click
+    Private Sub AddRangeBookings(ByVal sender As Object, ByVal e As EventArgs) Handles AddRangeBookingsMenuItem.Click
         Dim Data As Double
         Dim reader As OleDbDataReader
         Dim rowsChanged As Integer
@@ -332,7 +332,7 @@ Partial Public NotInheritable Class CalendarForm
         End If
     End Sub
 
-    Private Sub DeleteSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles ReplaceMenuItem.Click
+    Private Sub DeleteSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteSelectedBookingMenuItem.Click
         Try
             Cursor = Cursors.WaitCursor 'wait cursor
             Dim Id As Long = DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Data
@@ -354,7 +354,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub CancelSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem30.Click
+    Private Sub CancelSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles CancelSelectedBookingMenuItem.Click
         Try
             Cursor = Cursors.WaitCursor 'wait cursor
             Dim Id As Long = DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Data
@@ -374,7 +374,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub ClearSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem31.Click
+    Private Sub ClearSelectedBooking(ByVal sender As Object, ByVal e As EventArgs) Handles ClearSelectedBookingMenuItem.Click
         Try
             Cursor = Cursors.WaitCursor 'wait cursor
             Dim Id As Long = DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Data
@@ -394,7 +394,7 @@ Partial Public NotInheritable Class CalendarForm
         End Try
     End Sub
 
-    Private Sub ConfirmAppointmentSelection(ByVal sender As Object, ByVal e As EventArgs) Handles SaveMenuItem.Click
+    Private Sub ConfirmAppointmentSelection(ByVal sender As Object, ByVal e As EventArgs) Handles ConfirmAppointmentSelectionMenuItem.Click
         ' The guard reads AppSettings.InvalidIndex, while the prompt text reads
         ' DayViewPanel.SelectedAppointment.
         If AppSettings.InvalidIndex = -1 Then

@@ -11,46 +11,46 @@ Partial Class CalendarForm
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents DayViewPanel As Dbi.WinControl.DayView.dbiDayView
     Friend WithEvents AppointmentMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenSlotEditorMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FileSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents NewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenSelectedAppointmentMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpenMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpenSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfirmAppointmentSelectionMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MoveAllToNextDayMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteEntryMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteAllTasksMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteOnColumnDayMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents PreviousToDayMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PreviousToMonthMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteFromColumnYearMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CutSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents CompletedMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CopySeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PasteMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DeleteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddDayBookingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddTimedBookingMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RestoreWorkingDayMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SelectSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents FindMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ReplaceMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteSelectedBookingMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InProgressMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DoneMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ViewDropDownButton As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents ZoomMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteSelectedEntryMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ZoomSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteOnProgramDayMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolsSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents OptionsMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AboutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteFromProgramDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteFromProgramMonthMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteFromProgramYearMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ContactMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteAppointmentMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContactButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ReportMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ReportButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AddSlotBookingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents PrintButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents SaveButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenContactFormButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ButtonSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ViewSplitButton As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents IncreaseFontMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -84,12 +84,12 @@ Partial Class CalendarForm
     Friend WithEvents GetMenuItem11 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItem24 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItem25 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItem26 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItem27 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItem28 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItem29 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItem30 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItem31 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteFromColumnDayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteFromColumnMonthMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteAppointmentSubmenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddRangeBookingsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelSelectedBookingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClearSelectedBookingMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SetToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents SetToolTip2 As System.Windows.Forms.ToolTip
     Friend WithEvents GetTimer1 As System.Windows.Forms.Timer

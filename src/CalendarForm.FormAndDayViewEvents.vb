@@ -107,7 +107,7 @@ Partial Public Class CalendarForm
       End Try
    End Sub
 
-   Private Sub OpenSlotEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileMenuItem.Click
+   Private Sub OpenSlotEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenSlotEditorMenuItem.Click
       Dim slotStart, slotEnd As Date
       Dim editor As BookingForm
       editor = New BookingForm
@@ -144,7 +144,7 @@ Partial Public Class CalendarForm
 
    End Sub
 
-   Private Sub DeleteSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles ZoomMenuItem.Click
+   Private Sub DeleteSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteSelectedEntryMenuItem.Click
       'view elimina evento ad una specifica riga
       If ViewMode = 0 Then 'Agenda tradizionale
          With GetResultGrid()
@@ -201,7 +201,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub DeleteSelectedEntryFromPrintMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click
+   Private Sub DeleteSelectedEntryFromAppointmentMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteEntryMenuItem.Click
       DeleteSelectedEntry(sender, e)
    End Sub
 
@@ -328,7 +328,7 @@ Partial Public Class CalendarForm
       view = Nothing
    End Sub
 
-   Private Sub DeleteOnColumnDay(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
+   Private Sub DeleteOnColumnDay(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteOnColumnDayMenuItem.Click
       'Und crea nuovo evento alla data corrente 
       If MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(DateAdd(DateInterval.Day, ColumnIndex, AppSettings.LastRunTime), ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try
@@ -362,7 +362,7 @@ Partial Public Class CalendarForm
       End Try
    End Sub
 
-   Private Sub DeleteFromColumnDay(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem26.Click
+   Private Sub DeleteFromColumnDay(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteFromColumnDayMenuItem.Click
       If MessageBox.Show(ResourceStrings.GetString(-2071507447) & Format(DateAdd(DateInterval.Day, ColumnIndex, AppSettings.LastRunTime), ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071576657), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try
             Cursor = Cursors.WaitCursor
@@ -375,7 +375,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub DeleteFromColumnMonth(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem27.Click
+   Private Sub DeleteFromColumnMonth(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteFromColumnMonthMenuItem.Click
       If MessageBox.Show(ResourceStrings.GetString(-2071507362) & Format(DateAdd(DateInterval.Day, ColumnIndex, AppSettings.LastRunTime), ResourceStrings.GetString(-2071582849)) & ResourceStrings.GetString(-2071576657), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try
             Cursor = Cursors.WaitCursor
@@ -390,7 +390,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub DeleteFromColumnYear(ByVal sender As Object, ByVal e As System.EventArgs) Handles CutMenuItem.Click
+   Private Sub DeleteFromColumnYear(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteFromColumnYearMenuItem.Click
       'Inserisce evento alla data corrente
       If MessageBox.Show(ResourceStrings.GetString(-2071510624) & Format(DateAdd(DateInterval.Day, ColumnIndex, AppSettings.LastRunTime), ResourceStrings.GetString(-2071583024)) & ResourceStrings.GetString(-2071576657), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try
@@ -404,7 +404,7 @@ Partial Public Class CalendarForm
       End If
    End Sub
 
-   Private Sub DeleteFromProgramDay(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsMenuItem.Click
+   Private Sub DeleteFromProgramDay(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteFromProgramDayMenuItem.Click
 
       If MessageBox.Show(ResourceStrings.GetString(-2071507447) & Format(AppSettings.LastRunTime, ResourceStrings.GetString(-2071570527)) & ResourceStrings.GetString(-2071576657), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
          Try

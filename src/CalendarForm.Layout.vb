@@ -19,22 +19,22 @@ Partial Public NotInheritable Class CalendarForm
         Me.MainToolStrip = New System.Windows.Forms.ToolStrip
         Me.ToolButton0 = New System.Windows.Forms.ToolStripButton
         Me.ViewDropDownButton = New System.Windows.Forms.ToolStripDropDownButton
-        Me.ZoomMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteSelectedEntryMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ZoomSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolsMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteOnProgramDayMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolsSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.OptionsMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.HelpMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteFromProgramDayMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteFromProgramMonthMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteFromProgramYearMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AboutSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.GetMenuItem23 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ContactMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteAppointmentMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ContactButton = New System.Windows.Forms.ToolStripButton
-        Me.ReportButton = New System.Windows.Forms.ToolStripButton
+        Me.SearchButton = New System.Windows.Forms.ToolStripButton
         Me.GetToolButton6 = New System.Windows.Forms.ToolStripButton
         Me.GetToolButton7 = New System.Windows.Forms.ToolStripButton
         Me.PrintButton = New System.Windows.Forms.ToolStripButton
-        Me.SaveButton = New System.Windows.Forms.ToolStripButton
+        Me.OpenContactFormButton = New System.Windows.Forms.ToolStripButton
         Me.ButtonSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.ViewSplitButton = New System.Windows.Forms.ToolStripSplitButton
         Me.MenuItem0 = New System.Windows.Forms.ToolStripMenuItem
@@ -64,32 +64,32 @@ Partial Public NotInheritable Class CalendarForm
         Me.GetMenuItem11 = New System.Windows.Forms.ToolStripMenuItem
         Me.DayViewPanel = New Dbi.WinControl.DayView.dbiDayView
         Me.AppointmentMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.FileMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.OpenSlotEditorMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FileSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.NewMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.OpenSelectedAppointmentMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.OpenMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.OpenSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.SaveMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ConfirmAppointmentSelectionMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItem24 = New System.Windows.Forms.ToolStripMenuItem
-        Me.PrintMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteEntryMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuItem25 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ExitMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteOnColumnDayMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem26 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem27 = New System.Windows.Forms.ToolStripMenuItem
-        Me.CutMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteFromColumnDayMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteFromColumnMonthMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteFromColumnYearMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CutSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.MenuItem28 = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteAppointmentSubmenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CopySeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.PasteMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.DeleteMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ReportMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem29 = New System.Windows.Forms.ToolStripMenuItem
+        Me.AddDayBookingMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.AddTimedBookingMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.AddSlotBookingMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.AddRangeBookingsMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SelectSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.FindMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ReplaceMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem30 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem31 = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeleteSelectedBookingMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.CancelSelectedBookingMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ClearSelectedBookingMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.NotesBox = New System.Windows.Forms.RichTextBox
         Me.IconList = New System.Windows.Forms.ImageList(Me._components)
         Me.TitleLabel = New System.Windows.Forms.Label
@@ -140,7 +140,7 @@ Partial Public NotInheritable Class CalendarForm
         'MainToolStrip
         '
         Me.MainToolStrip.BackColor = System.Drawing.Color.LightSteelBlue
-        Me.MainToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolButton0, Me.ViewDropDownButton, Me.ContactButton, Me.ReportButton, Me.GetToolButton6, Me.GetToolButton7, Me.PrintButton, Me.SaveButton, Me.ButtonSeparator, Me.ViewSplitButton, Me.GetSeparator2, Me.GetToolButton1, Me.GetToolButton2, Me.GetToolButton3, Me.GetToolButton4, Me.SetSeparator3, Me.GetToolButton5})
+        Me.MainToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolButton0, Me.ViewDropDownButton, Me.ContactButton, Me.SearchButton, Me.GetToolButton6, Me.GetToolButton7, Me.PrintButton, Me.OpenContactFormButton, Me.ButtonSeparator, Me.ViewSplitButton, Me.GetSeparator2, Me.GetToolButton1, Me.GetToolButton2, Me.GetToolButton3, Me.GetToolButton4, Me.SetSeparator3, Me.GetToolButton5})
         Me.MainToolStrip.Location = New System.Drawing.Point(0, 0)
         Me.MainToolStrip.Name = ResourceStrings.GetString(-2071592822)
         Me.MainToolStrip.Size = New System.Drawing.Size(1022, 31)
@@ -161,7 +161,7 @@ Partial Public NotInheritable Class CalendarForm
         'ViewDropDownButton
         '
         Me.ViewDropDownButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ViewDropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZoomMenuItem, Me.ZoomSeparator, Me.ToolsMenuItem, Me.ToolsSeparator, Me.OptionsMenuItem, Me.HelpMenuItem, Me.AboutMenuItem, Me.AboutSeparator, Me.GetMenuItem23, Me.ContactMenuItem})
+        Me.ViewDropDownButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DeleteSelectedEntryMenuItem, Me.ZoomSeparator, Me.DeleteOnProgramDayMenuItem, Me.ToolsSeparator, Me.DeleteFromProgramDayMenuItem, Me.DeleteFromProgramMonthMenuItem, Me.DeleteFromProgramYearMenuItem, Me.AboutSeparator, Me.GetMenuItem23, Me.DeleteAppointmentMenuItem})
         Me.ViewDropDownButton.Image = CType(resources.GetObject(ResourceStrings.GetString(-2071582390)), System.Drawing.Image)
         Me.ViewDropDownButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.ViewDropDownButton.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -170,45 +170,45 @@ Partial Public NotInheritable Class CalendarForm
         Me.ViewDropDownButton.Text = ResourceStrings.GetString(-2071582340)
         Me.ViewDropDownButton.ToolTipText = ResourceStrings.GetString(-2071582571)
         '
-        'ZoomMenuItem
+        'DeleteSelectedEntryMenuItem
         '
-        Me.ZoomMenuItem.Name = ResourceStrings.GetString(-2071517924)
-        Me.ZoomMenuItem.Size = New System.Drawing.Size(351, 22)
-        Me.ZoomMenuItem.Text = ResourceStrings.GetString(-2071517876)
+        Me.DeleteSelectedEntryMenuItem.Name = ResourceStrings.GetString(-2071517924)
+        Me.DeleteSelectedEntryMenuItem.Size = New System.Drawing.Size(351, 22)
+        Me.DeleteSelectedEntryMenuItem.Text = ResourceStrings.GetString(-2071517876)
         '
         'ZoomSeparator
         '
         Me.ZoomSeparator.Name = ResourceStrings.GetString(-2071582501)
         Me.ZoomSeparator.Size = New System.Drawing.Size(348, 6)
         '
-        'ToolsMenuItem
+        'DeleteOnProgramDayMenuItem
         '
-        Me.ToolsMenuItem.Name = ResourceStrings.GetString(-2071517840)
-        Me.ToolsMenuItem.Size = New System.Drawing.Size(351, 22)
-        Me.ToolsMenuItem.Text = ResourceStrings.GetString(-2071518037)
+        Me.DeleteOnProgramDayMenuItem.Name = ResourceStrings.GetString(-2071517840)
+        Me.DeleteOnProgramDayMenuItem.Size = New System.Drawing.Size(351, 22)
+        Me.DeleteOnProgramDayMenuItem.Text = ResourceStrings.GetString(-2071518037)
         '
         'ToolsSeparator
         '
         Me.ToolsSeparator.Name = ResourceStrings.GetString(-2071582652)
         Me.ToolsSeparator.Size = New System.Drawing.Size(348, 6)
         '
-        'OptionsMenuItem
+        'DeleteFromProgramDayMenuItem
         '
-        Me.OptionsMenuItem.Name = ResourceStrings.GetString(-2071517977)
-        Me.OptionsMenuItem.Size = New System.Drawing.Size(351, 22)
-        Me.OptionsMenuItem.Text = ResourceStrings.GetString(-2071518183)
+        Me.DeleteFromProgramDayMenuItem.Name = ResourceStrings.GetString(-2071517977)
+        Me.DeleteFromProgramDayMenuItem.Size = New System.Drawing.Size(351, 22)
+        Me.DeleteFromProgramDayMenuItem.Text = ResourceStrings.GetString(-2071518183)
         '
-        'HelpMenuItem
+        'DeleteFromProgramMonthMenuItem
         '
-        Me.HelpMenuItem.Name = ResourceStrings.GetString(-2071518117)
-        Me.HelpMenuItem.Size = New System.Drawing.Size(351, 22)
-        Me.HelpMenuItem.Text = ResourceStrings.GetString(-2071517282)
+        Me.DeleteFromProgramMonthMenuItem.Name = ResourceStrings.GetString(-2071518117)
+        Me.DeleteFromProgramMonthMenuItem.Size = New System.Drawing.Size(351, 22)
+        Me.DeleteFromProgramMonthMenuItem.Text = ResourceStrings.GetString(-2071517282)
         '
-        'AboutMenuItem
+        'DeleteFromProgramYearMenuItem
         '
-        Me.AboutMenuItem.Name = ResourceStrings.GetString(-2071517229)
-        Me.AboutMenuItem.Size = New System.Drawing.Size(351, 22)
-        Me.AboutMenuItem.Text = ResourceStrings.GetString(-2071517418)
+        Me.DeleteFromProgramYearMenuItem.Name = ResourceStrings.GetString(-2071517229)
+        Me.DeleteFromProgramYearMenuItem.Size = New System.Drawing.Size(351, 22)
+        Me.DeleteFromProgramYearMenuItem.Text = ResourceStrings.GetString(-2071517418)
         '
         'AboutSeparator
         '
@@ -221,11 +221,11 @@ Partial Public NotInheritable Class CalendarForm
         Me.GetMenuItem23.Size = New System.Drawing.Size(351, 22)
         Me.GetMenuItem23.Text = ResourceStrings.GetString(-2071517330)
         '
-        'ContactMenuItem
+        'DeleteAppointmentMenuItem
         '
-        Me.ContactMenuItem.Name = ResourceStrings.GetString(-2071517557)
-        Me.ContactMenuItem.Size = New System.Drawing.Size(351, 22)
-        Me.ContactMenuItem.Text = ResourceStrings.GetString(-2071517501)
+        Me.DeleteAppointmentMenuItem.Name = ResourceStrings.GetString(-2071517557)
+        Me.DeleteAppointmentMenuItem.Size = New System.Drawing.Size(351, 22)
+        Me.DeleteAppointmentMenuItem.Text = ResourceStrings.GetString(-2071517501)
         '
         'ContactButton
         '
@@ -238,16 +238,16 @@ Partial Public NotInheritable Class CalendarForm
         Me.ContactButton.Text = ResourceStrings.GetString(-2071581977)
         Me.ContactButton.ToolTipText = ResourceStrings.GetString(-2071517464)
         '
-        'ReportButton
+        'SearchButton
         '
-        Me.ReportButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ReportButton.Image = CType(resources.GetObject(ResourceStrings.GetString(-2071582188)), System.Drawing.Image)
-        Me.ReportButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.ReportButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ReportButton.Name = ResourceStrings.GetString(-2071582168)
-        Me.ReportButton.Size = New System.Drawing.Size(28, 28)
-        Me.ReportButton.Text = ResourceStrings.GetString(-2071582429)
-        Me.ReportButton.ToolTipText = ResourceStrings.GetString(-2071517675)
+        Me.SearchButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.SearchButton.Image = CType(resources.GetObject(ResourceStrings.GetString(-2071582188)), System.Drawing.Image)
+        Me.SearchButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.SearchButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SearchButton.Name = ResourceStrings.GetString(-2071582168)
+        Me.SearchButton.Size = New System.Drawing.Size(28, 28)
+        Me.SearchButton.Text = ResourceStrings.GetString(-2071582429)
+        Me.SearchButton.ToolTipText = ResourceStrings.GetString(-2071517675)
         '
         'GetToolButton6
         '
@@ -281,17 +281,17 @@ Partial Public NotInheritable Class CalendarForm
         Me.PrintButton.Text = ResourceStrings.GetString(-2071582429)
         Me.PrintButton.ToolTipText = ResourceStrings.GetString(-2071591451)
         '
-        'SaveButton
+        'OpenContactFormButton
         '
-        Me.SaveButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.SaveButton.Enabled = False
-        Me.SaveButton.Image = CType(resources.GetObject(ResourceStrings.GetString(-2071517615)), System.Drawing.Image)
-        Me.SaveButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.SaveButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.SaveButton.Name = ResourceStrings.GetString(-2071517592)
-        Me.SaveButton.Size = New System.Drawing.Size(28, 28)
-        Me.SaveButton.Text = ResourceStrings.GetString(-2071582340)
-        Me.SaveButton.ToolTipText = ResourceStrings.GetString(-2071504507)
+        Me.OpenContactFormButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.OpenContactFormButton.Enabled = False
+        Me.OpenContactFormButton.Image = CType(resources.GetObject(ResourceStrings.GetString(-2071517615)), System.Drawing.Image)
+        Me.OpenContactFormButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.OpenContactFormButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.OpenContactFormButton.Name = ResourceStrings.GetString(-2071517592)
+        Me.OpenContactFormButton.Size = New System.Drawing.Size(28, 28)
+        Me.OpenContactFormButton.Text = ResourceStrings.GetString(-2071582340)
+        Me.OpenContactFormButton.ToolTipText = ResourceStrings.GetString(-2071504507)
         '
         'ButtonSeparator
         '
@@ -612,27 +612,27 @@ Partial Public NotInheritable Class CalendarForm
         '
         'AppointmentMenu
         '
-        Me.AppointmentMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenuItem, Me.FileSeparator, Me.NewMenuItem, Me.OpenMenuItem, Me.OpenSeparator, Me.SaveMenuItem, Me.MenuItem24, Me.PrintMenuItem, Me.MenuItem25, Me.CopySeparator, Me.PasteMenuItem, Me.DeleteMenuItem, Me.ReportMenuItem, Me.MenuItem29, Me.SelectSeparator, Me.FindMenuItem})
+        Me.AppointmentMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenSlotEditorMenuItem, Me.FileSeparator, Me.OpenSelectedAppointmentMenuItem, Me.OpenMenuItem, Me.OpenSeparator, Me.ConfirmAppointmentSelectionMenuItem, Me.MenuItem24, Me.DeleteEntryMenuItem, Me.MenuItem25, Me.CopySeparator, Me.AddDayBookingMenuItem, Me.AddTimedBookingMenuItem, Me.AddSlotBookingMenuItem, Me.AddRangeBookingsMenuItem, Me.SelectSeparator, Me.FindMenuItem})
         Me.AppointmentMenu.Name = ResourceStrings.GetString(-2071578177)
         Me.AppointmentMenu.Size = New System.Drawing.Size(295, 292)
         '
-        'FileMenuItem
+        'OpenSlotEditorMenuItem
         '
-        Me.FileMenuItem.Name = ResourceStrings.GetString(-2071504892)
-        Me.FileMenuItem.Size = New System.Drawing.Size(294, 22)
-        Me.FileMenuItem.Text = ResourceStrings.GetString(-2071569298)
+        Me.OpenSlotEditorMenuItem.Name = ResourceStrings.GetString(-2071504892)
+        Me.OpenSlotEditorMenuItem.Size = New System.Drawing.Size(294, 22)
+        Me.OpenSlotEditorMenuItem.Text = ResourceStrings.GetString(-2071569298)
         '
         'FileSeparator
         '
         Me.FileSeparator.Name = ResourceStrings.GetString(-2071592298)
         Me.FileSeparator.Size = New System.Drawing.Size(291, 6)
         '
-        'NewMenuItem
+        'OpenSelectedAppointmentMenuItem
         '
-        Me.NewMenuItem.Enabled = False
-        Me.NewMenuItem.Name = ResourceStrings.GetString(-2071504851)
-        Me.NewMenuItem.Size = New System.Drawing.Size(294, 22)
-        Me.NewMenuItem.Text = ResourceStrings.GetString(-2071504615)
+        Me.OpenSelectedAppointmentMenuItem.Enabled = False
+        Me.OpenSelectedAppointmentMenuItem.Name = ResourceStrings.GetString(-2071504851)
+        Me.OpenSelectedAppointmentMenuItem.Size = New System.Drawing.Size(294, 22)
+        Me.OpenSelectedAppointmentMenuItem.Text = ResourceStrings.GetString(-2071504615)
         '
         'OpenMenuItem
         '
@@ -646,11 +646,11 @@ Partial Public NotInheritable Class CalendarForm
         Me.OpenSeparator.Name = ResourceStrings.GetString(-2071591800)
         Me.OpenSeparator.Size = New System.Drawing.Size(291, 6)
         '
-        'SaveMenuItem
+        'ConfirmAppointmentSelectionMenuItem
         '
-        Me.SaveMenuItem.Name = ResourceStrings.GetString(-2071504778)
-        Me.SaveMenuItem.Size = New System.Drawing.Size(294, 22)
-        Me.SaveMenuItem.Text = ResourceStrings.GetString(-2071503972)
+        Me.ConfirmAppointmentSelectionMenuItem.Name = ResourceStrings.GetString(-2071504778)
+        Me.ConfirmAppointmentSelectionMenuItem.Size = New System.Drawing.Size(294, 22)
+        Me.ConfirmAppointmentSelectionMenuItem.Text = ResourceStrings.GetString(-2071503972)
         '
         'MenuItem24
         '
@@ -658,87 +658,87 @@ Partial Public NotInheritable Class CalendarForm
         Me.MenuItem24.Size = New System.Drawing.Size(294, 22)
         Me.MenuItem24.Text = ResourceStrings.GetString(-2071503899)
         '
-        'PrintMenuItem
+        'DeleteEntryMenuItem
         '
-        Me.PrintMenuItem.Name = ResourceStrings.GetString(-2071503880)
-        Me.PrintMenuItem.Size = New System.Drawing.Size(294, 22)
-        Me.PrintMenuItem.Text = ResourceStrings.GetString(-2071504537)
+        Me.DeleteEntryMenuItem.Name = ResourceStrings.GetString(-2071503880)
+        Me.DeleteEntryMenuItem.Size = New System.Drawing.Size(294, 22)
+        Me.DeleteEntryMenuItem.Text = ResourceStrings.GetString(-2071504537)
         '
         'MenuItem25
         '
-        Me.MenuItem25.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitMenuItem, Me.ExitSeparator, Me.MenuItem26, Me.MenuItem27, Me.CutMenuItem, Me.CutSeparator, Me.MenuItem28})
+        Me.MenuItem25.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DeleteOnColumnDayMenuItem, Me.ExitSeparator, Me.DeleteFromColumnDayMenuItem, Me.DeleteFromColumnMonthMenuItem, Me.DeleteFromColumnYearMenuItem, Me.CutSeparator, Me.DeleteAppointmentSubmenuItem})
         Me.MenuItem25.Name = ResourceStrings.GetString(-2071504093)
         Me.MenuItem25.Size = New System.Drawing.Size(294, 22)
         Me.MenuItem25.Text = ResourceStrings.GetString(-2071504043)
         '
-        'ExitMenuItem
+        'DeleteOnColumnDayMenuItem
         '
-        Me.ExitMenuItem.Name = ResourceStrings.GetString(-2071504011)
-        Me.ExitMenuItem.Size = New System.Drawing.Size(221, 22)
-        Me.ExitMenuItem.Text = ResourceStrings.GetString(-2071504226)
+        Me.DeleteOnColumnDayMenuItem.Name = ResourceStrings.GetString(-2071504011)
+        Me.DeleteOnColumnDayMenuItem.Size = New System.Drawing.Size(221, 22)
+        Me.DeleteOnColumnDayMenuItem.Text = ResourceStrings.GetString(-2071504226)
         '
         'ExitSeparator
         '
         Me.ExitSeparator.Name = ResourceStrings.GetString(-2071591424)
         Me.ExitSeparator.Size = New System.Drawing.Size(218, 6)
         '
-        'MenuItem26
+        'DeleteFromColumnDayMenuItem
         '
-        Me.MenuItem26.Name = ResourceStrings.GetString(-2071504204)
-        Me.MenuItem26.Size = New System.Drawing.Size(221, 22)
-        Me.MenuItem26.Text = ResourceStrings.GetString(-2071504156)
+        Me.DeleteFromColumnDayMenuItem.Name = ResourceStrings.GetString(-2071504204)
+        Me.DeleteFromColumnDayMenuItem.Size = New System.Drawing.Size(221, 22)
+        Me.DeleteFromColumnDayMenuItem.Text = ResourceStrings.GetString(-2071504156)
         '
-        'MenuItem27
+        'DeleteFromColumnMonthMenuItem
         '
-        Me.MenuItem27.Name = ResourceStrings.GetString(-2071504384)
-        Me.MenuItem27.Size = New System.Drawing.Size(221, 22)
-        Me.MenuItem27.Text = ResourceStrings.GetString(-2071504335)
+        Me.DeleteFromColumnMonthMenuItem.Name = ResourceStrings.GetString(-2071504384)
+        Me.DeleteFromColumnMonthMenuItem.Size = New System.Drawing.Size(221, 22)
+        Me.DeleteFromColumnMonthMenuItem.Text = ResourceStrings.GetString(-2071504335)
         '
-        'CutMenuItem
+        'DeleteFromColumnYearMenuItem
         '
-        Me.CutMenuItem.Name = ResourceStrings.GetString(-2071504304)
-        Me.CutMenuItem.Size = New System.Drawing.Size(221, 22)
-        Me.CutMenuItem.Text = ResourceStrings.GetString(-2071503487)
+        Me.DeleteFromColumnYearMenuItem.Name = ResourceStrings.GetString(-2071504304)
+        Me.DeleteFromColumnYearMenuItem.Size = New System.Drawing.Size(221, 22)
+        Me.DeleteFromColumnYearMenuItem.Text = ResourceStrings.GetString(-2071503487)
         '
         'CutSeparator
         '
         Me.CutSeparator.Name = ResourceStrings.GetString(-2071578337)
         Me.CutSeparator.Size = New System.Drawing.Size(218, 6)
         '
-        'MenuItem28
+        'DeleteAppointmentSubmenuItem
         '
-        Me.MenuItem28.Name = ResourceStrings.GetString(-2071503456)
-        Me.MenuItem28.Size = New System.Drawing.Size(221, 22)
-        Me.MenuItem28.Text = ResourceStrings.GetString(-2071503410)
+        Me.DeleteAppointmentSubmenuItem.Name = ResourceStrings.GetString(-2071503456)
+        Me.DeleteAppointmentSubmenuItem.Size = New System.Drawing.Size(221, 22)
+        Me.DeleteAppointmentSubmenuItem.Text = ResourceStrings.GetString(-2071503410)
         '
         'CopySeparator
         '
         Me.CopySeparator.Name = ResourceStrings.GetString(-2071578484)
         Me.CopySeparator.Size = New System.Drawing.Size(291, 6)
         '
-        'PasteMenuItem
+        'AddDayBookingMenuItem
         '
-        Me.PasteMenuItem.Name = ResourceStrings.GetString(-2071503395)
-        Me.PasteMenuItem.Size = New System.Drawing.Size(294, 22)
-        Me.PasteMenuItem.Text = ResourceStrings.GetString(-2071503602)
+        Me.AddDayBookingMenuItem.Name = ResourceStrings.GetString(-2071503395)
+        Me.AddDayBookingMenuItem.Size = New System.Drawing.Size(294, 22)
+        Me.AddDayBookingMenuItem.Text = ResourceStrings.GetString(-2071503602)
         '
-        'DeleteMenuItem
+        'AddTimedBookingMenuItem
         '
-        Me.DeleteMenuItem.Name = ResourceStrings.GetString(-2071503555)
-        Me.DeleteMenuItem.Size = New System.Drawing.Size(294, 22)
-        Me.DeleteMenuItem.Text = ResourceStrings.GetString(-2071503518)
+        Me.AddTimedBookingMenuItem.Name = ResourceStrings.GetString(-2071503555)
+        Me.AddTimedBookingMenuItem.Size = New System.Drawing.Size(294, 22)
+        Me.AddTimedBookingMenuItem.Text = ResourceStrings.GetString(-2071503518)
         '
-        'ReportMenuItem
+        'AddSlotBookingMenuItem
         '
-        Me.ReportMenuItem.Name = ResourceStrings.GetString(-2071578153)
-        Me.ReportMenuItem.Size = New System.Drawing.Size(294, 22)
-        Me.ReportMenuItem.Text = ResourceStrings.GetString(-2071503739)
+        Me.AddSlotBookingMenuItem.Name = ResourceStrings.GetString(-2071578153)
+        Me.AddSlotBookingMenuItem.Size = New System.Drawing.Size(294, 22)
+        Me.AddSlotBookingMenuItem.Text = ResourceStrings.GetString(-2071503739)
         '
-        'MenuItem29
+        'AddRangeBookingsMenuItem
         '
-        Me.MenuItem29.Name = ResourceStrings.GetString(-2071503699)
-        Me.MenuItem29.Size = New System.Drawing.Size(294, 22)
-        Me.MenuItem29.Text = ResourceStrings.GetString(-2071503663)
+        Me.AddRangeBookingsMenuItem.Name = ResourceStrings.GetString(-2071503699)
+        Me.AddRangeBookingsMenuItem.Size = New System.Drawing.Size(294, 22)
+        Me.AddRangeBookingsMenuItem.Text = ResourceStrings.GetString(-2071503663)
         '
         'SelectSeparator
         '
@@ -747,28 +747,28 @@ Partial Public NotInheritable Class CalendarForm
         '
         'FindMenuItem
         '
-        Me.FindMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ReplaceMenuItem, Me.MenuItem30, Me.MenuItem31})
+        Me.FindMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DeleteSelectedBookingMenuItem, Me.CancelSelectedBookingMenuItem, Me.ClearSelectedBookingMenuItem})
         Me.FindMenuItem.Name = ResourceStrings.GetString(-2071503628)
         Me.FindMenuItem.Size = New System.Drawing.Size(294, 22)
         Me.FindMenuItem.Text = ResourceStrings.GetString(-2071548725)
         '
-        'ReplaceMenuItem
+        'DeleteSelectedBookingMenuItem
         '
-        Me.ReplaceMenuItem.Name = ResourceStrings.GetString(-2071503850)
-        Me.ReplaceMenuItem.Size = New System.Drawing.Size(132, 22)
-        Me.ReplaceMenuItem.Text = ResourceStrings.GetString(-2071512924)
+        Me.DeleteSelectedBookingMenuItem.Name = ResourceStrings.GetString(-2071503850)
+        Me.DeleteSelectedBookingMenuItem.Size = New System.Drawing.Size(132, 22)
+        Me.DeleteSelectedBookingMenuItem.Text = ResourceStrings.GetString(-2071512924)
         '
-        'MenuItem30
+        'CancelSelectedBookingMenuItem
         '
-        Me.MenuItem30.Name = ResourceStrings.GetString(-2071503819)
-        Me.MenuItem30.Size = New System.Drawing.Size(132, 22)
-        Me.MenuItem30.Text = ResourceStrings.GetString(-2071512954)
+        Me.CancelSelectedBookingMenuItem.Name = ResourceStrings.GetString(-2071503819)
+        Me.CancelSelectedBookingMenuItem.Size = New System.Drawing.Size(132, 22)
+        Me.CancelSelectedBookingMenuItem.Text = ResourceStrings.GetString(-2071512954)
         '
-        'MenuItem31
+        'ClearSelectedBookingMenuItem
         '
-        Me.MenuItem31.Name = ResourceStrings.GetString(-2071503786)
-        Me.MenuItem31.Size = New System.Drawing.Size(132, 22)
-        Me.MenuItem31.Text = ResourceStrings.GetString(-2071512731)
+        Me.ClearSelectedBookingMenuItem.Name = ResourceStrings.GetString(-2071503786)
+        Me.ClearSelectedBookingMenuItem.Size = New System.Drawing.Size(132, 22)
+        Me.ClearSelectedBookingMenuItem.Text = ResourceStrings.GetString(-2071512731)
         '
         'NotesBox
         '

@@ -100,10 +100,10 @@ Partial Public NotInheritable Class CalendarForm
                 GetToolButton6().Enabled = True
                 GetToolButton7().Enabled = True
 
-                ToolsMenuItem().Visible = False
-                OptionsMenuItem().Visible = False
-                HelpMenuItem().Visible = False
-                AboutMenuItem().Visible = False
+                DeleteOnProgramDayMenuItem().Visible = False
+                DeleteFromProgramDayMenuItem().Visible = False
+                DeleteFromProgramMonthMenuItem().Visible = False
+                DeleteFromProgramYearMenuItem().Visible = False
                 ZoomSeparator().Visible = False
                 ToolsSeparator().Visible = False
                 GetMenuItem23().Visible = True
@@ -352,14 +352,14 @@ Partial Public NotInheritable Class CalendarForm
 
     Private Sub UpdateToolbarVisibility(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem25.DropDownOpening
         If ViewMode = 0 Then
-            MenuItem26().Visible = False
-            MenuItem27().Visible = False
-            CutMenuItem().Visible = False
+            DeleteFromColumnDayMenuItem().Visible = False
+            DeleteFromColumnMonthMenuItem().Visible = False
+            DeleteFromColumnYearMenuItem().Visible = False
             CutSeparator().Visible = False
         Else
-            MenuItem26().Visible = True
-            MenuItem27().Visible = True
-            CutMenuItem().Visible = True
+            DeleteFromColumnDayMenuItem().Visible = True
+            DeleteFromColumnMonthMenuItem().Visible = True
+            DeleteFromColumnYearMenuItem().Visible = True
             CutSeparator().Visible = True
         End If
     End Sub
@@ -435,8 +435,8 @@ Partial Public NotInheritable Class CalendarForm
         DeleteSelectedEntry(sender, e)
     End Sub
 
-    Private Sub ShowInfoWindowFromButton(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportButton.Click
-        ShowInfoWindow(sender, e)
+    Private Sub ShowSearchWindowFromButton(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchButton.Click
+        ShowSearchWindow(sender, e)
     End Sub
 
     Private Sub ShowMainWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetToolButton6.Click
@@ -482,7 +482,7 @@ Partial Public NotInheritable Class CalendarForm
         ProcessCheckedRows(sender, e)
     End Sub
 
-    Private Sub OpenContactForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub OpenContactForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenContactFormButton.Click
         Dim contactForm As New MainForm3
         Dim contactName As String
 
@@ -520,9 +520,9 @@ Partial Public NotInheritable Class CalendarForm
         ' unchanged.
         If SelectedRow > 0 Then
             If CLng(GetResultGrid().Item(SelectedRow, 14)) > 0 Then
-                SaveButton().Enabled = True
+                OpenContactFormButton().Enabled = True
             Else
-                SaveButton().Enabled = False
+                OpenContactFormButton().Enabled = False
             End If
         End If
 

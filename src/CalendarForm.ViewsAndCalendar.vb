@@ -19,14 +19,14 @@ Partial Public Class CalendarForm
         ' Leaving a date or appointment ends any add or edit in progress and disables saving.
         My.Forms.MainForm._pendingRangeSave = False
         My.Forms.MainForm._pendingAppointmentClear = False
-        SaveButton.Enabled = False
+        OpenContactFormButton.Enabled = False
     End Sub
 
     '--------------------------------------------------------
     'Evento de la fecha seleccionada
     '--------------------------------------------------------
     Private Sub OnAppointmentLeftClick(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AppointmentLeftClickEventArgs) Handles DayViewPanel.AppointmentLeftClick
-        ' Clears SuppressChange so the next selection can update SaveButton again, and drops any
+        ' Clears SuppressChange so the next selection can update OpenContactFormButton again, and drops any
         ' add or edit state on the main form.
         SuppressChange = False
         My.Forms.MainForm._pendingRangeSave = False
@@ -38,7 +38,7 @@ Partial Public Class CalendarForm
     ''' <summary>
     ''' After a Yes this deletes the appointments of the AppSettings.LastRunTime day, not EditDate.
     ''' </summary>
-    Private Sub ConfirmGoToDay(ByVal sender As Object, ByVal e As EventArgs) Handles ToolsMenuItem.Click
+    Private Sub DeleteOnProgramDay(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteOnProgramDayMenuItem.Click
         Select Case MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(AppSettings.LastRunTime, ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), _
                                     AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case DialogResult.Yes
@@ -63,19 +63,19 @@ Partial Public Class CalendarForm
     '------------------------------------------------------------------
     Private Sub UpdateEditButtons(ByVal sender As Object, ByVal e As EventArgs) Handles ViewDropDownButton.DropDownOpening
         If ViewMode = 0 Then
-            ' A RowSel of 0 counts as no selection, so zoom needs a row below the first one. Modes
-            ' 2 and 3 leave ZoomMenuItem unchanged.
+            ' A RowSel of 0 counts as no selection, so the delete needs a row below the first one. Modes
+            ' 2 and 3 leave DeleteSelectedEntryMenuItem unchanged.
             If GetResultGrid.RowSel > 0 Then
-                ZoomMenuItem.Enabled = True
+                DeleteSelectedEntryMenuItem.Enabled = True
             Else
-                ZoomMenuItem.Enabled = False
+                DeleteSelectedEntryMenuItem.Enabled = False
             End If
         ElseIf ViewMode = 1 Then
             ' The day view uses -1 to mean no appointment is selected.
             If DayViewPanel.SelectedAppointment = -1 Then
-                ZoomMenuItem.Enabled = False
+                DeleteSelectedEntryMenuItem.Enabled = False
             Else
-                ZoomMenuItem.Enabled = True
+                DeleteSelectedEntryMenuItem.Enabled = True
             End If
         End If
 
@@ -83,7 +83,7 @@ Partial Public Class CalendarForm
 
     '-------------------------------------------------------------------------
     'Visualizar Ventana de Buscar
-    Private Sub ShowInfoWindow(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem15.Click
+    Private Sub ShowSearchWindow(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem15.Click
         My.Forms.SearchForm.Mode = ResourceStrings.GetString(-2071587930)
         My.Forms.SearchForm.Show()
         My.Forms.SearchForm.TopMost = True
@@ -156,16 +156,16 @@ Partial Public Class CalendarForm
 
         ' The appointment becomes editable on selection regardless of SuppressChange.
         DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).ReadOnly = False
-        ' While SuppressChange is True, selection leaves SaveButton alone. OnAppointmentLeftClick
+        ' While SuppressChange is True, selection leaves OpenContactFormButton alone. OnAppointmentLeftClick
         ' sets it back to False.
         If SuppressChange = False Then
-            ' Appointments whose Data is zero or less leave SaveButton as it was. Otherwise saving
+            ' Appointments whose Data is zero or less leave OpenContactFormButton as it was. Otherwise saving
             ' needs a non-empty ContactID.
             If DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).Data > 0 Then
                 If DayViewPanel.Appointments(DayViewPanel.SelectedAppointment).ContactID = String.Empty Then
-                    SaveButton.Enabled = False
+                    OpenContactFormButton.Enabled = False
                 Else
-                    SaveButton.Enabled = True
+                    OpenContactFormButton.Enabled = True
                 End If
             End If
         End If
@@ -175,7 +175,7 @@ Partial Public Class CalendarForm
     'Evento al deseleccionar
     '----------------------------------------------------------------------------------
     Private Sub OnAfterAppointmentUnselect(ByVal sender As Object, ByVal e As Dbi.WinControl.DayView.AfterAppointmentUnSelectEventArgs) Handles DayViewPanel.AfterAppointmentUnSelect
-        SaveButton.Enabled = False
+        OpenContactFormButton.Enabled = False
     End Sub
 
     Private Sub ShowOptionsWindow(ByVal sender As Object, ByVal e As EventArgs) Handles GetMenuItem2.Click
@@ -257,10 +257,10 @@ Partial Public Class CalendarForm
             If ViewMode = 1 Then
                 GetToolButton6.Enabled = False
                 GetToolButton7.Enabled = False
-                ToolsMenuItem.Visible = True
-                OptionsMenuItem.Visible = True
-                HelpMenuItem.Visible = True
-                AboutMenuItem.Visible = True
+                DeleteOnProgramDayMenuItem.Visible = True
+                DeleteFromProgramDayMenuItem.Visible = True
+                DeleteFromProgramMonthMenuItem.Visible = True
+                DeleteFromProgramYearMenuItem.Visible = True
                 ZoomSeparator.Visible = True
                 ToolsSeparator.Visible = True
                 GetMenuItem23.Visible = False
@@ -545,7 +545,7 @@ Partial Public Class CalendarForm
                 If SelectedAppointmentIndex >= 0 Then
                     SetContextMenu1.Items(ResourceStrings.GetString(-2071504626)).Enabled = True '**agregar Cita
                     ' Editing is offered only for appointments with a ContactID, the same rule
-                    ' that enables SaveButton in the day view.
+                    ' that enables OpenContactFormButton in the day view.
                     If lx_calendario.Appointments(SelectedAppointmentIndex).ContactID <> String.Empty Then
                         SetContextMenu1.Items(ResourceStrings.GetString(-2071504585)).Enabled = True '**Editar Cita
                     Else
@@ -635,7 +635,7 @@ Partial Public Class CalendarForm
 
 
     'Borrar todas las citas del día seleccionado  
-    Private Sub CreateAppointmentOnDate(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click
+    Private Sub DeleteOnEditDate(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click
         Select Case MessageBox.Show(ResourceStrings.GetString(-2071507254) & Format(EditDate, ResourceStrings.GetString(-2071582766)) & ResourceStrings.GetString(-2071589124), _
                                         AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case DialogResult.Yes

@@ -134,7 +134,7 @@ Public Class CalendarFormTests
             Dim slot As Date = view.DayViewPanel.DateTimeAt(p.X, p.Y)
             Mouse(view.DayViewPanel, MouseButtons.Left, p, "OnMouseDown", "OnMouseUp")
             Mouse(view.DayViewPanel, MouseButtons.Right, p, "OnMouseDown", "OnMouseUp")
-            view.FileMenuItem.PerformClick()
+            view.OpenSlotEditorMenuItem.PerformClick()
             Dim editor As BookingForm = Application.OpenForms.OfType(Of BookingForm)().Single()
             Assert.Equal(slot.Date, CDate(editor.StartDateEdit.Value))
             Assert.Equal(slot.TimeOfDay, CDate(editor.StartTimeEdit.Value).TimeOfDay)
@@ -170,7 +170,7 @@ Public Class CalendarFormTests
                                          d.EndTimeEdit.Text = "11:00"
                                          d.AcceptButton.PerformClick()
                                      End Sub)
-                view.MenuItem29.PerformClick()
+                view.AddRangeBookingsMenuItem.PerformClick()
             End Using
         End Using
         Assert.Equal(3, count())
@@ -194,7 +194,7 @@ Public Class CalendarFormTests
                                              d.EndTimeEdit.Text = "10:00"
                                              d.AcceptButton.PerformClick()
                                          End Sub)
-                    view.MenuItem29.PerformClick()
+                    view.AddRangeBookingsMenuItem.PerformClick()
                 End Using
                 Assert.Contains(boxes.Texts, Function(t) t.StartsWith("Impossible to add a new event"))
             End Using
@@ -210,11 +210,11 @@ Public Class CalendarFormTests
             Dim view As CalendarForm = OpenView(boxes, 1)
             Dim p As Point = AppointmentInTheMiddle(view)
             view.ViewDropDownButton.ShowDropDown()
-            Assert.False(view.ZoomMenuItem.Enabled)
+            Assert.False(view.DeleteSelectedEntryMenuItem.Enabled)
             view.ViewDropDownButton.HideDropDown()
             Mouse(view.DayViewPanel, MouseButtons.Left, p, "OnMouseDown", "OnMouseUp")
             view.ViewDropDownButton.ShowDropDown()
-            Assert.True(view.ZoomMenuItem.Enabled)
+            Assert.True(view.DeleteSelectedEntryMenuItem.Enabled)
             view.ViewDropDownButton.HideDropDown()
         End Using
     End Sub

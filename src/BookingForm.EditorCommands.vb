@@ -19,7 +19,7 @@ Partial Public NotInheritable Class BookingForm
             SubjectBox.Clear()
         End If
     End Sub
-    Private Sub OnEditorChangedA(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartDateEdit.TextChanged
+    Private Sub StartDateEdit_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartDateEdit.TextChanged
         IsDirty = True
     End Sub
     Private Sub OnOkClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton4.Click
@@ -115,16 +115,16 @@ Partial Public NotInheritable Class BookingForm
             myRTB.Dispose()
         End Try
     End Sub
-    Private Sub OnEditorChangedB(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartTimeEdit.TextChanged
+    Private Sub StartTimeEdit_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartTimeEdit.TextChanged
         IsDirty = True
     End Sub
     Private Sub OnContentsResized(ByVal sender As Object, ByVal e As System.Windows.Forms.ContentsResizedEventArgs) Handles TextEditor.ContentsResized
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedC(ByVal sender As Object, ByVal e As System.EventArgs) Handles EndDateEdit.TextChanged
+    Private Sub EndDateEdit_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EndDateEdit.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedD(ByVal sender As Object, ByVal e As System.EventArgs) Handles EndTimeEdit.TextChanged
+    Private Sub EndTimeEdit_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EndTimeEdit.TextChanged
         IsDirty = True
     End Sub
     Private Sub OnKeyDownSend(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextEditor.KeyDown
@@ -153,13 +153,13 @@ Partial Public NotInheritable Class BookingForm
         End If
 
     End Sub
-    Private Sub OnEditorChangedE(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleCheckBox1.CheckedChanged
+    Private Sub StyleCheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleCheckBox1.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedF(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleCheckBox2.CheckedChanged
+    Private Sub StyleCheckBox2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles StyleCheckBox2.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedG(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton1.CheckedChanged
+    Private Sub ViewRadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton1.CheckedChanged
         IsDirty = True
     End Sub
     Private Sub OnFontToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton5.Click
@@ -193,19 +193,19 @@ Partial Public NotInheritable Class BookingForm
 
         End Try
     End Sub
-    Private Sub OnEditorChangedH(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton2.CheckedChanged
+    Private Sub ViewRadioButton2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton2.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedI(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton3.CheckedChanged
+    Private Sub ViewRadioButton3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewRadioButton3.CheckedChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedJ(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEditor.TextChanged
+    Private Sub TextEditor_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextEditor.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedK(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCode.TextChanged
+    Private Sub txtCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCode.TextChanged
         IsDirty = True
     End Sub
-    Private Sub OnEditorChangedL(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.TextChanged
+    Private Sub NotesTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.TextChanged
         IsDirty = True
     End Sub
     Private Sub OnCopyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem3.Click

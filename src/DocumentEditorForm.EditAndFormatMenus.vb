@@ -140,77 +140,77 @@ Partial Public NotInheritable Class DocumentEditorForm
     ''' Each choice passes its own number, 1 to 15, and then closes. Close runs HandleFormClosing,
     ''' so if the user answers No there, the form stays open after ComputeSignature has already run.
     ''' </summary>
-    Private Sub PickChoice1(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry9.Click
+    Private Sub menuEntry9_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry9.Click
         ComputeSignature(1)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice2(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry10.Click
+    Private Sub menuEntry10_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry10.Click
         ComputeSignature(2)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice3(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry11.Click
+    Private Sub menuEntry11_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry11.Click
         ComputeSignature(3)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice4(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry12.Click
+    Private Sub menuEntry12_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry12.Click
         ComputeSignature(4)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice5(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry13.Click
+    Private Sub menuEntry13_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry13.Click
         ComputeSignature(5)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice6(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry14.Click
+    Private Sub menuEntry14_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry14.Click
         ComputeSignature(6)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice7(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry15.Click
+    Private Sub menuEntry15_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry15.Click
         ComputeSignature(7)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice8(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry16.Click
+    Private Sub menuEntry16_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry16.Click
         ComputeSignature(8)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice9(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry17.Click
+    Private Sub menuEntry17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry17.Click
         ComputeSignature(9)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice10(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry18.Click
+    Private Sub menuEntry18_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry18.Click
         ComputeSignature(10)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice11(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry19.Click
+    Private Sub menuEntry19_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry19.Click
         ComputeSignature(11)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice12(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry20.Click
+    Private Sub menuEntry20_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry20.Click
         ComputeSignature(12)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice13(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry21.Click
+    Private Sub menuEntry21_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry21.Click
         ComputeSignature(13)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice14(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry22.Click
+    Private Sub menuEntry22_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry22.Click
         ComputeSignature(14)
         Me.Close()
     End Sub
 
-    Private Sub PickChoice15(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry23.Click
+    Private Sub menuEntry23_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuEntry23.Click
         ComputeSignature(15)
         Me.Close()
     End Sub

@@ -541,83 +541,83 @@ Partial Public NotInheritable Class MainForm3
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub MarkDirtyFlag01(ByVal sender As Object, ByVal e As EventArgs) Handles txtAdditional1.TextChanged
+    Private Sub txtAdditional1_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtAdditional1.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag02(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxTwo.TextChanged
+    Private Sub TextBoxTwo_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxTwo.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag03(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxThree.TextChanged
+    Private Sub TextBoxThree_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxThree.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag04(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate1.TextChanged
+    Private Sub txtDate1_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate1.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag05(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate3.TextChanged
+    Private Sub txtDate3_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate3.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag06(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate2.TextChanged
+    Private Sub txtDate2_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDate2.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag07(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxSeven.TextChanged
+    Private Sub TextBoxSeven_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxSeven.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag08(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxEight.TextChanged
+    Private Sub TextBoxEight_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxEight.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag09(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxNine.TextChanged
+    Private Sub TextBoxNine_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxNine.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag10(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxTen.TextChanged
+    Private Sub TextBoxTen_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxTen.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag11(ByVal sender As Object, ByVal e As EventArgs) Handles GradeBox.TextChanged
+    Private Sub GradeBox_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GradeBox.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag12(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox1.TextChanged
+    Private Sub DetailBox1_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox1.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag13(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox2.TextChanged
+    Private Sub DetailBox2_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox2.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag14(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox3.TextChanged
+    Private Sub DetailBox3_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox3.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag15(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox4.TextChanged
+    Private Sub DetailBox4_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox4.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag16(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox5.TextChanged
+    Private Sub DetailBox5_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox5.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag17(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox6.TextChanged
+    Private Sub DetailBox6_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox6.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag18(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox7.TextChanged
+    Private Sub DetailBox7_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox7.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag19(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox8.TextChanged
+    Private Sub DetailBox8_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox8.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkDirtyFlag20(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox9.TextChanged
+    Private Sub DetailBox9_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox9.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
@@ -641,7 +641,7 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub MarkDirtyFlag21(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox10.TextChanged
+    Private Sub DetailBox10_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DetailBox10.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 

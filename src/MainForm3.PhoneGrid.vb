@@ -146,12 +146,12 @@ Partial Public NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub MarkModified01(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox11.TextChanged
+    Private Sub DetailBox11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox11.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
 
-    Private Sub MarkModified02(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox12.TextChanged
+    Private Sub DetailBox12_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox12.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
@@ -160,63 +160,63 @@ Partial Public NotInheritable Class MainForm3
     End Sub
 
 
-    Private Sub MarkModified03(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox13.TextChanged
+    Private Sub DetailBox13_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox13.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified04(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox14.TextChanged
+    Private Sub DetailBox14_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox14.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified05(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox15.TextChanged
+    Private Sub DetailBox15_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox15.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified06(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox16.TextChanged
+    Private Sub DetailBox16_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailBox16.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified07(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExercisesBox.TextChanged
+    Private Sub ExercisesBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExercisesBox.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified08(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddressBox.TextChanged
+    Private Sub AddressBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddressBox.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified09(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReasonBox.TextChanged
+    Private Sub ReasonBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReasonBox.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified10(ByVal sender As Object, ByVal e As System.EventArgs) Handles LastNameBox2.TextChanged
+    Private Sub LastNameBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LastNameBox2.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified11(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstNameBox2.TextChanged
+    Private Sub FirstNameBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstNameBox2.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified12(ByVal sender As Object, ByVal e As System.EventArgs) Handles PercentageBox2.TextChanged
+    Private Sub PercentageBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PercentageBox2.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified13(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox1.TextChanged
+    Private Sub SecondDetailBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox1.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified14(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox2.TextChanged
+    Private Sub SecondDetailBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox2.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified15(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox3.TextChanged
+    Private Sub SecondDetailBox3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox3.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified16(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox4.TextChanged
+    Private Sub SecondDetailBox4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox4.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified17(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox5.TextChanged
+    Private Sub SecondDetailBox5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox5.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
@@ -238,19 +238,19 @@ Partial Public NotInheritable Class MainForm3
     End Sub
 
 
-    Private Sub MarkModified18(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox6.TextChanged
+    Private Sub SecondDetailBox6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox6.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified19(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox7.TextChanged
+    Private Sub SecondDetailBox7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox7.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified20(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox8.TextChanged
+    Private Sub SecondDetailBox8_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondDetailBox8.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
 
-    Private Sub MarkModified21(ByVal sender As Object, ByVal e As System.EventArgs) Handles iptxtFileHistory.TextChanged
+    Private Sub iptxtFileHistory_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles iptxtFileHistory.TextChanged
         AppSettings.IsContactCardChanged = True
     End Sub
     Private Sub DeleteSelectedRow(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnNext.Click

@@ -154,24 +154,28 @@ Public Class CalendarFormTests
         End Using
     End Sub
 
+    ' Presses the range booking item and answers its dialog with the days and the hours given.
+    Private Shared Sub BookRange(ByVal view As CalendarForm, ByVal firstDay As Date, ByVal lastDay As Date, ByVal startTime As String, ByVal endTime As String)
+        Using New DialogAnswerer(Sub(f)
+                                     Dim d As DateRangeDialog = TryCast(f, DateRangeDialog)
+                                     If d Is Nothing Then Return
+                                     d.StartDateEdit.Value = firstDay
+                                     d.EndDateEdit.Value = lastDay
+                                     d.HoursOption.Checked = True
+                                     d.StartTimeEdit.Text = startTime
+                                     d.EndTimeEdit.Text = endTime
+                                     d.AcceptButton.PerformClick()
+                                 End Sub)
+            view.AddRangeBookingsMenuItem.PerformClick()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RangeButtonBooksEachDayOfTheDialogsRange()
         Dim count As Func(Of Integer) = Function() CInt(DataAccess.DataAccess.GetScalar("SELECT COUNT(*) FROM Date WHERE [Az.FromTime]=570 AND [Az.ToTime]=660", QueryMode.SecondDatabase))
         DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Az.FromTime]=570 AND [Az.ToTime]=660", QueryMode.SecondDatabase, Nothing)
         Using boxes As New BoxAnswerer(DialogResult.OK)
-            Dim view As CalendarForm = OpenView(boxes, 1)
-            Using New DialogAnswerer(Sub(f)
-                                         Dim d As DateRangeDialog = TryCast(f, DateRangeDialog)
-                                         If d Is Nothing Then Return
-                                         d.StartDateEdit.Value = Today.AddDays(1)
-                                         d.EndDateEdit.Value = Today.AddDays(3)
-                                         d.HoursOption.Checked = True
-                                         d.StartTimeEdit.Text = "09:30"
-                                         d.EndTimeEdit.Text = "11:00"
-                                         d.AcceptButton.PerformClick()
-                                     End Sub)
-                view.AddRangeBookingsMenuItem.PerformClick()
-            End Using
+            BookRange(OpenView(boxes, 1), Today.AddDays(1), Today.AddDays(3), "09:30", "11:00")
         End Using
         Assert.Equal(3, count())
     End Sub
@@ -183,19 +187,7 @@ Public Class CalendarFormTests
         DataAccess.DataAccess.ExecuteCommand("INSERT INTO Date ([Date.From], [Date.To], [Az.FromTime], [Az.ToTime]) VALUES (" & day & ", " & day & ", 480, 720)", QueryMode.SecondDatabase, Nothing)
         Try
             Using boxes As New BoxAnswerer(DialogResult.OK)
-                Dim view As CalendarForm = OpenView(boxes, 1)
-                Using New DialogAnswerer(Sub(f)
-                                             Dim d As DateRangeDialog = TryCast(f, DateRangeDialog)
-                                             If d Is Nothing Then Return
-                                             d.StartDateEdit.Value = Today.AddDays(5)
-                                             d.EndDateEdit.Value = Today.AddDays(5)
-                                             d.HoursOption.Checked = True
-                                             d.StartTimeEdit.Text = "09:00"
-                                             d.EndTimeEdit.Text = "10:00"
-                                             d.AcceptButton.PerformClick()
-                                         End Sub)
-                    view.AddRangeBookingsMenuItem.PerformClick()
-                End Using
+                BookRange(OpenView(boxes, 1), Today.AddDays(5), Today.AddDays(5), "09:00", "10:00")
                 Assert.Contains(boxes.Texts, Function(t) t.StartsWith("Impossible to add a new event"))
             End Using
             Assert.Equal(0, count())

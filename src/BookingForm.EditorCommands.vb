@@ -183,7 +183,7 @@ Partial Public NotInheritable Class BookingForm
                 ' When the period is exceeded, the method exits before IsDirty is set.
                 If ScheduleHelpers.IsPeriodExceeded(Me.StyleComboBox3.SelectedIndex, Me.StyleComboBox2.SelectedIndex) = True Then
                     MsgBox(ResourceStrings.cxg(-2071513396), MsgBoxStyle.Information)
-                    Me.StyleComboBox2.SelectedItem = 0
+                    Me.StyleComboBox2.SelectedIndex = 0
                     Me.StyleComboBox2.Focus()
                     Exit Sub
                 End If
@@ -366,6 +366,7 @@ Partial Public NotInheritable Class BookingForm
                 Catch ex As Exception
                     MessageBox.Show(ResourceStrings.cxg(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Finally
+                    DataAccess.DataAccess.CloseReader(QueryMode.Obreren)
                     Me.Cursor = Cursors.Default
                 End Try
             End If

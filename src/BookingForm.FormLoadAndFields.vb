@@ -17,8 +17,8 @@ Partial Public NotInheritable Class BookingForm
 
         NoticePanel.Size = TextEditor.Size
 
-        NoticeLabel.Left = (Int(NoticePanel.Width / 2)) / (Int(NoticeLabel.Width / 2))
-        NoticeLabel.Top = (Int(NoticePanel.Height / 2)) / (Int(NoticeLabel.Height / 2))
+        NoticeLabel.Left = (Int(NoticePanel.Width / 2)) - (Int(NoticeLabel.Width / 2))
+        NoticeLabel.Top = (Int(NoticePanel.Height / 2)) - (Int(NoticeLabel.Height / 2))
 
         ' A missing setting keeps the designer's colour, size and font.
         TextEditor.BackColor = Color.FromArgb(CInt(GetSetting(My.Application.Info.ProductName, "Settings", "BackColor", TextEditor.BackColor.ToArgb)))
@@ -324,7 +324,7 @@ Partial Public NotInheritable Class BookingForm
 
             If StyleComboBox3.SelectedIndex > 0 AndAlso StyleComboBox2.SelectedIndex > 6 AndAlso ScheduleHelpers.IsPeriodExceeded(StyleComboBox3.SelectedIndex, StyleComboBox2.SelectedIndex) Then
                 MsgBox("¡La hora no es Valida! Debe ser igual o superior a la Hora de Finalización" & vbCrLf, MsgBoxStyle.Information)
-                StyleComboBox2.SelectedItem = 0
+                StyleComboBox2.SelectedIndex = 0
                 StyleComboBox2.Focus()
                 Exit Sub
             End If

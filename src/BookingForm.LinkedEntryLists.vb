@@ -155,9 +155,9 @@ Partial Public NotInheritable Class BookingForm
                     MessageBox.Show(ChrW(13) & "La referencia no puede ser la misma del registro actual." & ChrW(13), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
-                ' Contains is a substring test on the whole '|' text, so a column-10 value found
-                ' anywhere inside a stored entry counts as already present.
-                If HiddenLabel3.Text.Contains(.Item(ClickedRow, 10)) = False Then
+                ' The text holds ids joined by '|' (or by ", " once an entry was removed); only a
+                ' whole id equal to the column-10 value counts as already present.
+                If Array.IndexOf(HiddenLabel3.Text.Split(ChrW(124), ","c, " "c), CStr(.Item(ClickedRow, 10))) = -1 Then
                     ' The prompt has a carriage return at each end, matching the other messages.
                     Dim prompt As String() = New String(4) {ChrW(13), EntryTextBox.Text, " va a tener la referencia ", .Item(ClickedRow, 0), ChrW(13)}
                     If MessageBox.Show(String.Concat(prompt), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -191,7 +191,7 @@ Partial Public NotInheritable Class BookingForm
                     MessageBox.Show(ChrW(13) & "La referencia no puede ser la misma del registro actual." & ChrW(13), AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
-                If HiddenLabel4.Text.Contains(.Item(ClickedRow, 10)) = False Then
+                If Array.IndexOf(HiddenLabel4.Text.Split(ChrW(124), ","c, " "c), CStr(.Item(ClickedRow, 10))) = -1 Then
                     ' Same checks as the column 6 method, but for the reverse direction: this
                     ' record is referenced by the picked one, kept in HiddenLabel4 and EntryCombo3.
                     Dim prompt As String() = New String(4) {ChrW(13), EntryTextBox.Text, " va a ser referenciado por ", .Item(ClickedRow, 0), ChrW(13)}
@@ -222,7 +222,7 @@ Partial Public NotInheritable Class BookingForm
                     Exit Sub
                 End If
                 ' HiddenLabel5 holds the column 10 values that pair with the names in EntryCombo4.
-                If HiddenLabel5.Text.Contains(.Item(ClickedRow, 10)) = False Then
+                If Array.IndexOf(HiddenLabel5.Text.Split(ChrW(124), ","c, " "c), CStr(.Item(ClickedRow, 10))) = -1 Then
                     Dim prompt As String() = New String(4) {ChrW(13), EntryTextBox.Text, " va a tener la referencia ", .Item(ClickedRow, 0), ChrW(13)}
                     If MessageBox.Show(String.Concat(prompt), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         EntryCombo4.AddItem(.Item(ClickedRow, 0))
@@ -251,7 +251,7 @@ Partial Public NotInheritable Class BookingForm
                     Exit Sub
                 End If
                 ' HiddenLabel2 holds the column 10 values that pair with the names in EntryCombo1.
-                If HiddenLabel2.Text.Contains(.Item(ClickedRow, 10)) = False Then
+                If Array.IndexOf(HiddenLabel2.Text.Split(ChrW(124), ","c, " "c), CStr(.Item(ClickedRow, 10))) = -1 Then
                     Dim prompt As String() = New String(4) {ChrW(13), EntryTextBox.Text, " va a ser referenciado por ", .Item(ClickedRow, 0), ChrW(13)}
                     If MessageBox.Show(String.Concat(prompt), AppSettings.ErrorCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         EntryCombo1.AddItem(.Item(ClickedRow, 0))

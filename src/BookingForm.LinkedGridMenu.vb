@@ -232,10 +232,10 @@ Partial Public NotInheritable Class BookingForm
     Private Sub ExportGridToExcel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridMenuItem5.Click
         Try
             ExportFileDialog.Filter = ResourceStrings.GetString(-2071518978)
-            ExportFileDialog.ShowDialog()
+            If ExportFileDialog.ShowDialog() <> DialogResult.OK Then ExportFileDialog.FileName = String.Empty
             Dim fileName As String = ExportFileDialog.FileName
-            ' Only the file name is tested, not the dialog result. An empty name shows a message
-            ' instead of writing a file.
+            ' A cancelled dialog leaves no name. An empty name shows a message instead of writing
+            ' a file.
             If fileName <> String.Empty Then
                 ' IncludeFixedCells writes the header rows to the workbook as well as the data
                 ' rows.

@@ -44,8 +44,8 @@ Partial Public NotInheritable Class CalendarForm
                 NotesBox().Text = dayView.Appointments(appointmentIndex).Text
                 rtfText = NotesBox().Rtf
                 tempDate = startDate.Date
-                ' The OLE Automation date of the start day is written to both day fields of the
-                ' new row, so the stored end day always equals the start day.
+                ' The OLE Automation date of the start day is the new row's first day field; the
+                ' end day is written as the edit path below writes it.
                 dayValue = tempDate.ToOADate()
                 ' Timed appointments get status 0 and flag 1 only when this setting matches.
                 ' All-day entries, or any entry when the setting differs, get 100 and 0.
@@ -74,7 +74,7 @@ Partial Public NotInheritable Class CalendarForm
                 ' RTF text goes in as a parameter while the other values are concatenated. Any
                 ' result other than one affected row leaves without reloading or rescheduling
                 ' reminders.
-                If connections.ExecuteCommand(ResourceStrings.GetString(-2071508963) & appointmentId & ResourceStrings.GetString(-2071579168) & dayValue & ResourceStrings.GetString(-2071579168) & dayValue & ResourceStrings.GetString(-2071579168) & startTime & ResourceStrings.GetString(-2071579168) & endTime & ResourceStrings.GetString(-2071508084) & statusValue & ResourceStrings.GetString(-2071579168) & flagValue & ResourceStrings.GetString(-2071579377) & databaseName & ResourceStrings.GetString(-2071590386), QueryMode.WithParameter, rtfText) <> 1 Then
+                If connections.ExecuteCommand(ResourceStrings.GetString(-2071508963) & appointmentId & ResourceStrings.GetString(-2071579168) & dayValue & ResourceStrings.GetString(-2071579168) & IIf(endTime = 0, dayValue, endDate.Date.ToOADate()) & ResourceStrings.GetString(-2071579168) & startTime & ResourceStrings.GetString(-2071579168) & endTime & ResourceStrings.GetString(-2071508084) & statusValue & ResourceStrings.GetString(-2071579168) & flagValue & ResourceStrings.GetString(-2071579377) & databaseName & ResourceStrings.GetString(-2071590386), QueryMode.WithParameter, rtfText) <> 1 Then
                     Me.Cursor = Cursors.[Default]
                     Exit Sub ' Error
                 End If

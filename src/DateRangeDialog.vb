@@ -74,8 +74,8 @@ Public NotInheritable Class DateRangeDialog
             wWelvaren.RangeEndMinute = 23 * 60 + 59
         Else
             ' Minutes since midnight, for example "09:30" gives 9 * 60 + 30 = 570.
-            wWelvaren.RangeStartMinute = (CInt(Format(CDate(StartTimeEdit.Text), "HH")) + CInt(IIf(CInt(StartTimeEdit.Text.Remove(CInt(IIf(StartTimeEdit.Text.Length = 5, 2, 1)))) > 12, 12, 0))) * 60 + CInt(Format(CDate(StartTimeEdit.Text), "mm"))
-            wWelvaren.RangeEndMinute = (CInt(Format(CDate(EndTimeEdit.Text), "HH")) + CInt(IIf(CInt(EndTimeEdit.Text.Remove(CInt(IIf(EndTimeEdit.Text.Length = 5, 2, 1)))) > 12, 12, 0))) * 60 + CInt(Format(CDate(EndTimeEdit.Text), "mm"))
+            wWelvaren.RangeStartMinute = CInt(Format(CDate(StartTimeEdit.Text), "HH")) * 60 + CInt(Format(CDate(StartTimeEdit.Text), "mm"))
+            wWelvaren.RangeEndMinute = CInt(Format(CDate(EndTimeEdit.Text), "HH")) * 60 + CInt(Format(CDate(EndTimeEdit.Text), "mm"))
         End If
 
         ' Setting DialogResult closes the modal dialog. Each failed check returns first and leaves

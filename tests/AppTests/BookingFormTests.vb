@@ -135,6 +135,42 @@ Public Class BookingFormTests
     End Sub
 
     <Fact>
+    Public Sub NoticeStandsInTheMiddleOfTheNotesPanel()
+        Dim editor As BookingForm = NewTask()
+        Assert.InRange(editor.NoticeLabel.Left + editor.NoticeLabel.Width \ 2 - editor.NoticePanel.Width \ 2, -1, 1)
+        Assert.InRange(editor.NoticeLabel.Top + editor.NoticeLabel.Height \ 2 - editor.NoticePanel.Height \ 2, -1, 1)
+    End Sub
+
+    ' An id that only a part of a stored id matches (102 in 1020) is not yet in the list.
+    <Fact>
+    Public Sub PlusButtonsTakeAnIdThatIsOnlyPartOfAStoredOne()
+        Dim editor As BookingForm = NewTask()
+        editor.BookingGrid.AddItem(String.Join(vbTab, {"Aula 3", "", "01/03/2026", "", "", "", "", "", "05/03/2026", "", "101", "|1020", "|1020", "|1020", "|1020"}))
+        AddEntry(editor, "Aula 7", 102)
+        editor.BookingGrid.ClickCell(2, 0, clicks:=2)
+        editor.BookingGrid.ClickCell(3, 0)
+        For Each button As C1.Win.C1Input.C1Button In {editor.GridButton11, editor.GridButton9, editor.GridButton7, editor.GridButton5}
+            Answering(DialogResult.Yes, Sub() button.PerformClick())
+        Next
+        Assert.Equal({"|1020|102", "|1020|102", "|1020|102", "|1020|102"}, {editor.HiddenLabel5.Text, editor.HiddenLabel4.Text, editor.HiddenLabel3.Text, editor.HiddenLabel2.Text})
+    End Sub
+
+    ' A reminder beyond the repeat period, picked in either list, is refused and the reminder list reset.
+    <Fact>
+    Public Sub AReminderBeyondTheRepeatPeriodIsReset()
+        Dim editor As BookingForm = NewTask()
+        editor.StyleComboBox3.SelectedIndex = 1
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() editor.StyleComboBox2.SelectedIndex = 7)
+        Assert.Single(boxes)
+        Assert.Equal(0, editor.StyleComboBox2.SelectedIndex)
+        editor.StyleComboBox3.SelectedIndex = 0
+        editor.StyleComboBox2.SelectedIndex = 7
+        boxes = Answering(DialogResult.OK, Sub() editor.StyleComboBox3.SelectedIndex = 1)
+        Assert.Single(boxes)
+        Assert.Equal(0, editor.StyleComboBox2.SelectedIndex)
+    End Sub
+
+    <Fact>
     Public Sub PlusButtonRefusesTheRowBeingEdited()
         Dim editor As BookingForm = NewTask()
         AddEntry(editor, "Aula 3", 101)

@@ -172,10 +172,10 @@ Public Class CalendarFormTests
 
     <Fact>
     Public Sub RangeButtonBooksEachDayOfTheDialogsRange()
-        Dim count As Func(Of Integer) = Function() CInt(DataAccess.DataAccess.GetScalar("SELECT COUNT(*) FROM Date WHERE [Az.FromTime]=570 AND [Az.ToTime]=660", QueryMode.SecondDatabase))
-        DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Az.FromTime]=570 AND [Az.ToTime]=660", QueryMode.SecondDatabase, Nothing)
+        Dim count As Func(Of Integer) = Function() CInt(DataAccess.DataAccess.GetScalar("SELECT COUNT(*) FROM Date WHERE [Az.FromTime]=570 AND [Az.ToTime]=870", QueryMode.SecondDatabase))
+        DataAccess.DataAccess.ExecuteCommand("DELETE FROM Date WHERE [Az.FromTime]=570 AND [Az.ToTime]=870", QueryMode.SecondDatabase, Nothing)
         Using boxes As New BoxAnswerer(DialogResult.OK)
-            BookRange(OpenView(boxes, 1), Today.AddDays(1), Today.AddDays(3), "09:30", "11:00")
+            BookRange(OpenView(boxes, 1), Today.AddDays(1), Today.AddDays(3), "09:30", "14:30")
         End Using
         Assert.Equal(3, count())
     End Sub

@@ -99,8 +99,8 @@ Partial Public NotInheritable Class MainForm3
         ' Leaving one row keeps only the first (header) row, so a reload replaces the rows of the
         ' previous appointment instead of appending to them.
         Me.C1FlexGrid1.Rows.Count = 1
-        ' Any exception from the query or the reading is swallowed, and rows already added stay in
-        ' the grid.
+        ' Any exception from the query or the reading is shown in a message box, and rows already
+        ' added stay in the grid.
         Try
             ' The id is joined as text between the two query fragments.
             Rs = DataAccess.DesconectarDataReader(ResourceStrings.GetString(-2071565502) & lId_Agenda & ResourceStrings.GetString(-2071565461), QueryMode.Read)
@@ -112,8 +112,8 @@ Partial Public NotInheritable Class MainForm3
                     Me.C1FlexGrid1.AddItem(CType(Rs(ResourceStrings.GetString(-2071565692)), Long) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071588715)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565673)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565669)), String) & ResourceStrings.GetString(-2071588969) & CType(Rs(ResourceStrings.GetString(-2071565664)), String))
                 End While
             End If
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show(ResourceStrings.GetString(-2071586603) & ex.Message & String.Empty, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             If Rs IsNot Nothing Then Rs.Close()
         End Try

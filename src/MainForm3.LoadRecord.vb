@@ -43,10 +43,9 @@ Partial Public NotInheritable Class MainForm3
 
                     FirstHintTextBox.ForeColor = Color.Black
 
-                    ' CStr on a null column throws instead of giving an empty string. So this test
-                    ' only filters out empty text, and a null value here ends the load through the
-                    ' Catch.
-                    If CStr(adSqlLegajo.Item(ResourceStrings.cxg(-2071588704))) <> String.Empty Then
+                    ' ToString gives an empty string for a null column, so this test passes over
+                    ' both a null and an empty first name.
+                    If adSqlLegajo.Item(ResourceStrings.cxg(-2071588704)).ToString <> String.Empty Then
 
                         SecondHintTextBox.Text = adSqlLegajo.Item(ResourceStrings.cxg(-2071588704))
                         SecondHintTextBox.ForeColor = Color.Black
@@ -556,9 +555,9 @@ EsLunes:
 
             If adSqlLegajo.HasRows Then
 
-                ' Which list pair gets filled depends on HolderRadio.AutoCheck, not on which radio
-                ' was checked at the start of this method.
-                If HolderRadio.AutoCheck = True Then
+                ' The list pair follows the radio checked at the start of this method: the holder
+                ' lists for a holder record, the substitute lists otherwise.
+                If HolderRadio.Checked = True Then
 
                     ' A blank first entry goes into both lists, so rows start at index 1. Each
                     ' Read adds exactly one item to each list, so a name and its reason always

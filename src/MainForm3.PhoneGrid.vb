@@ -84,7 +84,8 @@ Partial Public NotInheritable Class MainForm3
                 Dim sNombre As String = String.Empty
                 Dim txt As String
                 Try
-                    sNombre = DataAccess.DataAccess.Execute("select nombre from agenda where CODIGO =", QueryMode.Standard)
+                    ' The name stored for the phone row chosen in the grid; empty with none chosen.
+                    sNombre = DataAccess.DataAccess.GetScalar("select nombre from agenda where CODIGO = ?", QueryMode.Standard, If(C1FlexGrid1.Row > 0, C1FlexGrid1(C1FlexGrid1.Row, 0) & String.Empty, String.Empty)) & String.Empty
                 Catch ex As Exception
                     MessageBox.Show("Error en " & ex.Message & vbCr, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
@@ -223,7 +224,7 @@ Partial Public NotInheritable Class MainForm3
     Private Sub ToggleConfirmButton(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabPage4.MouseDown
         Dim sNombre As String = String.Empty
         Try
-            sNombre = DataAccess.DataAccess.Execute("select nombre from agenda where CODIGO =", QueryMode.Standard)
+            sNombre = DataAccess.DataAccess.GetScalar("select nombre from agenda where CODIGO = ?", QueryMode.Standard, If(C1FlexGrid1.Row > 0, C1FlexGrid1(C1FlexGrid1.Row, 0) & String.Empty, String.Empty)) & String.Empty
         Catch ex As Exception
             MessageBox.Show("Error en " & ex.Message & vbCr, AppSettings.ErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub

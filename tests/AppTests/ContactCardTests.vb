@@ -125,6 +125,31 @@ Public Class ContactCardTests
     End Sub
 
     <Fact>
+    Public Sub NamePanelClosesAndAppointmentSearchFollowsTheChosenRow()
+        _card.TabControl1.SelectedTab = _card.TabPage4
+        ' With no phone row chosen there is no stored name to check: the name list closes.
+        Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() _card.btnNuevoNombre.PerformClick())
+        Assert.Empty(boxes)
+        Assert.False(_card.CmbNombre.Visible)
+        Assert.Equal("NUEVA PERSONA", _card.btnNuevoNombre.Text)
+        ' A press on the page enables the appointment search for a chosen row whose name has six
+        ' characters or more, and disables it without one. The rows are this person's alone.
+        _card.LabelNine.Text = "Rossi Bianchi"
+        DataAccess.DataAccess.ExecuteCommand("INSERT INTO agenda (NOMBRE, DIRECCION) VALUES ('Rossi Bianchi', 'Via Po 3')", QueryMode.Standard, Nothing)
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = _card.C1FlexGrid1
+        _card.BtnAnadir.PerformClick()
+        Raise(grid, "OnEnter", EventArgs.Empty)
+        _card.BtnEditar.PerformClick()
+        grid.Row = grid.Rows.Count - 1
+        boxes = Answering(DialogResult.OK, Sub() Raise(_card.TabPage4, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+        Assert.Empty(boxes)
+        Assert.True(_card.BtnBuscaCita.Enabled)
+        grid.Row = 0
+        Raise(_card.TabPage4, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Assert.False(_card.BtnBuscaCita.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub DocumentsButtonOpensTheDocumentChooser()
         _card.TabControl1.SelectedTab = _card.TabPage6
         Dim shown As NewEntryForm = Nothing

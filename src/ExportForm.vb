@@ -131,7 +131,7 @@ Public Class ExportForm
                 If rs.HasRows Then
                     While rs.Read
                         Try
-                            If DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071549056) & CStr(rs(ResourceStrings.cxg(-2071565334))) & ResourceStrings.cxg(-2071547274), QueryMode.Contacts) = -1 Then DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071546722) & CStr(rs(ResourceStrings.cxg(-2071565334))) & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
+                            If DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071549056) & CStr(rs(ResourceStrings.cxg(-2071565334))).Replace("'", "''") & ResourceStrings.cxg(-2071547274), QueryMode.Contacts) = -1 Then DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071546722) & CStr(rs(ResourceStrings.cxg(-2071565334))).Replace("'", "''") & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
                         Catch
                             hayErrores = True
                         End Try
@@ -223,19 +223,19 @@ Public Class ExportForm
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071564979))) Then Campo26 = CStr(rs(ResourceStrings.cxg(-2071564979))).Trim()
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071564955))) Then Campo27 = CStr(rs(ResourceStrings.cxg(-2071564955))).Trim()
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071564931))) Then Observaciones = CStr(rs(ResourceStrings.cxg(-2071564931))).Trim()
-                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548937) & CStr(rs(ResourceStrings.cxg(-2071555212))) & ResourceStrings.cxg(-2071589049) & Codigo & ResourceStrings.cxg(-2071589049) & Contacto & _
+                            DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548937) & CStr(rs(ResourceStrings.cxg(-2071555212))) & ResourceStrings.cxg(-2071589049) & Codigo.Replace("'", "''") & ResourceStrings.cxg(-2071589049) & Contacto.Replace("'", "''") & _
                                           ResourceStrings.cxg(-2071583811) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579368), QueryMode.Contacts, String.Empty)
                             CodCont = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071565249), QueryMode.Contacts)
                             If CStr(rs(ResourceStrings.cxg(-2071555212))) = ResourceStrings.cxg(-2071584012) Then
-                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549122) & NombCont & ResourceStrings.cxg(-2071564317) & Empresa & ResourceStrings.cxg(-2071564301) & Campo05 & _
-                                              ResourceStrings.cxg(-2071564542) & Campo06 & ResourceStrings.cxg(-2071564525) & Campo07 & ResourceStrings.cxg(-2071564499) & Campo08 & _
-                                              ResourceStrings.cxg(-2071564486) & Campo09 & ResourceStrings.cxg(-2071564469) & Campo10 & ResourceStrings.cxg(-2071564443) & Campo11 & _
-                                              ResourceStrings.cxg(-2071564430) & Campo12 & ResourceStrings.cxg(-2071564671) & Campo13 & ResourceStrings.cxg(-2071564656) & Campo14 & _
-                                              ResourceStrings.cxg(-2071564625) & Campo15 & ResourceStrings.cxg(-2071564610) & Campo16 & ResourceStrings.cxg(-2071564595) & Campo17 & _
-                                              ResourceStrings.cxg(-2071564580) & Campo18 & ResourceStrings.cxg(-2071564563) & Campo19 & ResourceStrings.cxg(-2071564551) & Campo20 & _
-                                              ResourceStrings.cxg(-2071564782) & Campo21 & ResourceStrings.cxg(-2071564753) & Campo22 & ResourceStrings.cxg(-2071564752) & Campo23 & _
-                                              ResourceStrings.cxg(-2071564726) & Campo24 & ResourceStrings.cxg(-2071568307) & Campo25 & ResourceStrings.cxg(-2071568043) & Campo26 & _
-                                              ResourceStrings.cxg(-2071568028) & Campo27 & ResourceStrings.cxg(-2071546878) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549122) & NombCont.Replace("'", "''") & ResourceStrings.cxg(-2071564317) & Empresa.Replace("'", "''") & ResourceStrings.cxg(-2071564301) & Campo05.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564542) & Campo06.Replace("'", "''") & ResourceStrings.cxg(-2071564525) & Campo07.Replace("'", "''") & ResourceStrings.cxg(-2071564499) & Campo08.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564486) & Campo09.Replace("'", "''") & ResourceStrings.cxg(-2071564469) & Campo10.Replace("'", "''") & ResourceStrings.cxg(-2071564443) & Campo11.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564430) & Campo12.Replace("'", "''") & ResourceStrings.cxg(-2071564671) & Campo13.Replace("'", "''") & ResourceStrings.cxg(-2071564656) & Campo14.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564625) & Campo15.Replace("'", "''") & ResourceStrings.cxg(-2071564610) & Campo16.Replace("'", "''") & ResourceStrings.cxg(-2071564595) & Campo17.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564580) & Campo18.Replace("'", "''") & ResourceStrings.cxg(-2071564563) & Campo19.Replace("'", "''") & ResourceStrings.cxg(-2071564551) & Campo20.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564782) & Campo21.Replace("'", "''") & ResourceStrings.cxg(-2071564753) & Campo22.Replace("'", "''") & ResourceStrings.cxg(-2071564752) & Campo23.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564726) & Campo24.Replace("'", "''") & ResourceStrings.cxg(-2071568307) & Campo25.Replace("'", "''") & ResourceStrings.cxg(-2071568043) & Campo26.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071568028) & Campo27.Replace("'", "''") & ResourceStrings.cxg(-2071546878) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
                                 If Not IsDBNull(rs(ResourceStrings.cxg(-2071588494))) Then
                                     DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549093) & Texto1 & ResourceStrings.cxg(-2071549308) & CDate(rs(ResourceStrings.cxg(-2071588494))).Date.ToOADate & _
                                                   ResourceStrings.cxg(-2071567913) & CBool(rs(ResourceStrings.cxg(-2071564811))) & ResourceStrings.cxg(-2071568114) & CInt(rs(ResourceStrings.cxg(-2071588731))) & _
@@ -253,11 +253,11 @@ Public Class ExportForm
                                 End If
                                 If Observaciones <> String.Empty Then DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549410) & CodCont & String.Empty, QueryMode.Contacts, Observaciones)
                             Else
-                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549122) & NombCont & ResourceStrings.cxg(-2071564301) & Campo05 & ResourceStrings.cxg(-2071564542) & Campo06 & _
-                                              ResourceStrings.cxg(-2071549359) & Campo07 & ResourceStrings.cxg(-2071564782) & Campo08 & ResourceStrings.cxg(-2071564753) & Campo09 & _
-                                              ResourceStrings.cxg(-2071564752) & Campo10 & ResourceStrings.cxg(-2071564726) & Campo11 & ResourceStrings.cxg(-2071564625) & Campo12 & _
-                                              ResourceStrings.cxg(-2071564610) & Campo13 & ResourceStrings.cxg(-2071564595) & Campo14 & ResourceStrings.cxg(-2071568307) & Campo25 & _
-                                              ResourceStrings.cxg(-2071568043) & Campo26 & ResourceStrings.cxg(-2071568028) & Campo27 & ResourceStrings.cxg(-2071546878) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549122) & NombCont.Replace("'", "''") & ResourceStrings.cxg(-2071564301) & Campo05.Replace("'", "''") & ResourceStrings.cxg(-2071564542) & Campo06.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071549359) & Campo07.Replace("'", "''") & ResourceStrings.cxg(-2071564782) & Campo08.Replace("'", "''") & ResourceStrings.cxg(-2071564753) & Campo09.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564752) & Campo10.Replace("'", "''") & ResourceStrings.cxg(-2071564726) & Campo11.Replace("'", "''") & ResourceStrings.cxg(-2071564625) & Campo12.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071564610) & Campo13.Replace("'", "''") & ResourceStrings.cxg(-2071564595) & Campo14.Replace("'", "''") & ResourceStrings.cxg(-2071568307) & Campo25.Replace("'", "''") & _
+                                              ResourceStrings.cxg(-2071568043) & Campo26.Replace("'", "''") & ResourceStrings.cxg(-2071568028) & Campo27.Replace("'", "''") & ResourceStrings.cxg(-2071546878) & CodCont & String.Empty, QueryMode.Contacts, String.Empty)
                                 If Observaciones <> String.Empty Then DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071549410) & CodCont & String.Empty, QueryMode.Contacts, Observaciones)
                                 Try
                                     cmd1.Connection = dbM
@@ -274,8 +274,8 @@ Public Class ExportForm
                                                 If Not IsDBNull(rs1(ResourceStrings.cxg(-2071565673))) Then Detalle2 = CStr(rs1(ResourceStrings.cxg(-2071565673)))
                                                 If Not IsDBNull(rs1(ResourceStrings.cxg(-2071565669))) Then Detalle3 = CStr(rs1(ResourceStrings.cxg(-2071565669)))
                                                 If Not IsDBNull(rs1(ResourceStrings.cxg(-2071565664))) Then Detalle4 = CStr(rs1(ResourceStrings.cxg(-2071565664)))
-                                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071567102) & CodCont & ResourceStrings.cxg(-2071579377) & Detalle1 & ResourceStrings.cxg(-2071548525) & Detalle2 & _
-                                                              ResourceStrings.cxg(-2071548525) & Detalle3 & ResourceStrings.cxg(-2071548525) & Detalle4 & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
+                                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071567102) & CodCont & ResourceStrings.cxg(-2071579377) & Detalle1.Replace("'", "''") & ResourceStrings.cxg(-2071548525) & Detalle2.Replace("'", "''") & _
+                                                              ResourceStrings.cxg(-2071548525) & Detalle3.Replace("'", "''") & ResourceStrings.cxg(-2071548525) & Detalle4.Replace("'", "''") & ResourceStrings.cxg(-2071590386), QueryMode.Contacts, String.Empty)
                                             Catch
                                                 hayErrores = True
                                             End Try
@@ -323,7 +323,7 @@ Public Class ExportForm
                                           ResourceStrings.cxg(-2071579368), QueryMode.Appointments, CStr(rs(ResourceStrings.cxg(-2071588057))))
                             If CDbl(rs(ResourceStrings.cxg(-2071548924))) > 0 Then
                                 CodCont = DataAccess.DataAccess.GetScalar(ResourceStrings.cxg(-2071548909) & CDbl(rs(ResourceStrings.cxg(-2071548924))) & String.Empty, QueryMode.Contacts)
-                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548861) & CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548817) & CodCont & _
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548861) & CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548817) & CodCont & _
                                               ResourceStrings.cxg(-2071548806) & CStr(rs(ResourceStrings.cxg(-2071555212))) & ResourceStrings.cxg(-2071548019) & CLng(CStr(rs(ResourceStrings.cxg(-2071584051)))) & String.Empty, QueryMode.Appointments, String.Empty)
                             End If
                         Catch
@@ -411,10 +411,10 @@ Public Class ExportForm
                     While rs.Read
                         Try
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071588715))) AndAlso CStr(rs(ResourceStrings.cxg(-2071588715))) <> String.Empty Then
-                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548250) & CStr(rs(ResourceStrings.cxg(-2071588715))) & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548250) & CStr(rs(ResourceStrings.cxg(-2071588715))).Replace("'", "''") & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
                             End If
                             If Not IsDBNull(rs(ResourceStrings.cxg(-2071548204))) AndAlso CStr(rs(ResourceStrings.cxg(-2071548204))) <> String.Empty Then
-                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548200) & CStr(rs(ResourceStrings.cxg(-2071548204))) & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
+                                DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548200) & CStr(rs(ResourceStrings.cxg(-2071548204))).Replace("'", "''") & ResourceStrings.cxg(-2071548218) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & String.Empty, QueryMode.Notes, String.Empty)
                             End If
                         Catch
                             hayErrores = True
@@ -439,7 +439,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071548386) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -463,7 +463,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551567) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -487,7 +487,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551690) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -511,7 +511,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551829) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -535,7 +535,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551968) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -559,7 +559,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551067) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -583,7 +583,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551206) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -607,7 +607,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551329) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -631,7 +631,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071551468) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -655,7 +655,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550584) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -679,7 +679,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550709) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -703,7 +703,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550834) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -727,7 +727,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550975) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -751,7 +751,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550076) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try
@@ -775,7 +775,7 @@ Public Class ExportForm
                             DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071550201) & CDbl(rs(ResourceStrings.cxg(-2071584051))) & ResourceStrings.cxg(-2071579168) & _
                                           CDate(rs(ResourceStrings.cxg(-2071588288))).ToOADate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourceStrings.cxg(-2071579168) & Now.Date.ToOADate & ResourceStrings.cxg(-2071579168) & _
                                           CStr(ScheduleHelpers.ConvertColorValue(CLng(rs(ResourceStrings.cxg(-2071543853))))) & ResourceStrings.cxg(-2071579377) & _
-                                          CStr(rs(ResourceStrings.cxg(-2071543868))) & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
+                                          CStr(rs(ResourceStrings.cxg(-2071543868))).Replace("'", "''") & ResourceStrings.cxg(-2071548290), QueryMode.Notes, CStr(rs(ResourceStrings.cxg(-2071588057))))
                         Catch
                             hayErrores = True
                         End Try

@@ -69,7 +69,7 @@ Partial Public NotInheritable Class MainForm4
         End If
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Me.FormClosed, Me.FormClosing, MyBase.Load
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 
         AppSettings.IsContactsListOpen = True
 
@@ -181,6 +181,8 @@ Partial Public NotInheritable Class MainForm4
                 MessageBox.Show(ResourceStrings.GetString(-2071583108), AppSettings.ErrorCaption, MessageBoxButtons.OK, _
                     MessageBoxIcon.Information)
             Catch ex As Exception
+                MessageBox.Show(ex.Message, AppSettings.ErrorCaption, MessageBoxButtons.OK, _
+                    MessageBoxIcon.Information)
             End Try
         End If
     End Sub

@@ -125,7 +125,7 @@ Public Class ContactsListTests
     End Sub
 
     <Fact>
-    Public Sub DeleteAsksFirstAndKeepsTheRowWhenTheHiddenDeleteFails()
+    Public Sub DeleteAsksFirstAndKeepsTheRowAndSaysSoWhenTheHiddenDeleteFails()
         _list.FG.ClickCell(2, 3)
         Using boxes As New BoxAnswerer(DialogResult.No)
             _list.EliminarToolStripMenuItem2.PerformClick()
@@ -134,7 +134,9 @@ Public Class ContactsListTests
         End Using
         Using boxes As New BoxAnswerer(DialogResult.Yes)
             _list.bNovInicioDia.PerformClick()
-            Assert.Equal(1, boxes.Shown)
+            ' The question, then the failure of the hidden delete.
+            Assert.Equal(2, boxes.Shown)
+            Assert.Contains("#-2071566957", boxes.Texts(1))
         End Using
         Assert.Equal(5, _list.FG.Rows.Count)
         ' With no row chosen nothing is asked.
@@ -143,6 +145,16 @@ Public Class ContactsListTests
             _list.bNovInicioDia.PerformClick()
             Assert.Equal(0, boxes.Shown)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheListDoesNotReloadIt()
+        Using boxes As New BoxAnswerer(DialogResult.OK)
+            _list.Close()
+            ' A reload would end in the hidden query's message and empty the grid.
+            Assert.Equal(0, boxes.Shown)
+        End Using
+        Assert.Equal(5, _list.FG.Rows.Count)
     End Sub
 
     <Fact>

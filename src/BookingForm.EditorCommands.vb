@@ -302,7 +302,7 @@ Partial Public NotInheritable Class BookingForm
                         If iLinkId = 1 Then
                             'LIMPANDO DO LIST BOX
                             Me.HiddenComboBox3.Items.Remove(Me.HiddenComboBox3.SelectedItem)
-                            Me.SelectionComboBox2.Items.Remove(Me.SelectionComboBox2.SelectedItem)
+                            Me.SelectionComboBox2.Items.RemoveAt(Me.SelectionComboBox2.SelectedIndex)
 
                             Me.HiddenComboBox3.SelectedIndex = -1
                             Me.SelectionComboBox2.SelectedIndex = -1

@@ -78,7 +78,7 @@ Partial Public NotInheritable Class MainForm3
                             ' Both lists lose their matching item before the indexes reset, so
                             ' they stay aligned.
                             FileIdComboBox1.Items.Remove(FileIdComboBox1.SelectedItem)
-                            FileNameComboBox1.Items.Remove(FileNameComboBox1.SelectedItem)
+                            FileNameComboBox1.Items.RemoveAt(FileNameComboBox1.SelectedIndex)
                             FileIdComboBox1.SelectedIndex = -1
                             FileNameComboBox1.SelectedIndex = -1
                         End If
@@ -193,7 +193,7 @@ Partial Public NotInheritable Class MainForm3
                         vari = DataAccess.DataAccess.ExecuteCommand(ResourceStrings.cxg(-2071553839) + CStr(CLng(FileIdComboBox2.Text)) + String.Empty, QueryMode.Main, String.Empty)
                         If vari = 1 Then
                             FileIdComboBox2.Items.Remove(FileIdComboBox2.SelectedItem)
-                            FileNameComboBox2.Items.Remove(FileNameComboBox2.SelectedItem)
+                            FileNameComboBox2.Items.RemoveAt(FileNameComboBox2.SelectedIndex)
                             FileIdComboBox2.SelectedIndex = -1
                             FileNameComboBox2.SelectedIndex = -1
                         End If

@@ -193,6 +193,8 @@ Partial Public NotInheritable Class MainForm3
                         ' CurrentCode drives the day highlighting below.
                         CurrentCode = adSqlLegajo.Item(ResourceStrings.cxg(-2071564833))
 
+                    Else
+                        CurrentCode = String.Empty
                     End If
 
                     ' Reset all five boxes before marking, so days marked for a previously loaded
@@ -203,11 +205,9 @@ Partial Public NotInheritable Class MainForm3
                     DetailBox14.BackColor = Color.White
                     DetailBox15.BackColor = Color.White
 
-                    ' CurrentCode must hold at least three characters, because the third is read
-                    ' below. A shorter code throws here, and the Catch then skips every field
-                    ' after it. If the column is null, CurrentCode keeps the value from whatever
-                    ' record was loaded before.
-                    c1 = CurrentCode.Substring(0, 1)
+                    ' Mid gives an empty text past the end of the code, so a null or shorter code
+                    ' marks no day for its missing characters and the fields after it still load.
+                    c1 = Mid(CurrentCode, 1, 1)
 
                     ' Each of the first three code characters can mark one of the five day boxes.
                     ' A character that matches no case marks nothing.
@@ -230,7 +230,7 @@ Partial Public NotInheritable Class MainForm3
                     End Select
 
 
-                    c2 = CurrentCode.Substring(1, 1)
+                    c2 = Mid(CurrentCode, 2, 1)
 
                     Select Case c2
                         Case ResourceStrings.cxg(-2071588045)
@@ -248,7 +248,7 @@ Partial Public NotInheritable Class MainForm3
                     End Select
 
 
-                    c3 = CurrentCode.Substring(2, 1)
+                    c3 = Mid(CurrentCode, 3, 1)
 
                     Select Case c3
                         Case ResourceStrings.cxg(-2071588045)
@@ -286,24 +286,24 @@ EsLunes:
                     End If
 
 
-                    ' Dates are stored as OLE Automation numbers, with 0 meaning unset, in which
-                    ' case the picker keeps its current date. For example, 2.0 converts to 1
-                    ' January 1900. A null value throws on CLng.
-                    If CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588494))) <> 0 Then
+                    ' Dates are stored as OLE Automation numbers, with 0 or null meaning unset, in
+                    ' which case the picker keeps its current date. For example, 2.0 converts to 1
+                    ' January 1900.
+                    If IsDBNull(adSqlLegajo.Item(ResourceStrings.cxg(-2071588494))) = False AndAlso CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588494))) <> 0 Then
 
                         DropDate.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588494))))
 
                     End If
 
 
-                    If CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588858))) <> 0 Then
+                    If IsDBNull(adSqlLegajo.Item(ResourceStrings.cxg(-2071588858))) = False AndAlso CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588858))) <> 0 Then
 
                         txtDataScadenza.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588858))))
 
                     End If
 
 
-                    If CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588776))) <> 0 Then
+                    If IsDBNull(adSqlLegajo.Item(ResourceStrings.cxg(-2071588776))) = False AndAlso CLng(adSqlLegajo.Item(ResourceStrings.cxg(-2071588776))) <> 0 Then
 
                         txtDataEvasione.Date = Date.FromOADate(CDbl(adSqlLegajo.Item(ResourceStrings.cxg(-2071588776))))
 
@@ -552,6 +552,13 @@ EsLunes:
             ' This second query lists the leaves tied to this record and fills one pair of name
             ' and reason lists.
             adSqlLegajo = DataAccess.DataAccess.OpenReader(ResourceStrings.cxg(-2071565169) & recordNumber & ResourceStrings.cxg(-2071565461), QueryMode.Main)
+
+            ' The lists are emptied first, so a record loaded before leaves none of its leaves in
+            ' them.
+            HolderNameList.Items.Clear()
+            HolderReasonList.Items.Clear()
+            SubstituteNameList.Items.Clear()
+            SubstituteReasonList.Items.Clear()
 
             If adSqlLegajo.HasRows Then
 
